@@ -1,0 +1,540 @@
+#Region "Imports"
+
+Imports System.IO
+Imports System.Data.OleDb
+Imports System.Drawing.Printing
+Imports System.Security.Cryptography
+Imports System.Net.Mail
+
+#End Region
+
+Partial Public NotInheritable Class OptionsForm
+    Inherits Form
+
+    ''' <summary>
+    ''' Font shown in the samples; set on load, changed only by ChooseFont, saved as NormFont.
+    ''' </summary>
+    Dim _currentFont As System.Drawing.Font
+    Private WithEvents _worker As System.ComponentModel.BackgroundWorker
+    ''' <summary>
+    ''' Filled by FetchContacts on the worker thread and read only in OnContactsLoaded on the UI
+    ''' thread.
+    ''' </summary>
+    Private ReadOnly _results As List(Of String)
+
+    ''' <summary>
+    ''' Launches Colour Dialog and applies the selected colour to the sender
+    ''' </summary>
+
+    Private Sub PickColor(ByVal sender As Object, ByVal e As EventArgs)
+        ' This parses as (ShowDialog() = Cancel) = False, so any result other than Cancel applies
+        ' the colour.
+        If ColorPicker.ShowDialog() = Windows.Forms.DialogResult.Cancel = False Then
+            ' Late-bound: sender must expose a settable Color property, or the call fails at run
+            ' time.
+            sender.Color = ColorPicker.Color
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Save Settings
+    ''' </summary>
+
+    Private Sub SaveSettings(ByVal sender As Object, ByVal e As EventArgs)
+        AppHelpers.OptionValues(0) = ExportTypeCombo.SelectedIndex
+        AppHelpers.OptionValues(1) = AutoBackupCombo.SelectedIndex
+        AppHelpers.OptionValues(2) = AutoClearCombo.SelectedIndex
+        AppHelpers.OptionValues(3) = MonthEndCombo.SelectedIndex
+        AppHelpers.OptionValues(4) = YearEndCombo.SelectedIndex
+        AppHelpers.OptionValues(5) = DateFormatCombo.SelectedIndex
+
+        AppHelpers.LabelTexts(0) = Et0TextBox.Text
+        AppHelpers.LabelTexts(1) = Et1TextBox.Text
+        AppHelpers.LabelTexts(2) = Et2TextBox.Text
+        AppHelpers.LabelTexts(3) = FromRegTextBox.Text
+        AppHelpers.LabelTexts(4) = ToRegTextBox.Text
+        AppHelpers.LabelTexts(6) = DaysTextBox.Text
+        AppHelpers.LabelTexts(8) = AppTextBox.Text
+
+        AppHelpers.CalculationKind = NightModeTextBox.Text
+
+        AppHelpers.OptionValues(6) = Et5Check.Checked
+        AppHelpers.OptionValues(7) = Et6Check.Checked
+        AppHelpers.OptionValues(9) = LogCheck.Checked
+        AppHelpers.OptionValues(11) = Et7Check.Checked
+        AppHelpers.OptionValues(12) = Et8Check.Checked
+        AppHelpers.OptionValues(13) = DaysCheck.Checked
+        AppHelpers.OptionValues(14) = Et10Check.Checked
+        AppHelpers.OptionValues(15) = Et11Check.Checked
+        AppHelpers.OptionValues(16) = Et13Check.Checked
+        AppHelpers.OptionValues(17) = PreviewCheck.Checked
+
+        AppHelpers.PrimaryColor = RowColor1Panel.BackColor
+        AppHelpers.SecondaryColor = RowColor2Panel.BackColor
+
+        AppHelpers.LogBookStyle = LogBookStyleCombo.Text
+
+        AppHelpers.OptionValues(10) = CLng(ExpiryWarnNumeric.Value)
+
+        ' Joins OptionValues(0) to (5) with no separator, so indices 1,0,2,0,0,3 are stored in
+        ' fill as "102003".
+        Dim PrefBuilded As New System.Text.StringBuilder
+
+        Dim lx As Int64 = 0
+
+        While lx <= 5
+            PrefBuilded.Append(AppHelpers.OptionValues(lx))
+            lx += 1
+        End While
+
+        ' These two values are stored as entered, without the 60 scaling used below.
+        AppHelpers.Margin = CInt(HeightNumeric.Value)
+        AppHelpers.MarginTop = CInt(WidthNumeric.Value)
+
+        ' These limits are saved multiplied by 60 and divided by 60 on load, so 1.5 is stored as
+        ' 90.
+        AppHelpers.MarginBottom = CInt(StepNumeric.Value * 60)
+        AppHelpers.MarginLeft = CInt(MinNumeric.Value * 60)
+        AppHelpers.MarginRight = CInt(YNumeric.Value * 60)
+
+        AppHelpers.RowHeight = CInt(MaxNumeric.Value * 60)
+        AppHelpers.ColumnGap = CInt(Day14LNumeric.Value * 60)
+        AppHelpers.ColumnWidth = CInt(Day28LNumeric.Value * 60)
+
+        AppHelpers.BackgroundColor = DownButton.BackColor
+        AppHelpers.TextColor = UpButton.BackColor
+        AppHelpers.BorderColor = AddButton.BackColor
+        AppHelpers.HeaderColor = ChooseButton.BackColor
+        AppHelpers.AccentColor = RemoveButton.BackColor
+
+        SettingsAccess.Settings.RowC1 = AppHelpers.PrimaryColor
+        SettingsAccess.Settings.RowC2 = AppHelpers.SecondaryColor
+
+        ' Colours are stored as ARGB integer text (opaque red is "-65536"); the index-to-control
+        ' mapping must match the load in OnFormLoad.
+        SettingsAccess.Settings.GraphColors(0) = ExitButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(1) = GraphColor1Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(2) = LoadButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(3) = SaveButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(4) = BrowseButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(5) = ResetButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(6) = StopButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(7) = GraphColor7Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(8) = GraphColor8Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(9) = GraphColor9Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(10) = GraphColor10Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(11) = GraphColor11Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(12) = GraphColor12Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(13) = GraphColor13Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(14) = GraphColor14Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(15) = GraphColor15Panel.BackColor.ToArgb.ToString
+
+        SettingsAccess.Settings.LogBookStyle = AppHelpers.LogBookStyle
+
+        SettingsAccess.Settings.fill = PrefBuilded.ToString
+
+        SettingsAccess.Settings.et0 = AppHelpers.LabelTexts(0)
+        SettingsAccess.Settings.et1 = AppHelpers.LabelTexts(1)
+        SettingsAccess.Settings.et2 = AppHelpers.LabelTexts(2)
+        SettingsAccess.Settings.et3 = AppHelpers.LabelTexts(3)
+        SettingsAccess.Settings.et4 = AppHelpers.LabelTexts(4)
+
+        SettingsAccess.Settings.app = AppHelpers.LabelTexts(8)
+
+        SettingsAccess.Settings.et5 = AppHelpers.OptionValues(6)
+        SettingsAccess.Settings.et6 = AppHelpers.OptionValues(7)
+        SettingsAccess.Settings.et7 = AppHelpers.OptionValues(11)
+        SettingsAccess.Settings.et8 = AppHelpers.OptionValues(12)
+        SettingsAccess.Settings.et9 = AppHelpers.OptionValues(13)
+        SettingsAccess.Settings.et10 = AppHelpers.OptionValues(14)
+        SettingsAccess.Settings.et11 = AppHelpers.OptionValues(15)
+        SettingsAccess.Settings.et13 = AppHelpers.OptionValues(16)
+        SettingsAccess.Settings.et14 = AppHelpers.OptionValues(17)
+
+        SettingsAccess.Settings.et12 = AppHelpers.LabelTexts(6)
+
+        SettingsAccess.Settings.dec = AppHelpers.OptionValues(9)
+        SettingsAccess.Settings.ExpiryWarn = AppHelpers.OptionValues(10)
+        ' Concatenating "" turns Nothing into an empty string before it is stored.
+        SettingsAccess.Settings.FromID = AppHelpers.LabelTexts(5) & ""
+        SettingsAccess.Settings.ToID = AppHelpers.LabelTexts(6) & ""
+        SettingsAccess.Settings.NightMode = AppHelpers.CalculationKind & ""
+
+        SettingsAccess.Settings.SyncExpiry = AutoCheck.Checked
+
+        SettingsAccess.Settings.NormFont = _currentFont
+        SettingsAccess.Settings.LastDutyHours = AppHelpers.Margin
+        SettingsAccess.Settings.NextDutyHours = AppHelpers.MarginTop
+
+        SettingsAccess.Settings.day7C = AppHelpers.MarginBottom
+        SettingsAccess.Settings.day14C = AppHelpers.MarginLeft
+        SettingsAccess.Settings.day28C = AppHelpers.MarginRight
+
+        SettingsAccess.Settings.day7L = AppHelpers.RowHeight
+        SettingsAccess.Settings.day14L = AppHelpers.ColumnGap
+        SettingsAccess.Settings.day28L = AppHelpers.ColumnWidth
+
+        SettingsAccess.Settings.DutyCcol = AppHelpers.BackgroundColor
+        SettingsAccess.Settings.DutyLcol = AppHelpers.TextColor
+        SettingsAccess.Settings.DayOffcol = AppHelpers.BorderColor
+
+        SettingsAccess.Settings.HalfDutycol = AppHelpers.HeaderColor
+        SettingsAccess.Settings.Dutycol = AppHelpers.AccentColor
+
+        SettingsAccess.Settings.DaysBeforeBackup = CInt(CountNumeric.Value)
+        SettingsAccess.Settings.Signature = EncodeImage(PreviewBox.BackgroundImage)
+
+        SettingsAccess.Settings.Save()
+
+        ' Closing raises OnFormClosing, which saves the window position and calls Save a second
+        ' time.
+        Close()
+    End Sub
+
+    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs)
+        Close()
+    End Sub
+
+    Private Overloads Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        ' Runs on every close, Cancel included, so the window position is always kept.
+        SettingsAccess.Settings.OptionsLocation = Me.Location
+        SettingsAccess.Settings.Save()
+    End Sub
+
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Location = SettingsAccess.Settings.OptionsLocation
+        ' Each stored index must lie within its combo's items, or setting SelectedIndex throws.
+        ExportTypeCombo.SelectedIndex = AppHelpers.OptionValues(0)
+        AutoBackupCombo.SelectedIndex = AppHelpers.OptionValues(1)
+        AutoClearCombo.SelectedIndex = AppHelpers.OptionValues(2)
+        MonthEndCombo.SelectedIndex = AppHelpers.OptionValues(3)
+        YearEndCombo.SelectedIndex = AppHelpers.OptionValues(4)
+        DateFormatCombo.SelectedIndex = AppHelpers.OptionValues(5)
+
+        Et0TextBox.Text = AppHelpers.LabelTexts(0)
+        Et1TextBox.Text = AppHelpers.LabelTexts(1)
+        Et2TextBox.Text = AppHelpers.LabelTexts(2)
+        FromRegTextBox.Text = AppHelpers.LabelTexts(3)
+        ToRegTextBox.Text = AppHelpers.LabelTexts(4)
+        DaysTextBox.Text = AppHelpers.LabelTexts(6)
+        AppTextBox.Text = AppHelpers.LabelTexts(8)
+        NightModeTextBox.Text = AppHelpers.CalculationKind
+
+        Et5Check.Checked = CBool(AppHelpers.OptionValues(6))
+        Et6Check.Checked = CBool(AppHelpers.OptionValues(7))
+        Et7Check.Checked = CBool(AppHelpers.OptionValues(11))
+        Et8Check.Checked = CBool(AppHelpers.OptionValues(12))
+        DaysCheck.Checked = CBool(AppHelpers.OptionValues(13))
+        Et10Check.Checked = CBool(AppHelpers.OptionValues(14))
+        Et11Check.Checked = CBool(AppHelpers.OptionValues(15))
+        Et13Check.Checked = CBool(AppHelpers.OptionValues(16))
+        PreviewCheck.Checked = CBool(AppHelpers.OptionValues(17))
+        EnableCheck.Checked = SettingsAccess.Settings.UsePassword
+
+        ' If reading SyncExpiry fails, the check box keeps its designer state.
+        Try
+            AutoCheck.Checked = SettingsAccess.Settings.SyncExpiry
+        Catch
+        End Try
+
+        LogCheck.Checked = CBool(AppHelpers.OptionValues(9))
+        RowColor1Panel.BackColor = AppHelpers.PrimaryColor
+        RowColor2Panel.BackColor = AppHelpers.SecondaryColor
+        ' A stored value outside the control's Minimum to Maximum range makes this assignment
+        ' throw.
+        ExpiryWarnNumeric.Value = AppHelpers.OptionValues(10)
+        CountNumeric.Value = SettingsAccess.Settings.DaysBeforeBackup
+
+        _currentFont = AppHelpers.DisplayFont
+
+        FontSampleLabel.Font = _currentFont
+        FontInfoLabel.Font = _currentFont
+
+        FontInfoLabel.Text = _currentFont.Name & " " & "|" & " " & _currentFont.Style.ToString & " " & "|" & " " & _currentFont.Size
+
+        ' The style list fills asynchronously; LogBookStyleCombo stays empty until the worker
+        ' completes.
+        LoadContacts()
+
+        ExitButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(0))
+        GraphColor1Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(1))
+        LoadButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(2))
+        SaveButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(3))
+        BrowseButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(4))
+        ResetButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(5))
+        StopButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(6))
+        GraphColor7Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(7))
+        GraphColor8Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(8))
+        GraphColor9Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(9))
+        GraphColor10Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(10))
+        GraphColor11Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(11))
+        GraphColor12Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(12))
+        GraphColor13Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(13))
+        GraphColor14Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(14))
+        GraphColor15Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(15))
+
+        HeightNumeric.Value = AppHelpers.Margin
+        WidthNumeric.Value = AppHelpers.MarginTop
+
+        StepNumeric.Value = AppHelpers.MarginBottom / 60
+        MinNumeric.Value = AppHelpers.MarginLeft / 60
+        YNumeric.Value = AppHelpers.MarginRight / 60
+
+        MaxNumeric.Value = AppHelpers.RowHeight / 60
+        Day14LNumeric.Value = AppHelpers.ColumnGap / 60
+        Day28LNumeric.Value = AppHelpers.ColumnWidth / 60
+
+        DownButton.BackColor = AppHelpers.BackgroundColor
+        UpButton.BackColor = AppHelpers.TextColor
+        AddButton.BackColor = AppHelpers.BorderColor
+        ChooseButton.BackColor = AppHelpers.HeaderColor
+        RemoveButton.BackColor = AppHelpers.AccentColor
+
+        ' The settings tab is removed on every load, so it is never shown.
+        OptionsTabs.TabPages.Remove(SettingsTab)
+
+        ' Decoding runs only for a non-empty signature; otherwise the preview keeps its designer
+        ' image.
+        If SettingsAccess.Settings.Signature <> String.Empty Then
+            Dim signatureImage As Bitmap = CType(DecodeImage(SettingsAccess.Settings.Signature), Bitmap)
+            signatureImage.MakeTransparent()
+            PreviewBox.BackgroundImage = signatureImage
+        End If
+    End Sub
+
+    Private Sub PickFromId(ByVal sender As Object, ByVal e As EventArgs)
+        Dim exp As New EditDialog()
+        exp.ShowDialog()
+
+        ' When RiseLabel is "Cndl" the text box keeps its value, but LabelTexts(5) takes
+        ' TimeZoneName either way and is later saved as FromID.
+        If AppHelpers.RiseLabel <> "Cndl" Then FromRegTextBox.Text = AppHelpers.RiseLabel
+        AppHelpers.LabelTexts(5) = AppHelpers.TimeZoneName
+    End Sub
+
+    Private Sub PickToId(ByVal sender As Object, ByVal e As EventArgs)
+        Dim exp As New EditDialog()
+        exp.ShowDialog()
+
+        ' As in PickFromId, "Cndl" leaves the text box unchanged while LabelTexts(6) is still set.
+        If AppHelpers.RiseLabel <> "Cndl" Then ToRegTextBox.Text = AppHelpers.RiseLabel
+        AppHelpers.LabelTexts(6) = AppHelpers.TimeZoneName
+    End Sub
+
+    Private Sub ToggleNumberBox(ByVal sender As Object, ByVal e As EventArgs)
+        If DaysCheck.Checked = True Then
+            DaysTextBox.Enabled = True
+        Else
+            DaysTextBox.Enabled = False
+        End If
+    End Sub
+
+    Private Sub ValidateNumberBox(ByVal sender As Object, ByVal e As EventArgs)
+        ' Any non-numeric entry is reset to 31; IsNumeric also accepts forms such as "1.5".
+        If Not IsNumeric(DaysTextBox.Text) Then DaysTextBox.Text = "31"
+        DaysTextBox.Focus()
+    End Sub
+
+    Private Sub ChooseFont(ByVal sender As Object, ByVal e As EventArgs)
+        ' The dialog will not offer sizes below 4 points.
+        FontPicker.MinSize = 4
+        ' Passes a copy of the current font so the dialog opens on it.
+        FontPicker.Font = New Font(_currentFont, _currentFont.Style)
+
+        If FontPicker.ShowDialog = Windows.Forms.DialogResult.OK Then
+            _currentFont = FontPicker.Font
+
+            FontSampleLabel.Font = _currentFont
+            FontInfoLabel.Font = _currentFont
+
+            ' Shows, for example, "Arial | Bold | 9.75".
+            FontInfoLabel.Text = _currentFont.Name & " " & "|" & " " & _currentFont.Style.ToString & " " & "|" & " " & _currentFont.Size
+
+        End If
+    End Sub
+
+    Private Sub LoadContacts()
+        _worker.RunWorkerAsync()
+    End Sub
+
+    ''' <summary>
+    ''' Runs on the worker thread, so it must not touch controls; results are passed through
+    ''' _results to OnContactsLoaded.
+    ''' </summary>
+    Private Sub FetchContacts(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles _worker.DoWork
+        ' Cleared first so a repeated run does not duplicate styles.
+        _results.Clear()
+
+        Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
+        cmd.Connection = AppHelpers.GetDisplayValue()
+        ' The distinct names from tblVariationFactor become the logbook style list.
+        cmd.CommandText = "select distinct(name) from tblVariationFactor"
+
+        ' Opens the shared connection only if it is closed, but it is always closed again after
+        ' reading, so callers must not expect it to stay open.
+        If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then AppHelpers.GetDisplayValue().Open()
+
+        Dim VariationFact As Object = cmd.ExecuteReader
+
+        While VariationFact.Read
+            _results.Add(VariationFact.Item(0))
+        End While
+
+        VariationFact = Nothing
+        AppHelpers.GetDisplayValue().Close()
+    End Sub
+
+    Private Sub OnContactsLoaded(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
+        LogBookStyleCombo.Items.Clear()
+
+        For Each style As String In _results
+            LogBookStyleCombo.Items.Add(style)
+        Next
+
+        ' A saved style is shown even if the query did not return it; with no saved style the
+        ' first item is used, and an empty list leaves the box blank.
+        If Not String.IsNullOrEmpty(AppHelpers.LogBookStyle) Then
+            LogBookStyleCombo.Text = AppHelpers.LogBookStyle
+        ElseIf LogBookStyleCombo.Items.Count > 0 Then
+            LogBookStyleCombo.Text = LogBookStyleCombo.Items(0)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' UsePassword is saved at once, so Cancel does not undo it.
+    ''' </summary>
+    Private Sub ToggleUsePassword(ByVal sender As Object, ByVal e As EventArgs)
+        If EnableCheck.Checked Then
+            SettingsAccess.Settings.UsePassword = True
+            SettingsAccess.Settings.Save()
+            ChangePasswordButton.Enabled = True
+        Else
+            SettingsAccess.Settings.UsePassword = False
+            SettingsAccess.Settings.Save()
+            ChangePasswordButton.Enabled = False
+        End If
+    End Sub
+
+    Private Sub EnableEditing(sender As Object, e As EventArgs)
+        ValueTextBox.Enabled = True
+        PathTextBox.Enabled = True
+        NameTextBox.Enabled = True
+        ConfigButton.Enabled = True
+    End Sub
+
+    Private Sub ChangeBookPassword(sender As Object, e As EventArgs)
+        ' PathTextBox holds the new password and NameTextBox its confirmation; on a mismatch both
+        ' are cleared and the fields stay enabled for another try.
+        If PathTextBox.Text <> NameTextBox.Text Then
+            MessageBox.Show("Passwords Do not match. Please Re-Enter.", "Password Reset", MessageBoxButtons.OK)
+            PathTextBox.Text = String.Empty
+            NameTextBox.Text = String.Empty
+            Exit Sub
+        End If
+
+        Try
+            Dim pass = SettingsAccess.Settings.Book
+            ' ValueTextBox holds the current password used to open the database file named by
+            ' Settings.Book.
+            Dim connstring = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pass & ";Jet OLEDB:DataBase Password=" & ValueTextBox.Text & ";"
+
+            Dim newconnstring = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pass & ";Jet OLEDB:DataBase Password=" & PathTextBox.Text & ";"
+
+            Dim myConn As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
+            myConn.ConnectionString = connstring
+
+            myConn.Change(newconnstring)
+            ' The cached connection takes the new string only if Change returned without throwing.
+            AppHelpers.GetCacheValue().ConnectionString = newconnstring
+
+        Catch ex As Exception
+            MessageBox.Show("An Error has occured: " & ex.Message, "Contact Support", MessageBoxButtons.OK)
+        End Try
+        ' The fields are disabled after success or failure alike; EnableEditing turns them back
+        ' on.
+        ValueTextBox.Enabled = False
+        PathTextBox.Enabled = False
+        NameTextBox.Enabled = False
+        ConfigButton.Enabled = False
+    End Sub
+
+    Private Sub ChooseSignatureImage(sender As Object, e As EventArgs)
+        Dim t As String = SettingsAccess.Settings.PicFileName
+        ' With no earlier file, the dialog starts in My Pictures.
+        If t = String.Empty Then t = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
+
+        ' FileDialog refers to the form's OpenFileDialog component, the same one shown below.
+        Dim FileDialog = OpenFileDialog
+        FileDialog.Title = "Find your Signature file. (.bmp only) Best results with PrintScreen"
+        FileDialog.FileName = String.Empty
+        FileDialog.InitialDirectory = t
+        FileDialog.Filter = "Bitmap (*.bmp)|*.bmp"
+
+        If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+            ' The chosen path is saved before the bitmap is loaded.
+            SettingsAccess.Settings.PicFileName = FileDialog.FileName
+            SettingsAccess.Settings.Save()
+            ' A Bitmap built from a file keeps that file locked while the bitmap exists.
+            Dim picture As Bitmap = New Bitmap(FileDialog.FileName)
+
+            picture.MakeTransparent()
+
+            PreviewBox.BackgroundImage = picture
+
+            ' Stored as Base64 text so the image fits in a string setting.
+            SettingsAccess.Settings.Signature = EncodeImage(CType(picture, Image))
+            SettingsAccess.Settings.Save()
+
+        Else
+
+            ' Yes clears the signature; No keeps the existing one.
+            If MessageBox.Show("Would you like to not set a PIC of yourself.", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                PreviewBox.BackgroundImage = Nothing
+                SettingsAccess.Settings.Signature = String.Empty
+                SettingsAccess.Settings.Save()
+            End If
+        End If
+
+        FileDialog = Nothing
+    End Sub
+
+    Private Function EncodeImage(img As System.Drawing.Image) As String
+
+        ' A missing image yields Nothing, so the stored Signature can be Nothing; RefreshSignature
+        ' allows for that.
+        If img Is Nothing Then Return Nothing
+        Dim converter As ImageConverter = New ImageConverter()
+        ' InsertLineBreaks wraps the text every 76 characters; FromBase64String ignores that
+        ' whitespace, so decoding still works.
+        Return Convert.ToBase64String(DirectCast(converter.ConvertTo(img, GetType(Byte())), Byte()), Base64FormattingOptions.InsertLineBreaks)
+    End Function
+
+    Private Function DecodeImage(base64String As String) As Image
+
+        If String.IsNullOrEmpty(base64String) Then Return Nothing
+
+        ' Throws FormatException if the stored text is not valid Base64.
+        Dim imageBytes As Byte() = Convert.FromBase64String(base64String)
+        If imageBytes Is Nothing Then Return Nothing
+
+        Dim converter As ImageConverter = New ImageConverter()
+        ' TryCast yields Nothing rather than throwing when the bytes do not convert to an Image.
+        Return TryCast(converter.ConvertFrom(imageBytes), Image)
+    End Function
+
+    Private Sub RefreshSignature(sender As Object, e As EventArgs)
+        ' Reloads only when the selected tab's caption is exactly "E-Mail".
+        If OptionsTabs.SelectedTab.Text = "E-Mail" Then
+            Dim signature As String = SettingsAccess.Settings.Signature
+            If signature Is Nothing Then signature = String.Empty
+            ' A whitespace-only signature counts as empty.
+            If signature.Trim.Length > 0 Then
+                Dim bmp As Bitmap = CType(DecodeImage(signature), Bitmap)
+                bmp.MakeTransparent()
+                PreviewBox.BackgroundImage = bmp
+                PreviewBox.Refresh()
+            End If
+        End If
+    End Sub
+
+End Class

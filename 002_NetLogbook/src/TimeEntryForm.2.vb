@@ -1,0 +1,371 @@
+Imports System.Environment
+Imports System.ComponentModel
+Imports System
+Imports System.Drawing.Drawing2D
+Imports System.Data
+Imports System.Text
+
+Partial Public NotInheritable Class TimeEntryForm
+    Inherits System.Windows.Forms.Form
+
+
+    Private WithEvents _loadWorker As BackgroundWorker
+    Private WithEvents _saveWorker As BackgroundWorker
+    Private WithEvents _refreshWorker As BackgroundWorker
+
+
+    Private Sub MoveNextRecord(ByVal sender As Object, ByVal e As EventArgs)
+        With Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
+            ' At either end of the table the position is left unchanged and the only feedback is a
+            ' beep.
+            If .Position = .Count - 1 Then
+                Beep()
+            Else
+                .Position += 1
+                LoadSelectedRow()
+            End If
+        End With
+    End Sub
+
+    Private Sub MovePreviousRecord(ByVal sender As Object, ByVal e As EventArgs)
+        With Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
+            If .Position = 0 Then
+                Beep()
+            Else
+                .Position -= 1
+                LoadSelectedRow()
+            End If
+        End With
+    End Sub
+
+    Private Sub MoveToLastRecord(ByVal sender As Object, ByVal e As EventArgs)
+        Dim manager As BindingManagerBase = Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
+        ' With no rows this asks for position -1, so callers should not rely on a current row
+        ' afterwards.
+        manager.Position = manager.Count - 1
+        LoadSelectedRow()
+    End Sub
+
+    Private Sub MoveToFirstRecord(ByVal sender As Object, ByVal e As EventArgs)
+        Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = 0
+        LoadSelectedRow()
+    End Sub
+
+    Private Sub SaveSettingsOnClose(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286653065), CallType.Method)
+        SettingsAccess.Settings.LogEntryLocation = Location
+        SettingsAccess.Settings.Save()
+    End Sub
+
+    Private Sub LoadFormData(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Location = SettingsAccess.Settings.LogEntryLocation
+        WindowState = FormWindowState.Normal
+        '-inizzializzo gli oggetti
+        _autoCompleteCommand = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
+        _autoCompleteAdapter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
+        _adapter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
+
+        _commandObject = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
+        _reportObject = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662193))
+
+        _command = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
+        _dataAdapter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
+
+        _parameterValue = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
+        _parameterFormatter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
+
+        _parameterCounter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
+        _connectionHolder = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
+
+
+        ' Each object is wired to its partner through late-bound property sets, so all of them
+        ' must exist before this step runs.
+        CallByName(_dataAdapter, StackGuard.GetString(-1286704830), CallType.Set, _command)
+        CallByName(_parameterFormatter, StackGuard.GetString(-1286704801), CallType.Set, _parameterValue)
+        CallByName(_connectionHolder, StackGuard.GetString(-1286704792), CallType.Set, _parameterCounter)
+        CallByName(_autoCompleteAdapter, StackGuard.GetString(-1286704795), CallType.Set, _autoCompleteCommand)
+        CallByName(_commandObject, StackGuard.GetString(-1286704770), CallType.Set, AppHelpers.GetCacheValue())
+        CallByName(_adapter, StackGuard.GetString(-1286703477), CallType.Set, _commandObject)
+
+
+        ' The inner call reads an object from _connectionHolder, and the value is then set on that
+        ' object rather than on the holder.
+        CallByName(CallByName(_connectionHolder, StackGuard.GetString(-1286703484), CallType.Get), StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+
+
+        _reportObject = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662193))
+        CallByName(_adapter, StackGuard.GetString(-1286703471), CallType.Set, _commandObject)
+        CallByName(_commandObject, StackGuard.GetString(-1286703446), CallType.Set, StackGuard.GetString(-1286703449))
+        CallByName(_reportObject, StackGuard.GetString(-1286703186), CallType.Set, _adapter)
+        CallByName(_command, StackGuard.GetString(-1286703173), CallType.Set, CommandType.Text)
+        CallByName(_command, StackGuard.GetString(-1286703180), CallType.Set, AppHelpers.GetSessionValue())
+
+        _bookingData.Clear()
+        ' SchemaType.Source is passed on the first call only; both calls target the same table
+        ' name.
+        CallByName(_adapter, StackGuard.GetString(-1286703167), CallType.Method, _bookingData, SchemaType.Source, StackGuard.GetString(-1286651979))
+        CallByName(_adapter, StackGuard.GetString(-1286703142), CallType.Method, _bookingData, StackGuard.GetString(-1286651979))
+        ' An empty result leaves the position alone and disables Undo and Reset, which have no row
+        ' to act on.
+        If _bookingData.Tables(StackGuard.GetString(-1286651979)).Rows.Count > 0 Then
+            BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Count - 1
+        Else
+            Me.UndoButton.Enabled = False
+            Me.ResetButton.Enabled = False
+        End If
+        InitializeComboItems()
+        LoadItemsAsync()
+        LoadSelectedRow()
+        ' The comparison is with -1, not 1, so an option stored as 1 does not switch the
+        ' coordinate boxes.
+        If AppHelpers.OptionValues(9) = -1 Then
+            Me.CoordinateBox1.DecHM = True
+            Me.CoordinateBox2.DecHM = True
+            Me.CoordinateBox3.DecHM = True
+            Me.CoordinateBox4.DecHM = True
+            Me.CoordinateBox5.DecHM = True
+            Me.CoordinateBox6.DecHM = True
+            Me.CoordinateBox7.DecHM = True
+            Me.CoordinateBox8.DecHM = True
+            Me.CoordinateBox9.DecHM = True
+            Me.CoordinateBox10.DecHM = True
+            Me.CoordinateBox11.DecHM = True
+            Me.CoordinateBox12.DecHM = True
+            Me.CoordinateBox13.DecHM = True
+        End If
+
+        _isInitialized = False
+
+    End Sub
+
+    Private Sub EditFirstValue(ByVal sender As Object, ByVal e As EventArgs)
+        Dim mu As New EditDialog
+        mu.ShowDialog()
+        ' The description is replaced only when RiseLabel differs from the compared string, but
+        ' ServerAddress is overwritten in every case.
+        If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
+            Me.DescriptionBox.Text = AppHelpers.ReportFooter
+        End If
+
+        ' ServerAddress stays paired with the description text; SaveNewRecord writes the two
+        ' together.
+        AppHelpers.ServerAddress = AppHelpers.TimeZoneName
+
+    End Sub
+
+    Private Sub EditSecondValue(ByVal sender As Object, ByVal e As EventArgs)
+        Dim mu As New EditDialog
+        mu.ShowDialog()
+        If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
+            Me.DetailBox.Text = AppHelpers.ReportFooter
+        End If
+
+        ' ApiUrl stays paired with the detail text in the same way.
+        AppHelpers.ApiUrl = AppHelpers.TimeZoneName
+    End Sub
+
+    Private Sub SelectProfile(ByVal sender As Object, ByVal e As EventArgs)
+        ' The profile name is trimmed and upper-cased before it is passed to ProfileForm.
+        AppHelpers.LicenseStatus = Trim(DirectCast(Me.ProfileComboBox, ComboBox).Text).ToUpper
+
+        My.Forms.ProfileForm.ProfileNameTextBox.Text = AppHelpers.LicenseStatus
+        My.Forms.ProfileForm.ShowDialog()
+        ' Items are reloaded only when the profile dialog returns OK.
+        If My.Forms.ProfileForm.DialogResult = DialogResult.OK Then
+            LoadItemsAsync()
+        End If
+
+    End Sub
+
+    Private Sub JumpToDate(ByVal sender As Object, ByVal e As EventArgs)
+        Dim FindDate As String
+        FindDate = InputBox(StackGuard.GetString(-1286703145), StackGuard.GetString(-1286641586))
+        ' An empty reply or text that is not a date does nothing.
+        If IsDate(FindDate) = True Then
+            Dim sDate As Date
+            sDate = Convert.ToDateTime(FindDate)
+            With Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
+                .Position = .Count - 1
+                ' This walks back from the last row and assumes rows are in ascending date order.
+                ' Rows(.Position) matches the bound position only while the view is neither sorted
+                ' nor filtered. Example: with dates 1, 3, 5, 7 and a target of 4, the walk stops
+                ' on 3, at position 1.
+                Do While .Position > 0 AndAlso _bookingData.Tables(StackGuard.GetString(-1286651979)).Rows(.Position)(StackGuard.GetString(-1286644879)) > sDate
+                    .Position -= 1
+                Loop
+                ' The step moves to the first later row, position 2 (date 5) in the example. Past
+                ' the last row the manager clamps to Count - 1. At position 0 no comparison is
+                ' made, so row 0 is shown even when row 1 is also later.
+                If .Position > 0 Then .Position += 1
+            End With
+            LoadSelectedRow()
+        End If
+    End Sub
+
+    Public Sub FindRecordByDate(ByVal targetDate As Date)
+        ' A call while RefreshButton is disabled is ignored, and any failure leaves the position
+        ' wherever the walk stopped.
+        If Me.RefreshButton.Enabled Then
+            Try
+                With Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
+                    .Position = .Count - 1
+                    Do While .Position > 0 AndAlso _bookingData.Tables(StackGuard.GetString(-1286651979)).Rows(.Position)(StackGuard.GetString(-1286644879)) > targetDate
+                        .Position -= 1
+                    Loop
+                    If .Position > 0 Then .Position += 1
+                End With
+                LoadSelectedRow()
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub SaveNewRecord(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ' The text fields are read only after the last row has been loaded.
+            BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Count - 1
+            LoadSelectedRow()
+            _entryCode = StartTextBox.Text
+            _entryName = NameTextBox.Text
+            _entryNote = DescriptionBox.Text
+            _entryDetail = DetailBox.Text
+
+            'NEW DATE
+            Dim srow As DataRow
+            Dim i As Integer
+            Dim newcols() As String
+            Dim NewStartDate As Date
+
+            NewStartDate = LogDatePicker.Value
+            AppHelpers.LicenseStatus = DirectCast(ProfileComboBox, ComboBox).Text
+            Dim startDate As Date = StartDatePicker.Value
+            Dim logDate As Date = LogDatePicker.Value
+
+
+            ' A log time earlier than the start time is taken to fall on the next day. Example: a
+            ' start of 22:00 and a log of 02:00 on the same date move the new start date forward
+            ' one day.
+            If logDate < startDate Then
+                logDate = logDate.AddDays(1)
+                NewStartDate = NewStartDate.AddDays(1)
+            End If
+            'NEW DATE END
+            srow = _bookingData.Tables(StackGuard.GetString(-1286651979)).NewRow
+
+            ' These Now values hold the row until the date choice further down.
+            srow(StackGuard.GetString(-1286644879)) = Now
+            srow(StackGuard.GetString(-1286645615)) = Now
+
+            ' An option of 0 takes the default text from LabelTexts; any other value takes the
+            ' value from the form.
+            If AppHelpers.OptionValues(1) = 0 Then srow(StackGuard.GetString(-1286645728)) = AppHelpers.LabelTexts(0) Else srow(StackGuard.GetString(-1286645728)) = AppHelpers.LicenseStatus
+            If AppHelpers.OptionValues(2) = 0 Then srow(StackGuard.GetString(-1286645702)) = AppHelpers.LabelTexts(1) Else srow(StackGuard.GetString(-1286645702)) = _entryCode
+            If AppHelpers.OptionValues(3) = 0 Then srow(StackGuard.GetString(-1286645707)) = AppHelpers.LabelTexts(2) Else srow(StackGuard.GetString(-1286645707)) = _entryName
+            ' Under option 6 the detail and note go to swapped columns. Each text still travels
+            ' with its own value: the note with ServerAddress and the detail with ApiUrl.
+            If AppHelpers.OptionValues(6) = -1 Then
+
+
+                srow(StackGuard.GetString(-1286644892)) = _entryDetail
+                srow(StackGuard.GetString(-1286645621)) = AppHelpers.ApiUrl.ToString
+
+
+                srow(StackGuard.GetString(-1286645626)) = _entryNote
+                srow(StackGuard.GetString(-1286645589)) = AppHelpers.ServerAddress.ToString
+
+
+            Else
+                If AppHelpers.OptionValues(4) = 0 Then srow(StackGuard.GetString(-1286644892)) = AppHelpers.LabelTexts(3) Else srow(StackGuard.GetString(-1286644892)) = _entryNote
+                If AppHelpers.OptionValues(4) = 0 Then srow(StackGuard.GetString(-1286645621)) = AppHelpers.LabelTexts(5).ToString Else srow(StackGuard.GetString(-1286645621)) = AppHelpers.ServerAddress.ToString
+
+
+                If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645626)) = AppHelpers.LabelTexts(4) Else srow(StackGuard.GetString(-1286645626)) = _entryDetail
+                If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645589)) = AppHelpers.LabelTexts(6).ToString Else srow(StackGuard.GetString(-1286645589)) = AppHelpers.ApiUrl.ToString
+            End If
+
+
+            ' Every counter column listed here starts at 0 in a new row.
+            newcols = {StackGuard.GetString(-1286644816), StackGuard.GetString(-1286644790), StackGuard.GetString(-1286644793), StackGuard.GetString(-1286644783), StackGuard.GetString(-1286644760), StackGuard.GetString(-1286644766), StackGuard.GetString(-1286644737), StackGuard.GetString(-1286644983), StackGuard.GetString(-1286657495), StackGuard.GetString(-1286644992), StackGuard.GetString(-1286644964), StackGuard.GetString(-1286644954), StackGuard.GetString(-1286644952), StackGuard.GetString(-1286644942), StackGuard.GetString(-1286644928), StackGuard.GetString(-1286644900), StackGuard.GetString(-1286644888)}
+            i = 0
+            Dim mygn As String
+            Do While i < newcols.Length
+                mygn = newcols(i)
+                srow(mygn) = 0
+                i += 1
+            Loop
+
+            srow(StackGuard.GetString(-1286645669)) = String.Empty
+            srow(StackGuard.GetString(-1286645675)) = String.Empty
+
+            _bookingData.Tables(StackGuard.GetString(-1286651979)).Rows.Add(srow)
+
+            ' After saving, the table is cleared and refilled so that it shows what the data
+            ' source now holds.
+            CallByName(_adapter, StackGuard.GetString(-1286703111), CallType.Method, _bookingData.Tables(StackGuard.GetString(-1286651979)))
+            _bookingData.Clear()
+            CallByName(_adapter, StackGuard.GetString(-1286703118), CallType.Method, _bookingData, StackGuard.GetString(-1286651979))
+            BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = 0
+
+            BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Count - 1
+            LoadSelectedRow()
+            ' An option of 1 carries the computed start date forward; any other value resets the
+            ' pickers to today.
+            If AppHelpers.OptionValues(0) = 1 Then
+                srow(StackGuard.GetString(-1286644879)) = NewStartDate.Date
+                srow(StackGuard.GetString(-1286645615)) = NewStartDate.Date
+                StartDatePicker.Value = NewStartDate.Date
+                LogDatePicker.Value = NewStartDate.Date
+                DateTimePicker.Value = NewStartDate.Date
+            Else
+                srow(StackGuard.GetString(-1286644879)) = Now.Date
+                srow(StackGuard.GetString(-1286645615)) = Now.Date
+                StartDatePicker.Value = Now.Date
+                LogDatePicker.Value = Now.Date
+                DateTimePicker.Value = Now.Date
+            End If
+            EnableEditControls()
+            ResetButton.Enabled = True
+            ' The new row is the last one, so the step back is disabled until the user moves.
+            PreviousButton.Enabled = False
+            StartDatePicker.Focus()
+        Catch ex As Exception
+            MessageBox.Show(StackGuard.GetString(-1286703345) & ex.Message, StackGuard.GetString(-1286664340), MessageBoxButtons.OK)
+        End Try
+
+    End Sub
+
+    Private Sub DeleteRecord(ByVal sender As Object, ByVal e As EventArgs)
+
+        If MessageBox.Show(StackGuard.GetString(-1286639792), StackGuard.GetString(-1286639752), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+            ' Delete only marks the row; the adapter call that follows writes the removal to the
+            ' data source.
+            GetCurrentRow().Delete()
+            CallByName(_adapter, StackGuard.GetString(-1286703317), CallType.Method, _bookingData.Tables(StackGuard.GetString(-1286651979)))
+            ' Past the end, the manager clamps the position to the last row.
+            Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position += 1
+            LoadSelectedRow()
+            RefreshParentList()
+
+            If _bookingData.Tables(StackGuard.GetString(-1286651979)).Rows.Count = 0 Then
+
+                Me.UndoButton.Enabled = False
+                Me.ResetButton.Enabled = False
+            End If
+        End If
+    End Sub
+
+    Public Function GetCurrentRow() As DataRow
+        ' This throws when the table has no rows, because the binding manager then has no current
+        ' item.
+        Return DirectCast(Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Current, DataRowView).Row
+    End Function
+
+
+End Class

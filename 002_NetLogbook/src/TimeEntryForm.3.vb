@@ -1,0 +1,493 @@
+Partial Public NotInheritable Class TimeEntryForm
+    Inherits Form
+
+    Private Sub LoadSelectedRow()
+        Try
+            Dim index As Integer = Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979))).Position
+
+            If (index >= 0) Then
+
+                Dim DT As DataRow = _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(index)
+
+                ' Every column is checked for DBNull first. Missing dates fall back to the current
+                ' time, and missing minute fields fall back to 0.
+                DateTimePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
+                CType(iship, ComboBox).Text = If(IsDBNull(DT(StackGuard.cr(-1286645728))) = False, DT(StackGuard.cr(-1286645728)).ToString, String.Empty)
+                StartTextBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286634061))) = False, DT(StackGuard.cr(-1286634061)).ToString, String.Empty)
+                ipic.Text = If(IsDBNull(DT(StackGuard.cr(-1286657528))) = False, DT(StackGuard.cr(-1286657528)).ToString, String.Empty)
+                DescriptionBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644892))) = False, DT(StackGuard.cr(-1286644892)).ToString, String.Empty)
+                iarvl.Text = If(IsDBNull(DT(StackGuard.cr(-1286645626))) = False, DT(StackGuard.cr(-1286645626)).ToString, String.Empty)
+                ' These two AppHelpers values are not bound to controls. They carry the row's
+                ' place codes to ComputeTotals and SwapEntries, so they must be loaded and cleared
+                ' together with the text boxes.
+                AppHelpers.ServerAddress = If(IsDBNull(DT(StackGuard.cr(-1286645621))) = False, DT(StackGuard.cr(-1286645621)).ToString, String.Empty)
+                AppHelpers.ApiUrl = If(IsDBNull(DT(StackGuard.cr(-1286645589))) = False, DT(StackGuard.cr(-1286645589)).ToString, String.Empty)
+                ' Off-block time reads the same column as the date picker on the line that loads
+                ' DateTimePicker.
+                ioff.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
+                iarr.Value = If(IsDBNull(DT(StackGuard.cr(-1286645615))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286645615))), Now)
+
+                xperf_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644816))) = False, Val(DT(StackGuard.cr(-1286644816)).ToString), 0)
+                xsc_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644790))) = False, Val(DT(StackGuard.cr(-1286644790)).ToString), 0)
+                xic_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644793))) = False, Val(DT(StackGuard.cr(-1286644793)).ToString), 0)
+                xsp1_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644783))) = False, Val(DT(StackGuard.cr(-1286644783)).ToString), 0)
+                xsp2_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644760))) = False, Val(DT(StackGuard.cr(-1286644760)).ToString), 0)
+                xmuddy_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644766))) = False, Val(DT(StackGuard.cr(-1286644766)).ToString), 0)
+                xstruck_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644737))) = False, Val(DT(StackGuard.cr(-1286644737)).ToString), 0)
+                xlly_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644983))) = False, Val(DT(StackGuard.cr(-1286644983)).ToString), 0)
+                xwhite_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286657495))) = False, Val(DT(StackGuard.cr(-1286657495)).ToString), 0)
+                xmin_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644992))) = False, Val(DT(StackGuard.cr(-1286644992)).ToString), 0)
+                xwind_viz.Text = If(IsDBNull(DT(StackGuard.cr(-1286645675))) = False, DT(StackGuard.cr(-1286645675)).ToString, String.Empty)
+                xwind_gusts.Text = If(IsDBNull(DT(StackGuard.cr(-1286644964))) = False, DT(StackGuard.cr(-1286644964)).ToString, String.Empty)
+                IdBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644952))) = False, DT(StackGuard.cr(-1286644952)).ToString, String.Empty)
+                NameBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644954))) = False, DT(StackGuard.cr(-1286644954)).ToString, String.Empty)
+                CodeBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644942))) = False, DT(StackGuard.cr(-1286644942)).ToString, String.Empty)
+                xwake_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644928))) = False, Val(DT(StackGuard.cr(-1286644928)).ToString), 0)
+                xswave_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644900))) = False, Val(DT(StackGuard.cr(-1286644900)).ToString), 0)
+                xcond_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644888))) = False, Val(DT(StackGuard.cr(-1286644888)).ToString), 0)
+                xfis.Text = If(IsDBNull(DT(StackGuard.cr(-1286634038))) = False, DT(StackGuard.cr(-1286634038)).ToString, String.Empty)
+                ' The position shown is 1-based. For example, index 0 in a 12-row table shows 1
+                ' and 12.
+                SearchTextBox.Text = String.Format(StackGuard.cr(-1286703324), index + 1, Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979))).Count)
+                fpltsector.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+                fpltarrival.SetToolTip(iarvl, BuildDetailText(AppHelpers.ApiUrl))
+
+            Else
+
+                ' The fields are cleared only when the table is empty. A negative position with
+                ' rows present leaves the previous values on screen.
+                If (Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979))).Count = 0) Then
+
+                    ResetButton.Enabled = False
+                    UndoButton.Enabled = False
+                    RefreshButton.Enabled = False
+
+                    StartTextBox.Text = String.Empty
+                    ipic.Text = String.Empty
+                    DescriptionBox.Text = String.Empty
+                    iarvl.Text = String.Empty
+                    AppHelpers.ServerAddress = String.Empty
+                    AppHelpers.ApiUrl = String.Empty
+
+                    ' Round-tripping through the short date string drops the time part, which
+                    ' leaves midnight of the shown date.
+                    ioff.Value = CDate(ioff.Value.ToShortDateString)
+                    iarr.Value = CDate(iarr.Value.ToShortDateString)
+
+                    xperf_block.Mins = 0
+                    xsc_block.Mins = 0
+                    xic_block.Mins = 0
+                    xsp1_block.Mins = 0
+                    xsp2_block.Mins = 0
+                    xmuddy_block.Mins = 0
+                    xstruck_block.Mins = 0
+                    xlly_block.Mins = 0
+                    xwhite_block.Mins = 0
+                    xmin_block.Mins = 0
+                    xwind_viz.Text = String.Empty
+                    xwind_gusts.Text = String.Empty
+                    IdBox.Text = String.Empty
+                    NameBox.Text = String.Empty
+                    CodeBox.Text = String.Empty
+                    xwake_block.Mins = 0
+                    xswave_block.Mins = 0
+                    xcond_block.Mins = 0
+                    xfis.Text = String.Empty
+
+                End If
+
+            End If
+
+            ' Sends mouse focus to the date of entry
+            DateTimePicker.Focus()
+
+        Catch eX As Exception
+
+            MessageBox.Show(StackGuard.cr(-1286703283) + eX.Message, StackGuard.cr(-1286664340), MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        End Try
+    End Sub
+
+    Private Sub HandleEnableControls(ByVal sender As Object, ByVal e As System.EventArgs)
+        EnableEditControls()
+    End Sub
+
+    ''' <summary>
+    ''' This list and the one in RefreshParentList are exact opposites. A control added to one must
+    ''' be added to the other, or it stays in the wrong state after an edit.
+    ''' </summary>
+    Private Sub EnableEditControls()
+
+        AppHelpers.SetControlsEnabled(
+            True,
+            New Control() {
+                DateTimePicker,
+                iship,
+                ExportButton,
+                StartTextBox,
+                ipic,
+                DescriptionBox,
+                PrintButton,
+                iarvl,
+                NextButton,
+                BrowseButton,
+                HelpButton,
+                iarr,
+                ioff,
+                xperf_block,
+                xsc_block,
+                xic_block,
+                xsp1_block,
+                xswave_block,
+                xsp2_block,
+                xmuddy_block,
+                xstruck_block,
+                xlly_block,
+                xcond_block,
+                xwhite_block,
+                xwake_block,
+                xmin_block,
+                xwind_viz,
+                xwind_gusts,
+                IdBox,
+                NameBox,
+                CodeBox,
+                xfis,
+                iname,
+                PreviousButton,
+                ipiclptxt,
+                lamendingpic,
+                ltac,
+                labl,
+                itac,
+                xperftxt
+            }
+        )
+
+        AppHelpers.SetControlsEnabled(
+            False,
+            New Control() {
+                cdel,
+                ResetButton,
+                UndoButton,
+                RefreshButton,
+                cSave,
+                CopyButton,
+                DeleteButton,
+                CloseButton,
+                AddButton
+            }
+        )
+
+    End Sub
+
+    ''' <summary>
+    ''' This must run as an MDI child. Only the first MonthlyReportForm found is reloaded.
+    ''' </summary>
+    Private Sub RefreshParentList()
+
+        AppHelpers.SetControlsEnabled(
+            True,
+            New Control() {
+                cdel,
+                ResetButton,
+                UndoButton,
+                RefreshButton,
+                cSave,
+                CopyButton,
+                DeleteButton,
+                CloseButton,
+                AddButton
+            }
+        )
+
+        AppHelpers.SetControlsEnabled(
+            False,
+            New Control() {
+                DateTimePicker,
+                iship,
+                ExportButton,
+                StartTextBox,
+                ipic,
+                DescriptionBox,
+                PrintButton,
+                iarvl,
+                NextButton,
+                BrowseButton,
+                HelpButton,
+                iarr,
+                ioff,
+                xperf_block,
+                xsc_block,
+                xic_block,
+                xsp1_block,
+                xswave_block,
+                xsp2_block,
+                xmuddy_block,
+                xstruck_block,
+                xlly_block,
+                xcond_block,
+                xwhite_block,
+                xwake_block,
+                xmin_block,
+                xwind_viz,
+                xwind_gusts,
+                IdBox,
+                NameBox,
+                CodeBox,
+                xfis,
+                iname,
+                PreviousButton,
+                ipiclptxt,
+                lamendingpic,
+                ltac,
+                labl,
+                itac,
+                xperftxt
+            }
+        )
+
+        Try
+
+            Me.Cursor = Cursors.WaitCursor
+
+            Dim a As Form
+
+            For Each a In MdiParent.MdiChildren
+
+                If TypeOf a Is MonthlyReportForm Then
+                    DirectCast(a, MonthlyReportForm).LoadMonthReport()
+                    ' The Finally block still runs after this Return, so the cursor is always
+                    ' restored.
+                    Return
+                End If
+
+            Next
+
+        Finally
+
+            Me.Cursor = Cursors.Default
+
+        End Try
+
+    End Sub
+
+    Private Sub OnAfterEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ' OptionValues(7) = -1 matches the integer value of True in VB. The upper-casing happens
+        ' before the save so the stored value is upper case.
+        If AppHelpers.OptionValues(7) = -1 Then
+            xwind_viz.Text = xwind_viz.Text.ToUpper
+        End If
+
+        SaveCurrentRow()
+
+        fpltsector.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+        fpltarrival.SetToolTip(iarvl, BuildDetailText(AppHelpers.ApiUrl))
+
+        ' Runs last so the edit controls are locked and the report is refreshed only after the row
+        ' has been saved.
+        RefreshParentList()
+
+    End Sub
+
+    Private Sub OnRowChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        LoadSelectedRow()
+        RefreshParentList()
+    End Sub
+
+    Private Sub SaveCurrentRow()
+
+        ' An arrival earlier than the off-block time is taken to be on the next day. For example,
+        ' off-block at 22:30 and arrival at 01:15 moves the arrival forward one day, giving 165
+        ' minutes. Only one day is ever added.
+        If iarr.Value < ioff.Value Then
+            iarr.Value = iarr.Value.AddDays(1)
+        End If
+
+        With Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979)))
+            ' Requires a current row, because every write indexes Rows(.Position). Appending ""
+            ' turns a Nothing text into an empty string before it is stored.
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645728)) = CType(iship, ComboBox).Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286634061)) = StartTextBox.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657528)) = ipic.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644892)) = DescriptionBox.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645626)) = iarvl.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645621)) = AppHelpers.ServerAddress
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645589)) = AppHelpers.ApiUrl
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644879)) = ioff.Value
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645615)) = iarr.Value
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644816)) = xperf_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644790)) = xsc_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644793)) = xic_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644783)) = xsp1_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644760)) = xsp2_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644766)) = xmuddy_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644737)) = xstruck_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644983)) = xlly_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644992)) = xmin_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645675)) = xwind_viz.Text & ""
+            ' Val reads the leading number of the text and gives 0 for text that does not start
+            ' with one. For example, "12kt" stores 12 and an empty box stores 0.
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644964)) = Val(xwind_gusts.Text & "")
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644952)) = Val(IdBox.Text & "")
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644954)) = Val(NameBox.Text & "")
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644942)) = Val(CodeBox.Text & "")
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286634038)) = xfis.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657495)) = xwhite_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644928)) = xwake_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644900)) = xswave_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644888)) = xcond_block.Mins
+            SearchTextBox.Text = StackGuard.cr(-1286630790) & (.Position + 1).ToString & StackGuard.cr(-1286630519) & .Count.ToString
+            ' The whole table is handed to the adapter after every edit, so each change is written
+            ' back at once.
+            CallByName(_adapter, StackGuard.cr(-1286703254), CallType.Method, _bookingData.Tables(StackGuard.cr(-1286651979)))
+        End With
+
+        UndoButton.Enabled = True
+        ResetButton.Enabled = True
+
+    End Sub
+
+    Public Sub Recalculate()
+
+        ' Clearing the labels first means no previous result stays on screen while the new totals
+        ' are computed.
+        webdistance.Text = String.Empty
+        StatusLabel.Text = String.Empty
+        SummaryLabel.Text = String.Empty
+        TimeLabel.Text = String.Empty
+        DateLabel.Text = String.Empty
+        TitleLabel.Text = String.Empty
+        webdistancedetail.Text = String.Empty
+
+        ' RunWorkerAsync throws while the worker is still busy, so this loop pumps messages until
+        ' the previous run has finished.
+        While (GetSaveWorker.IsBusy)
+            Application.DoEvents()
+        End While
+
+        GetSaveWorker.RunWorkerAsync()
+
+    End Sub
+
+    Private Sub ComputeTotals(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Try
+
+            Dim latPIC As Double = 0, latDEPT As Double = 0
+            Dim lonPIC As Double = 0, lonDEPT As Double = 0
+
+            ' Both place codes are needed. Returning here also skips the reset of PositiveCount
+            ' and NegativeCount below, so ShowTotals shows whatever values they held before.
+            If String.IsNullOrEmpty(AppHelpers.ServerAddress) OrElse String.IsNullOrEmpty(AppHelpers.ApiUrl) Then
+                Return
+            End If
+
+            LookupRate(AppHelpers.ServerAddress, latPIC, lonPIC)
+            LookupRate(AppHelpers.ApiUrl, latDEPT, lonDEPT)
+
+            Dim difference As TimeSpan = iarr.Value - ioff.Value
+            ' Convert.ToInt32 rounds to the nearest whole minute, with halves going to the even
+            ' value, so a difference of 90.5 minutes becomes 90.
+            _currentTotal = System.Convert.ToInt32(difference.TotalMinutes)
+            ' Wraps the minute difference into the range 0 to 1439. For example, an arrival of
+            ' 22:00 against an off-block time of 23:30 gives -90, and (-90 + 1440) Mod 1440 =
+            ' 1350. A trip of exactly 24 hours comes out as 0. VB Mod keeps the sign of the
+            ' dividend, so a difference below -1440 minutes would stay negative.
+            _currentTotal = (_currentTotal + 1440) Mod 1440
+
+            ' Minutes since midnight of the off-block time. For example, 14:35 gives 14 * 60 + 35
+            ' = 875.
+            Dim start_time As Long = ioff.Value.Hour * 60 + ioff.Value.Minute
+            AppHelpers.PositiveCount = 0
+            AppHelpers.NegativeCount = 0
+
+            AppHelpers.CalculateTravelSunEvents(
+                latPIC,
+                lonPIC,
+                latDEPT,
+                lonDEPT,
+                DateTimePicker.Value,
+                _currentTotal,
+                start_time
+            )
+
+        Catch ex As Exception
+
+            MessageBox.Show(
+                StackGuard.cr(-1286703257) + ex.Message,
+                StackGuard.cr(-1286664340),
+                MessageBoxButtons.OK,
+                MessageBoxIcon.Error
+            )
+
+        End Try
+    End Sub
+
+    Private Sub ShowTotals(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+
+        webdistance.Text = StackGuard.cr(-1286703999)
+        ' The shown total is the sum of the two counts, and each count is also shown on its own
+        ' below.
+        TimeLabel.Text = AppHelpers.FormatDecimalHours(
+            AppHelpers.PositiveCount +
+            AppHelpers.NegativeCount
+        )
+        webdistancedetail.Text = String.Format(StackGuard.cr(-1286703970), AppHelpers.DistanceArcMinutes, AppHelpers.AverageMinutes)
+
+        StatusLabel.Text = StackGuard.cr(-1286657304)
+        DateLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.PositiveCount)
+        SummaryLabel.Text = StackGuard.cr(-1286657507)
+        TitleLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.NegativeCount)
+
+    End Sub
+
+    Private Sub LookupRate(ByVal prov As String, ByRef lat As Double, ByRef lng As Double)
+
+        ' The command is configured by late-bound calls, and the place code goes in as the last
+        ' argument of the third call. Member names here are resolved only at run time.
+        CallByName(CallByName(_command, StackGuard.cr(-1286703913), CallType.Get), StackGuard.cr(-1286664195), CallType.Method)
+        CallByName(_command, StackGuard.cr(-1286703904), CallType.Let, StackGuard.cr(-1286703875))
+        CallByName(CallByName(_command, StackGuard.cr(-1286704081), CallType.Get), StackGuard.cr(-1286664446), CallType.Method, StackGuard.cr(-1286645229), prov)
+
+        ' The dataset is cleared before the fill so that Tables(0) holds only this lookup's rows.
+        ' It is cleared again afterwards so nothing is left for the next call.
+        _customerData.Clear()
+
+        Try
+
+            CallByName(_dataAdapter, StackGuard.cr(-1286704072), CallType.Method, _customerData)
+
+            ' Only the first matching row is used. If no row matches, or the fill throws, lat and
+            ' lng keep the caller's values, which are 0 in ComputeTotals.
+            If (_customerData.Tables(0).Rows.Count > 0) Then
+                lat = System.Convert.ToDouble(_customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659475)))
+                lng = System.Convert.ToDouble(_customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659465)))
+            End If
+
+        Catch
+        End Try
+
+        _customerData.Clear()
+
+    End Sub
+
+    ''' <summary>
+    ''' Both the visible text and the stored place codes are swapped, so the tooltips stay paired
+    ''' with the right boxes.
+    ''' </summary>
+    Private Sub SwapEntries(sender As Object, e As EventArgs)
+        Dim tmp As String = DescriptionBox.Text
+        DescriptionBox.Text = iarvl.Text
+        iarvl.Text = tmp
+
+        tmp = AppHelpers.ServerAddress
+        AppHelpers.ServerAddress = AppHelpers.ApiUrl
+        AppHelpers.ApiUrl = tmp
+
+        fpltsector.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+        fpltarrival.SetToolTip(iarvl, BuildDetailText(AppHelpers.ApiUrl))
+
+        RefreshTimer.Enabled = True
+    End Sub
+End Class
