@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing 'Required for the Margins classes
 Imports System.Runtime.InteropServices 'Required for DLL calls
 
-Public Module Margins
+Public Module PrinterMargins
 
     Private BackupMargins As System.Drawing.Printing.Margins 'Backup of margins when reset
     Private LeftMinimumMargin As Double 'Left Minimum Margin in HundredInches

@@ -1,6 +1,7 @@
 Option Strict On
 Option Explicit On
 
+Namespace My
 <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
 Friend Module SettingsAccess
@@ -12,3 +13,4 @@ Friend Module SettingsAccess
         End Get
     End Property
 End Module
+End Namespace

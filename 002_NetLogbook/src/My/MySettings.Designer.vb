@@ -441,12 +441,12 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property AppSetting() As String
+        Public Property app() As String
             Get
-                Return CType(Me("AppSetting"),String)
+                Return CType(Me("app"),String)
             End Get
             Set
-                Me("AppSetting") = value
+                Me("app") = value
             End Set
         End Property
         
@@ -465,180 +465,180 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property DecimalDigits() As String
+        Public Property dec() As String
             Get
-                Return CType(Me("DecimalDigits"),String)
+                Return CType(Me("dec"),String)
             End Get
             Set
-                Me("DecimalDigits") = value
+                Me("dec") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("G-")>  _
-        Public Property ExtraField0() As String
+        Public Property et0() As String
             Get
-                Return CType(Me("ExtraField0"),String)
+                Return CType(Me("et0"),String)
             End Get
             Set
-                Me("ExtraField0") = value
+                Me("et0") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Self")>  _
-        Public Property ExtraField1() As String
+        Public Property et1() As String
             Get
-                Return CType(Me("ExtraField1"),String)
+                Return CType(Me("et1"),String)
             End Get
             Set
-                Me("ExtraField1") = value
+                Me("et1") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property ExtraField10() As String
+        Public Property et10() As String
             Get
-                Return CType(Me("ExtraField10"),String)
+                Return CType(Me("et10"),String)
             End Get
             Set
-                Me("ExtraField10") = value
+                Me("et10") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property ExtraField11() As String
+        Public Property et11() As String
             Get
-                Return CType(Me("ExtraField11"),String)
+                Return CType(Me("et11"),String)
             End Get
             Set
-                Me("ExtraField11") = value
+                Me("et11") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("15")>  _
-        Public Property ExtraField12() As String
+        Public Property et12() As String
             Get
-                Return CType(Me("ExtraField12"),String)
+                Return CType(Me("et12"),String)
             End Get
             Set
-                Me("ExtraField12") = value
+                Me("et12") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property ExtraField13() As String
+        Public Property et13() As String
             Get
-                Return CType(Me("ExtraField13"),String)
+                Return CType(Me("et13"),String)
             End Get
             Set
-                Me("ExtraField13") = value
+                Me("et13") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Self")>  _
-        Public Property ExtraField2() As String
+        Public Property et2() As String
             Get
-                Return CType(Me("ExtraField2"),String)
+                Return CType(Me("et2"),String)
             End Get
             Set
-                Me("ExtraField2") = value
+                Me("et2") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property ExtraField3() As String
+        Public Property et3() As String
             Get
-                Return CType(Me("ExtraField3"),String)
+                Return CType(Me("et3"),String)
             End Get
             Set
-                Me("ExtraField3") = value
+                Me("et3") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property ExtraField4() As String
+        Public Property et4() As String
             Get
-                Return CType(Me("ExtraField4"),String)
+                Return CType(Me("et4"),String)
             End Get
             Set
-                Me("ExtraField4") = value
+                Me("et4") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("-1")>  _
-        Public Property ExtraField5() As String
+        Public Property et5() As String
             Get
-                Return CType(Me("ExtraField5"),String)
+                Return CType(Me("et5"),String)
             End Get
             Set
-                Me("ExtraField5") = value
+                Me("et5") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("-1")>  _
-        Public Property ExtraField6() As String
+        Public Property et6() As String
             Get
-                Return CType(Me("ExtraField6"),String)
+                Return CType(Me("et6"),String)
             End Get
             Set
-                Me("ExtraField6") = value
+                Me("et6") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("-1")>  _
-        Public Property ExtraField7() As String
+        Public Property et7() As String
             Get
-                Return CType(Me("ExtraField7"),String)
+                Return CType(Me("et7"),String)
             End Get
             Set
-                Me("ExtraField7") = value
+                Me("et7") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("-1")>  _
-        Public Property ExtraField8() As String
+        Public Property et8() As String
             Get
-                Return CType(Me("ExtraField8"),String)
+                Return CType(Me("et8"),String)
             End Get
             Set
-                Me("ExtraField8") = value
+                Me("et8") = value
             End Set
         End Property
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property ExtraField9() As String
+        Public Property et9() As String
             Get
-                Return CType(Me("ExtraField9"),String)
+                Return CType(Me("et9"),String)
             End Get
             Set
-                Me("ExtraField9") = value
+                Me("et9") = value
             End Set
         End Property
         
@@ -657,12 +657,12 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("101111")>  _
-        Public Property FillPattern() As String
+        Public Property fill() As String
             Get
-                Return CType(Me("FillPattern"),String)
+                Return CType(Me("fill"),String)
             End Get
             Set
-                Me("FillPattern") = value
+                Me("fill") = value
             End Set
         End Property
         
@@ -1266,12 +1266,12 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("-1")>  _
-        Public Property ExtraField14() As String
+        Public Property et14() As String
             Get
-                Return CType(Me("ExtraField14"),String)
+                Return CType(Me("et14"),String)
             End Get
             Set
-                Me("ExtraField14") = value
+                Me("et14") = value
             End Set
         End Property
         
@@ -1906,6 +1906,18 @@ Namespace My
             End Get
             Set
                 Me("pAirfield_Order4") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property CurrentModel() As String
+            Get
+                Return CType(Me("CurrentModel"),String)
+            End Get
+            Set
+                Me("CurrentModel") = value
             End Set
         End Property
     End Class
