@@ -160,7 +160,7 @@ Partial Public NotInheritable Class MainForm2
                 IO.File.Delete(TMPFile)
                 SettingsAccess.Settings.Book = SaveFileDialog1.FileName
                 SettingsAccess.Settings.Save()
-                ReloadLogbook()
+                uCreateOpenLogbook()
                 ShowExpiryWarnings()
             End If
         Catch e As COMException
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class MainForm2
         lCommand.CommandType = CommandType.Text
         lCommand.ActiveConnection = AppHelpers.GetSessionValue()
         Dim lPath As String = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName.Replace(Chr(46), String.Empty) & ".def")
-        If Not DownloadFile("https://updates.example/TS/ApplyGrid.def", lPath) Then
+        If Not DownloadFile(UpdateScriptsUrl & "ApplyGrid.def", lPath) Then
             Me.Cursor = Cursors.Default
             Return
         End If
@@ -285,7 +285,7 @@ Partial Public NotInheritable Class MainForm2
                 lVl = Split(lGridApply(p), ";", , CompareMethod.Binary)
                 If Val(lVl(0)) <= lpIns Then Continue For
                 lCount = Path.Combine(Path.GetTempPath, IO.Path.GetRandomFileName.Replace(Chr(46), String.Empty) & ".def")
-                If DownloadFile("https://updates.example/TS/" & lVl(1), lCount) Then
+                If DownloadFile(UpdateScriptsUrl & lVl(1), lCount) Then
                     lappRich = New RichTextBox
                     Using lappRich
                         lappRich.LoadFile(lCount, RichTextBoxStreamType.PlainText)

@@ -4,7 +4,7 @@ Imports System.Configuration
 Partial Public NotInheritable Class MainForm2
     Inherits Form
 
-    Private Sub OnStartup(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnStartup(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
         Try
             Me.BringToFront()
             My.Forms.uj.Hide()
@@ -12,9 +12,9 @@ Partial Public NotInheritable Class MainForm2
         End Try
 
         CheckForUpdates()
-        bqq()
+        uCreateOpenLogbook()
         UpgradeDatabase()
-        bqu()
+        uUpdateClipboard()
         ValidateLicense()
         AppHelpers.SelectedIndex = AppHelpers.GetLicenseLevel()
         ShowExpiryWarnings()
@@ -63,7 +63,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub SendSystemReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SendSystemReport(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton19.Click
         Try
             Dim msgBody As New System.Text.StringBuilder(StackGuard.cr(-1286710919))
             msgBody.AppendLine()
@@ -126,7 +126,7 @@ Partial Public NotInheritable Class MainForm2
     End Sub
 
 
-    Private Sub ExportSettings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExportSettings(ByVal sender As Object, ByVal e As EventArgs) Handles FileSubItem1ToolStripMenuItem.Click
         Try
             Dim sfdf As New SaveFileDialog
             sfdf.FileName = StackGuard.cr(-1286709363)
@@ -141,7 +141,7 @@ Partial Public NotInheritable Class MainForm2
         End Try
     End Sub
 
-    Private Sub ImportSettings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ImportSettings(ByVal sender As Object, ByVal e As EventArgs) Handles FileSubItem2ToolStripMenuItem.Click
         Try
             Dim ofdf As New OpenFileDialog
             ofdf.FileName = StackGuard.cr(-1286709363)
@@ -158,7 +158,7 @@ Partial Public NotInheritable Class MainForm2
         End Try
     End Sub
 
-    Private Sub OnFilesDropped(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub OnFilesDropped(ByVal sender As Object, ByVal e As DragEventArgs) Handles MyBase.DragDrop
         Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
         For Each file As String In files
             OpenBookDialog(file)
@@ -166,7 +166,7 @@ Partial Public NotInheritable Class MainForm2
     End Sub
 
 #Region "Enable Form To Accept - DragEnter()"
-    Private Sub ApplyDroppedFile(ByVal sender As Object, ByVal e As DragEventArgs)
+    Private Sub ApplyDroppedFile(ByVal sender As Object, ByVal e As DragEventArgs) Handles MyBase.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim files As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
             For Each file As String In files
@@ -198,26 +198,26 @@ Partial Public NotInheritable Class MainForm2
         Return False
     End Function
 
-    Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs) Handles NewDatabaseToolStripMenuItem.Click, NewDatabaseToolStripButton.Click
         ExportToFile()
     End Sub
 
-    Private Sub ResetDropState(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetDropState(ByVal sender As Object, ByVal e As EventArgs) Handles OpenDatabaseToolStripMenuItem.Click, OpenDatabaseToolStripButton.Click
         OpenBookDialog(String.Empty)
     End Sub
 
-    Private Sub OpenOptionsPrompt(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenOptionsPrompt(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem11ToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286709454)) = False Then
             Dim obr As New OptionsDialog
             If AppHelpers.GetCacheValue() IsNot Nothing Then
                 If obr.ShowDialog() = DialogResult.OK Then
-                    bqv()
+                    uPrintDialog()
                 End If
             End If
         End If
     End Sub
 
-    Private Sub OpenAndApplyOption(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenAndApplyOption(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem10ToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286709454)) = False Then
             If AppHelpers.GetCacheValue() IsNot Nothing Then
                 Dim obr As New OptionsDialog
@@ -228,19 +228,19 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnRunRequested(ByVal sender As Object, ByVal e As EventArgs)
-        bqr()
+    Private Sub OnRunRequested(ByVal sender As Object, ByVal e As EventArgs) Handles CrewFlightsToolStripMenuItem.Click
+        ShowPrintPreview()
     End Sub
 
-    Private Sub OnSecondaryRequested(ByVal sender As Object, ByVal e As EventArgs)
-        bqs()
+    Private Sub OnSecondaryRequested(ByVal sender As Object, ByVal e As EventArgs) Handles PartnersToolStripMenuItem.Click
+        uPrintDialog()
     End Sub
 
-    Private Sub OnTertiaryRequested(ByVal sender As Object, ByVal e As EventArgs)
-        bqt()
+    Private Sub OnTertiaryRequested(ByVal sender As Object, ByVal e As EventArgs) Handles GroupsToolStripMenuItem.Click
+        ConfigurePrinter()
     End Sub
 
-    Private Sub OpenSearchWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenSearchWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewRoleToolStripMenuItem.Click, NewRoleToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286639122)) = False Then
             Dim obr As New LicenseExpiryForm()
             obr.MdiParent = Me
@@ -249,7 +249,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenReportWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenReportWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewFlightNoteToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286666058)) = False Then
             Dim obr As New NewRecordDialog()
             obr.MdiParent = Me
@@ -258,7 +258,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenLogWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenLogWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewFlightToolStripMenuItem.Click, NewFlightToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615859)) = False Then
             Dim obr As New TimeEntryForm
             obr.MdiParent = Me
@@ -266,7 +266,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenColorWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenColorWindow(ByVal sender As Object, ByVal e As EventArgs) Handles TasageFlightsToolStripMenuItem.Click, TasageFlightsToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286616019)) = False Then
             Dim obr As New MonthlyReportForm()
             obr.MdiParent = Me
@@ -275,7 +275,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenHistoryWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenHistoryWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewAircraftToolStripMenuItem.Click, NewAircraftToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615680)) = False Then
             Dim obr As New RecordEditorForm()
             obr.MdiParent = Me
@@ -284,7 +284,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenExportWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenExportWindow(ByVal sender As Object, ByVal e As EventArgs) Handles AddItem10ToolStripMenuItem.Click, AddItem10ToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615578)) = False Then
             Dim obr As New ResultGridForm()
             obr.MdiParent = Me
@@ -293,7 +293,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenAboutWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenAboutWindow(ByVal sender As Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615713)) = False Then
             Dim obr As New AboutWindow()
             obr.MdiParent = Me
@@ -302,7 +302,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenFilterWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenFilterWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewRouteToolStripMenuItem.Click, NewRouteToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286652864)) = False Then
             Dim obr As New AirfieldsForm()
             obr.MdiParent = Me
@@ -311,7 +311,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenStatsWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenStatsWindow(ByVal sender As Object, ByVal e As EventArgs) Handles AircraftFlightsToolStripMenuItem.Click, AircraftFlightsToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286624775)) = False Then
             Dim obr As New ReportForm()
             obr.MdiParent = Me
@@ -320,11 +320,11 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ShowHelp(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelp(ByVal sender As Object, ByVal e As EventArgs) Handles HelpContentsToolStripMenuItem.Click, HelpToolStripButton.Click
         System.Windows.Forms.Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
     End Sub
 
-    Private Sub OpenToolsWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenToolsWindow(ByVal sender As Object, ByVal e As EventArgs) Handles FlightsMontionsToolStripMenuItem.Click, FlightsMontionsToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286650533)) = False Then
             Dim obr As New CalculatorForm()
             obr.MdiParent = Me
@@ -333,7 +333,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenImageWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenImageWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewCountryToolStripMenuItem.Click, NewCountryToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286606562)) = False Then
             Dim obr As New SunTimesForm()
             obr.MdiParent = Me
@@ -342,7 +342,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenScanWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenScanWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewSalutationToolStripMenuItem.Click, NewSalutationToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286653349)) = False Then
             Dim obr As New EditDialog()
             obr.MdiParent = Me
@@ -351,7 +351,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenCompareWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenCompareWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewPassengerToolStripMenuItem.Click, NewPassengerToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286605911)) = False Then
             Dim obr As New PersonEditorForm()
             obr.MdiParent = Me
@@ -360,7 +360,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OpenArchiveWindow(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenArchiveWindow(ByVal sender As Object, ByVal e As EventArgs) Handles FlightsNotesToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286606006)) = False Then
             Dim obr As New MainForm()
             obr.MdiParent = Me

@@ -42,18 +42,18 @@ Partial Public NotInheritable Class MainForm2
     Dim LoadedInstanceAE As Object
 
     ''//*******************************************************************
-    Private Sub OnRecentFileClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRecentFileClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileItem16ToolStripMenuItem.Click
         Dim SideMenuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
 
         If Trim(SideMenuItem.Text.Substring(0, 2) >= "01") AndAlso Trim(SideMenuItem.Text.Substring(0, 2)) <= "09" Then
             ' Strips the five-character "0n - " prefix that BuildRecentMenu adds. For example, "03
             ' - C:\Books\a.ldb" gives "C:\Books\a.ldb".
             Dim sbook As String = Trim(SideMenuItem.Text).Substring(5, Trim(SideMenuItem.Text).Length - 5)
-            lbl_Database.Text = "Database: " + sbook
+            ToolStatus.Text = "Database: " + sbook
             AddRecentBook(sbook)
             ' Opening from the recent list saves the new current book before the view is
             ' refreshed.
-            SettingsAccess.Settings.Book = sbook : SettingsAccess.Settings.Save() : RefreshLogbookView() : ShowExpiryWarnings()
+            SettingsAccess.Settings.Book = sbook : SettingsAccess.Settings.Save() : uCreateOpenLogbook() : ShowExpiryWarnings()
             Exit Sub
         ElseIf SideMenuItem.Text.Substring(0, 5) = "Exit " Then
             Me.Close()
@@ -63,7 +63,7 @@ Partial Public NotInheritable Class MainForm2
 
     End Sub
 
-    Private Sub OpenBsForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenBsForm(ByVal sender As Object, ByVal e As EventArgs) Handles AttachMontionToolStripMenuItem.Click, AttachDocumentToolStripButton.Click
         ' Each open routine allows only one child per title, because ActivateChildByTitle brings
         ' an existing one forward.
         If ActivateChildByTitle(DataExportTitle) Then Exit Sub
@@ -71,53 +71,53 @@ Partial Public NotInheritable Class MainForm2
         bar1.Show()
     End Sub
 
-    Private Sub OpenBaForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenBaForm(ByVal sender As Object, ByVal e As EventArgs) Handles EditDatabaseToolStripButton.Click
         If ActivateChildByTitle(NewDatabaseTitle) Then Exit Sub
         Dim newDB1 As New NewDatabaseForm : newDB1.MdiParent = Me
         newDB1.Show()
     End Sub
 
-    Private Sub TileChildWindows(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TileChildWindows(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem6ToolStripMenuItem.Click, ToolStripButton6.Click
         SaveDatabaseBackup()
     End Sub
 
-    Private Sub OpenDefaultForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenDefaultForm(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem7ToolStripMenuItem.Click, ToolStripButton7.Click
         RestoreDatabaseBackup(String.Empty)
     End Sub
 
-    Private Sub OpenHelpDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenHelpDialog(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem9ToolStripMenuItem.Click
         ConfigurePrinter()
     End Sub
 
-    Private Sub OpenApForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenApForm(ByVal sender As Object, ByVal e As EventArgs) Handles FindToolStripMenuItem.Click
         If ActivateChildByTitle(DetailTitle) Then Exit Sub
         Dim frmmgmt1 As New DetailForm : frmmgmt1.MdiParent = Me
         frmmgmt1.Show()
     End Sub
 
-    Private Sub OpenTForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenTForm(ByVal sender As Object, ByVal e As EventArgs) Handles NewLocationToolStripMenuItem.Click, NewLocationToolStripButton.Click
         If ActivateChildByTitle(DateReportTitle) Then Exit Sub
         Dim FAircraftCrewMgmt1 As New DateReportForm : FAircraftCrewMgmt1.MdiParent = Me
         FAircraftCrewMgmt1.Show()
     End Sub
 
-    Private Sub OpenAfForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenAfForm(ByVal sender As Object, ByVal e As EventArgs) Handles AddItem11ToolStripMenuItem.Click
         If ActivateChildByTitle(RecordsTitle) Then Exit Sub
         Dim anc1 As New RecordsForm : anc1.MdiParent = Me
         anc1.Show()
     End Sub
 
-    Private Sub OpenLForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenLForm(ByVal sender As Object, ByVal e As EventArgs) Handles AddItem14ToolStripMenuItem.Click
         If ActivateChildByTitle(OptionsTitle) Then Exit Sub
         Dim cts1 As New OptionsForm : cts1.MdiParent = Me : Refresh() : cts1.Show()
     End Sub
 
-    Private Sub OpenBwForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenBwForm(ByVal sender As Object, ByVal e As EventArgs) Handles AttachDatabaseToolStripMenuItem.Click, AttachDatabaseToolStripButton.Click
         If ActivateChildByTitle(ImportTitle) Then Exit Sub
         Dim NUT1 As New ImportForm : NUT1.MdiParent = Me : Refresh() : NUT1.Show()
     End Sub
 
-    Private Sub CheckForUpdates(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckForUpdates(ByVal sender As Object, ByVal e As EventArgs) Handles ObtainingUpdatesToolStripMenuItem.Click
         Try
             Cursor = Cursors.WaitCursor
             Dim client As New Net.WebClient()
@@ -160,7 +160,7 @@ Partial Public NotInheritable Class MainForm2
         End Try
     End Sub
 
-    Private Sub ShowAboutDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowAboutDialog(ByVal sender As Object, ByVal e As EventArgs) Handles LicenseInformationToolStripMenuItem.Click, SerialNumbersToolStripMenuItem.Click
         If ActivateChildByTitle(ActivationTitle) Then Exit Sub
         ' Modal, so the licence level is read again only after the dialog closes.
         Dim activation As New ActivationForm : activation.ShowDialog()
@@ -186,7 +186,7 @@ Partial Public NotInheritable Class MainForm2
         Me.Text = MainWindowTitle : Exit Sub
     End Sub
 
-    Private Sub OpenKDialog(sender As Object, e As EventArgs)
+    Private Sub OpenKDialog(sender As Object, e As EventArgs) Handles SalutaPeopleToolStripMenuItem.Click, SalutaPeopleToolStripButton.Click
         Dim Support As New SupportDialog : Support.ShowDialog()
     End Sub
 
@@ -197,19 +197,19 @@ Partial Public NotInheritable Class MainForm2
         ' Menu items 0 to 13 are fixed entries. Removing index 14 again and again drops every
         ' later item, because each removal shifts the next one down. With 20 items the loop runs 6
         ' times and leaves 14.
-        For i = 14 To StartPaneQuickLaunchMenu.DropDownItems.Count - 1 'We need to know where we start
-            StartPaneQuickLaunchMenu.DropDownItems.RemoveAt(14) 'Always 14
+        For i = 14 To FileToolStripMenuItem.DropDownItems.Count - 1 'We need to know where we start
+            FileToolStripMenuItem.DropDownItems.RemoveAt(14) 'Always 14
         Next
         Dim RecentHandler As New EventHandler(AddressOf OnRecentFileClicked)
         ' The recent entries are appended after the 14 fixed items, so the RemoveAt(14) above must
         ' keep matching the number of fixed entries.
         LoadRecentList()
         'Put the remaining items
-        StartPaneQuickLaunchMenu.DropDownItems.Add("No Recent Items", ImageList1.Images(20), RecentHandler)
+        FileToolStripMenuItem.DropDownItems.Add("No Recent Items", ImageList1.Images(20), RecentHandler)
     End Sub
 
     '//*******************************************************************
-    Private Sub OnMainFormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub OnMainFormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' When the window is maximised or minimised, RestoreBounds holds the normal size and
             ' position. That way the next start does not open full screen or off screen.
@@ -234,7 +234,7 @@ Partial Public NotInheritable Class MainForm2
 
     End Sub
 
-    Private Sub OnMainFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnMainFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Runs once after a new build is installed. Upgrade carries the previous version's user
         ' settings forward. Clearing the flag and saving stops this from happening on every start.
@@ -473,9 +473,9 @@ Partial Public NotInheritable Class MainForm2
                 If RecentBooks(i).Length = 0 Then
                     Exit For
                 End If
-                StartPaneQuickLaunchMenu.DropDownItems.Add("0" & Format(i, "") & " - " & RecentBooks(i), ImageList1.Images(20), RecentHandler)
+                FileToolStripMenuItem.DropDownItems.Add("0" & Format(i, "") & " - " & RecentBooks(i), ImageList1.Images(20), RecentHandler)
             Next
-            StartPaneQuickLaunchMenu.DropDownItems.Add("-")
+            FileToolStripMenuItem.DropDownItems.Add("-")
         End If
 
     End Sub
@@ -572,9 +572,9 @@ Partial Public NotInheritable Class MainForm2
                 End If
             End If
 
-            lbl_Database.Text = "Database: " + OpenFileDialog1.FileName
+            ToolStatus.Text = "Database: " + OpenFileDialog1.FileName
             AddRecentBook(OpenFileDialog1.FileName)
-            RefreshLogbookView()
+            uCreateOpenLogbook()
             UpgradeDatabase() : ShowExpiryWarnings()
         End If
 

@@ -110,7 +110,7 @@ Partial Public NotInheritable Class MainForm2
 
         End Try
 
-        Me.TSSLBook.Text = "Logbook: " & myPathname
+        Me.ToolStatus.Text = "Logbook: " & myPathname
 
     End Sub
 
@@ -150,14 +150,14 @@ Partial Public NotInheritable Class MainForm2
             ' Ignore path errors
         End Try
     End Sub
-    Private Sub MainForm2_FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub MainForm2_FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ConfigureUserConfig()
     End Sub
 
 #Region "Clipboard processes"
 
 
-    Private Sub uCopy()
+    Private Sub uCut() Handles CutToolStripMenuItem.Click
         Dim myForm As Form = ActiveMdiChild
         Try
             If myForm IsNot Nothing Then
@@ -175,7 +175,7 @@ Partial Public NotInheritable Class MainForm2
         uUpdateClipboard()
     End Sub
 
-    Private Sub uPaste()
+    Private Sub uCopy() Handles CopyToolStripMenuItem.Click
         Dim myForm As Form = ActiveMdiChild
         Try
             If myForm IsNot Nothing Then
@@ -188,7 +188,7 @@ Partial Public NotInheritable Class MainForm2
         uUpdateClipboard()
     End Sub
 
-    Private Sub uCut()
+    Private Sub uPaste() Handles PasteToolStripMenuItem.Click
         Dim myForm As Form = ActiveMdiChild
         If myForm IsNot Nothing Then
             Try
@@ -198,7 +198,7 @@ Partial Public NotInheritable Class MainForm2
                     If data.GetDataPresent(DataFormats.Text) Then
                         myTextbox.SelectedText = data.GetData(DataFormats.Text).ToString
                         Clipboard.SetDataObject(vbNull)
-                        tsmiPaste.Enabled = False
+                        PasteToolStripMenuItem.Enabled = False
 
                     End If
                 End If
@@ -214,8 +214,8 @@ Partial Public NotInheritable Class MainForm2
         Dim data As IDataObject = Clipboard.GetDataObject
         ' Cut is enabled only while the clipboard holds text. Paste is always re-enabled, even
         ' after uCut turned it off.
-        tsmiCut.Enabled = data.GetDataPresent(DataFormats.Text)
-        tsmiPaste.Enabled = True
+        CutToolStripMenuItem.Enabled = data.GetDataPresent(DataFormats.Text)
+        PasteToolStripMenuItem.Enabled = True
     End Sub
 
 #End Region

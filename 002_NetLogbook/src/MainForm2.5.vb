@@ -9,7 +9,7 @@ Partial Public NotInheritable Class MainForm2
     ''' the summary columns, loads each optional section, counts its pages and sets up the printer,
     ''' fonts and colours.
     ''' </summary>
-    Private Sub PrintReportPages(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintReportPages(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         Dim i As Integer
         Dim fieldOrder() As String
         Dim count As Integer
@@ -188,10 +188,10 @@ Partial Public NotInheritable Class MainForm2
             Me.Cursor = Cursors.Default
         End Try
         AppHelpers.PageWidth = 0
-        _canDuplex = CybeniaPrintDoc.PrinterSettings.CanDuplex
+        _canDuplex = PrintDocument1.PrinterSettings.CanDuplex
         Me.Cursor = Cursors.WaitCursor
         If _canDuplex Then
-            CybeniaPrintDoc.PrinterSettings.Duplex = Printing.Duplex.Horizontal
+            PrintDocument1.PrinterSettings.Duplex = Printing.Duplex.Horizontal
             ' PageWidth is 0 for a simplex printer and -1 when the printer can duplex.
             AppHelpers.PageWidth = -1
         End If
@@ -201,15 +201,15 @@ Partial Public NotInheritable Class MainForm2
         LoadedInstanceM.CommandType = CommandType.Text
         LoadedInstanceM.Connection = AppHelpers.GetCacheValue()
 
-        _printFrontCover = SettingsAccess.Settings.PfrontCover
+        _printCoverPage = SettingsAccess.Settings.PfrontCover
         _printFlights = SettingsAccess.Settings.Pflights
-        _printRearCover = SettingsAccess.Settings.PrearCover
-        _printPersonal = SettingsAccess.Settings.Ppersonal
-        _printPrevious = SettingsAccess.Settings.Pprevious
-        _printExpiry = SettingsAccess.Settings.Pexpiry
-        _printSummary = SettingsAccess.Settings.Psummary
-        _printAirports = SettingsAccess.Settings.Pairports
-        _printAircraft = SettingsAccess.Settings.Paircraft
+        _printBackCover = SettingsAccess.Settings.PrearCover
+        _printProfilePages = SettingsAccess.Settings.Ppersonal
+        _printTotalsPages = SettingsAccess.Settings.Pprevious
+        _printRemindersPages = SettingsAccess.Settings.Pexpiry
+        _printAircraftTotalsPages = SettingsAccess.Settings.Psummary
+        _printLocationPages = SettingsAccess.Settings.Pairports
+        _printCodePages = SettingsAccess.Settings.Paircraft
         If _printFlights = True Then
             fromDate = SettingsAccess.Settings.PfromDate
             toDate = SettingsAccess.Settings.ptoDate
@@ -223,8 +223,8 @@ Partial Public NotInheritable Class MainForm2
             End If
             flightCount = sqlCommand.ExecuteScalar
             AppHelpers.GetDisplayValue().Close()
-            ReDim _summaryPrevious(flightCount)
-            ReDim _summaryTotals(flightCount)
+            ReDim _pageTotals(flightCount)
+            ReDim _runningTotals(flightCount)
             _workCommand.CommandText = "RAZE_Summary"
             _workCommand.Parameters.Clear()
             _workCommand.Parameters.AddWithValue("Min_Date", fromDate)
@@ -234,7 +234,7 @@ Partial Public NotInheritable Class MainForm2
             cellValue = String.Empty
             Dim columnCodes, placeholder As String
             Dim columnNames() As String
-            For _rowIndex = 0 To _flightsData.Tables(0).Rows.Count - 1
+            For _logbookRow = 0 To _flightsData.Tables(0).Rows.Count - 1
                 If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then
                     AppHelpers.GetDisplayValue().Open()
                 End If
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class MainForm2
                         ' with values 1.5 and 0.5 becomes "1.5+0.5". columnNames needs at least as
                         ' many entries as columnCodes has characters.
                         For charIndex = 1 To columnCodes.Length
-                            cellValue = _flightsData.Tables(0).Rows(_rowIndex)(columnNames(charIndex - 1)) & String.Empty
+                            cellValue = _flightsData.Tables(0).Rows(_logbookRow)(columnNames(charIndex - 1)) & String.Empty
                             If formula.Length <> 0 Then
                                 placeholder = "<" & Format(charIndex, "00")
                                 formula = formula.Replace(placeholder, cellValue)
@@ -270,7 +270,7 @@ Partial Public NotInheritable Class MainForm2
                         summaryColumn = summaryReader.Item(4)
                         ' Val reads only the leading number, so Val("2.5") is 2.5 and an empty or
                         ' non-numeric result adds 0. Column 0 is never totalled.
-                        If summaryColumn > 0 Then _summaryTotals(summaryColumn) += Val(result)
+                        If summaryColumn > 0 Then _runningTotals(summaryColumn) += Val(result)
                     End If
                 End While
                 summaryReader = Nothing
@@ -297,20 +297,20 @@ Partial Public NotInheritable Class MainForm2
             AppHelpers.GetCacheValue().Close()
         End If
 
-        _rowIndex = 0
-        If _printPrevious = True Then
+        _logbookRow = 0
+        If _printTotalsPages = True Then
             LoadedInstanceK.CommandText = "SELECT * FROM PreviousPilots"
             LoadedInstanceK.CommandType = CommandType.Text
             LoadedInstanceK.Connection = AppHelpers.GetCacheValue()
-            _previousData.Clear()
-            LoadedInstanceU.Fill(_previousData)
-            _previousCount = _previousData.Tables(0).Rows.Count
+            _totalsData.Clear()
+            LoadedInstanceU.Fill(_totalsData)
+            _previousCount = _totalsData.Tables(0).Rows.Count
             ' Int truncates, so 45 previous pilots at 22 per page give 2 pages, and 21 give 0.
-            _previousPages = Int(_previousCount / 22)
-            _previousPage = 0
+            _totalsPageCount = Int(_previousCount / 22)
+            _totalsPage = 0
         End If
 
-        If _printExpiry = True Then
+        If _printRemindersPages = True Then
             LoadedInstanceJ.CommandText = "SELECT * FROM ExpiryNotice"
             LoadedInstanceJ.CommandType = CommandType.Text
             LoadedInstanceJ.Connection = AppHelpers.GetCacheValue()
@@ -319,10 +319,10 @@ Partial Public NotInheritable Class MainForm2
             _expiryCount = _expiryReminders.Tables(0).Rows.Count
             ' Expiry notices fit 44 per page; for example, 100 notices give Int(100 / 44) = 2.
             _expiryPages = Int(_expiryCount / 44)
-            _expiryPage = 0
+            _remindersPage = 0
         End If
 
-        If _printSummary = True Then
+        If _printAircraftTotalsPages = True Then
             LoadedInstanceL.CommandText = "SELECT * FROM Flights WHERE Flight_From='N/A'"
             LoadedInstanceL.CommandType = CommandType.Text
             LoadedInstanceL.Connection = AppHelpers.GetCacheValue()
@@ -331,10 +331,10 @@ Partial Public NotInheritable Class MainForm2
             _summaryCount = _summaryData.Tables(0).Rows.Count
             ' Summary rows use 22 per page, as previous pilots do.
             _summaryPages = Int(_summaryCount / 22)
-            _summaryPage = 0
+            _aircraftTotalsPage = 0
         End If
 
-        If _printAirports = True Then
+        If _printLocationPages = True Then
             LoadedInstanceF.CommandText = "SELECT * FROM Airports_Aircraft"
             LoadedInstanceF.CommandType = CommandType.Text
             LoadedInstanceF.Connection = AppHelpers.GetCacheValue()
@@ -353,10 +353,10 @@ Partial Public NotInheritable Class MainForm2
             _airportCount = _airportsData.Tables(0).Rows.Count
             ' Airports fit 44 per page, as expiry notices do.
             _airportPages = Int(_airportCount / 44)
-            _airportPage = 0
+            _locationPage = 0
         End If
 
-        If _printAircraft = True Then
+        If _printCodePages = True Then
             ' TOP 66 matches the 66 rows per page below, so _aircraftPages is 0 or 1.
             LoadedInstanceE.CommandText = "Select Top 66 * FROM Aircraft Where MFD >= '!'"
             LoadedInstanceE.CommandType = CommandType.Text
@@ -365,7 +365,7 @@ Partial Public NotInheritable Class MainForm2
             LoadedInstanceAD.Fill(_aircraftData)
             _aircraftCount = _aircraftData.Tables(0).Rows.Count
             _aircraftPages = Int(_aircraftCount / 66)
-            _aircraftPage = 0
+            _codePage = 0
         End If
 
         LoadedInstanceI.CommandText = "DELETE FROM Printing WHERE Not Printing_Case=0"
@@ -374,47 +374,47 @@ Partial Public NotInheritable Class MainForm2
         _printingData.Clear()
         LoadedInstanceAB.Fill(_printingData)
 
-        _sectionPage = 0 : _sectionLine = 0 : _sectionIndex = 0 : _sectionRow = 0
+        _firstListPage = 0 : _secondListPage = 0 : _secondListRow = 0 : _firstListRow = 0
         ' The label in the first Printing row names the print job. If that row has an empty or
         ' null label, the name is "Printing File".
         If _printingData.Tables(0).Rows.Count > 0 Then
             firstRow = _printingData.Tables(0).Rows(0)
-            CybeniaPrintDoc.DocumentName = If(Not IsDBNull(firstRow.Item("Printing_Aircraft")) AndAlso firstRow.Item("Printing_Aircraft").Length > 0, firstRow.Item("Printing_Aircraft").ToString, "Printing File")
+            PrintDocument1.DocumentName = If(Not IsDBNull(firstRow.Item("Printing_Aircraft")) AndAlso firstRow.Item("Printing_Aircraft").Length > 0, firstRow.Item("Printing_Aircraft").ToString, "Printing File")
         End If
 
         ' Each margin setting is multiplied by 3.973 and stored in the Integer margin, so 25
         ' becomes 99.325 and then 99.
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft * 3.973
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight * 3.973
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop * 3.973
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom * 3.973
         Me.Cursor = Cursors.Default
 
-        _pageNumber = -1
-        _printerBlackWhite = SettingsAccess.Settings.PrinterBW
+        _pageCounter = -1
+        _invertColors = SettingsAccess.Settings.PrinterBW
         _printerPause = SettingsAccess.Settings.PrinterPause
-        _printLogCommand = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-        _printLogCommand.Connection = AppHelpers.GetDisplayValue()
-        _printLogCommand.Parameters.Clear()
-        _printLogCommand.Parameters.Add("@?", SqlDbType.NVarChar, 15)
-        _printLogCommand.Parameters("@?").Size = 15
-        _printLogCommand.Parameters("@?").Value = AppHelpers.FilterValue
-        _printLogCommand.Parameters.Add("@0", SqlDbType.NVarChar, 10)
-        _printLogCommand.Parameters("@0").Size = 10
-        _printFont = AppHelpers.DisplayFont
-        _printBoldFont = New System.Drawing.Font(AppHelpers.DisplayFont, FontStyle.Bold)
-        _blackBrush = New SolidBrush(Color.Black)
-        _primaryBrush = New SolidBrush(AppHelpers.PrimaryColor)
-        _secondaryBrush = New SolidBrush(AppHelpers.SecondaryColor)
-        _blackPen = New Pen(Color.Black)
+        _printCommand = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
+        _printCommand.Connection = AppHelpers.GetDisplayValue()
+        _printCommand.Parameters.Clear()
+        _printCommand.Parameters.Add("@?", SqlDbType.NVarChar, 15)
+        _printCommand.Parameters("@?").Size = 15
+        _printCommand.Parameters("@?").Value = AppHelpers.FilterValue
+        _printCommand.Parameters.Add("@0", SqlDbType.NVarChar, 10)
+        _printCommand.Parameters("@0").Size = 10
+        _textFont = AppHelpers.DisplayFont
+        _valueFont = New System.Drawing.Font(AppHelpers.DisplayFont, FontStyle.Bold)
+        _textBrush = New SolidBrush(Color.Black)
+        _lightBandBrush = New SolidBrush(AppHelpers.PrimaryColor)
+        _darkBandBrush = New SolidBrush(AppHelpers.SecondaryColor)
+        _borderPen = New Pen(Color.Black)
         ' With the black-and-white setting on, the red accent is replaced by black.
-        If _printerBlackWhite = True Then _accentColor = Color.Black Else _accentColor = Color.Red
+        If _invertColors = True Then _accentColor = Color.Black Else _accentColor = Color.Red
         _signatureImage = AppHelpers.Base64ToImage(SettingsAccess.Settings.Signature)
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft * 3.973
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight * 3.973
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop * 3.973
-        CybeniaPrintDoc.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom * 3.973
-        ' The display connection stays open after this method returns, for _printLogCommand, which
+        PrintDocument1.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop * 3.973
+        PrintDocument1.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom * 3.973
+        ' The display connection stays open after this method returns, for _printCommand, which
         ' is bound to it.
         If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then
             AppHelpers.GetDisplayValue().Open()

@@ -7,7 +7,7 @@ Partial Public NotInheritable Class MainForm2
     Private _printControl As Object
     Private _tempFilePath As String
 
-    Private Sub OnPrintEnded(sender As Object, e As PrintEventArgs)
+    Private Sub OnPrintEnded(sender As Object, e As PrintEventArgs) Handles PrintDocument1.EndPrint
         CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286653065), CallType.Method)
         If SettingsAccess.Settings.Pflights = StackGuard.cr(-1286639289) Then
             ' Set False during the prompt, restored after it.

@@ -18,7 +18,7 @@ Partial Public NotInheritable Class MainForm2
     ''' call falls through to the following section in this order: cover, profile, totals,
     ''' reminders, aircraft totals, locations, codes, logbook, back cover.
     ''' </summary>
-    Private Sub PrintPageContent(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintPageContent(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim evenRowTop As Integer
         Dim evenRowHeight As Single
         Dim oddRowTop As Integer
@@ -34,7 +34,7 @@ Partial Public NotInheritable Class MainForm2
 
         ' When enabled, this message box appears on every call, blank pages included, and printing
         ' waits until it is closed.
-        If _showPageMessage Then MessageBox.Show(StackGuard.GetText(-1286729399), StackGuard.GetText(-1286729367), MessageBoxButtons.OK)
+        If _printerPause Then MessageBox.Show(StackGuard.GetText(-1286729399), StackGuard.GetText(-1286729367), MessageBoxButtons.OK)
         ' The counter is raised before the blank-page check, so blank pages count too. The
         ' odd/even tests at the start of the logbook and the back cover depend on that.
         _pageCounter += 1
@@ -166,7 +166,7 @@ Partial Public NotInheritable Class MainForm2
             If AppHelpers.TitleText = StackGuard.GetText(-1286727883) Then e.HasMorePages = False Else e.HasMorePages = True
             ' The blank page is emitted on the next call. It only takes effect when the line above
             ' left HasMorePages True.
-            If _blankAfterCover Then _insertBlankPage = True : Exit Sub
+            If _canDuplex Then _insertBlankPage = True : Exit Sub
         ElseIf _printProfilePages Then
             '
             ' Profile page and the two contact lists
@@ -377,7 +377,7 @@ Partial Public NotInheritable Class MainForm2
         ElseIf _printTotalsPages Then
             '
             ' Totals pages
-            If _totalsCount <> 0 Then
+            If _previousCount <> 0 Then
                 ' 22 rows per page. lastIndex is the number of rows left minus one, capped at 21.
                 ' With 50 rows, page 2 gets 50 − 1 − 44 = 5, which prints rows 44 to 49.
                 Dim lastIndex As Integer = _totalsData.Tables(0).Rows.Count - 1 - _totalsPage * 22
@@ -418,7 +418,7 @@ Partial Public NotInheritable Class MainForm2
         ElseIf _printRemindersPages Then
             '
             ' Reminder pages, two columns
-            If _remindersCount <> 0 Then
+            If _expiryCount <> 0 Then
                 ' 44 rows per page in two columns of 22. Index 25, for example, goes to x = 1340
                 ' at y = 130 + 3 × 60 = 310.
                 Dim lastIndex As Integer = _expiryReminders.Tables(0).Rows.Count - 1 - _remindersPage * 44
@@ -442,7 +442,7 @@ Partial Public NotInheritable Class MainForm2
                 Next
             End If
             Me.PrintWatermark(e)
-            If _remindersPage < _remindersPageCount Then
+            If _remindersPage < _expiryPages Then
                 _remindersPage += 1
                 e.HasMorePages = True
                 Exit Sub
@@ -452,14 +452,14 @@ Partial Public NotInheritable Class MainForm2
         ElseIf _printAircraftTotalsPages Then
             '
             ' Aircraft totals pages
-            If _aircraftTotalsCount <> 0 Then
-                Dim lastIndex As Integer = _aircraftTotalsData.Tables(0).Rows.Count - 1 - _aircraftTotalsPage * 22
+            If _summaryCount <> 0 Then
+                Dim lastIndex As Integer = _summaryData.Tables(0).Rows.Count - 1 - _aircraftTotalsPage * 22
                 If lastIndex > 21 Then lastIndex = 21
                 For nIdx As Integer = 0 To lastIndex
                     Dim nRowIdx As Integer = nIdx + _aircraftTotalsPage * 22
                     x = 30
                     y = 130 + nIdx * 60
-                    Dim rec As DataRow = _aircraftTotalsData.Tables(0).Rows(nRowIdx)
+                    Dim rec As DataRow = _summaryData.Tables(0).Rows(nRowIdx)
                     _messageCaption = rec(StackGuard.GetText(-1286662478)).ToString
                     e.Graphics.DrawString(_messageCaption, _textFont, _textBrush, ComputeHeaderX(x), OffsetVertical(y))
                     _messageCaption = AppHelpers.FormatHoursMinutesOrEmpty(rec(StackGuard.GetText(-1286624321)))
@@ -479,7 +479,7 @@ Partial Public NotInheritable Class MainForm2
                 Next
             End If
             Me.PrintWatermark(e)
-            If _aircraftTotalsPage < _aircraftTotalsPageCount Then
+            If _aircraftTotalsPage < _summaryPages Then
                 _aircraftTotalsPage += 1
                 e.HasMorePages = True
                 Exit Sub
@@ -489,8 +489,8 @@ Partial Public NotInheritable Class MainForm2
         ElseIf _printLocationPages Then
             '
             ' Location pages, two columns
-            If _locationCount <> 0 Then
-                Dim lastIndex As Integer = _locationData.Tables(0).Rows.Count - 1 - _locationPage * 44
+            If _airportCount <> 0 Then
+                Dim lastIndex As Integer = _airportsData.Tables(0).Rows.Count - 1 - _locationPage * 44
                 If lastIndex > 43 Then lastIndex = 43
                 Dim sb As New StringBuilder(35)
                 '
@@ -500,7 +500,7 @@ Partial Public NotInheritable Class MainForm2
                 End If
                 For nIdx As Integer = 0 To lastIndex
                     Dim nRowIdx As Integer = nIdx + _locationPage * 44
-                    Dim rec As DataRow = _locationData.Tables(0).Rows(nRowIdx)
+                    Dim rec As DataRow = _airportsData.Tables(0).Rows(nRowIdx)
                     Dim l_ss As String = CStr(rec(StackGuard.GetText(-1286659199)))
                     ' Each location key is looked up separately. Column 2 is always appended.
                     ' Columns 3 to 5 are appended through their format strings only when they are
@@ -548,7 +548,7 @@ Partial Public NotInheritable Class MainForm2
                 CallByName(AppHelpers.GetSessionValue(), StackGuard.GetText(-1286665711), CallType.Method)
             End If
             Me.PrintWatermark(e)
-            If _locationPage < _locationPageCount Then
+            If _locationPage < _airportPages Then
                 _locationPage += 1
                 e.HasMorePages = True
                 Exit Sub
@@ -558,10 +558,10 @@ Partial Public NotInheritable Class MainForm2
         ElseIf _printCodePages Then
             '
             ' Code pages, three columns
-            If _codeCount <> 0 Then
+            If _aircraftCount <> 0 Then
                 ' 66 rows per page in three columns of 22, at x = 30, 900 and 1771. Names sit 220
                 ' units right of their codes.
-                Dim lastIndex As Integer = _codeData.Tables(0).Rows.Count - 1 - _codePage * 66
+                Dim lastIndex As Integer = _aircraftData.Tables(0).Rows.Count - 1 - _codePage * 66
                 If lastIndex > 65 Then lastIndex = 65
                 For nIdx As Integer = 0 To lastIndex
                     Dim nRowIdx As Integer = nIdx + _codePage * 66
@@ -575,21 +575,21 @@ Partial Public NotInheritable Class MainForm2
                         x = 1771
                         y = 130 + (nIdx - 44) * 60
                     End If
-                    Dim codeText As String = CStr(_codeData.Tables(0).Rows(nRowIdx)(StackGuard.GetText(-1286662495)))
-                    Dim nameText As String = _codeData.Tables(0).Rows(nRowIdx)(StackGuard.GetText(-1286662478)).ToString
+                    Dim codeText As String = CStr(_aircraftData.Tables(0).Rows(nRowIdx)(StackGuard.GetText(-1286662495)))
+                    Dim nameText As String = _aircraftData.Tables(0).Rows(nRowIdx)(StackGuard.GetText(-1286662478)).ToString
                     e.Graphics.DrawString(codeText, _textFont, _textBrush, ComputeHeaderX(x), OffsetVertical(y))
                     e.Graphics.DrawString(nameText, _textFont, _textBrush, ComputeHeaderX(x + 220), OffsetVertical(y))
                 Next
             End If
             Me.PrintWatermark(e)
-            If _codePage < _codePageCount Then
+            If _codePage < _aircraftPages Then
                 _codePage += 1
                 e.HasMorePages = True
                 Exit Sub
             End If
             _printCodePages = False
             If AppHelpers.TitleText = StackGuard.GetText(-1286662974) Then e.HasMorePages = False Else e.HasMorePages = True
-        ElseIf _printLogbookPages Then
+        ElseIf _printFlights Then
             '
             ' Logbook pages, left and right halves
             If AppHelpers.PageWidth = -1 Then
@@ -694,7 +694,7 @@ Partial Public NotInheritable Class MainForm2
                     ' when the data runs out, so a short last page leaves its remaining rows
                     ' empty.
                     For rowIdx As Integer = 0 To oddRowCount - 1
-                        If _logbookRow + rowIdx + 1 > _logbookData.Tables(0).Rows.Count Then Exit For
+                        If _logbookRow + rowIdx + 1 > _flightsData.Tables(0).Rows.Count Then Exit For
                         CallByName(_printCommand, StackGuard.GetText(-1286728207), CallType.Let, StackGuard.GetText(-1286728438))
                         rs = CallByName(_printCommand, StackGuard.GetText(-1286728374), CallType.Get)
                         totalIndex = 0
@@ -708,7 +708,7 @@ Partial Public NotInheritable Class MainForm2
                             Dim columnNames As String() = CType(CallByName(CallByName(rs, StackGuard.GetText(-1286659540), CallType.Get, 6), StackGuard.GetText(-1286607198), CallType.Get, ","c), String())
                             Dim expression As String = CStr(If(Not CallByName(rs, StackGuard.GetText(-1286659524), CallType.Get, 5), CallByName(rs, StackGuard.GetText(-1286659540), CallType.Get, 5), String.Empty))
                             For partIdx As Integer = 1 To columnList.Length
-                                cellText = CStr(_logbookData.Tables(0).Rows(_logbookRow + rowIdx)(columnNames(partIdx - 1)) & String.Empty)
+                                cellText = CStr(_flightsData.Tables(0).Rows(_logbookRow + rowIdx)(columnNames(partIdx - 1)) & String.Empty)
                                 If expression.Length <> 0 Then
                                     ' Placeholders are numbered from 1 in the order of the names.
                                     ' Each one is replaced textually by that row's cell text
@@ -879,7 +879,7 @@ Partial Public NotInheritable Class MainForm2
                     Dim formatCode As String
                     Dim totalIndex As Integer
                     For rowIdx As Integer = 0 To evenRowCount - 1
-                        If _logbookRow + rowIdx + 1 > _logbookData.Tables(0).Rows.Count Then Exit For
+                        If _logbookRow + rowIdx + 1 > _flightsData.Tables(0).Rows.Count Then Exit For
                         CallByName(_printCommand, StackGuard.GetText(-1286726928), CallType.Let, StackGuard.GetText(-1286728438))
                         rs = CallByName(_printCommand, StackGuard.GetText(-1286727155), CallType.Get)
                         totalIndex = 0
@@ -890,7 +890,7 @@ Partial Public NotInheritable Class MainForm2
                             Dim columnNames As String() = CType(CallByName(CallByName(rs, StackGuard.GetText(-1286659540), CallType.Get, 6), StackGuard.GetText(-1286607198), CallType.Get, ","c), String())
                             Dim expression As String = CStr(If(Not CallByName(rs, StackGuard.GetText(-1286659524), CallType.Get, 5), CallByName(rs, StackGuard.GetText(-1286659540), CallType.Get, 5), String.Empty))
                             For partIdx As Integer = 1 To columnList.Length
-                                cellText = CStr(_logbookData.Tables(0).Rows(_logbookRow + rowIdx)(columnNames(partIdx - 1)) & String.Empty)
+                                cellText = CStr(_flightsData.Tables(0).Rows(_logbookRow + rowIdx)(columnNames(partIdx - 1)) & String.Empty)
                                 If expression.Length <> 0 Then
                                     Dim placeholder As String = StackGuard.GetText(-1286607170) & Format(partIdx, StackGuard.GetText(-1286658787))
                                     expression = expression.Replace(placeholder, cellText)
@@ -990,18 +990,18 @@ Partial Public NotInheritable Class MainForm2
                     ' Only evenRowCount moves the position. The left half shows the same entries
                     ' as the right half only while both layouts give the same row count.
                     _logbookRow += evenRowCount
-                    If _logbookRow < _logbookData.Tables(0).Rows.Count Then
+                    If _logbookRow < _flightsData.Tables(0).Rows.Count Then
                         e.HasMorePages = True
                         ' The last printed entry's value is kept before continuing to the next
                         ' page.
-                        _lastPrintDateText = CStr(_logbookData.Tables(0).Rows(_logbookRow - 1)(StackGuard.GetText(-1286645615)))
+                        _lastPrintDateText = CStr(_flightsData.Tables(0).Rows(_logbookRow - 1)(StackGuard.GetText(-1286645615)))
                         Exit Sub
                     End If
                     ' After the last right half the job still continues. The next call goes to the
                     ' back cover if _printBackCover is set. Otherwise the final Else ends the job
                     ' on an empty page.
                     e.HasMorePages = True
-                    _printLogbookPages = False
+                    _printFlights = False
             End Select
         ElseIf _printBackCover Then
             '

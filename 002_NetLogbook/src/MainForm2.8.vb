@@ -23,7 +23,7 @@ Partial Public NotInheritable Class MainForm2
 		End If
 
 		With _printControl
-			.Icon = AppHelpers.ImageToIcon(PrintPreviewButton.Image) ' Ikone
+			.Icon = AppHelpers.ImageToIcon(FileItem10ToolStripMenuItem.Image) ' Ikone
 			.Text = My.Resources.PrintText
 			With CType(.ToolStrip(1), ToolStrip)
 				' Hides the first button of the preview toolbar.
@@ -32,11 +32,11 @@ Partial Public NotInheritable Class MainForm2
 
 			Try
 
-				.Document = ReportPrintDocument ' PrintDocument für die Darstellung festlegen
+				.Document = PrintDocument1 ' PrintDocument für die Darstellung festlegen
 				.StartPosition = FormStartPosition.Manual
 				.Width = ClientSize.Width
-				.Height = ClientSize.Height - MainToolStrip.Height - MainStatusStrip.Height
-				.Top = Height - ClientRectangle.Height - 8 + MainToolStrip.Height + MainToolStrip.Top + Top + 4
+				.Height = ClientSize.Height - ToolStrip1.Height - ToolStatusStrip.Height
+				.Top = Height - ClientRectangle.Height - 8 + ToolStrip1.Height + ToolStrip1.Top + Top + 4
 				.Left = Left + 4
 
 				.TopMost = False ' Nicht im Vordergrund darstellen
@@ -67,15 +67,15 @@ Partial Public NotInheritable Class MainForm2
 	Private Sub ConfigurePrinter()
 
 		' The setup dialog edits the shared PrintJob. Without copying back afterwards its changes
-		' would not reach ReportPrintDocument.
-		AppHelpers.PrintJob.PrinterSettings = ReportPrintDocument.PrinterSettings
-		AppHelpers.PrintJob.DefaultPageSettings = ReportPrintDocument.DefaultPageSettings
+		' would not reach PrintDocument1.
+		AppHelpers.PrintJob.PrinterSettings = PrintDocument1.PrinterSettings
+		AppHelpers.PrintJob.DefaultPageSettings = PrintDocument1.DefaultPageSettings
 
 		Dim l_afrmPageSetup As New PrintSetupDialog
 		l_afrmPageSetup.ShowDialog()
 
-		ReportPrintDocument.PrinterSettings = AppHelpers.PrintJob.PrinterSettings
-		ReportPrintDocument.DefaultPageSettings = AppHelpers.PrintJob.DefaultPageSettings
+		PrintDocument1.PrinterSettings = AppHelpers.PrintJob.PrinterSettings
+		PrintDocument1.DefaultPageSettings = AppHelpers.PrintJob.DefaultPageSettings
 
 	End Sub 'ConfigurePrinter
 
@@ -266,7 +266,7 @@ Partial Public NotInheritable Class MainForm2
 		If AppHelpers.UserName = String.Empty Then
 
 			Help.ShowHelp _
-			(Me, MainHelpProvider.HelpNamespace, _
+			(Me, HelpProvider1.HelpNamespace, _
 			HelpNavigator.Topic, _
 			"Help\User and Licenses.htm")
 

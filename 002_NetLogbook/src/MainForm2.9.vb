@@ -24,9 +24,9 @@ Partial Public NotInheritable Class MainForm2
             dtm.ShowDialog()
         End If
 
-        Dim fdl As SaveFileDialog = fldbook  'here we define the Save DialogBox...
+        Dim fdl As SaveFileDialog = SaveFileDialog1  'here we define the Save DialogBox...
 
-        fldbook.Reset()
+        SaveFileDialog1.Reset()
 
         fdl.AddExtension = True
         fdl.DefaultExt = StackGuard.cr(-1286610371)
@@ -36,10 +36,10 @@ Partial Public NotInheritable Class MainForm2
 
         fdl.OverwritePrompt = False 'here we put a False to OverwritePrompt, since we'll ask it manually...
 
-        If fldbook.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+        If SaveFileDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             Dim nf As String
 
-            nf = fldbook.FileName 'Gets the file name
+            nf = SaveFileDialog1.FileName 'Gets the file name
 
             If IO.File.Exists(nf) Then
                 MessageBox.Show(StackGuard.cr(-1286726066) & nf, StackGuard.cr(-1286664340), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -769,14 +769,14 @@ Partial Public NotInheritable Class MainForm2
 
             Cursor = Cursors.Default
 
-            OpenToolStripMenuItem.Text = StackGuard.cr(-1286603370) & nf
+            OpenDatabaseToolStripMenuItem.Text = StackGuard.cr(-1286603370) & nf
             AddRecentBook(nf)
 
             SettingsAccess.Settings.Book = nf
             SettingsAccess.Settings.Save()
 
             AppHelpers.GetCacheValue().ConnectionString = String.Empty
-            RefreshBookView()
+            uCreateOpenLogbook()
         End If
     End Sub
 End Class

@@ -1,0 +1,56 @@
+' TEMPORARY, to be deleted at merge: placeholders for names MainForm2 uses that other issues bring in
+' (issue 3: AppHelpers.ComActivator/LogBookStyle/FilterValue, TextHelpers.FitText, ImageTools, My.Resources;
+' issues 6/7: the screens MainForm2 opens). Each holds only what MainForm2 names, so that MainForm2 builds
+' and its own tests run on this branch. Delete each piece when the real one lands.
+Partial Module AppHelpers
+    Friend LogBookStyle As String
+    Friend FilterValue As Object
+    Friend ReadOnly Property ComActivator As Object
+        Get
+            Throw New NotSupportedException("ComActivator is not in this branch.")
+        End Get
+    End Property
+End Module
+Partial Module TextHelpers
+    Friend Function FitText(text As String, length As Integer) As String
+        Throw New NotSupportedException("FitText is not in this branch.")
+    End Function
+End Module
+Module ImageTools
+    Friend Function ConvertToLight(image As Image) As Image
+        Throw New NotSupportedException("ImageTools is not in this branch.")
+    End Function
+End Module
+Namespace My.Resources
+    Friend Module Resources
+        Friend ReadOnly Property PrintText As String = String.Empty
+        Friend ReadOnly Property msgProjectExpired As String = String.Empty
+        Friend ReadOnly Property msgProjectExpiresIn10days As String = String.Empty
+    End Module
+End Namespace
+Partial Class OptionsDialog : Inherits Form : End Class
+Partial Class LicenseExpiryForm : Inherits Form : End Class
+Partial Class NewRecordDialog : Inherits Form : End Class
+Partial Class TimeEntryForm : Inherits Form : End Class
+Partial Class MonthlyReportForm : Inherits Form : End Class
+Partial Class RecordEditorForm : Inherits Form : End Class
+Partial Class ResultGridForm : Inherits Form : End Class
+Partial Class AboutWindow : Inherits Form : End Class
+Partial Class ReportForm : Inherits Form : End Class
+Partial Class CalculatorForm : Inherits Form : End Class
+Partial Class SunTimesForm : Inherits Form : End Class
+Partial Class EditDialog : Inherits Form : End Class
+Partial Class PersonEditorForm : Inherits Form : End Class
+Partial Class MainForm : Inherits Form : End Class
+Partial Class DateReportForm : Inherits Form : End Class
+Partial Class RecordsForm : Inherits Form : End Class
+Partial Class OptionsForm : Inherits Form : End Class
+Partial Class SupportDialog : Inherits Form : End Class
+Partial Class DataExportForm : Inherits Form : End Class
+Partial Class NewDatabaseForm : Inherits Form : End Class
+Partial Class DetailForm : Inherits Form : End Class
+Partial Class SplashForm : Inherits Form : End Class
+Partial Class uj : Inherits Form : End Class
+Partial Class ImportForm : Inherits Form
+    Friend Dymn As New Control, RadioButton4 As New RadioButton
+End Class
