@@ -23,6 +23,7 @@ public class WildComboTests
         combo.Items.AddRange(new object[] { "Alpha", "Bravo", "Charlie" });
         combo.Type(pattern);
         Assert.Equal(selected, combo.SelectedIndex);
+        Assert.Equal(pattern, combo.Text);
     }
 
     [Fact]
