@@ -14,6 +14,7 @@ Imports Microsoft.VisualBasic.CompilerServices
 Module AppHelpers
 #Region "Attribute declearation"
     Public HostAssembly As Assembly
+    Public LogBookStyle As String
     Private sessionValue As Object
     Private cacheValue As Object
     Private displayValue As Object
@@ -1155,8 +1156,7 @@ Module AppHelpers
         'set this to 0 in the event of stray characters
         tripleDes.Padding = PaddingMode.Zeros
 
-        'Cast to CryptoAPITransform to expose the TransformFinalBlock method
-        Dim transform As CryptoAPITransform = CType(tripleDes.CreateEncryptor, CryptoAPITransform)
+        Dim transform As ICryptoTransform = tripleDes.CreateEncryptor
 
         'byte block length
         Dim blockSize As Integer = transform.InputBlockSize
@@ -1183,7 +1183,7 @@ Module AppHelpers
         'If the current CryptoAPITransform can be reused with calling
         ' Dispose first
         If Not transform.CanReuseTransform Then
-            transform.Clear()
+            transform.Dispose()
         End If
         Return output
     End Function
@@ -1249,14 +1249,26 @@ Module AppHelpers
             Return False
         End Try
     End Function
-    Public Sub SetControlsEnabled(ByVal enabled As Boolean, ByVal controls As Control())
+    Public Sub SetControlsEnabled(ByVal enabled As Boolean, ByVal ParamArray controls As Control())
         For Each ctrl As Control In controls
             ctrl.Enabled = enabled
         Next
     End Sub
-    Public Sub SetControlsVisible(ByVal visible As Boolean, ByVal controls As Control())
+    Public Sub SetControlsVisible(ByVal visible As Boolean, ByVal ParamArray controls As Control())
         For Each ctrl As Control In controls
             ctrl.Visible = visible
         Next
     End Sub
+    ' ADO and ADOX objects are created by name from the data library.
+    Public ReadOnly Property ComActivator() As Assembly
+        Get
+            Return HostAssembly
+        End Get
+    End Property
+    ' The first date that a printout covers, as the print setup saved it.
+    Public ReadOnly Property FilterValue() As Date
+        Get
+            Return SettingsAccess.Settings.PfromDate
+        End Get
+    End Property
 End Module
