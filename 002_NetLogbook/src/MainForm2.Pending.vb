@@ -1,33 +1,6 @@
 ' TEMPORARY, to be deleted at merge: placeholders for names MainForm2 uses that other issues bring in
-' (issue 3: AppHelpers.ComActivator/LogBookStyle/FilterValue, TextHelpers.FitText, ImageTools, My.Resources;
-' issues 6/7: the screens MainForm2 opens). Each holds only what MainForm2 names, so that MainForm2 builds
+' (issues 5/6/7: the screens MainForm2 opens). Each holds only what MainForm2 names, so that MainForm2 builds
 ' and its own tests run on this branch. Delete each piece when the real one lands.
-Partial Module AppHelpers
-    Friend LogBookStyle As String
-    Friend FilterValue As Object
-    Friend ReadOnly Property ComActivator As Object
-        Get
-            Throw New NotSupportedException("ComActivator is not in this branch.")
-        End Get
-    End Property
-End Module
-Partial Module TextHelpers
-    Friend Function FitText(text As String, length As Integer) As String
-        Throw New NotSupportedException("FitText is not in this branch.")
-    End Function
-End Module
-Module ImageTools
-    Friend Function ConvertToLight(image As Image) As Image
-        Throw New NotSupportedException("ImageTools is not in this branch.")
-    End Function
-End Module
-Namespace My.Resources
-    Friend Module Resources
-        Friend ReadOnly Property PrintText As String = String.Empty
-        Friend ReadOnly Property msgProjectExpired As String = String.Empty
-        Friend ReadOnly Property msgProjectExpiresIn10days As String = String.Empty
-    End Module
-End Namespace
 Partial Class OptionsDialog : Inherits Form : End Class
 Partial Class LicenseExpiryForm : Inherits Form : End Class
 Partial Class NewRecordDialog : Inherits Form : End Class
