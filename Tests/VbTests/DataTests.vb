@@ -64,6 +64,15 @@ Public Class DataTests
         Assert.Equal("Heathrow", saved("from"))
         Assert.Equal(90L, CLng(saved("dp1")))
 
+        ' Graphs' yearly totals compare atd with dates written in the local short form.
+        Dim startd As String = "1/1/" & 2026, finishd As String = CDate(startd).AddYears(1)
+        Dim TotalCom As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeCommand")
+        TotalCom.Connection = LogEntryCon
+        TotalCom.CommandText = "SELECT  Sum([dp1]) AS tdp1 FROM Log_Entry WHERE atd >='" + startd + "' and atd <'" + finishd + "' and remarks<>'cfwd details';"
+        LogEntryCon.Open()
+        Assert.Equal(90L, CLng(TotalCom.ExecuteScalar()))
+        LogEntryCon.Close()
+
         ' ButUpdate's path: the changed row goes back through the builder's update command.
         saved("dp1") = 95
         SqlCeDAlogEntry.Update(DsLogEntry1, "log_entry")

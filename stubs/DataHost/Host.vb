@@ -326,6 +326,7 @@ Namespace DataHost
 
     ''' <summary>What the SQL of the stood-in providers needs and SQLite lacks.</summary>
     Friend Module Dialect
+        Private ReadOnly LocalDate As New Regex("^'\d{1,4}[./-]\d{1,2}[./-]\d{1,4}")
         Private ReadOnly Tokens As New Regex("'(?:[^']|'')*'|\[[^\]]*\]|#[^#'\r\n]*#|\s+|\w+|.", RegexOptions.Singleline)
 
         ''' <summary>The file named by Data Source in a SQL CE, Jet/ACE OLE DB or ADO connection string.</summary>
@@ -350,7 +351,8 @@ Namespace DataHost
 
         ''' <summary>
         ''' TOP(n) or TOP n becomes LIMIT n; + next to a string literal, or between two bracketed
-        ''' names, becomes ||; a Jet #date# literal becomes an ISO date string. placeholders counts
+        ''' names, becomes ||; a Jet #date# literal, or a local date string compared with &lt; or &gt;,
+        ''' becomes an ISO date string. placeholders counts
         ''' Jet's ? placeholders.
         ''' </summary>
         Function Translate(sql As String, ByRef placeholders As Integer) As String
@@ -364,9 +366,7 @@ Namespace DataHost
                 Dim tok = t(i)
                 If tok.Length > 2 AndAlso tok.StartsWith("#") AndAlso tok.EndsWith("#") Then
                     Dim d As Date
-                    If Date.TryParse(tok.Trim("#"c), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then
-                        t(i) = "'" & d.ToString(If(d.TimeOfDay = TimeSpan.Zero, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss"), CultureInfo.InvariantCulture) & "'"
-                    End If
+                    If Date.TryParse(tok.Trim("#"c), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then t(i) = IsoLiteral(d)
                 ElseIf limit Is Nothing AndAlso tok.Equals("TOP", StringComparison.OrdinalIgnoreCase) AndAlso
                         {"SELECT", "DISTINCT"}.Contains(Neighbour(t, i, -1).ToUpperInvariant()) Then
                     Dim j = NextWord(t, i)
@@ -377,6 +377,10 @@ Namespace DataHost
                     For k = i To j
                         t(k) = ""
                     Next
+                ElseIf tok.StartsWith("'") AndAlso {"<", ">", "<=", ">="}.Contains(ComparisonBefore(t, i)) AndAlso LocalDate.IsMatch(tok) Then
+                    ' A date written in the local short form and compared with a date column.
+                    Dim d As Date
+                    If Date.TryParse(tok.Trim("'"c), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then t(i) = IsoLiteral(d)
                 ElseIf tok = "+" Then
                     Dim before = Neighbour(t, i, -1), after = Neighbour(t, i, 1)
                     If before.StartsWith("'") OrElse after.StartsWith("'") OrElse (before.StartsWith("[") AndAlso after.StartsWith("[")) Then t(i) = "||"
@@ -390,6 +394,22 @@ Namespace DataHost
                 result = body & " LIMIT " & limit & If(semi, ";", "")
             End If
             Return result
+        End Function
+
+        ''' <summary>A date as SQLite stores it, so that text comparison follows date order.</summary>
+        Private Function IsoLiteral(d As Date) As String
+            Return "'" & d.ToString(If(d.TimeOfDay = TimeSpan.Zero, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss"), CultureInfo.InvariantCulture) & "'"
+        End Function
+
+        ''' <summary>The comparison operator before token i, e.g. &gt;= from its two characters.</summary>
+        Private Function ComparisonBefore(t As List(Of String), i As Integer) As String
+            Dim j = i - 1
+            While j >= 0 AndAlso t(j).Trim() = ""
+                j -= 1
+            End While
+            If j < 0 Then Return ""
+            If t(j) = "=" AndAlso j > 0 AndAlso (t(j - 1) = "<" OrElse t(j - 1) = ">") Then Return t(j - 1) & "="
+            Return t(j)
         End Function
 
         Private Function Neighbour(t As List(Of String), i As Integer, direction As Integer) As String
