@@ -21,7 +21,7 @@ Public NotInheritable Class ComboLookupDialog
     ''' <param name="Let_First"></param>
     ''' <param name="Let_Second"></param>
     ''' <returns></returns>
-    Public Function Execute(ByRef Let_First As String, ByRef Let_Second As String) As DialogResult
+    Public Function ShowLookup(ByRef Let_First As String, ByRef Let_Second As String) As DialogResult
         Txt_Second.Text = Let_Second
         'Get the data
         sqlcmd.Connection = AppHelpers.GetCacheValue()
@@ -79,7 +79,7 @@ Public NotInheritable Class ComboLookupDialog
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Btn_Cancel_Click(sender As Object, e As System.EventArgs)
+    Private Sub Btn_Cancel_Click(sender As Object, e As System.EventArgs) Handles Btn_Cancel.Click
         DialogResult = DialogResult.Cancel
         Close()
     End Sub

@@ -149,11 +149,11 @@ Public NotInheritable Class EntryForm
             aAdapter.SelectCommand.CommandText = "SELECT * FROM Simulators WHERE AircraftType = '" + tblVar.Replace("'", "''") + "'"
             ' Clearing first leaves only the looked-up row in the dataset.
             DsPilotData.Clear()
-            aAdapter.FillSchema(DsPilotData, SchemaType.Source, "Simulators")
+            aAdapter.FillSchema(DsPilotData, SchemaType.Source, "Simulator")
             'Execute the query and save the table in the local dataset.
-            aAdapter.Fill(DsPilotData, "Simulators")
+            aAdapter.Fill(DsPilotData, "Simulator")
 
-            If DsPilotData.Tables("Simulators").Rows.Count > 0 Then
+            If DsPilotData.Tables("Simulator").Rows.Count > 0 Then
                 ' Appending String.Empty turns DBNull into "", so CStr and Val do not throw on
                 ' null columns.
                 txtMake.Text = Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("AircraftMake") & String.Empty))

@@ -500,6 +500,16 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
+    ''' <summary>
+    ''' True when a window of that form name is open, so callers open only one.
+    ''' </summary>
+    Public Function IsFormOpen(ByVal formName As String) As Boolean
+        For Each openForm As Form In Application.OpenForms
+            If openForm.Name = formName Then Return True
+        Next
+        Return False
+    End Function
+
     Private Sub ListStops_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListStops.DoubleClick
         If Not My.Forms.StartForm.CheckRestriction("restrict_overall_view") Then
             Dim Launchpad As New DetailForm

@@ -942,4 +942,47 @@ Partial Public NotInheritable Class ReportForm
         Resize_ReportForm()
     End Sub
 
+    ''' <summary>
+    ''' Fits the graph to HeaderPanel: bars stand 1.5 column widths apart from x = 25 (the step
+    ''' HeaderPanel_MouseDown reads back), and the largest column total fills the height less 50.
+    ''' </summary>
+    Private Sub Resize_ReportForm()
+        If GHighPeriodColumn < 1 OrElse MaximumClock <= 0 Then Return
+        GGridColumnWidth = CSng((HeaderPanel.Width - 50) / (GHighPeriodColumn * 1.5))
+        GGridRowHeight = CSng((HeaderPanel.Height - 50) / MaximumClock)
+        HeaderPanel.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Draws one stacked bar per data column, a block per selected row in its GraphColors colour,
+    ''' with the column headers below and GraphTitle on top.
+    ''' </summary>
+    Private Sub HeaderPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles HeaderPanel.Paint
+        If GGridRowHeight <= 0 Then Return
+        Dim g As Graphics = e.Graphics
+        Dim baseY As Single = HeaderPanel.Height - 25
+        g.Clear(Color.White)
+        g.DrawLine(Pens.Black, 25 + 0.5F * GGridColumnWidth, 0, 25 + 0.5F * GGridColumnWidth, baseY)
+        g.DrawLine(Pens.Black, 25 + 0.5F * GGridColumnWidth, baseY, HeaderPanel.Width, baseY)
+        Using f As New Font(Me.Font.FontFamily, 8)
+            For Column As Integer = 1 To GHighPeriodColumn
+                Dim x As Single = 1.5F * Column * GGridColumnWidth + 25 - GGridColumnWidth
+                Dim stacked As Double = 0
+                For Row As Integer = 0 To GHighPeriodRow
+                    Dim value As Double = Val(MainGrid.Rows(Row).Cells(Column).Value)
+                    If value > 0 Then
+                        Dim bar As New RectangleF(x, CSng(baseY - (stacked + value) * GGridRowHeight), GGridColumnWidth, CSng(value * GGridRowHeight))
+                        Using b As New SolidBrush(GraphColors(Row Mod 16))
+                            g.FillRectangle(b, bar)
+                        End Using
+                        g.DrawRectangle(Pens.Black, bar.X, bar.Y, bar.Width, bar.Height)
+                        stacked += value
+                    End If
+                Next
+                g.DrawString(CStr(MainGrid.Columns(Column).HeaderCell.Value), f, Brushes.Black, x, baseY)
+            Next
+            g.DrawString(GraphTitle, f, Brushes.Purple, (HeaderPanel.Width - g.MeasureString(GraphTitle, f).Width) / 2, 2)
+        End Using
+    End Sub
+
 End Class
