@@ -320,9 +320,9 @@ Public NotInheritable Class AirfieldEditor
         Dim bm As BindingManagerBase = Me.BindingContext(Me.AirfieldData.Tables(0))
         Me.AirfieldData.Tables("Airports").Rows(bm.Position)("AirfieldName") = Me.NameTextBox.Text.Trim & String.Empty
         Me.AirfieldData.Tables("Airports").Rows(bm.Position)("SecondName") = Me.SecondNameTextBox.Text.Trim & String.Empty
-        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("Code") = Me.CodeTextBox.Text.Trim & String.Empty
-        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("ShortCode") = Me.ShortCodeTextBox.Text.Trim & String.Empty
-        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("SixCharCode") = Me.SixCharTextBox.Text.Trim & String.Empty
+        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("Name") = Me.CodeTextBox.Text.Trim & String.Empty
+        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("End of RM") = Me.ShortCodeTextBox.Text.Trim & String.Empty
+        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("Location") = Me.SixCharTextBox.Text.Trim & String.Empty
         Me.AirfieldData.Tables("Airports").Rows(bm.Position)("LatD") = Me.LatitudeControl.Degrees
         Me.AirfieldData.Tables("Airports").Rows(bm.Position)("LonD") = Me.LongitudeControl.Degrees
 
