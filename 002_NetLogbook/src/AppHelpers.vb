@@ -52,8 +52,6 @@ Module AppHelpers
     Public BackgroundColor, TextColor, BorderColor, HeaderColor, AccentColor As Color
     Public SelectedDate As DateTime
 
-    Private Declare Ansi Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal url As String, ByVal flags As Integer, ByVal reserved As Integer) As Boolean
-
     Public OptionValues(17) As Long
     Public LabelTexts(8) As String
     Public SelectedIndex As Integer = 0
@@ -905,7 +903,7 @@ Module AppHelpers
             Dim excelApp As Object = CreateObject(StackGuard.cr(-1286622863), String.Empty)
             Dim workbook As Object = CallByName(excelApp, StackGuard.cr(-1286621543), CallType.Get)
             CallByName(excelApp, StackGuard.cr(-1286641971), CallType.Let, False)
-            workbook = GetObject(filePath)
+            workbook = workbook.Open(filePath)
             Dim sheet As Object = CallByName(workbook, StackGuard.cr(-1286671313), CallType.Get, StackGuard.cr(-1286620453))
             Dim result As DataSet = New DataSet
             Dim rowCount As Integer = CInt(CallByName(CallByName(CallByName(sheet, StackGuard.cr(-1286670957), CallType.Get), StackGuard.cr(-1286680861), CallType.Get), StackGuard.cr(-1286636728), CallType.Get))
@@ -1244,7 +1242,7 @@ Module AppHelpers
     End Sub
     Public Function IsNetworkAvailable() As Boolean
         Try
-            Return InternetCheckConnection(StackGuard.cr(-1286671078), 1, 0)
+            Return Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
         Catch
             Return False
         End Try

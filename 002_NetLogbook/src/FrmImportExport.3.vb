@@ -256,9 +256,9 @@ Partial Public Class FrmImportExport
             ' Quit comes first, then the sheet, book and application references are released and
             ' collected so the Excel process can end.
             xlApp.Quit()
-            Marshal.ReleaseComObject(xlSheet)
-            Marshal.ReleaseComObject(xlBook)
-            Marshal.ReleaseComObject(xlApp)
+            If Marshal.IsComObject(xlSheet) Then Marshal.ReleaseComObject(xlSheet)
+            If Marshal.IsComObject(xlBook) Then Marshal.ReleaseComObject(xlBook)
+            If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
             xlApp = Nothing
             xlBook = Nothing
             xlSheet = Nothing

@@ -670,7 +670,7 @@ Public NotInheritable Class LicenseExpiryForm
                     oItem.Delete()
                 End If
                 ' Each COM reference is released at once so Outlook is not kept holding the items.
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(oItem)
+                If System.Runtime.InteropServices.Marshal.IsComObject(oItem) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oItem)
             Next
 
             For r = 0 To UserGrid.RowCount - 2
@@ -684,23 +684,23 @@ Public NotInheritable Class LicenseExpiryForm
                 oAppointment.ReminderSet = True
                 oAppointment.ReminderPlaySound = False
                 oAppointment.Save()
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(oAppointment)
+                If System.Runtime.InteropServices.Marshal.IsComObject(oAppointment) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oAppointment)
             Next
 
         Catch ex As Exception
             MessageBox.Show("Calendar update failed - " & ex.Message,
                 "SwiftELB Database Format Protection", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally
-            If oItems IsNot Nothing Then
+            If oItems IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oItems) Then
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(oItems)
             End If
-            If oFolder IsNot Nothing Then
+            If oFolder IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oFolder) Then
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(oFolder)
             End If
-            If oNameSpace IsNot Nothing Then
+            If oNameSpace IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oNameSpace) Then
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(oNameSpace)
             End If
-            If oOutlook IsNot Nothing Then
+            If oOutlook IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oOutlook) Then
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(oOutlook)
             End If
         End Try

@@ -21,7 +21,7 @@ Public Module PrintMarginHelper
     Public Function AdjustMargins(ByRef margins As Margins, ByVal graphics As System.Drawing.Graphics) As Boolean
         Try
             Dim hdc As IntPtr = graphics.GetHdc
-            If AdjustMargins(margins, hdc) = False Then Return False
+            If AdjustMargins(margins, hdc) = False Then graphics.ReleaseHdc(hdc) : Return False
             graphics.ReleaseHdc(hdc)
             Return True
         Catch ex As Exception

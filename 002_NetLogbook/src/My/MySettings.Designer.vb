@@ -1920,5 +1920,17 @@ Namespace My
                 Me("CurrentModel") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property DeviceFolder() As String
+            Get
+                Return CType(Me("DeviceFolder"),String)
+            End Get
+            Set
+                Me("DeviceFolder") = value
+            End Set
+        End Property
     End Class
 End Namespace

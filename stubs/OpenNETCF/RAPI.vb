@@ -1,0 +1,36 @@
+' Stand-in for OpenNETCF's RAPI, the desktop link to a Pocket PC device, which is not on this machine:
+' the "device" is the folder named by the DeviceFolder setting, and its paths are taken inside that folder.
+Imports System.IO
+
+Namespace Global.OpenNETCF.Desktop.Communication
+
+    Public Class RAPI
+        Private _folder As String = ""
+
+        ' Connected when the device folder exists.
+        Public ReadOnly Property DevicePresent As Boolean
+            Get
+                Return _folder <> "" AndAlso Directory.Exists(_folder)
+            End Get
+        End Property
+
+        Public Sub Connect()
+            _folder = Global.NetLogbook.My.Settings.DeviceFolder
+            If Not DevicePresent Then Throw New IOException("No device at the DeviceFolder setting")
+        End Sub
+
+        Public Sub CopyFileFromDevice(LocalFileName As String, RemoteFileName As String, Overwrite As Boolean)
+            File.Copy(DevicePath(RemoteFileName), LocalFileName, Overwrite)
+        End Sub
+
+        Public Sub CopyFileToDevice(LocalFileName As String, RemoteFileName As String, Overwrite As Boolean)
+            File.Copy(LocalFileName, DevicePath(RemoteFileName), Overwrite)
+        End Sub
+
+        ' Device paths use backslashes, as on the device.
+        Private Function DevicePath(remoteFile As String) As String
+            Return Path.Combine(_folder, remoteFile.TrimStart("\"c).Replace("\"c, Path.DirectorySeparatorChar))
+        End Function
+    End Class
+
+End Namespace
