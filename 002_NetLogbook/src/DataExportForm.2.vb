@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public NotInheritable Class DataExportForm
     Inherits Form
 
-    Private Sub OnImportClick(ByVal as_Sender As System.Object, ByVal by_Args As System.EventArgs)
+    Private Sub OnImportClick(ByVal as_Sender As System.Object, ByVal by_Args As System.EventArgs) Handles ButtonTab7.Click
 
         GetOpenDialog().InitialDirectory = _initialDirectory
         GetOpenDialog().Filter = "LogTen File |*.*"

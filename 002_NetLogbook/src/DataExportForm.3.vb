@@ -1,7 +1,7 @@
 Partial Public NotInheritable Class DataExportForm
     Inherits Form
 
-    Private Sub ExportButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTab3.Click
         ' The notice appears only when SelectedIndex is below 2, the same condition that caps the
         ' first two sections at 20 rows.
         If (AppHelpers.SelectedIndex < 2) Then

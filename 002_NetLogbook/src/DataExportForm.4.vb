@@ -2,7 +2,7 @@ Imports System.Text
 
 Partial Public NotInheritable Class DataExportForm
     Inherits Form
-    Private Sub ImportButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ImportButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonTab6.Click
         GetOpenDialog().InitialDirectory = _initialDirectory
         GetOpenDialog().DefaultExt = StackGuard.cr(-1286626793)
         GetOpenDialog().Filter = StackGuard.cr(-1286626783)

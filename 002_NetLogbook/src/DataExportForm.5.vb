@@ -6,7 +6,7 @@ Partial Public NotInheritable Class DataExportForm
     ''' the path. An existing file at that path is deleted without asking. All work runs on the UI
     ''' thread.
     ''' </summary>
-    Private Sub ExportButtonClick2(sender As Object, e As EventArgs)
+    Private Sub ExportButtonClick2(sender As Object, e As EventArgs) Handles ButtonTab5.Click
         ' Below 2 the user is warned, and the first two loops are capped at 20 rows. The warning
         ' does not stop the export.
         If AppHelpers.SelectedIndex < 2 Then

@@ -6,7 +6,7 @@ Partial Public NotInheritable Class DataExportForm
     ''' written back before the next starts. Whatever the outcome, including Cancel or an error, the
     ''' form ends by handing over to ImportForm.
     ''' </summary>
-    Private Sub ImportDataClick(sender As Object, e As EventArgs)
+    Private Sub ImportDataClick(sender As Object, e As EventArgs) Handles ButtonTab8.Click
         OpenDialog.InitialDirectory = _initialDirectory
         OpenDialog.DefaultExt = "swiftefile"
         OpenDialog.Filter = "eLogbook file|*.swiftefile"
@@ -171,7 +171,7 @@ Partial Public NotInheritable Class DataExportForm
     ''' Writes only the table names and their tab-separated column headings, with no data rows. Each
     ''' table's name line is followed by its headings line and a blank line.
     ''' </summary>
-    Private Sub ExportDataClick(sender As Object, e As EventArgs)
+    Private Sub ExportDataClick(sender As Object, e As EventArgs) Handles ButtonTab0.Click
         SaveDialog.InitialDirectory = _initialDirectory
         SaveDialog.FileName = String.Empty
         SaveDialog.DefaultExt = "xml"

@@ -6,7 +6,7 @@ Partial Public NotInheritable Class DataExportForm
     ''' Writes an empty ARINC 633 A3L template to a file the user picks. The file has three
     ''' sections, ExRef, Meta_data and Events, and each holds one Table of empty elements.
     ''' </summary>
-    Private Sub ExportLogbook(sender As Object, e As EventArgs)
+    Private Sub ExportLogbook(sender As Object, e As EventArgs) Handles ButtonTab2.Click
         ' This relies on GetSaveDialog returning the same instance each time, so these settings
         ' still apply when ShowDialog is called below.
         With GetSaveDialog()

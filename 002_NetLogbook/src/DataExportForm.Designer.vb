@@ -33,6 +33,23 @@ Partial Public NotInheritable Class DataExportForm
     Private CachedValue8 As Object
     Private CachedValue9 As Object
     Private CachedValue10 As Object
+    Private ReadOnly GetSaveDialog As Func(Of SaveFileDialog) = Function() SaveDialog
+    Private ReadOnly GetImportProgress As Func(Of ProgressBar) = Function() ImportProgress
+    Private ReadOnly GetStatusLabel As Func(Of Label) = Function() StatusLabel
+    Private ReadOnly GetOpenDialog As Func(Of OpenFileDialog) = Function() OpenDialog
+    Private ReadOnly GetMainDataSet As Func(Of DataSet) = Function() MainDataSet
+    Private ReadOnly GetBackupDataSet As Func(Of DataSet) = Function() BackupDataSet
+    Private ReadOnly GetArchiveDataSet As Func(Of DataSet) = Function() ArchiveDataSet
+    Private ReadOnly GetRecordsGrid As Func(Of DataGridView) = Function() RecordsGrid
+    Private ReadOnly GetButtonTab2 As Func(Of Button) = Function() ButtonTab2
+    Private ReadOnly GetButtonTab3 As Func(Of Button) = Function() ButtonTab3
+    Private ReadOnly GetButtonTab4 As Func(Of Button) = Function() ButtonTab4
+    Private ReadOnly GetButtonTab5 As Func(Of Button) = Function() ButtonTab5
+    Private ReadOnly GetButtonTab6 As Func(Of Button) = Function() ButtonTab6
+    Private ReadOnly GetButtonTab7 As Func(Of Button) = Function() ButtonTab7
+    Private ReadOnly SetMainDataSet As Action(Of DataSet) = Sub(value) MainDataSet = value
+    Private ReadOnly SetBackupDataSet As Action(Of DataSet) = Sub(value) BackupDataSet = value
+    Private ReadOnly SetArchiveDataSet As Action(Of DataSet) = Sub(value) ArchiveDataSet = value
     Private ReadOnly InstanceHandle As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
 
     Public Sub New()

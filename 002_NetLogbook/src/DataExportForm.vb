@@ -8,7 +8,7 @@ Partial Public NotInheritable Class DataExportForm
     ''' and data is written from row 2. When SelectedIndex is below 2, a warning is shown, the
     ''' export still goes on, and the first two worksheets are capped at 20 rows.
     ''' </summary>
-    Private Sub ExportToSpreadsheet(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExportToSpreadsheet(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonTab4.Click
         ' The same SelectedIndex test reappears as the row cap inside the first two loops.
         ' Changing the threshold here without changing it there would split the warning from the
         ' limit.
