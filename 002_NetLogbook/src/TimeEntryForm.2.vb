@@ -9,12 +9,9 @@ Partial Public NotInheritable Class TimeEntryForm
     Inherits System.Windows.Forms.Form
 
 
-    Private WithEvents _loadWorker As BackgroundWorker
-    Private WithEvents _saveWorker As BackgroundWorker
-    Private WithEvents _refreshWorker As BackgroundWorker
 
 
-    Private Sub MoveNextRecord(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MoveNextRecord(ByVal sender As Object, ByVal e As EventArgs) Handles CloseButton.Click
         With Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
             ' At either end of the table the position is left unchanged and the only feedback is a
             ' beep.
@@ -27,7 +24,7 @@ Partial Public NotInheritable Class TimeEntryForm
         End With
     End Sub
 
-    Private Sub MovePreviousRecord(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MovePreviousRecord(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteButton.Click
         With Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
             If .Position = 0 Then
                 Beep()
@@ -38,7 +35,7 @@ Partial Public NotInheritable Class TimeEntryForm
         End With
     End Sub
 
-    Private Sub MoveToLastRecord(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MoveToLastRecord(ByVal sender As Object, ByVal e As EventArgs) Handles AddButton.Click
         Dim manager As BindingManagerBase = Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979)))
         ' With no rows this asks for position -1, so callers should not rely on a current row
         ' afterwards.
@@ -46,7 +43,7 @@ Partial Public NotInheritable Class TimeEntryForm
         LoadSelectedRow()
     End Sub
 
-    Private Sub MoveToFirstRecord(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MoveToFirstRecord(ByVal sender As Object, ByVal e As EventArgs) Handles CopyButton.Click
         Me.BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = 0
         LoadSelectedRow()
     End Sub
@@ -119,26 +116,26 @@ Partial Public NotInheritable Class TimeEntryForm
         ' The comparison is with -1, not 1, so an option stored as 1 does not switch the
         ' coordinate boxes.
         If AppHelpers.OptionValues(9) = -1 Then
-            Me.CoordinateBox1.DecHM = True
-            Me.CoordinateBox2.DecHM = True
-            Me.CoordinateBox3.DecHM = True
-            Me.CoordinateBox4.DecHM = True
-            Me.CoordinateBox5.DecHM = True
-            Me.CoordinateBox6.DecHM = True
-            Me.CoordinateBox7.DecHM = True
-            Me.CoordinateBox8.DecHM = True
-            Me.CoordinateBox9.DecHM = True
-            Me.CoordinateBox10.DecHM = True
-            Me.CoordinateBox11.DecHM = True
-            Me.CoordinateBox12.DecHM = True
-            Me.CoordinateBox13.DecHM = True
+            Me.BeginFlightTimeBox.DecHM = True
+            Me.PostFlightTimeBox.DecHM = True
+            Me.DepartureBlockTimeBox.DecHM = True
+            Me.ArrivalBlockTimeBox.DecHM = True
+            Me.ToFlightTimeBox.DecHM = True
+            Me.ToV6TimeBox.DecHM = True
+            Me.ToV8TimeBox.DecHM = True
+            Me.PreFlightTimeBox.DecHM = True
+            Me.CrewTimeBox.DecHM = True
+            Me.EndFlightTimeBox.DecHM = True
+            Me.NightTimeBox1.DecHM = True
+            Me.NightTimeBox2.DecHM = True
+            Me.NightTimeBox3.DecHM = True
         End If
 
         _isInitialized = False
 
     End Sub
 
-    Private Sub EditFirstValue(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub EditFirstValue(ByVal sender As Object, ByVal e As EventArgs) Handles PrintButton.Click
         Dim mu As New EditDialog
         mu.ShowDialog()
         ' The description is replaced only when RiseLabel differs from the compared string, but
@@ -153,20 +150,20 @@ Partial Public NotInheritable Class TimeEntryForm
 
     End Sub
 
-    Private Sub EditSecondValue(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub EditSecondValue(ByVal sender As Object, ByVal e As EventArgs) Handles NextButton.Click
         Dim mu As New EditDialog
         mu.ShowDialog()
         If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
-            Me.DetailBox.Text = AppHelpers.ReportFooter
+            Me.ReferenceBox.Text = AppHelpers.ReportFooter
         End If
 
         ' ApiUrl stays paired with the detail text in the same way.
         AppHelpers.ApiUrl = AppHelpers.TimeZoneName
     End Sub
 
-    Private Sub SelectProfile(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectProfile(ByVal sender As Object, ByVal e As EventArgs) Handles ExportButton.Click
         ' The profile name is trimmed and upper-cased before it is passed to ProfileForm.
-        AppHelpers.LicenseStatus = Trim(DirectCast(Me.ProfileComboBox, ComboBox).Text).ToUpper
+        AppHelpers.LicenseStatus = Trim(DirectCast(Me.BaseComboBox, ComboBox).Text).ToUpper
 
         My.Forms.ProfileForm.ProfileNameTextBox.Text = AppHelpers.LicenseStatus
         My.Forms.ProfileForm.ShowDialog()
@@ -177,7 +174,7 @@ Partial Public NotInheritable Class TimeEntryForm
 
     End Sub
 
-    Private Sub JumpToDate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub JumpToDate(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshButton.Click
         Dim FindDate As String
         FindDate = InputBox(StackGuard.GetString(-1286703145), StackGuard.GetString(-1286641586))
         ' An empty reply or text that is not a date does nothing.
@@ -220,22 +217,22 @@ Partial Public NotInheritable Class TimeEntryForm
         End If
     End Sub
 
-    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs) Handles ApproveButton.Click
         Try
             Close()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub SaveNewRecord(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveNewRecord(ByVal sender As Object, ByVal e As EventArgs) Handles RejectButton.Click
         Try
             ' The text fields are read only after the last row has been loaded.
             BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Position = BindingContext(_bookingData.Tables(StackGuard.GetString(-1286651979))).Count - 1
             LoadSelectedRow()
             _entryCode = StartTextBox.Text
-            _entryName = NameTextBox.Text
+            _entryName = EndTextBox.Text
             _entryNote = DescriptionBox.Text
-            _entryDetail = DetailBox.Text
+            _entryDetail = ReferenceBox.Text
 
             'NEW DATE
             Dim srow As DataRow
@@ -243,10 +240,10 @@ Partial Public NotInheritable Class TimeEntryForm
             Dim newcols() As String
             Dim NewStartDate As Date
 
-            NewStartDate = LogDatePicker.Value
-            AppHelpers.LicenseStatus = DirectCast(ProfileComboBox, ComboBox).Text
-            Dim startDate As Date = StartDatePicker.Value
-            Dim logDate As Date = LogDatePicker.Value
+            NewStartDate = ArrivalTimePicker.Value
+            AppHelpers.LicenseStatus = DirectCast(BaseComboBox, ComboBox).Text
+            Dim startDate As Date = ArrivalDatePicker.Value
+            Dim logDate As Date = ArrivalTimePicker.Value
 
 
             ' A log time earlier than the start time is taken to fall on the next day. Example: a
@@ -320,28 +317,28 @@ Partial Public NotInheritable Class TimeEntryForm
             If AppHelpers.OptionValues(0) = 1 Then
                 srow(StackGuard.GetString(-1286644879)) = NewStartDate.Date
                 srow(StackGuard.GetString(-1286645615)) = NewStartDate.Date
-                StartDatePicker.Value = NewStartDate.Date
-                LogDatePicker.Value = NewStartDate.Date
+                ArrivalDatePicker.Value = NewStartDate.Date
+                ArrivalTimePicker.Value = NewStartDate.Date
                 DateTimePicker.Value = NewStartDate.Date
             Else
                 srow(StackGuard.GetString(-1286644879)) = Now.Date
                 srow(StackGuard.GetString(-1286645615)) = Now.Date
-                StartDatePicker.Value = Now.Date
-                LogDatePicker.Value = Now.Date
+                ArrivalDatePicker.Value = Now.Date
+                ArrivalTimePicker.Value = Now.Date
                 DateTimePicker.Value = Now.Date
             End If
             EnableEditControls()
             ResetButton.Enabled = True
             ' The new row is the last one, so the step back is disabled until the user moves.
             PreviousButton.Enabled = False
-            StartDatePicker.Focus()
+            ArrivalDatePicker.Focus()
         Catch ex As Exception
             MessageBox.Show(StackGuard.GetString(-1286703345) & ex.Message, StackGuard.GetString(-1286664340), MessageBoxButtons.OK)
         End Try
 
     End Sub
 
-    Private Sub DeleteRecord(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteRecord(ByVal sender As Object, ByVal e As EventArgs) Handles ResetButton.Click
 
         If MessageBox.Show(StackGuard.GetString(-1286639792), StackGuard.GetString(-1286639752), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             ' Delete only marks the row; the adapter call that follows writes the removal to the

@@ -12,11 +12,11 @@ Partial Public NotInheritable Class TimeEntryForm
                 ' Every column is checked for DBNull first. Missing dates fall back to the current
                 ' time, and missing minute fields fall back to 0.
                 DateTimePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
-                CType(iship, ComboBox).Text = If(IsDBNull(DT(StackGuard.cr(-1286645728))) = False, DT(StackGuard.cr(-1286645728)).ToString, String.Empty)
+                CType(BaseComboBox, ComboBox).Text = If(IsDBNull(DT(StackGuard.cr(-1286645728))) = False, DT(StackGuard.cr(-1286645728)).ToString, String.Empty)
                 StartTextBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286634061))) = False, DT(StackGuard.cr(-1286634061)).ToString, String.Empty)
-                ipic.Text = If(IsDBNull(DT(StackGuard.cr(-1286657528))) = False, DT(StackGuard.cr(-1286657528)).ToString, String.Empty)
+                EndTextBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286657528))) = False, DT(StackGuard.cr(-1286657528)).ToString, String.Empty)
                 DescriptionBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644892))) = False, DT(StackGuard.cr(-1286644892)).ToString, String.Empty)
-                iarvl.Text = If(IsDBNull(DT(StackGuard.cr(-1286645626))) = False, DT(StackGuard.cr(-1286645626)).ToString, String.Empty)
+                ReferenceBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286645626))) = False, DT(StackGuard.cr(-1286645626)).ToString, String.Empty)
                 ' These two AppHelpers values are not bound to controls. They carry the row's
                 ' place codes to ComputeTotals and SwapEntries, so they must be loaded and cleared
                 ' together with the text boxes.
@@ -24,33 +24,33 @@ Partial Public NotInheritable Class TimeEntryForm
                 AppHelpers.ApiUrl = If(IsDBNull(DT(StackGuard.cr(-1286645589))) = False, DT(StackGuard.cr(-1286645589)).ToString, String.Empty)
                 ' Off-block time reads the same column as the date picker on the line that loads
                 ' DateTimePicker.
-                ioff.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
-                iarr.Value = If(IsDBNull(DT(StackGuard.cr(-1286645615))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286645615))), Now)
+                ArrivalDatePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
+                ArrivalTimePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286645615))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286645615))), Now)
 
-                xperf_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644816))) = False, Val(DT(StackGuard.cr(-1286644816)).ToString), 0)
-                xsc_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644790))) = False, Val(DT(StackGuard.cr(-1286644790)).ToString), 0)
-                xic_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644793))) = False, Val(DT(StackGuard.cr(-1286644793)).ToString), 0)
-                xsp1_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644783))) = False, Val(DT(StackGuard.cr(-1286644783)).ToString), 0)
-                xsp2_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644760))) = False, Val(DT(StackGuard.cr(-1286644760)).ToString), 0)
-                xmuddy_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644766))) = False, Val(DT(StackGuard.cr(-1286644766)).ToString), 0)
-                xstruck_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644737))) = False, Val(DT(StackGuard.cr(-1286644737)).ToString), 0)
-                xlly_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644983))) = False, Val(DT(StackGuard.cr(-1286644983)).ToString), 0)
-                xwhite_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286657495))) = False, Val(DT(StackGuard.cr(-1286657495)).ToString), 0)
-                xmin_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644992))) = False, Val(DT(StackGuard.cr(-1286644992)).ToString), 0)
-                xwind_viz.Text = If(IsDBNull(DT(StackGuard.cr(-1286645675))) = False, DT(StackGuard.cr(-1286645675)).ToString, String.Empty)
-                xwind_gusts.Text = If(IsDBNull(DT(StackGuard.cr(-1286644964))) = False, DT(StackGuard.cr(-1286644964)).ToString, String.Empty)
+                BeginFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644816))) = False, Val(DT(StackGuard.cr(-1286644816)).ToString), 0)
+                PostFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644790))) = False, Val(DT(StackGuard.cr(-1286644790)).ToString), 0)
+                DepartureBlockTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644793))) = False, Val(DT(StackGuard.cr(-1286644793)).ToString), 0)
+                ArrivalBlockTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644783))) = False, Val(DT(StackGuard.cr(-1286644783)).ToString), 0)
+                ToV6TimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644760))) = False, Val(DT(StackGuard.cr(-1286644760)).ToString), 0)
+                ToV8TimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644766))) = False, Val(DT(StackGuard.cr(-1286644766)).ToString), 0)
+                PreFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644737))) = False, Val(DT(StackGuard.cr(-1286644737)).ToString), 0)
+                CrewTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644983))) = False, Val(DT(StackGuard.cr(-1286644983)).ToString), 0)
+                NightTimeBox1.Mins = If(IsDBNull(DT(StackGuard.cr(-1286657495))) = False, Val(DT(StackGuard.cr(-1286657495)).ToString), 0)
+                NightTimeBox3.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644992))) = False, Val(DT(StackGuard.cr(-1286644992)).ToString), 0)
+                CommentBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286645675))) = False, DT(StackGuard.cr(-1286645675)).ToString, String.Empty)
+                NightBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644964))) = False, DT(StackGuard.cr(-1286644964)).ToString, String.Empty)
                 IdBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644952))) = False, DT(StackGuard.cr(-1286644952)).ToString, String.Empty)
                 NameBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644954))) = False, DT(StackGuard.cr(-1286644954)).ToString, String.Empty)
                 CodeBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644942))) = False, DT(StackGuard.cr(-1286644942)).ToString, String.Empty)
-                xwake_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644928))) = False, Val(DT(StackGuard.cr(-1286644928)).ToString), 0)
-                xswave_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644900))) = False, Val(DT(StackGuard.cr(-1286644900)).ToString), 0)
-                xcond_block.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644888))) = False, Val(DT(StackGuard.cr(-1286644888)).ToString), 0)
-                xfis.Text = If(IsDBNull(DT(StackGuard.cr(-1286634038))) = False, DT(StackGuard.cr(-1286634038)).ToString, String.Empty)
+                NightTimeBox2.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644928))) = False, Val(DT(StackGuard.cr(-1286644928)).ToString), 0)
+                ToFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644900))) = False, Val(DT(StackGuard.cr(-1286644900)).ToString), 0)
+                EndFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644888))) = False, Val(DT(StackGuard.cr(-1286644888)).ToString), 0)
+                HomeBaseComboBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286634038))) = False, DT(StackGuard.cr(-1286634038)).ToString, String.Empty)
                 ' The position shown is 1-based. For example, index 0 in a 12-row table shows 1
                 ' and 12.
                 SearchTextBox.Text = String.Format(StackGuard.cr(-1286703324), index + 1, Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979))).Count)
-                fpltsector.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
-                fpltarrival.SetToolTip(iarvl, BuildDetailText(AppHelpers.ApiUrl))
+                HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+                PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
 
             Else
 
@@ -63,36 +63,36 @@ Partial Public NotInheritable Class TimeEntryForm
                     RefreshButton.Enabled = False
 
                     StartTextBox.Text = String.Empty
-                    ipic.Text = String.Empty
+                    EndTextBox.Text = String.Empty
                     DescriptionBox.Text = String.Empty
-                    iarvl.Text = String.Empty
+                    ReferenceBox.Text = String.Empty
                     AppHelpers.ServerAddress = String.Empty
                     AppHelpers.ApiUrl = String.Empty
 
                     ' Round-tripping through the short date string drops the time part, which
                     ' leaves midnight of the shown date.
-                    ioff.Value = CDate(ioff.Value.ToShortDateString)
-                    iarr.Value = CDate(iarr.Value.ToShortDateString)
+                    ArrivalDatePicker.Value = CDate(ArrivalDatePicker.Value.ToShortDateString)
+                    ArrivalTimePicker.Value = CDate(ArrivalTimePicker.Value.ToShortDateString)
 
-                    xperf_block.Mins = 0
-                    xsc_block.Mins = 0
-                    xic_block.Mins = 0
-                    xsp1_block.Mins = 0
-                    xsp2_block.Mins = 0
-                    xmuddy_block.Mins = 0
-                    xstruck_block.Mins = 0
-                    xlly_block.Mins = 0
-                    xwhite_block.Mins = 0
-                    xmin_block.Mins = 0
-                    xwind_viz.Text = String.Empty
-                    xwind_gusts.Text = String.Empty
+                    BeginFlightTimeBox.Mins = 0
+                    PostFlightTimeBox.Mins = 0
+                    DepartureBlockTimeBox.Mins = 0
+                    ArrivalBlockTimeBox.Mins = 0
+                    ToV6TimeBox.Mins = 0
+                    ToV8TimeBox.Mins = 0
+                    PreFlightTimeBox.Mins = 0
+                    CrewTimeBox.Mins = 0
+                    NightTimeBox1.Mins = 0
+                    NightTimeBox3.Mins = 0
+                    CommentBox.Text = String.Empty
+                    NightBox.Text = String.Empty
                     IdBox.Text = String.Empty
                     NameBox.Text = String.Empty
                     CodeBox.Text = String.Empty
-                    xwake_block.Mins = 0
-                    xswave_block.Mins = 0
-                    xcond_block.Mins = 0
-                    xfis.Text = String.Empty
+                    NightTimeBox2.Mins = 0
+                    ToFlightTimeBox.Mins = 0
+                    EndFlightTimeBox.Mins = 0
+                    HomeBaseComboBox.Text = String.Empty
 
                 End If
 
@@ -108,7 +108,7 @@ Partial Public NotInheritable Class TimeEntryForm
         End Try
     End Sub
 
-    Private Sub HandleEnableControls(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleEnableControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles UndoButton.Click
         EnableEditControls()
     End Sub
 
@@ -122,56 +122,56 @@ Partial Public NotInheritable Class TimeEntryForm
             True,
             New Control() {
                 DateTimePicker,
-                iship,
+                BaseComboBox,
                 ExportButton,
                 StartTextBox,
-                ipic,
+                EndTextBox,
                 DescriptionBox,
                 PrintButton,
-                iarvl,
+                ReferenceBox,
                 NextButton,
                 BrowseButton,
                 HelpButton,
-                iarr,
-                ioff,
-                xperf_block,
-                xsc_block,
-                xic_block,
-                xsp1_block,
-                xswave_block,
-                xsp2_block,
-                xmuddy_block,
-                xstruck_block,
-                xlly_block,
-                xcond_block,
-                xwhite_block,
-                xwake_block,
-                xmin_block,
-                xwind_viz,
-                xwind_gusts,
+                ArrivalTimePicker,
+                ArrivalDatePicker,
+                BeginFlightTimeBox,
+                PostFlightTimeBox,
+                DepartureBlockTimeBox,
+                ArrivalBlockTimeBox,
+                ToFlightTimeBox,
+                ToV6TimeBox,
+                ToV8TimeBox,
+                PreFlightTimeBox,
+                CrewTimeBox,
+                EndFlightTimeBox,
+                NightTimeBox1,
+                NightTimeBox2,
+                NightTimeBox3,
+                CommentBox,
+                NightBox,
                 IdBox,
                 NameBox,
                 CodeBox,
-                xfis,
-                iname,
+                HomeBaseComboBox,
+                RedoButton,
                 PreviousButton,
-                ipiclptxt,
-                lamendingpic,
-                ltac,
-                labl,
-                itac,
-                xperftxt
+                TimeRowButton0,
+                TimeRowButton1,
+                TimeRowButton2,
+                TimeRowButton3,
+                TimeRowButton4,
+                ApplyButton
             }
         )
 
         AppHelpers.SetControlsEnabled(
             False,
             New Control() {
-                cdel,
+                RejectButton,
                 ResetButton,
                 UndoButton,
                 RefreshButton,
-                cSave,
+                ApproveButton,
                 CopyButton,
                 DeleteButton,
                 CloseButton,
@@ -189,11 +189,11 @@ Partial Public NotInheritable Class TimeEntryForm
         AppHelpers.SetControlsEnabled(
             True,
             New Control() {
-                cdel,
+                RejectButton,
                 ResetButton,
                 UndoButton,
                 RefreshButton,
-                cSave,
+                ApproveButton,
                 CopyButton,
                 DeleteButton,
                 CloseButton,
@@ -205,45 +205,45 @@ Partial Public NotInheritable Class TimeEntryForm
             False,
             New Control() {
                 DateTimePicker,
-                iship,
+                BaseComboBox,
                 ExportButton,
                 StartTextBox,
-                ipic,
+                EndTextBox,
                 DescriptionBox,
                 PrintButton,
-                iarvl,
+                ReferenceBox,
                 NextButton,
                 BrowseButton,
                 HelpButton,
-                iarr,
-                ioff,
-                xperf_block,
-                xsc_block,
-                xic_block,
-                xsp1_block,
-                xswave_block,
-                xsp2_block,
-                xmuddy_block,
-                xstruck_block,
-                xlly_block,
-                xcond_block,
-                xwhite_block,
-                xwake_block,
-                xmin_block,
-                xwind_viz,
-                xwind_gusts,
+                ArrivalTimePicker,
+                ArrivalDatePicker,
+                BeginFlightTimeBox,
+                PostFlightTimeBox,
+                DepartureBlockTimeBox,
+                ArrivalBlockTimeBox,
+                ToFlightTimeBox,
+                ToV6TimeBox,
+                ToV8TimeBox,
+                PreFlightTimeBox,
+                CrewTimeBox,
+                EndFlightTimeBox,
+                NightTimeBox1,
+                NightTimeBox2,
+                NightTimeBox3,
+                CommentBox,
+                NightBox,
                 IdBox,
                 NameBox,
                 CodeBox,
-                xfis,
-                iname,
+                HomeBaseComboBox,
+                RedoButton,
                 PreviousButton,
-                ipiclptxt,
-                lamendingpic,
-                ltac,
-                labl,
-                itac,
-                xperftxt
+                TimeRowButton0,
+                TimeRowButton1,
+                TimeRowButton2,
+                TimeRowButton3,
+                TimeRowButton4,
+                ApplyButton
             }
         )
 
@@ -272,18 +272,18 @@ Partial Public NotInheritable Class TimeEntryForm
 
     End Sub
 
-    Private Sub OnAfterEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAfterEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles RedoButton.Click
 
         ' OptionValues(7) = -1 matches the integer value of True in VB. The upper-casing happens
         ' before the save so the stored value is upper case.
         If AppHelpers.OptionValues(7) = -1 Then
-            xwind_viz.Text = xwind_viz.Text.ToUpper
+            CommentBox.Text = CommentBox.Text.ToUpper
         End If
 
         SaveCurrentRow()
 
-        fpltsector.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
-        fpltarrival.SetToolTip(iarvl, BuildDetailText(AppHelpers.ApiUrl))
+        HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
 
         ' Runs last so the edit controls are locked and the report is refreshed only after the row
         ' has been saved.
@@ -291,7 +291,7 @@ Partial Public NotInheritable Class TimeEntryForm
 
     End Sub
 
-    Private Sub OnRowChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRowChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PreviousButton.Click
         LoadSelectedRow()
         RefreshParentList()
     End Sub
@@ -301,43 +301,43 @@ Partial Public NotInheritable Class TimeEntryForm
         ' An arrival earlier than the off-block time is taken to be on the next day. For example,
         ' off-block at 22:30 and arrival at 01:15 moves the arrival forward one day, giving 165
         ' minutes. Only one day is ever added.
-        If iarr.Value < ioff.Value Then
-            iarr.Value = iarr.Value.AddDays(1)
+        If ArrivalTimePicker.Value < ArrivalDatePicker.Value Then
+            ArrivalTimePicker.Value = ArrivalTimePicker.Value.AddDays(1)
         End If
 
         With Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979)))
             ' Requires a current row, because every write indexes Rows(.Position). Appending ""
             ' turns a Nothing text into an empty string before it is stored.
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645728)) = CType(iship, ComboBox).Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645728)) = CType(BaseComboBox, ComboBox).Text & ""
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286634061)) = StartTextBox.Text & ""
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657528)) = ipic.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657528)) = EndTextBox.Text & ""
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644892)) = DescriptionBox.Text & ""
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645626)) = iarvl.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645626)) = ReferenceBox.Text & ""
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645621)) = AppHelpers.ServerAddress
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645589)) = AppHelpers.ApiUrl
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644879)) = ioff.Value
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645615)) = iarr.Value
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644816)) = xperf_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644790)) = xsc_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644793)) = xic_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644783)) = xsp1_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644760)) = xsp2_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644766)) = xmuddy_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644737)) = xstruck_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644983)) = xlly_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644992)) = xmin_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645675)) = xwind_viz.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644879)) = ArrivalDatePicker.Value
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645615)) = ArrivalTimePicker.Value
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644816)) = BeginFlightTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644790)) = PostFlightTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644793)) = DepartureBlockTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644783)) = ArrivalBlockTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644760)) = ToV6TimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644766)) = ToV8TimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644737)) = PreFlightTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644983)) = CrewTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644992)) = NightTimeBox3.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645675)) = CommentBox.Text & ""
             ' Val reads the leading number of the text and gives 0 for text that does not start
             ' with one. For example, "12kt" stores 12 and an empty box stores 0.
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644964)) = Val(xwind_gusts.Text & "")
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644964)) = Val(NightBox.Text & "")
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644952)) = Val(IdBox.Text & "")
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644954)) = Val(NameBox.Text & "")
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644942)) = Val(CodeBox.Text & "")
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286634038)) = xfis.Text & ""
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657495)) = xwhite_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644928)) = xwake_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644900)) = xswave_block.Mins
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644888)) = xcond_block.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286634038)) = HomeBaseComboBox.Text & ""
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657495)) = NightTimeBox1.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644928)) = NightTimeBox2.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644900)) = ToFlightTimeBox.Mins
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644888)) = EndFlightTimeBox.Mins
             SearchTextBox.Text = StackGuard.cr(-1286630790) & (.Position + 1).ToString & StackGuard.cr(-1286630519) & .Count.ToString
             ' The whole table is handed to the adapter after every edit, so each change is written
             ' back at once.
@@ -349,29 +349,29 @@ Partial Public NotInheritable Class TimeEntryForm
 
     End Sub
 
-    Public Sub Recalculate()
+    Public Sub Recalculate() Handles RefreshTimer.Tick
 
         ' Clearing the labels first means no previous result stays on screen while the new totals
         ' are computed.
-        webdistance.Text = String.Empty
+        RatingLabel.Text = String.Empty
         StatusLabel.Text = String.Empty
         SummaryLabel.Text = String.Empty
         TimeLabel.Text = String.Empty
         DateLabel.Text = String.Empty
         TitleLabel.Text = String.Empty
-        webdistancedetail.Text = String.Empty
+        TotalLabel.Text = String.Empty
 
         ' RunWorkerAsync throws while the worker is still busy, so this loop pumps messages until
         ' the previous run has finished.
-        While (GetSaveWorker.IsBusy)
+        While (SaveWorker.IsBusy)
             Application.DoEvents()
         End While
 
-        GetSaveWorker.RunWorkerAsync()
+        SaveWorker.RunWorkerAsync()
 
     End Sub
 
-    Private Sub ComputeTotals(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub ComputeTotals(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SaveWorker.DoWork
         Try
 
             Dim latPIC As Double = 0, latDEPT As Double = 0
@@ -386,7 +386,7 @@ Partial Public NotInheritable Class TimeEntryForm
             LookupRate(AppHelpers.ServerAddress, latPIC, lonPIC)
             LookupRate(AppHelpers.ApiUrl, latDEPT, lonDEPT)
 
-            Dim difference As TimeSpan = iarr.Value - ioff.Value
+            Dim difference As TimeSpan = ArrivalTimePicker.Value - ArrivalDatePicker.Value
             ' Convert.ToInt32 rounds to the nearest whole minute, with halves going to the even
             ' value, so a difference of 90.5 minutes becomes 90.
             _currentTotal = System.Convert.ToInt32(difference.TotalMinutes)
@@ -398,7 +398,7 @@ Partial Public NotInheritable Class TimeEntryForm
 
             ' Minutes since midnight of the off-block time. For example, 14:35 gives 14 * 60 + 35
             ' = 875.
-            Dim start_time As Long = ioff.Value.Hour * 60 + ioff.Value.Minute
+            Dim start_time As Long = ArrivalDatePicker.Value.Hour * 60 + ArrivalDatePicker.Value.Minute
             AppHelpers.PositiveCount = 0
             AppHelpers.NegativeCount = 0
 
@@ -424,16 +424,16 @@ Partial Public NotInheritable Class TimeEntryForm
         End Try
     End Sub
 
-    Private Sub ShowTotals(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub ShowTotals(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles SaveWorker.RunWorkerCompleted
 
-        webdistance.Text = StackGuard.cr(-1286703999)
+        RatingLabel.Text = StackGuard.cr(-1286703999)
         ' The shown total is the sum of the two counts, and each count is also shown on its own
         ' below.
         TimeLabel.Text = AppHelpers.FormatDecimalHours(
             AppHelpers.PositiveCount +
             AppHelpers.NegativeCount
         )
-        webdistancedetail.Text = String.Format(StackGuard.cr(-1286703970), AppHelpers.DistanceArcMinutes, AppHelpers.AverageMinutes)
+        TotalLabel.Text = String.Format(StackGuard.cr(-1286703970), AppHelpers.DistanceArcMinutes, AppHelpers.AverageMinutes)
 
         StatusLabel.Text = StackGuard.cr(-1286657304)
         DateLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.PositiveCount)
@@ -476,17 +476,17 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' Both the visible text and the stored place codes are swapped, so the tooltips stay paired
     ''' with the right boxes.
     ''' </summary>
-    Private Sub SwapEntries(sender As Object, e As EventArgs)
+    Private Sub SwapEntries(sender As Object, e As EventArgs) Handles BrowseButton.Click
         Dim tmp As String = DescriptionBox.Text
-        DescriptionBox.Text = iarvl.Text
-        iarvl.Text = tmp
+        DescriptionBox.Text = ReferenceBox.Text
+        ReferenceBox.Text = tmp
 
         tmp = AppHelpers.ServerAddress
         AppHelpers.ServerAddress = AppHelpers.ApiUrl
         AppHelpers.ApiUrl = tmp
 
-        fpltsector.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
-        fpltarrival.SetToolTip(iarvl, BuildDetailText(AppHelpers.ApiUrl))
+        HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
 
         RefreshTimer.Enabled = True
     End Sub

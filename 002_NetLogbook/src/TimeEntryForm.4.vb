@@ -6,27 +6,27 @@ Partial Public NotInheritable Class TimeEntryForm
 
     ''' <summary>
     ''' Both lookups now point at the same key. With ApiUrl equal to ServerAddress, the option 14
-    ''' checks below skip updating TotalTimeBox.
+    ''' checks below skip updating NightTimeBox2.
     ''' </summary>
-    Private Sub SyncFirstSelection(sender As Object, e As EventArgs)
-        SecondDescriptionBox.Text = DescriptionBox.Text
+    Private Sub SyncFirstSelection(sender As Object, e As EventArgs) Handles HelpButton.Click
+        ReferenceBox.Text = DescriptionBox.Text
         AppHelpers.ApiUrl = AppHelpers.ServerAddress
-        SecondHintToolTip.SetToolTip(SecondDescriptionBox, BuildDetailText(AppHelpers.ApiUrl))
+        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
         RefreshTimer.Enabled = True
     End Sub
 
-    Private Sub ResetBoundsAndDisable(sender As Object, e As EventArgs)
-        FirstStartBox.Mins = AppHelpers.PositiveCount
-        FirstEndBox.Mins = AppHelpers.NegativeCount
-        SecondStartBox.Mins = 0
-        SecondEndBox.Mins = 0
+    Private Sub ResetBoundsAndDisable(sender As Object, e As EventArgs) Handles TimeRowButton0.Click
+        BeginFlightTimeBox.Mins = AppHelpers.PositiveCount
+        ToV6TimeBox.Mins = AppHelpers.NegativeCount
+        DepartureBlockTimeBox.Mins = 0
+        PreFlightTimeBox.Mins = 0
 
         ' The pending boxes take the same counters, but only when option 15 is set. This must run
         ' before the counters are zeroed.
         If AppHelpers.OptionValues(15) <> 0 Then
-            PendingStartBox.Mins = AppHelpers.PositiveCount
-            PendingEndBox.Mins = AppHelpers.NegativeCount
-            PendingBoundsControl.Enabled = False
+            ToFlightTimeBox.Mins = AppHelpers.PositiveCount
+            EndFlightTimeBox.Mins = AppHelpers.NegativeCount
+            TimeRowButton4.Enabled = False
         End If
 
         AppHelpers.PositiveCount = 0
@@ -36,27 +36,27 @@ Partial Public NotInheritable Class TimeEntryForm
             ' ServerAddress holds the key from the first lookup and ApiUrl the key from the
             ' second. The total is only written when the two keys differ.
             If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
-                TotalTimeBox.Mins = _currentTotal
+                NightTimeBox2.Mins = _currentTotal
             End If
         End If
 
 
-        FirstActionButton.Enabled = False
-        SecondActionButton.Enabled = False
-        ThirdActionButton.Enabled = False
-        FourthActionButton.Enabled = False
+        TimeRowButton0.Enabled = False
+        TimeRowButton1.Enabled = False
+        TimeRowButton2.Enabled = False
+        TimeRowButton3.Enabled = False
     End Sub
 
-    Private Sub ApplyCurrentBounds(sender As Object, e As EventArgs)
-        CurrentStartBox.Mins = AppHelpers.PositiveCount
-        CurrentEndBox.Mins = AppHelpers.NegativeCount
+    Private Sub ApplyCurrentBounds(sender As Object, e As EventArgs) Handles TimeRowButton1.Click
+        PostFlightTimeBox.Mins = AppHelpers.PositiveCount
+        ToV8TimeBox.Mins = AppHelpers.NegativeCount
         ' The counters are consumed once, so a later handler does not apply the same values again.
         AppHelpers.PositiveCount = 0
         AppHelpers.NegativeCount = 0
 
         If AppHelpers.OptionValues(11) <> 0 Then
             If AppHelpers.HasEarlyResult Then
-                EarlyIdBox.Text = StackGuard.cr(-1286650131)
+                NightBox.Text = StackGuard.cr(-1286650131)
             Else
                 IdBox.Text = StackGuard.cr(-1286650131)
             End If
@@ -73,67 +73,67 @@ Partial Public NotInheritable Class TimeEntryForm
         If AppHelpers.OptionValues(13) <> 0 Then
             ' Val returns 0 for text that does not start with a number. For example, a total of 90
             ' and a label of "15" give 75, while a label of "abc" leaves 90.
-            NetTimeBox.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
+            NightTimeBox1.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
         End If
 
         If AppHelpers.OptionValues(14) <> 0 Then
             If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
-                TotalTimeBox.Mins = _currentTotal
+                NightTimeBox2.Mins = _currentTotal
             End If
         End If
 
         ' A default is filled in only when nothing is chosen, so the user's selection is kept.
-        If SelectionCombo.Text = String.Empty Then
-            SelectionCombo.Text = AppHelpers.LabelTexts(8)
+        If HomeBaseComboBox.Text = String.Empty Then
+            HomeBaseComboBox.Text = AppHelpers.LabelTexts(8)
         End If
 
-        FirstActionButton.Enabled = False
-        SecondActionButton.Enabled = False
-        ThirdActionButton.Enabled = False
-        FourthActionButton.Enabled = False
+        TimeRowButton0.Enabled = False
+        TimeRowButton1.Enabled = False
+        TimeRowButton2.Enabled = False
+        TimeRowButton3.Enabled = False
     End Sub
 
     ''' <summary>
     ''' This mirrors ResetBoundsAndDisable with the pairs swapped. The second pair takes the
     ''' counters and the first pair is cleared.
     ''' </summary>
-    Private Sub ApplySecondBounds(sender As Object, e As EventArgs)
-        SecondStartBox.Mins = AppHelpers.PositiveCount
-        SecondEndBox.Mins = AppHelpers.NegativeCount
-        FirstStartBox.Mins = 0
-        FirstEndBox.Mins = 0
+    Private Sub ApplySecondBounds(sender As Object, e As EventArgs) Handles TimeRowButton2.Click
+        DepartureBlockTimeBox.Mins = AppHelpers.PositiveCount
+        PreFlightTimeBox.Mins = AppHelpers.NegativeCount
+        BeginFlightTimeBox.Mins = 0
+        ToV6TimeBox.Mins = 0
         AppHelpers.PositiveCount = 0
         AppHelpers.NegativeCount = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
             If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
-                TotalTimeBox.Mins = _currentTotal
+                NightTimeBox2.Mins = _currentTotal
             End If
         End If
 
 
-        FirstActionButton.Enabled = False
-        SecondActionButton.Enabled = False
-        ThirdActionButton.Enabled = False
-        FourthActionButton.Enabled = False
+        TimeRowButton0.Enabled = False
+        TimeRowButton1.Enabled = False
+        TimeRowButton2.Enabled = False
+        TimeRowButton3.Enabled = False
     End Sub
 
-    Private Sub ApplyLastBounds(sender As Object, e As EventArgs)
-        LastStartBox.Mins = AppHelpers.PositiveCount
-        LastEndBox.Mins = AppHelpers.NegativeCount
+    Private Sub ApplyLastBounds(sender As Object, e As EventArgs) Handles TimeRowButton3.Click
+        ArrivalBlockTimeBox.Mins = AppHelpers.PositiveCount
+        CrewTimeBox.Mins = AppHelpers.NegativeCount
         AppHelpers.PositiveCount = 0
         AppHelpers.NegativeCount = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
             If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
-                TotalTimeBox.Mins = _currentTotal
+                NightTimeBox2.Mins = _currentTotal
             End If
         End If
 
-        FirstActionButton.Enabled = False
-        SecondActionButton.Enabled = False
-        ThirdActionButton.Enabled = False
-        FourthActionButton.Enabled = False
+        TimeRowButton0.Enabled = False
+        TimeRowButton1.Enabled = False
+        TimeRowButton2.Enabled = False
+        TimeRowButton3.Enabled = False
     End Sub
 
     ''' <summary>
@@ -141,14 +141,14 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' boxes and is then zeroed. A zero value leaves the counter alone and copies the first box
     ''' into the pending box.
     ''' </summary>
-    Private Sub ApplyPendingBounds(sender As Object, e As EventArgs)
+    Private Sub ApplyPendingBounds(sender As Object, e As EventArgs) Handles TimeRowButton4.Click
         If AppHelpers.PositiveCount <> 0 Then
-            PendingStartBox.Mins = AppHelpers.PositiveCount
-            FirstStartBox.Mins = AppHelpers.PositiveCount
+            ToFlightTimeBox.Mins = AppHelpers.PositiveCount
+            BeginFlightTimeBox.Mins = AppHelpers.PositiveCount
 
             If AppHelpers.OptionValues(11) <> 0 Then
                 If AppHelpers.HasEarlyResult Then
-                    EarlyIdBox.Text = StackGuard.cr(-1286650131)
+                    NightBox.Text = StackGuard.cr(-1286650131)
                 Else
                     IdBox.Text = StackGuard.cr(-1286650131)
                 End If
@@ -163,32 +163,32 @@ Partial Public NotInheritable Class TimeEntryForm
             End If
 
             If AppHelpers.OptionValues(13) <> 0 Then
-                NetTimeBox.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
+                NightTimeBox1.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
             End If
 
             If AppHelpers.OptionValues(14) <> 0 Then
                 If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
-                    TotalTimeBox.Mins = _currentTotal
+                    NightTimeBox2.Mins = _currentTotal
                 End If
             End If
 
 
-            FirstActionButton.Enabled = False
-            SecondActionButton.Enabled = False
-            ThirdActionButton.Enabled = False
-            FourthActionButton.Enabled = False
+            TimeRowButton0.Enabled = False
+            TimeRowButton1.Enabled = False
+            TimeRowButton2.Enabled = False
+            TimeRowButton3.Enabled = False
             AppHelpers.PositiveCount = 0
         Else
-            PendingStartBox.Mins = FirstStartBox.Mins
+            ToFlightTimeBox.Mins = BeginFlightTimeBox.Mins
         End If
 
         If AppHelpers.NegativeCount <> 0 Then
-            PendingEndBox.Mins = AppHelpers.NegativeCount
-            FirstEndBox.Mins = AppHelpers.NegativeCount
+            EndFlightTimeBox.Mins = AppHelpers.NegativeCount
+            ToV6TimeBox.Mins = AppHelpers.NegativeCount
 
             If AppHelpers.OptionValues(11) <> 0 Then
                 If AppHelpers.HasEarlyResult Then
-                    EarlyIdBox.Text = StackGuard.cr(-1286650131)
+                    NightBox.Text = StackGuard.cr(-1286650131)
                 Else
                     IdBox.Text = StackGuard.cr(-1286650131)
                 End If
@@ -203,53 +203,53 @@ Partial Public NotInheritable Class TimeEntryForm
             End If
 
             If AppHelpers.OptionValues(13) <> 0 Then
-                NetTimeBox.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
+                NightTimeBox1.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
             End If
 
             If AppHelpers.OptionValues(14) <> 0 Then
                 If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
-                    TotalTimeBox.Mins = _currentTotal
+                    NightTimeBox2.Mins = _currentTotal
                 End If
             End If
 
 
-            FirstActionButton.Enabled = False
-            SecondActionButton.Enabled = False
-            ThirdActionButton.Enabled = False
-            FourthActionButton.Enabled = False
+            TimeRowButton0.Enabled = False
+            TimeRowButton1.Enabled = False
+            TimeRowButton2.Enabled = False
+            TimeRowButton3.Enabled = False
             AppHelpers.NegativeCount = 0
         Else
-            PendingEndBox.Mins = FirstEndBox.Mins
+            EndFlightTimeBox.Mins = ToV6TimeBox.Mins
         End If
 
-        PendingBoundsControl.Enabled = False
+        TimeRowButton4.Enabled = False
     End Sub
 
-    Private Sub SearchFromFirstCombo(sender As Object, e As EventArgs)
+    Private Sub SearchFromFirstCombo(sender As Object, e As EventArgs) Handles DescriptionBox.Leave
         _firstComboActive = True
         RunSearch(DescriptionBox.Text)
     End Sub
 
-    Private Sub SearchFromSecondCombo(sender As Object, e As EventArgs)
+    Private Sub SearchFromSecondCombo(sender As Object, e As EventArgs) Handles ReferenceBox.Leave
         _firstComboActive = False
-        RunSearch(SecondDescriptionBox.Text)
+        RunSearch(ReferenceBox.Text)
     End Sub
 
-    Private Sub TitleCaseSelectedText(sender As Object, e As EventArgs)
+    Private Sub TitleCaseSelectedText(sender As Object, e As EventArgs) Handles StartTextBox.Leave, EndTextBox.Leave
         ' sender is late-bound, so any control with a Text property works. ProperCase also
         ' lowercases the rest of each word, so "ABC" becomes "Abc".
         sender.Text = StrConv(sender.Text, VbStrConv.ProperCase)
     End Sub
 
     Public Sub LoadItemsAsync()
-        GetRefreshWorker.RunWorkerAsync()
+        RefreshWorker.RunWorkerAsync()
     End Sub
 
     ''' <summary>
     ''' This runs on the background worker. _itemList is replaced on every run and read by
     ''' ApplyLoadedItems on the UI thread once the worker has completed.
     ''' </summary>
-    Private Sub LoadComboItems(sender As Object, e As DoWorkEventArgs)
+    Private Sub LoadComboItems(sender As Object, e As DoWorkEventArgs) Handles RefreshWorker.DoWork
         Dim readerItems, commandItems As Object
 
         commandItems = AppHelpers.HostAssembly.CreateInstance("SqlCeCommand")      'use automation to prevent assembly from loading using ADO
@@ -275,18 +275,18 @@ Partial Public NotInheritable Class TimeEntryForm
         AppHelpers.GetCacheValue().Close()
     End Sub
 
-    Private Sub ApplyLoadedItems(sender As Object, e As RunWorkerCompletedEventArgs)
-        ModelCombo.Items.Clear()
-        ModelCombo.Items.AddRange(_itemList.ToArray)
+    Private Sub ApplyLoadedItems(sender As Object, e As RunWorkerCompletedEventArgs) Handles RefreshWorker.RunWorkerCompleted
+        BaseComboBox.Items.Clear()
+        BaseComboBox.Items.AddRange(_itemList.ToArray)
         ' The stored model text is put back only when it is non-empty, so an empty value does not
         ' blank the combo.
-        If AppHelpers.LicenseStatus <> String.Empty Then ModelCombo.Text = AppHelpers.LicenseStatus
+        If AppHelpers.LicenseStatus <> String.Empty Then BaseComboBox.Text = AppHelpers.LicenseStatus
     End Sub
 
-    Private Sub LoadSelectedDescription(sender As Object, e As EventArgs)
+    Private Sub LoadSelectedDescription(sender As Object, e As EventArgs) Handles BaseComboBox.SelectedIndexChanged
         _parameterCounter.CommandText = "SELECT * FROM Equipment WHERE [Model]=@Model"
         _parameterCounter.Parameters.Clear()
-        _parameterCounter.Parameters.AddWithValue("@Model", ModelCombo.Text)
+        _parameterCounter.Parameters.AddWithValue("@Model", BaseComboBox.Text)
         _parameterCounter.CommandType = CommandType.Text
         _parameterCounter.Connection = AppHelpers.GetCacheValue()
         _detailData.Clear()
@@ -295,7 +295,7 @@ Partial Public NotInheritable Class TimeEntryForm
         On Error Resume Next
         _connectionHolder.Fill(_detailData)
         _currentFilter = _detailData.Tables(0).Rows(0)("Description")
-        HintToolTip.SetToolTip(ModelCombo, _currentFilter)
+        HintToolTip.SetToolTip(BaseComboBox, _currentFilter)
     End Sub
 
     Public Sub RunSearch(searchValue As String)
@@ -303,13 +303,13 @@ Partial Public NotInheritable Class TimeEntryForm
         ' RunWorkerAsync throws while the worker is busy, so this waits for the previous search to
         ' finish. DoEvents keeps messages flowing so the completion handler can run. The new text
         ' is already in _pendingStatus, and LookupWorker copies it at start.
-        Do While GetLoadWorker.IsBusy
+        Do While LoadWorker.IsBusy
             Application.DoEvents()
         Loop
-        GetLoadWorker.RunWorkerAsync()
+        LoadWorker.RunWorkerAsync()
     End Sub
 
-    Private Sub LookupWorker(sender As Object, e As DoWorkEventArgs)
+    Private Sub LookupWorker(sender As Object, e As DoWorkEventArgs) Handles LoadWorker.DoWork
         Dim searchText As String = _pendingStatus
         Dim searchTextNormalized As String = StrConv(searchText, VbStrConv.ProperCase)
 
@@ -363,17 +363,17 @@ Partial Public NotInheritable Class TimeEntryForm
         TryExecuteQuery(StackGuard.cr(-1286653034), AppHelpers.TimeZoneName)
     End Sub
 
-    Private Sub ShowLookupResults(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub ShowLookupResults(sender As Object, e As RunWorkerCompletedEventArgs) Handles LoadWorker.RunWorkerCompleted
         ' _firstComboActive decides which box and which key, ServerAddress or ApiUrl, receives the
         ' result.
         If _firstComboActive Then
             DescriptionBox.Text = AppHelpers.ReportFooter
             AppHelpers.ServerAddress = AppHelpers.TimeZoneName
-            DescriptionToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+            HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
         Else
-            SecondDescriptionBox.Text = AppHelpers.ReportFooter
+            ReferenceBox.Text = AppHelpers.ReportFooter
             AppHelpers.ApiUrl = AppHelpers.TimeZoneName
-            SecondHintToolTip.SetToolTip(SecondDescriptionBox, BuildDetailText(AppHelpers.ApiUrl))
+            PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
         End If
         RefreshTimer.Enabled = True
     End Sub
@@ -427,7 +427,7 @@ Partial Public NotInheritable Class TimeEntryForm
         Return sb.ToString
     End Function
 
-    Private Sub HandleEnterKey(sender As Object, e As KeyPressEventArgs)
+    Private Sub HandleEnterKey(sender As Object, e As KeyPressEventArgs) Handles SearchTextBox.KeyPress
         If e.KeyChar = ControlChars.Cr Then
             JumpToRowNumber()
         End If
@@ -448,12 +448,12 @@ Partial Public NotInheritable Class TimeEntryForm
         LoadSelectedRow()
     End Sub
 
-    Private Sub ResetFieldsOnAction(sender As Object, e As EventArgs)
-        ActionToggleButton.Enabled = False
+    Private Sub ResetFieldsOnAction(sender As Object, e As EventArgs) Handles ApplyButton.Click
+        ApplyButton.Enabled = False
 
         If AppHelpers.OptionValues(11) <> 0 Then
             If AppHelpers.HasEarlyResult Then
-                EarlyIdBox.Text = StackGuard.cr(-1286650131)
+                NightBox.Text = StackGuard.cr(-1286650131)
             Else
                 IdBox.Text = StackGuard.cr(-1286650131)
             End If
@@ -468,19 +468,19 @@ Partial Public NotInheritable Class TimeEntryForm
         End If
 
         If AppHelpers.OptionValues(13) <> 0 Then
-            NetTimeBox.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
+            NightTimeBox1.Mins = _currentTotal - Val(AppHelpers.LabelTexts(6))
         End If
 
-        If SelectionCombo.Text = String.Empty Then
-            SelectionCombo.Text = AppHelpers.LabelTexts(8)
+        If HomeBaseComboBox.Text = String.Empty Then
+            HomeBaseComboBox.Text = AppHelpers.LabelTexts(8)
         End If
     End Sub
 
-    Private Sub UpdateDateRange(sender As Object, e As EventArgs)
+    Private Sub UpdateDateRange(sender As Object, e As EventArgs) Handles DateTimePicker.ValueChanged
         ' Each picker is rebuilt through text and parsed by CDate with the current culture, so the
         ' formatted pieces must parse back as a date.
-        StartDatePicker.Value = CDate(Format(DateTimePicker.Value, StackGuard.cr(-1286644506)) & StackGuard.cr(-1286636050) & Format(StartDatePicker.Value, StackGuard.cr(-1286637230)))
-        EndDatePicker.Value = CDate(Format(DateTimePicker.Value, StackGuard.cr(-1286644506)) & StackGuard.cr(-1286636050) & Format(EndDatePicker.Value, StackGuard.cr(-1286637230)))
+        ArrivalDatePicker.Value = CDate(Format(DateTimePicker.Value, StackGuard.cr(-1286644506)) & StackGuard.cr(-1286636050) & Format(ArrivalDatePicker.Value, StackGuard.cr(-1286637230)))
+        ArrivalTimePicker.Value = CDate(Format(DateTimePicker.Value, StackGuard.cr(-1286644506)) & StackGuard.cr(-1286636050) & Format(ArrivalTimePicker.Value, StackGuard.cr(-1286637230)))
 
         RefreshTimer.Enabled = True
     End Sub
@@ -492,9 +492,9 @@ Partial Public NotInheritable Class TimeEntryForm
             LoadAutoComplete(StackGuard.cr(-1286645702), StartTextBox)
             LoadAutoComplete(StackGuard.cr(-1286645707), EndTextBox)
 
-            SelectionCombo.SuspendLayout()
-            SelectionCombo.Items.Clear()
-            SelectionCombo.Items.AddRange(QueryColumnValues(StackGuard.cr(-1286634038), StackGuard.cr(-1286651979)))
+            HomeBaseComboBox.SuspendLayout()
+            HomeBaseComboBox.Items.Clear()
+            HomeBaseComboBox.Items.AddRange(QueryColumnValues(StackGuard.cr(-1286634038), StackGuard.cr(-1286651979)))
 
             Dim comboClasses As New List(Of String) From {String.Empty,
                                                           StackGuard.cr(-1286702335),
@@ -521,12 +521,12 @@ Partial Public NotInheritable Class TimeEntryForm
             ' Fixed entries are added only when the database did not already supply them, so the
             ' list has no duplicates. The empty entry gives a blank choice.
             For Each comboClass As String In comboClasses
-                If Not SelectionCombo.Items.Contains(comboClass) Then
-                    SelectionCombo.Items.Add(comboClass)
+                If Not HomeBaseComboBox.Items.Contains(comboClass) Then
+                    HomeBaseComboBox.Items.Add(comboClass)
                 End If
             Next
 
-            SelectionCombo.ResumeLayout()
+            HomeBaseComboBox.ResumeLayout()
         Catch ex As Exception
             MessageBox.Show(StackGuard.cr(-1286703004) & ex.Message, StackGuard.cr(-1286664340), MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try

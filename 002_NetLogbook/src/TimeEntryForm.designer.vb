@@ -1062,7 +1062,7 @@ Partial Public NotInheritable Class TimeEntryForm
         Me.BaseComboBox.Enabled = False
         Me.BaseComboBox.Font = New System.Drawing.Font("", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BaseComboBox.Location = New System.Drawing.Point(148, 31)
-        Me.BaseComboBox.MatchingMethod = WildCombo.StringMatchingMethod.DataSource
+        Me.BaseComboBox.MatchingMethod = WildCombo.StringMatchingMethod.NoWildcards
         Me.BaseComboBox.Name = "BaseComboBox"
         Me.BaseComboBox.Size = New System.Drawing.Size(98, 23)
         Me.BaseComboBox.TabIndex = 1

@@ -74,39 +74,39 @@ Partial Public NotInheritable Class TimeEntryForm
     Friend WithEvents NameBox As System.Windows.Forms.TextBox
     Friend WithEvents CodeBox As System.Windows.Forms.TextBox
     Friend WithEvents IdBox As System.Windows.Forms.TextBox
-    Friend WithEvents AmountBox As System.Windows.Forms.TextBox
-    Friend WithEvents RateLabel As System.Windows.Forms.Label
+    Friend WithEvents NightBox As System.Windows.Forms.TextBox
+    Friend WithEvents NightLabel As System.Windows.Forms.Label
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
-    Friend WithEvents CategoryBox As System.Windows.Forms.ComboBox
-    Friend WithEvents FooterPanel As System.Windows.Forms.Panel
-    Friend WithEvents OkButton As System.Windows.Forms.Button
-    Friend WithEvents RemarksLabel As System.Windows.Forms.Label
-    Friend WithEvents SourceLabel As System.Windows.Forms.Label
-    Friend WithEvents HistoryButton As System.Windows.Forms.Button
-    Friend WithEvents SettingsButton As System.Windows.Forms.Button
-    Friend WithEvents LogoutButton As System.Windows.Forms.Button
-    Friend WithEvents InfoButton As System.Windows.Forms.Button
-    Friend WithEvents FieldToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents ButtonToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents WarningLabel As System.Windows.Forms.Label
-    Friend WithEvents AlertButton As System.Windows.Forms.Button
-    Friend WithEvents FromDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents ToDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents HelpProvider As System.Windows.Forms.HelpProvider
-    Friend WithEvents FirstTimeBox As TimeBox.TimeBox
-    Friend WithEvents SecondTimeBox As TimeBox.TimeBox
-    Friend WithEvents ThirdTimeBox As TimeBox.TimeBox
-    Friend WithEvents FourthTimeBox As TimeBox.TimeBox
-    Friend WithEvents FifthTimeBox As TimeBox.TimeBox
-    Friend WithEvents SixthTimeBox As TimeBox.TimeBox
-    Friend WithEvents SeventhTimeBox As TimeBox.TimeBox
-    Friend WithEvents EighthTimeBox As TimeBox.TimeBox
-    Friend WithEvents NinthTimeBox As TimeBox.TimeBox
-    Friend WithEvents TenthTimeBox As TimeBox.TimeBox
-    Friend WithEvents EleventhTimeBox As TimeBox.TimeBox
-    Friend WithEvents TwelfthTimeBox As TimeBox.TimeBox
-    Friend WithEvents ThirteenthTimeBox As TimeBox.TimeBox
-    Friend WithEvents ProjectComboBox As WildCombo.EasyCompletionComboBox
+    Friend WithEvents HomeBaseComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents TimesPanel As System.Windows.Forms.Panel
+    Friend WithEvents ApplyButton As System.Windows.Forms.Button
+    Friend WithEvents HomeBaseLabel As System.Windows.Forms.Label
+    Friend WithEvents ColumnLabel1 As System.Windows.Forms.Label
+    Friend WithEvents TimeRowButton0 As System.Windows.Forms.Button
+    Friend WithEvents TimeRowButton1 As System.Windows.Forms.Button
+    Friend WithEvents TimeRowButton2 As System.Windows.Forms.Button
+    Friend WithEvents TimeRowButton3 As System.Windows.Forms.Button
+    Friend WithEvents HelpToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents PlaneToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ColumnLabel2 As System.Windows.Forms.Label
+    Friend WithEvents TimeRowButton4 As System.Windows.Forms.Button
+    Friend WithEvents ArrivalDatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ArrivalTimePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents FormHelpProvider As System.Windows.Forms.HelpProvider
+    Friend WithEvents BeginFlightTimeBox As TimeBox.TimeBox
+    Friend WithEvents DepartureBlockTimeBox As TimeBox.TimeBox
+    Friend WithEvents ToFlightTimeBox As TimeBox.TimeBox
+    Friend WithEvents ToV6TimeBox As TimeBox.TimeBox
+    Friend WithEvents ToV8TimeBox As TimeBox.TimeBox
+    Friend WithEvents PreFlightTimeBox As TimeBox.TimeBox
+    Friend WithEvents CrewTimeBox As TimeBox.TimeBox
+    Friend WithEvents EndFlightTimeBox As TimeBox.TimeBox
+    Friend WithEvents ArrivalBlockTimeBox As TimeBox.TimeBox
+    Friend WithEvents PostFlightTimeBox As TimeBox.TimeBox
+    Friend WithEvents NightTimeBox1 As TimeBox.TimeBox
+    Friend WithEvents NightTimeBox2 As TimeBox.TimeBox
+    Friend WithEvents NightTimeBox3 As TimeBox.TimeBox
+    Friend WithEvents BaseComboBox As WildCombo.EasyCompletionComboBox
     Private _entryCode, _entryName, _entryNote, _entryDetail As String
     Private _currentTotal As Long
     Private _currentFilter As String
