@@ -62,6 +62,7 @@ Partial Public NotInheritable Class OptionsForm
         Me.TabsLabel = New System.Windows.Forms.Label
         Me.TabsCombo = New System.Windows.Forms.ComboBox
         Me.SampleLabel = New System.Windows.Forms.Label
+        Me.FontInfoLabel = New System.Windows.Forms.Label
         Me.TabOptionButton = New System.Windows.Forms.Button
         Me.TabsCheck = New System.Windows.Forms.CheckBox
         Me.TabBottomButton = New System.Windows.Forms.Button
@@ -597,6 +598,7 @@ Partial Public NotInheritable Class OptionsForm
         Me.WindowTab.Controls.Add(Me.TabsLabel)
         Me.WindowTab.Controls.Add(Me.TabsCombo)
         Me.WindowTab.Controls.Add(Me.SampleLabel)
+        Me.WindowTab.Controls.Add(Me.FontInfoLabel)
         Me.WindowTab.Controls.Add(Me.TabOptionButton)
         Me.WindowTab.Controls.Add(Me.TabsCheck)
         Me.WindowTab.Controls.Add(Me.TabBottomButton)
@@ -832,6 +834,13 @@ Partial Public NotInheritable Class OptionsForm
         Me.SampleLabel.Size = New System.Drawing.Size(45, 13)
         Me.SampleLabel.TabIndex = 4
         Me.SampleLabel.Text = StackGuard.cr(-1286666387)
+        '
+        'FontInfoLabel
+        '
+        Me.FontInfoLabel.AutoSize = True
+        Me.FontInfoLabel.Location = New System.Drawing.Point(172, 196)
+        Me.FontInfoLabel.Name = "FontInfoLabel"
+        Me.FontInfoLabel.TabIndex = 8
         '
         'TabOptionButton
         '

@@ -7,7 +7,7 @@ Partial Public NotInheritable Class OptionsForm
     Friend WithEvents BrowseButton As Button
     Friend WithEvents SaveButton As Button
     Friend WithEvents LoadButton As Button
-    Friend WithEvents CloseButton As Button
+    Friend WithEvents CancelDialogButton As Button
     Friend WithEvents HelpProvider As System.Windows.Forms.HelpProvider
     Friend WithEvents EnableCheck As CheckBox
     Friend WithEvents ConfigButton As Button
@@ -18,7 +18,7 @@ Partial Public NotInheritable Class OptionsForm
     Friend WithEvents ValueTextBox As TextBox
     Friend WithEvents ValueLabel As Label
     Friend WithEvents UnitLabel As Label
-    Friend WithEvents ModeComboBox As ComboBox
+    Friend WithEvents RegexModeCombo As ComboBox
     Friend WithEvents AutoCheck As CheckBox
     Friend WithEvents LogCheck As CheckBox
     Friend WithEvents PreviewCheck As CheckBox
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class OptionsForm
     Friend WithEvents ZLabel As Label
     Friend WithEvents MinLabel As Label
     Friend WithEvents MaxLabel As Label
-    Friend WithEvents StepLabel As Label
+    Friend WithEvents PatternLabel As Label
     Friend WithEvents OptionsGroup As GroupBox
     Friend WithEvents ChooseButton As Button
     Friend WithEvents RemoveButton As Button
@@ -55,4 +55,63 @@ Partial Public NotInheritable Class OptionsForm
     Friend WithEvents PictureButton As Button
     Friend WithEvents StatusLabel As Label
     Friend WithEvents ExitButton As Button
+    Friend WithEvents MainTabs As TabControl
+    Friend WithEvents DisplayTab As TabPage
+    Friend WithEvents PatternCombo As ComboBox
+    Friend WithEvents PlaceholderLabel As Label
+    Friend WithEvents PlaceholderTextBox As TextBox
+    Friend WithEvents ShowAircraftTypeCheck As CheckBox
+    Friend WithEvents NotLoggedCheck As CheckBox
+    Friend WithEvents ShowSwitchTypeCheck As CheckBox
+    Friend WithEvents DeleteOnToggleCheck As CheckBox
+    Friend WithEvents DeleteOnSelectionCheck As CheckBox
+    Friend WithEvents UpperPickButton As Button
+    Friend WithEvents LowerPickButton As Button
+    Friend WithEvents LoadWindowSizeCheck As CheckBox
+    Friend WithEvents LoadWindowLocationCheck As CheckBox
+    Friend WithEvents LowerPathTextBox As TextBox
+    Friend WithEvents PrintList As ListBox
+    Friend WithEvents PrintLabel As Label
+    Friend WithEvents UpperPathTextBox As TextBox
+    Friend WithEvents LowSpeedList As ListBox
+    Friend WithEvents LowSpeedLabel As Label
+    Friend WithEvents ScrollTextBox As TextBox
+    Friend WithEvents ScrollList As ListBox
+    Friend WithEvents ScrollLabel As Label
+    Friend WithEvents PlaybackTextBox As TextBox
+    Friend WithEvents PlaybackList As ListBox
+    Friend WithEvents PlaybackLabel As Label
+    Friend WithEvents AdvancedTextBox As TextBox
+    Friend WithEvents AdvancedList As ListBox
+    Friend WithEvents AdvancedLabel As Label
+    Friend WithEvents GeneralList As ListBox
+    Friend WithEvents GeneralLabel As Label
+    Friend WithEvents WindowTab As TabPage
+    Friend WithEvents TabsGroup As GroupBox
+    Friend WithEvents TabButton16 As Button
+    Friend WithEvents TabButton15 As Button
+    Friend WithEvents TabButton14 As Button
+    Friend WithEvents TabButton13 As Button
+    Friend WithEvents TabButton12 As Button
+    Friend WithEvents TabButton11 As Button
+    Friend WithEvents TabButton10 As Button
+    Friend WithEvents TabButton9 As Button
+    Friend WithEvents TabButton2 As Button
+    Friend WithEvents TabsLabel As Label
+    Friend WithEvents TabsCombo As ComboBox
+    Friend WithEvents SampleLabel As Label
+    Friend WithEvents TabOptionButton As Button
+    Friend WithEvents TabsCheck As CheckBox
+    Friend WithEvents TabBottomButton As Button
+    Friend WithEvents TabTopButton As Button
+    Friend WithEvents TopRowLabel As Label
+    Friend WithEvents PluginsTab As TabPage
+    Friend WithEvents ServiceButton As Button
+    Friend WithEvents RegionalTab As TabPage
+    Friend WithEvents SpinnerNumeric As NumericUpDown
+    Friend WithEvents SpinnerLabel As Label
+    Friend WithEvents OkDialogButton As Button
+    Friend WithEvents ColorChooser As ColorDialog
+    Friend WithEvents FontChooser As FontDialog
+    Friend WithEvents FontInfoLabel As Label
 End Class

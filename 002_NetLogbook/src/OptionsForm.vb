@@ -15,24 +15,24 @@ Partial Public NotInheritable Class OptionsForm
     ''' Font shown in the samples; set on load, changed only by ChooseFont, saved as NormFont.
     ''' </summary>
     Dim _currentFont As System.Drawing.Font
-    Private WithEvents _worker As System.ComponentModel.BackgroundWorker
+    Private WithEvents _worker As New System.ComponentModel.BackgroundWorker
     ''' <summary>
     ''' Filled by FetchContacts on the worker thread and read only in OnContactsLoaded on the UI
     ''' thread.
     ''' </summary>
-    Private ReadOnly _results As List(Of String)
+    Private ReadOnly _results As New List(Of String)
 
     ''' <summary>
     ''' Launches Colour Dialog and applies the selected colour to the sender
     ''' </summary>
 
-    Private Sub PickColor(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickColor(ByVal sender As Object, ByVal e As EventArgs) Handles ExitButton.Click, TabButton2.Click, LoadButton.Click, SaveButton.Click, BrowseButton.Click, ResetButton.Click, StopButton.Click, RunButton.Click, TabButton9.Click, TabButton10.Click, TabButton11.Click, TabButton12.Click, TabButton13.Click, TabButton14.Click, TabButton15.Click, TabButton16.Click, TabTopButton.Click, TabBottomButton.Click, DownButton.Click, UpButton.Click, AddButton.Click, ChooseButton.Click, RemoveButton.Click
         ' This parses as (ShowDialog() = Cancel) = False, so any result other than Cancel applies
         ' the colour.
-        If ColorPicker.ShowDialog() = Windows.Forms.DialogResult.Cancel = False Then
-            ' Late-bound: sender must expose a settable Color property, or the call fails at run
-            ' time.
-            sender.Color = ColorPicker.Color
+        If ColorChooser.ShowDialog() = Windows.Forms.DialogResult.Cancel = False Then
+            ' Late-bound: sender must expose a settable BackColor property (read back on save), or
+            ' the call fails at run time.
+            sender.BackColor = ColorChooser.Color
         End If
     End Sub
 
@@ -40,41 +40,41 @@ Partial Public NotInheritable Class OptionsForm
     ''' Save Settings
     ''' </summary>
 
-    Private Sub SaveSettings(ByVal sender As Object, ByVal e As EventArgs)
-        AppHelpers.OptionValues(0) = ExportTypeCombo.SelectedIndex
-        AppHelpers.OptionValues(1) = AutoBackupCombo.SelectedIndex
-        AppHelpers.OptionValues(2) = AutoClearCombo.SelectedIndex
-        AppHelpers.OptionValues(3) = MonthEndCombo.SelectedIndex
-        AppHelpers.OptionValues(4) = YearEndCombo.SelectedIndex
-        AppHelpers.OptionValues(5) = DateFormatCombo.SelectedIndex
+    Private Sub SaveSettings(ByVal sender As Object, ByVal e As EventArgs) Handles OkDialogButton.Click
+        AppHelpers.OptionValues(0) = GeneralList.SelectedIndex
+        AppHelpers.OptionValues(1) = AdvancedList.SelectedIndex
+        AppHelpers.OptionValues(2) = PlaybackList.SelectedIndex
+        AppHelpers.OptionValues(3) = ScrollList.SelectedIndex
+        AppHelpers.OptionValues(4) = LowSpeedList.SelectedIndex
+        AppHelpers.OptionValues(5) = PrintList.SelectedIndex
 
-        AppHelpers.LabelTexts(0) = Et0TextBox.Text
-        AppHelpers.LabelTexts(1) = Et1TextBox.Text
-        AppHelpers.LabelTexts(2) = Et2TextBox.Text
-        AppHelpers.LabelTexts(3) = FromRegTextBox.Text
-        AppHelpers.LabelTexts(4) = ToRegTextBox.Text
-        AppHelpers.LabelTexts(6) = DaysTextBox.Text
-        AppHelpers.LabelTexts(8) = AppTextBox.Text
+        AppHelpers.LabelTexts(0) = AdvancedTextBox.Text
+        AppHelpers.LabelTexts(1) = PlaybackTextBox.Text
+        AppHelpers.LabelTexts(2) = ScrollTextBox.Text
+        AppHelpers.LabelTexts(3) = UpperPathTextBox.Text
+        AppHelpers.LabelTexts(4) = LowerPathTextBox.Text
+        AppHelpers.LabelTexts(6) = PlaceholderTextBox.Text
+        AppHelpers.LabelTexts(8) = PatternCombo.Text
 
-        AppHelpers.CalculationKind = NightModeTextBox.Text
+        AppHelpers.CalculationKind = RegexModeCombo.Text
 
-        AppHelpers.OptionValues(6) = Et5Check.Checked
-        AppHelpers.OptionValues(7) = Et6Check.Checked
+        AppHelpers.OptionValues(6) = TabsCheck.Checked
+        AppHelpers.OptionValues(7) = LoadWindowLocationCheck.Checked
         AppHelpers.OptionValues(9) = LogCheck.Checked
-        AppHelpers.OptionValues(11) = Et7Check.Checked
-        AppHelpers.OptionValues(12) = Et8Check.Checked
-        AppHelpers.OptionValues(13) = DaysCheck.Checked
-        AppHelpers.OptionValues(14) = Et10Check.Checked
-        AppHelpers.OptionValues(15) = Et11Check.Checked
-        AppHelpers.OptionValues(16) = Et13Check.Checked
+        AppHelpers.OptionValues(11) = LoadWindowSizeCheck.Checked
+        AppHelpers.OptionValues(12) = NotLoggedCheck.Checked
+        AppHelpers.OptionValues(13) = ShowAircraftTypeCheck.Checked
+        AppHelpers.OptionValues(14) = DeleteOnSelectionCheck.Checked
+        AppHelpers.OptionValues(15) = DeleteOnToggleCheck.Checked
+        AppHelpers.OptionValues(16) = ShowSwitchTypeCheck.Checked
         AppHelpers.OptionValues(17) = PreviewCheck.Checked
 
-        AppHelpers.PrimaryColor = RowColor1Panel.BackColor
-        AppHelpers.SecondaryColor = RowColor2Panel.BackColor
+        AppHelpers.PrimaryColor = TabTopButton.BackColor
+        AppHelpers.SecondaryColor = TabBottomButton.BackColor
 
-        AppHelpers.LogBookStyle = LogBookStyleCombo.Text
+        AppHelpers.LogBookStyle = TabsCombo.Text
 
-        AppHelpers.OptionValues(10) = CLng(ExpiryWarnNumeric.Value)
+        AppHelpers.OptionValues(10) = CLng(SpinnerNumeric.Value)
 
         ' Joins OptionValues(0) to (5) with no separator, so indices 1,0,2,0,0,3 are stored in
         ' fill as "102003".
@@ -98,8 +98,8 @@ Partial Public NotInheritable Class OptionsForm
         AppHelpers.MarginRight = CInt(YNumeric.Value * 60)
 
         AppHelpers.RowHeight = CInt(MaxNumeric.Value * 60)
-        AppHelpers.ColumnGap = CInt(Day14LNumeric.Value * 60)
-        AppHelpers.ColumnWidth = CInt(Day28LNumeric.Value * 60)
+        AppHelpers.ColumnGap = CInt(ZNumeric.Value * 60)
+        AppHelpers.ColumnWidth = CInt(XNumeric.Value * 60)
 
         AppHelpers.BackgroundColor = DownButton.BackColor
         AppHelpers.TextColor = UpButton.BackColor
@@ -113,21 +113,21 @@ Partial Public NotInheritable Class OptionsForm
         ' Colours are stored as ARGB integer text (opaque red is "-65536"); the index-to-control
         ' mapping must match the load in OnFormLoad.
         SettingsAccess.Settings.GraphColors(0) = ExitButton.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(1) = GraphColor1Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(1) = TabButton2.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(2) = LoadButton.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(3) = SaveButton.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(4) = BrowseButton.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(5) = ResetButton.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(6) = StopButton.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(7) = GraphColor7Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(8) = GraphColor8Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(9) = GraphColor9Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(10) = GraphColor10Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(11) = GraphColor11Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(12) = GraphColor12Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(13) = GraphColor13Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(14) = GraphColor14Panel.BackColor.ToArgb.ToString
-        SettingsAccess.Settings.GraphColors(15) = GraphColor15Panel.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(7) = RunButton.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(8) = TabButton9.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(9) = TabButton10.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(10) = TabButton11.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(11) = TabButton12.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(12) = TabButton13.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(13) = TabButton14.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(14) = TabButton15.BackColor.ToArgb.ToString
+        SettingsAccess.Settings.GraphColors(15) = TabButton16.BackColor.ToArgb.ToString
 
         SettingsAccess.Settings.LogBookStyle = AppHelpers.LogBookStyle
 
@@ -191,43 +191,43 @@ Partial Public NotInheritable Class OptionsForm
         Close()
     End Sub
 
-    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCancelClick(ByVal sender As Object, ByVal e As EventArgs) Handles CancelDialogButton.Click
         Close()
     End Sub
 
-    Private Overloads Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Overloads Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close, Cancel included, so the window position is always kept.
         SettingsAccess.Settings.OptionsLocation = Me.Location
         SettingsAccess.Settings.Save()
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.Location = SettingsAccess.Settings.OptionsLocation
         ' Each stored index must lie within its combo's items, or setting SelectedIndex throws.
-        ExportTypeCombo.SelectedIndex = AppHelpers.OptionValues(0)
-        AutoBackupCombo.SelectedIndex = AppHelpers.OptionValues(1)
-        AutoClearCombo.SelectedIndex = AppHelpers.OptionValues(2)
-        MonthEndCombo.SelectedIndex = AppHelpers.OptionValues(3)
-        YearEndCombo.SelectedIndex = AppHelpers.OptionValues(4)
-        DateFormatCombo.SelectedIndex = AppHelpers.OptionValues(5)
+        GeneralList.SelectedIndex = AppHelpers.OptionValues(0)
+        AdvancedList.SelectedIndex = AppHelpers.OptionValues(1)
+        PlaybackList.SelectedIndex = AppHelpers.OptionValues(2)
+        ScrollList.SelectedIndex = AppHelpers.OptionValues(3)
+        LowSpeedList.SelectedIndex = AppHelpers.OptionValues(4)
+        PrintList.SelectedIndex = AppHelpers.OptionValues(5)
 
-        Et0TextBox.Text = AppHelpers.LabelTexts(0)
-        Et1TextBox.Text = AppHelpers.LabelTexts(1)
-        Et2TextBox.Text = AppHelpers.LabelTexts(2)
-        FromRegTextBox.Text = AppHelpers.LabelTexts(3)
-        ToRegTextBox.Text = AppHelpers.LabelTexts(4)
-        DaysTextBox.Text = AppHelpers.LabelTexts(6)
-        AppTextBox.Text = AppHelpers.LabelTexts(8)
-        NightModeTextBox.Text = AppHelpers.CalculationKind
+        AdvancedTextBox.Text = AppHelpers.LabelTexts(0)
+        PlaybackTextBox.Text = AppHelpers.LabelTexts(1)
+        ScrollTextBox.Text = AppHelpers.LabelTexts(2)
+        UpperPathTextBox.Text = AppHelpers.LabelTexts(3)
+        LowerPathTextBox.Text = AppHelpers.LabelTexts(4)
+        PlaceholderTextBox.Text = AppHelpers.LabelTexts(6)
+        PatternCombo.Text = AppHelpers.LabelTexts(8)
+        RegexModeCombo.Text = AppHelpers.CalculationKind
 
-        Et5Check.Checked = CBool(AppHelpers.OptionValues(6))
-        Et6Check.Checked = CBool(AppHelpers.OptionValues(7))
-        Et7Check.Checked = CBool(AppHelpers.OptionValues(11))
-        Et8Check.Checked = CBool(AppHelpers.OptionValues(12))
-        DaysCheck.Checked = CBool(AppHelpers.OptionValues(13))
-        Et10Check.Checked = CBool(AppHelpers.OptionValues(14))
-        Et11Check.Checked = CBool(AppHelpers.OptionValues(15))
-        Et13Check.Checked = CBool(AppHelpers.OptionValues(16))
+        TabsCheck.Checked = CBool(AppHelpers.OptionValues(6))
+        LoadWindowLocationCheck.Checked = CBool(AppHelpers.OptionValues(7))
+        LoadWindowSizeCheck.Checked = CBool(AppHelpers.OptionValues(11))
+        NotLoggedCheck.Checked = CBool(AppHelpers.OptionValues(12))
+        ShowAircraftTypeCheck.Checked = CBool(AppHelpers.OptionValues(13))
+        DeleteOnSelectionCheck.Checked = CBool(AppHelpers.OptionValues(14))
+        DeleteOnToggleCheck.Checked = CBool(AppHelpers.OptionValues(15))
+        ShowSwitchTypeCheck.Checked = CBool(AppHelpers.OptionValues(16))
         PreviewCheck.Checked = CBool(AppHelpers.OptionValues(17))
         EnableCheck.Checked = SettingsAccess.Settings.UsePassword
 
@@ -238,40 +238,40 @@ Partial Public NotInheritable Class OptionsForm
         End Try
 
         LogCheck.Checked = CBool(AppHelpers.OptionValues(9))
-        RowColor1Panel.BackColor = AppHelpers.PrimaryColor
-        RowColor2Panel.BackColor = AppHelpers.SecondaryColor
+        TabTopButton.BackColor = AppHelpers.PrimaryColor
+        TabBottomButton.BackColor = AppHelpers.SecondaryColor
         ' A stored value outside the control's Minimum to Maximum range makes this assignment
         ' throw.
-        ExpiryWarnNumeric.Value = AppHelpers.OptionValues(10)
+        SpinnerNumeric.Value = AppHelpers.OptionValues(10)
         CountNumeric.Value = SettingsAccess.Settings.DaysBeforeBackup
 
         _currentFont = AppHelpers.DisplayFont
 
-        FontSampleLabel.Font = _currentFont
+        SampleLabel.Font = _currentFont
         FontInfoLabel.Font = _currentFont
 
         FontInfoLabel.Text = _currentFont.Name & " " & "|" & " " & _currentFont.Style.ToString & " " & "|" & " " & _currentFont.Size
 
-        ' The style list fills asynchronously; LogBookStyleCombo stays empty until the worker
+        ' The style list fills asynchronously; TabsCombo stays empty until the worker
         ' completes.
         LoadContacts()
 
         ExitButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(0))
-        GraphColor1Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(1))
+        TabButton2.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(1))
         LoadButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(2))
         SaveButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(3))
         BrowseButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(4))
         ResetButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(5))
         StopButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(6))
-        GraphColor7Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(7))
-        GraphColor8Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(8))
-        GraphColor9Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(9))
-        GraphColor10Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(10))
-        GraphColor11Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(11))
-        GraphColor12Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(12))
-        GraphColor13Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(13))
-        GraphColor14Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(14))
-        GraphColor15Panel.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(15))
+        RunButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(7))
+        TabButton9.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(8))
+        TabButton10.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(9))
+        TabButton11.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(10))
+        TabButton12.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(11))
+        TabButton13.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(12))
+        TabButton14.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(13))
+        TabButton15.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(14))
+        TabButton16.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(15))
 
         HeightNumeric.Value = AppHelpers.Margin
         WidthNumeric.Value = AppHelpers.MarginTop
@@ -281,8 +281,8 @@ Partial Public NotInheritable Class OptionsForm
         YNumeric.Value = AppHelpers.MarginRight / 60
 
         MaxNumeric.Value = AppHelpers.RowHeight / 60
-        Day14LNumeric.Value = AppHelpers.ColumnGap / 60
-        Day28LNumeric.Value = AppHelpers.ColumnWidth / 60
+        ZNumeric.Value = AppHelpers.ColumnGap / 60
+        XNumeric.Value = AppHelpers.ColumnWidth / 60
 
         DownButton.BackColor = AppHelpers.BackgroundColor
         UpButton.BackColor = AppHelpers.TextColor
@@ -291,7 +291,7 @@ Partial Public NotInheritable Class OptionsForm
         RemoveButton.BackColor = AppHelpers.AccentColor
 
         ' The settings tab is removed on every load, so it is never shown.
-        OptionsTabs.TabPages.Remove(SettingsTab)
+        MainTabs.TabPages.Remove(SettingsTab)
 
         ' Decoding runs only for a non-empty signature; otherwise the preview keeps its designer
         ' image.
@@ -302,49 +302,49 @@ Partial Public NotInheritable Class OptionsForm
         End If
     End Sub
 
-    Private Sub PickFromId(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickFromId(ByVal sender As Object, ByVal e As EventArgs) Handles UpperPickButton.Click
         Dim exp As New EditDialog()
         exp.ShowDialog()
 
         ' When RiseLabel is "Cndl" the text box keeps its value, but LabelTexts(5) takes
         ' TimeZoneName either way and is later saved as FromID.
-        If AppHelpers.RiseLabel <> "Cndl" Then FromRegTextBox.Text = AppHelpers.RiseLabel
+        If AppHelpers.RiseLabel <> "Cndl" Then UpperPathTextBox.Text = AppHelpers.RiseLabel
         AppHelpers.LabelTexts(5) = AppHelpers.TimeZoneName
     End Sub
 
-    Private Sub PickToId(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PickToId(ByVal sender As Object, ByVal e As EventArgs) Handles LowerPickButton.Click
         Dim exp As New EditDialog()
         exp.ShowDialog()
 
         ' As in PickFromId, "Cndl" leaves the text box unchanged while LabelTexts(6) is still set.
-        If AppHelpers.RiseLabel <> "Cndl" Then ToRegTextBox.Text = AppHelpers.RiseLabel
+        If AppHelpers.RiseLabel <> "Cndl" Then LowerPathTextBox.Text = AppHelpers.RiseLabel
         AppHelpers.LabelTexts(6) = AppHelpers.TimeZoneName
     End Sub
 
-    Private Sub ToggleNumberBox(ByVal sender As Object, ByVal e As EventArgs)
-        If DaysCheck.Checked = True Then
-            DaysTextBox.Enabled = True
+    Private Sub ToggleNumberBox(ByVal sender As Object, ByVal e As EventArgs) Handles ShowAircraftTypeCheck.CheckedChanged
+        If ShowAircraftTypeCheck.Checked = True Then
+            PlaceholderTextBox.Enabled = True
         Else
-            DaysTextBox.Enabled = False
+            PlaceholderTextBox.Enabled = False
         End If
     End Sub
 
-    Private Sub ValidateNumberBox(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ValidateNumberBox(ByVal sender As Object, ByVal e As EventArgs) Handles PlaceholderTextBox.Leave
         ' Any non-numeric entry is reset to 31; IsNumeric also accepts forms such as "1.5".
-        If Not IsNumeric(DaysTextBox.Text) Then DaysTextBox.Text = "31"
-        DaysTextBox.Focus()
+        If Not IsNumeric(PlaceholderTextBox.Text) Then PlaceholderTextBox.Text = "31"
+        PlaceholderTextBox.Focus()
     End Sub
 
-    Private Sub ChooseFont(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ChooseFont(ByVal sender As Object, ByVal e As EventArgs) Handles TabOptionButton.Click
         ' The dialog will not offer sizes below 4 points.
-        FontPicker.MinSize = 4
+        FontChooser.MinSize = 4
         ' Passes a copy of the current font so the dialog opens on it.
-        FontPicker.Font = New Font(_currentFont, _currentFont.Style)
+        FontChooser.Font = New Font(_currentFont, _currentFont.Style)
 
-        If FontPicker.ShowDialog = Windows.Forms.DialogResult.OK Then
-            _currentFont = FontPicker.Font
+        If FontChooser.ShowDialog = Windows.Forms.DialogResult.OK Then
+            _currentFont = FontChooser.Font
 
-            FontSampleLabel.Font = _currentFont
+            SampleLabel.Font = _currentFont
             FontInfoLabel.Font = _currentFont
 
             ' Shows, for example, "Arial | Bold | 9.75".
@@ -385,44 +385,44 @@ Partial Public NotInheritable Class OptionsForm
     End Sub
 
     Private Sub OnContactsLoaded(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
-        LogBookStyleCombo.Items.Clear()
+        TabsCombo.Items.Clear()
 
         For Each style As String In _results
-            LogBookStyleCombo.Items.Add(style)
+            TabsCombo.Items.Add(style)
         Next
 
         ' A saved style is shown even if the query did not return it; with no saved style the
         ' first item is used, and an empty list leaves the box blank.
         If Not String.IsNullOrEmpty(AppHelpers.LogBookStyle) Then
-            LogBookStyleCombo.Text = AppHelpers.LogBookStyle
-        ElseIf LogBookStyleCombo.Items.Count > 0 Then
-            LogBookStyleCombo.Text = LogBookStyleCombo.Items(0)
+            TabsCombo.Text = AppHelpers.LogBookStyle
+        ElseIf TabsCombo.Items.Count > 0 Then
+            TabsCombo.Text = TabsCombo.Items(0)
         End If
     End Sub
 
     ''' <summary>
     ''' UsePassword is saved at once, so Cancel does not undo it.
     ''' </summary>
-    Private Sub ToggleUsePassword(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleUsePassword(ByVal sender As Object, ByVal e As EventArgs) Handles EnableCheck.CheckedChanged
         If EnableCheck.Checked Then
             SettingsAccess.Settings.UsePassword = True
             SettingsAccess.Settings.Save()
-            ChangePasswordButton.Enabled = True
+            ServiceButton.Enabled = True
         Else
             SettingsAccess.Settings.UsePassword = False
             SettingsAccess.Settings.Save()
-            ChangePasswordButton.Enabled = False
+            ServiceButton.Enabled = False
         End If
     End Sub
 
-    Private Sub EnableEditing(sender As Object, e As EventArgs)
+    Private Sub EnableEditing(sender As Object, e As EventArgs) Handles ServiceButton.Click
         ValueTextBox.Enabled = True
         PathTextBox.Enabled = True
         NameTextBox.Enabled = True
         ConfigButton.Enabled = True
     End Sub
 
-    Private Sub ChangeBookPassword(sender As Object, e As EventArgs)
+    Private Sub ChangeBookPassword(sender As Object, e As EventArgs) Handles ConfigButton.Click
         ' PathTextBox holds the new password and NameTextBox its confirmation; on a mismatch both
         ' are cleared and the fields stay enabled for another try.
         If PathTextBox.Text <> NameTextBox.Text Then
@@ -458,7 +458,7 @@ Partial Public NotInheritable Class OptionsForm
         ConfigButton.Enabled = False
     End Sub
 
-    Private Sub ChooseSignatureImage(sender As Object, e As EventArgs)
+    Private Sub ChooseSignatureImage(sender As Object, e As EventArgs) Handles PictureButton.Click
         Dim t As String = SettingsAccess.Settings.PicFileName
         ' With no earlier file, the dialog starts in My Pictures.
         If t = String.Empty Then t = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
@@ -522,9 +522,9 @@ Partial Public NotInheritable Class OptionsForm
         Return TryCast(converter.ConvertFrom(imageBytes), Image)
     End Function
 
-    Private Sub RefreshSignature(sender As Object, e As EventArgs)
+    Private Sub RefreshSignature(sender As Object, e As EventArgs) Handles MainTabs.SelectedIndexChanged
         ' Reloads only when the selected tab's caption is exactly "E-Mail".
-        If OptionsTabs.SelectedTab.Text = "E-Mail" Then
+        If MainTabs.SelectedTab.Text = "E-Mail" Then
             Dim signature As String = SettingsAccess.Settings.Signature
             If signature Is Nothing Then signature = String.Empty
             ' A whitespace-only signature counts as empty.
