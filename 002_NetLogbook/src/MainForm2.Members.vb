@@ -44,7 +44,7 @@ Partial Public NotInheritable Class MainForm2
     ' Titles the openers look for among the open child windows: the caption each window gives itself.
     Private Const DataExportTitle As String = "Import / Export"
     Private Const NewDatabaseTitle As String = "New Database"
-    Private Const DetailTitle As String = "Detail"
+    Private Const DetailTitle As String = "Details"
     Private Const DateReportTitle As String = "Flown Legs"
     Private Const RecordsTitle As String = "Records"
     Private Const OptionsTitle As String = "GeneralSettingsDialog"

@@ -1,0 +1,156 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NetLogbook
+Imports Xunit
+
+' The main window, constructed without its start-up (Load/Shown, which the licence gate and the hidden
+' strings stop), its commands run through its own menu items and toolbar buttons.
+Public Class MainWindowTests
+    Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+    Private Shared ReadOnly Settings As NetLogbook.My.MySettings = NetLogbook.My.SettingsAccess.Settings
+
+    ' Answers every modal window that opens while action runs: a file dialog gets the next of files and
+    ' is accepted, any other window (message box, modal screen) is closed. Returns the windows' type names.
+    Private Shared Function RunAnsweringDialogs(action As Action, ParamArray files As String()) As List(Of String)
+        Dim seen As New List(Of String), handled As New HashSet(Of Form), pending As New Queue(Of String)(files)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If Not f.Modal OrElse Not f.Visible OrElse Not handled.Add(f) Then Continue For
+                        seen.Add(f.GetType().Name)
+                        Dim nameBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                        If nameBox IsNot Nothing AndAlso pending.Count > 0 Then
+                            nameBox.Text = pending.Dequeue()
+                            Dim dialog = f
+                            f.BeginInvoke(Sub() CType(dialog.AcceptButton, Button).PerformClick())
+                        Else
+                            f.BeginInvoke(New Action(AddressOf f.Close))
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            action()
+        End Using
+        Return seen
+    End Function
+
+    ' The main window without its start-up (Load, Shown) and without the End that closing it runs.
+    Private Shared Function NewMainWindow() As MainForm2
+        Dim window As New MainForm2
+        For Each joined In {("Load", GetType(EventHandler), "OnMainFormLoad"), ("Shown", GetType(EventHandler), "OnStartup"), ("FormClosing", GetType(FormClosingEventHandler), "OnMainFormClosing")}
+            GetType(Form).GetEvent(joined.Item1).RemoveEventHandler(window, [Delegate].CreateDelegate(joined.Item2, window, joined.Item3))
+        Next
+        Settings.UsePassword = "False"
+        Return window
+    End Function
+
+    Private Shared Function Item(window As MainForm2, name As String) As ToolStripItem
+        Return CType(GetType(MainForm2).GetProperty(name, Hidden).GetValue(window), ToolStripItem)
+    End Function
+
+    ' The data library and a logbook made from the shipped schema, as the start and a new logbook give them.
+    Private Shared Function NewLogbook() As String
+        AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
+            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Dim book As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".ldb")
+        File.WriteAllBytes(book, New Byte() {})
+        Dim con As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
+        Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
+        con.ConnectionString = "Data Source=" & book
+        cmd.Connection = con
+        cmd.CommandText = File.ReadAllText(Path.Combine(dir, "002_NetLogbook", "src", "Schema", "logbook.sql"))
+        con.Open() : cmd.ExecuteNonQuery() : con.Close()
+        Return book
+    End Function
+
+    <Theory>
+    <InlineData("NewRouteToolStripMenuItem", "AirfieldsForm")>
+    <InlineData("NewRoleToolStripMenuItem", "LicenseExpiryForm")>
+    <InlineData("AircraftFlightsToolStripButton", "ReportForm")>
+    <InlineData("FlightsMontionsToolStripMenuItem", "CalculatorForm")>
+    <InlineData("FlightsNotesToolStripMenuItem", "MainForm")>
+    <InlineData("NewSalutationToolStripButton", "EditDialog")>
+    <InlineData("NewFlightNoteToolStripMenuItem", "NewRecordDialog")>
+    <InlineData("AddItem11ToolStripMenuItem", "RecordsForm")>
+    <InlineData("FindToolStripMenuItem", "DetailForm")>
+    <InlineData("EditDatabaseToolStripButton", "NewDatabaseForm")>
+    <InlineData("AttachDatabaseToolStripMenuItem", "ImportForm")>
+    Public Sub MenuCommandOpensItsScreenAsChildWindow(itemName As String, screen As String)
+        Using window = NewMainWindow()
+            RunAnsweringDialogs(Sub() Item(window, itemName).PerformClick())
+            Assert.Equal({screen}, window.MdiChildren.Select(Function(c) c.GetType().Name))
+        End Using
+    End Sub
+
+    ' Cut, Copy and Paste work on the active child window's text box, through the clipboard.
+    <Fact>
+    Public Sub CutCopyAndPasteMoveTextThroughTheClipboard()
+        Using window = NewMainWindow()
+            window.Show()
+            Dim child As New Form With {.MdiParent = window}
+            Dim box As New TextBox With {.Text = "abcdef"}
+            child.Controls.Add(box) : child.Show() : child.ActiveControl = box
+            box.Select(0, 3)
+            window.CutToolStripMenuItem.PerformClick()
+            Assert.Equal("def", box.Text)
+            Assert.Equal("abc", Clipboard.GetText())
+            box.Select(3, 0)
+            window.PasteToolStripMenuItem.PerformClick()
+            Assert.Equal("defabc", box.Text)
+            box.Select(0, 2)
+            window.CopyToolStripMenuItem.PerformClick()
+            Assert.Equal("de", Clipboard.GetText())
+            Assert.Equal("defabc", box.Text)
+        End Using
+    End Sub
+
+    ' Licence Information with no licence stored: the activation screen, then the main window closes.
+    <Fact>
+    Public Sub UnlicensedUserEndsInActivationAndTheWindowCloses()
+        Settings.UserName = String.Empty
+        Dim window = NewMainWindow()
+        Dim seen = RunAnsweringDialogs(Sub() window.LicenseInformationToolStripMenuItem.PerformClick())
+        Assert.Equal("ActivationForm", seen(0))
+        Assert.True(window.IsDisposed)
+    End Sub
+
+    ' File Item 6 backs the logbook up as a gzip .sl5 file; File Item 7 restores it to a new logbook and opens it.
+    <Fact>
+    Public Sub BackupIsRestoredAndOpenedAsTheLogbook()
+        Dim book As String = NewLogbook()
+        Dim backup As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".sl5")
+        Dim restored As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".mdb")
+        Settings.Book = book
+        Using window = NewMainWindow()
+            Dim seen = RunAnsweringDialogs(Sub() window.ToolStripButton6.PerformClick(), backup)
+            Assert.Equal({"DialogForm"}, seen)
+            Assert.Equal(File.ReadAllBytes(book), AppHelpers.DecompressBytes(File.ReadAllBytes(backup)))
+            RunAnsweringDialogs(Sub() window.FileItem7ToolStripMenuItem.PerformClick(), backup, restored)
+            Assert.Equal(File.ReadAllBytes(book), File.ReadAllBytes(restored))
+            Assert.Equal(restored, Settings.Book)
+            Assert.Equal("Logbook: " & restored, window.ToolStatus.Text)
+            Assert.Equal(ConnectionState.Open, AppHelpers.GetCacheValue().State)
+        End Using
+    End Sub
+
+    ' A book picked from the recent list becomes the current book, moves to the top of the list and is opened.
+    <Fact>
+    Public Sub RecentBookIsOpenedAndMovesToTheTop()
+        Dim book As String = NewLogbook(), other As String = NewLogbook()
+        Settings.Recent1 = other : Settings.Recent2 = book : Settings.Recent3 = String.Empty
+        Using window = NewMainWindow()
+            GetType(MainForm2).GetMethod("RebuildRecentMenu", Hidden).Invoke(window, Nothing)
+            Dim recent = window.FileToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "02 - " & book)
+            RunAnsweringDialogs(Sub() recent.PerformClick())
+            Assert.Equal(book, Settings.Book)
+            Assert.Equal({book, other}, {Settings.Recent1, Settings.Recent2})
+            Assert.Equal("Logbook: " & book, window.ToolStatus.Text)
+            Assert.Equal(ConnectionState.Open, AppHelpers.GetCacheValue().State)
+        End Using
+    End Sub
+End Class
