@@ -63,6 +63,11 @@ Namespace DataHost
             Inner.Open()
         End Sub
 
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then Inner.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
             Return Inner.BeginTransaction(isolationLevel)
         End Function

@@ -104,6 +104,12 @@ Namespace Global.System.Data.SqlClient
     End Class
 End Namespace
 
+Namespace Global.System.Data
+    ''' <summary>The table the record editor creates by name and does not use further.</summary>
+    Public Class DataTable
+    End Class
+End Namespace
+
 Namespace Global.System.Data.Common
     Public Class DataCommand
         Inherits HostAdapter

@@ -14,3 +14,5 @@ CREATE TABLE Flags (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     FlagImage BLOB
 );
+-- The logbook styles the main window downloads into the airfields file.
+CREATE TABLE bookStyle (ID INTEGER PRIMARY KEY AUTOINCREMENT, tId INTEGER);
