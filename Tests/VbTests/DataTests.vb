@@ -166,7 +166,7 @@ Public Class DataTests
     Public Sub PrintingLabelsGoInThroughJetPlaceholdersOnAnAceBook()
         ' uCreateOpenLogbook's ACE connection string, password part included.
         Dim book As Object = asm35.CreateInstance("System.Data.OleDb.OleDbConnection")
-        NewDatabase("book.sql", book, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=", ";Jet OLEDB:Database Password=;")
+        NewDatabase("logbook.sql", book, "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=", ";Jet OLEDB:Database Password=;")
         Dim _workCommand As Object = asm35.CreateInstance("System.Data.OleDb.OleDbCommand")
         _workCommand.Connection = book
         _workCommand.Parameters.Add("@Printing_Aircraft", SqlDbType.NVarChar, 20)

@@ -1,4 +1,5 @@
--- The airports database (the airfields file): the tables and columns the program's SQL reads and writes.
+-- The airports database (My.Settings.LocAirfields: the airfields file of the main window and the
+-- logbook screens' airports database): the tables and columns the program's SQL reads and writes.
 CREATE TABLE AIRPORTS (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     Ident NVARCHAR(15) UNIQUE, ICAO NVARCHAR(4), IATA NVARCHAR(3), FAA NVARCHAR(4),
