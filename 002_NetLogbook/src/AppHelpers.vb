@@ -14,6 +14,7 @@ Imports Microsoft.VisualBasic.CompilerServices
 Module AppHelpers
 #Region "Attribute declearation"
     Public HostAssembly As Assembly
+    Public LogBookStyle As String
     Private sessionValue As Object
     Private cacheValue As Object
     Private displayValue As Object
@@ -51,8 +52,6 @@ Module AppHelpers
     Public Margin, MarginTop, MarginBottom, MarginLeft, MarginRight, RowHeight, ColumnGap, ColumnWidth As Integer
     Public BackgroundColor, TextColor, BorderColor, HeaderColor, AccentColor As Color
     Public SelectedDate As DateTime
-
-    Private Declare Ansi Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal url As String, ByVal flags As Integer, ByVal reserved As Integer) As Boolean
 
     Public OptionValues(17) As Long
     Public LabelTexts(8) As String
@@ -905,7 +904,7 @@ Module AppHelpers
             Dim excelApp As Object = CreateObject(StackGuard.cr(-1286622863), String.Empty)
             Dim workbook As Object = CallByName(excelApp, StackGuard.cr(-1286621543), CallType.Get)
             CallByName(excelApp, StackGuard.cr(-1286641971), CallType.Let, False)
-            workbook = GetObject(filePath)
+            workbook = workbook.Open(filePath)
             Dim sheet As Object = CallByName(workbook, StackGuard.cr(-1286671313), CallType.Get, StackGuard.cr(-1286620453))
             Dim result As DataSet = New DataSet
             Dim rowCount As Integer = CInt(CallByName(CallByName(CallByName(sheet, StackGuard.cr(-1286670957), CallType.Get), StackGuard.cr(-1286680861), CallType.Get), StackGuard.cr(-1286636728), CallType.Get))
@@ -1155,8 +1154,7 @@ Module AppHelpers
         'set this to 0 in the event of stray characters
         tripleDes.Padding = PaddingMode.Zeros
 
-        'Cast to CryptoAPITransform to expose the TransformFinalBlock method
-        Dim transform As CryptoAPITransform = CType(tripleDes.CreateEncryptor, CryptoAPITransform)
+        Dim transform As ICryptoTransform = tripleDes.CreateEncryptor
 
         'byte block length
         Dim blockSize As Integer = transform.InputBlockSize
@@ -1183,7 +1181,7 @@ Module AppHelpers
         'If the current CryptoAPITransform can be reused with calling
         ' Dispose first
         If Not transform.CanReuseTransform Then
-            transform.Clear()
+            transform.Dispose()
         End If
         Return output
     End Function
@@ -1244,19 +1242,31 @@ Module AppHelpers
     End Sub
     Public Function IsNetworkAvailable() As Boolean
         Try
-            Return InternetCheckConnection(StackGuard.cr(-1286671078), 1, 0)
+            Return Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
         Catch
             Return False
         End Try
     End Function
-    Public Sub SetControlsEnabled(ByVal enabled As Boolean, ByVal controls As Control())
+    Public Sub SetControlsEnabled(ByVal enabled As Boolean, ByVal ParamArray controls As Control())
         For Each ctrl As Control In controls
             ctrl.Enabled = enabled
         Next
     End Sub
-    Public Sub SetControlsVisible(ByVal visible As Boolean, ByVal controls As Control())
+    Public Sub SetControlsVisible(ByVal visible As Boolean, ByVal ParamArray controls As Control())
         For Each ctrl As Control In controls
             ctrl.Visible = visible
         Next
     End Sub
+    ' ADO and ADOX objects are created by name from the data library.
+    Public ReadOnly Property ComActivator() As Assembly
+        Get
+            Return HostAssembly
+        End Get
+    End Property
+    ' The first date that a printout covers, as the print setup saved it.
+    Public ReadOnly Property FilterValue() As Date
+        Get
+            Return SettingsAccess.Settings.PfromDate
+        End Get
+    End Property
 End Module
