@@ -13,12 +13,13 @@ Public Class MainWindowTests
     ' Answers every modal window that opens while action runs: a file dialog gets the next of files and
     ' is accepted, any other window (message box, modal screen) is closed. Returns the windows' type names.
     Private Shared Function RunAnsweringDialogs(action As Action, ParamArray files As String()) As List(Of String)
-        Dim seen As New List(Of String), handled As New HashSet(Of Form), pending As New Queue(Of String)(files)
+        Dim seen As New List(Of String), handled As New HashSet(Of Form), pending As New Queue(Of String)(files), done As Boolean
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,
                 Sub()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If Not f.Modal OrElse Not f.Visible OrElse Not handled.Add(f) Then Continue For
+                        ' A tick already queued when the timer stopped must leave later windows alone.
+                        If done OrElse f.IsDisposed OrElse Not f.Modal OrElse Not f.Visible OrElse Not handled.Add(f) Then Continue For
                         seen.Add(f.GetType().Name)
                         Dim nameBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                         If nameBox IsNot Nothing AndAlso pending.Count > 0 Then
@@ -30,8 +31,10 @@ Public Class MainWindowTests
                         End If
                     Next
                 End Sub
+            Application.DoEvents() ' windows of earlier tests finish closing first: a modal window owned by one would close with it
             timer.Start()
             action()
+            done = True
         End Using
         Return seen
     End Function
