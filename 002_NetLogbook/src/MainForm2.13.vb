@@ -63,7 +63,7 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub SendSystemReport(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton19.Click
+    Private Sub SendSystemReport(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton19.Click, CrewFlightsToolStripMenuItem.Click
         Try
             Dim msgBody As New System.Text.StringBuilder(StackGuard.cr(-1286710919))
             msgBody.AppendLine()
@@ -228,16 +228,16 @@ Partial Public NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnRunRequested(ByVal sender As Object, ByVal e As EventArgs) Handles CrewFlightsToolStripMenuItem.Click
-        ShowPrintPreview()
+    Private Sub OnRunRequested(ByVal sender As Object, ByVal e As EventArgs) Handles CutToolStripMenuItem.Click
+        uCopy()
     End Sub
 
-    Private Sub OnSecondaryRequested(ByVal sender As Object, ByVal e As EventArgs) Handles PartnersToolStripMenuItem.Click
-        uPrintDialog()
+    Private Sub OnSecondaryRequested(ByVal sender As Object, ByVal e As EventArgs) Handles CopyToolStripMenuItem.Click
+        uPaste()
     End Sub
 
-    Private Sub OnTertiaryRequested(ByVal sender As Object, ByVal e As EventArgs) Handles GroupsToolStripMenuItem.Click
-        ConfigurePrinter()
+    Private Sub OnTertiaryRequested(ByVal sender As Object, ByVal e As EventArgs) Handles PasteToolStripMenuItem.Click
+        uCut()
     End Sub
 
     Private Sub OpenSearchWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewRoleToolStripMenuItem.Click, NewRoleToolStripButton.Click

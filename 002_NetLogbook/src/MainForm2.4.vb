@@ -157,7 +157,7 @@ Partial Public NotInheritable Class MainForm2
 #Region "Clipboard processes"
 
 
-    Private Sub uCut() Handles CutToolStripMenuItem.Click
+    Private Sub uCopy()
         Dim myForm As Form = ActiveMdiChild
         Try
             If myForm IsNot Nothing Then
@@ -175,7 +175,7 @@ Partial Public NotInheritable Class MainForm2
         uUpdateClipboard()
     End Sub
 
-    Private Sub uCopy() Handles CopyToolStripMenuItem.Click
+    Private Sub uPaste()
         Dim myForm As Form = ActiveMdiChild
         Try
             If myForm IsNot Nothing Then
@@ -188,7 +188,7 @@ Partial Public NotInheritable Class MainForm2
         uUpdateClipboard()
     End Sub
 
-    Private Sub uPaste() Handles PasteToolStripMenuItem.Click
+    Private Sub uCut()
         Dim myForm As Form = ActiveMdiChild
         If myForm IsNot Nothing Then
             Try
