@@ -72,4 +72,49 @@ Public Class FamilyATests
             Assert.DoesNotContain(Environment.NewLine, body)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DateFormatDialogReturnsTheChosenOrTypedFormat()
+        Using dialog As New DateFormatDialog()
+            dialog.Show()
+            dialog.CB_FormatSelector.SelectedIndex = 3
+            dialog.BTN_OK.PerformClick()
+            Assert.Equal("dd/MM/yyyy HH:mm", dialog.GetSelectedFormat())
+        End Using
+        Using dialog As New DateFormatDialog()
+            dialog.Show()
+            ' The last item is the custom entry, which opens the free-text box.
+            dialog.CB_FormatSelector.SelectedIndex = dialog.CB_FormatSelector.Items.Count - 1
+            Assert.True(dialog.TB_new_format.Visible)
+            dialog.TB_new_format.Text = "yyyy-MM-dd"
+            Assert.Equal(Date.Now.ToString("yyyy-MM-dd"), dialog.LB_Output.Text)
+            dialog.BTN_OK.PerformClick()
+            Assert.Equal("yyyy-MM-dd", dialog.GetSelectedFormat())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SunTimesTakesThePlacePickedInTheAirfieldDialog()
+        ' The sunrise and sunset texts come from a hidden format string, so they stay empty here;
+        ' the place handed back by the picker is what this form can show.
+        Using sun As New SunTimesForm()
+            sun.Show()
+            AppHelpers.RiseLabel = "EGLL"
+            AppHelpers.Latitude = 51.4775
+            AppHelpers.Longitude = -0.4614
+            sun.UpdateTimer.Enabled = True
+            GetType(SunTimesForm).GetMethod("TimerSunRise_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sun, New Object() {Nothing, EventArgs.Empty})
+            Assert.False(sun.UpdateTimer.Enabled)
+            Assert.Equal(51.4775, sun.LatitudeInput.Degrees, 3)
+            Assert.Equal(-0.4614, sun.LongitudeInput.Degrees, 3)
+            Assert.Equal("Sunrise: EGLL", sun.Text)
+            ' "RecDesign" (the picker closed without a choice) stops the polling and moves nothing.
+            AppHelpers.RiseLabel = "RecDesign"
+            AppHelpers.Latitude = 10
+            sun.UpdateTimer.Enabled = True
+            GetType(SunTimesForm).GetMethod("TimerSunRise_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sun, New Object() {Nothing, EventArgs.Empty})
+            Assert.False(sun.UpdateTimer.Enabled)
+            Assert.Equal(51.4775, sun.LatitudeInput.Degrees, 3)
+        End Using
+    End Sub
 End Class
