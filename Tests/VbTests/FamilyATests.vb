@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports NetLogbook
@@ -7,6 +8,38 @@ Imports Xunit
 ' unlicensed user can run.
 Public Class FamilyATests
     Private Shared ReadOnly Settings As NetLogbook.My.MySettings = NetLogbook.My.MySettings.GetInstance()
+
+    ''' <summary>A new database through the data library the program loads, made the cache and session connection.</summary>
+    Private Shared Function NewDatabase(ByVal ddl As String) As Object
+        If AppHelpers.HostAssembly Is Nothing Then AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
+        Dim con As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
+        con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.GetTempFileName()
+        Query(con, ddl)
+        AppHelpers.SetCacheValue(con)
+        AppHelpers.SetSessionValue(con)
+        Return con
+    End Function
+
+    Private Shared Function Query(ByVal con As Object, ByVal sql As String) As Object
+        Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
+        cmd.Connection = con
+        cmd.CommandText = sql
+        con.Open()
+        Try
+            Return cmd.ExecuteScalar()
+        Finally
+            con.Close()
+        End Try
+    End Function
+
+    ''' <summary>Lets the form's background workers finish and their completion handlers run.</summary>
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
+        Dim giveUp As Date = Now.AddSeconds(10)
+        Do Until done() OrElse Now > giveUp
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
 
     Private Shared Function Key(form As Form, text As String) As Button
         Return form.Controls.OfType(Of Button)().First(Function(b) b.Text = text)
@@ -115,6 +148,91 @@ Public Class FamilyATests
             GetType(SunTimesForm).GetMethod("TimerSunRise_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sun, New Object() {Nothing, EventArgs.Empty})
             Assert.False(sun.UpdateTimer.Enabled)
             Assert.Equal(51.4775, sun.LatitudeInput.Degrees, 3)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DateReportListsFlownLegsNewestFirst()
+        NewDatabase("CREATE TABLE Flights (Flight_To TEXT, Flight_Date DATETIME);" &
+                    "INSERT INTO Flights VALUES ('EGLL', '" & Today.AddDays(-5).ToString("yyyy-MM-dd") & "');" &
+                    "INSERT INTO Flights VALUES ('EGKK', '" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "')")
+        Using report As New DateReportForm()
+            report.Show()
+            report.OptionTwo.PerformClick()
+            WaitFor(Function() report.ReportBox.Visible)
+            Dim legs() As String = report.ReportBox.Text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal(2, legs.Length)
+            Assert.StartsWith("EGKK", legs(0))
+            Assert.Contains(Today.AddDays(-1).ToString("dd/MM/yyyy"), legs(0))
+            Assert.Contains("Yesterday", legs(0))
+            Assert.Contains("5 days ago", legs(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AirfieldEditorAddsAnAirport()
+        Dim con As Object = NewDatabase("CREATE TABLE Airports (AirfieldName TEXT, SecondName TEXT, Name TEXT, [End of RM] TEXT, Location TEXT, LatD REAL, LonD REAL, Other TEXT PRIMARY KEY);" &
+                                        "INSERT INTO Airports VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.47, -0.46, 'NEW0007')")
+        ' No key handed in: the editor opens on a new record, numbered after the highest key.
+        AppHelpers.TimeZoneName = String.Empty
+        Using editor As New AirfieldEditor()
+            editor.Show()
+            WaitFor(Function() editor.SaveButton.Enabled)
+            Assert.Equal("NEW0008", editor.KeyTextBox.Text)
+            editor.NameTextBox.Text = "Gatwick"
+            editor.SecondNameTextBox.Text = "London"
+            editor.CodeTextBox.Text = "egkk"
+            editor.LatitudeControl.Degrees = 51.15
+            editor.LongitudeControl.Degrees = -0.19
+            editor.SaveButton.PerformClick()
+            Assert.False(editor.SaveButton.Enabled)
+        End Using
+        Assert.Equal("EGKK", Query(con, "SELECT Name FROM Airports WHERE AirfieldName = 'Gatwick'"))
+        Assert.Equal(51.15, CDbl(Query(con, "SELECT LatD FROM Airports WHERE Other = 'NEW0008'")), 2)
+    End Sub
+
+    <Fact>
+    Public Sub PersonEditorSavesANewPerson()
+        Dim con As Object = NewDatabase("CREATE TABLE tblPeople (txtPeople_Initial_LastName TEXT, txtPeople_LastName TEXT, txtPeople_MiddleName TEXT, " &
+            "txtPeople_FirstName TEXT, txtPeople_Unique TEXT, txtPeople_Unit TEXT, txtPeople_CP TEXT, txtPeople_Grade TEXT, txtPeople_Nation1 TEXT, " &
+            "txtPeople_Nation2 TEXT, txtPeople_Prefix1 TEXT, txtPeople_Prefix2 TEXT, txtPeople_Rank1 TEXT, txtPeople_Rank2 TEXT, txtPeople_Ref1 TEXT, " &
+            "txtPeople_Ref2 TEXT, txtPeople_Ref3 TEXT, txtPeople_Ref4 TEXT, txtPeople_Notes TEXT, imgPicFrom BLOB);" &
+            "INSERT INTO tblPeople (txtPeople_Initial_LastName) VALUES ('A Jones')")
+        ' A new name comes in from the caller (RecordEditorForm's crew lookups) through LicenseKey
+        ' and is added to the list of those stored.
+        AppHelpers.LicenseKey = "J Smith"
+        Using editor As New PersonEditorForm()
+            editor.Show()
+            WaitFor(Function() editor.EditButton.Enabled)
+            editor.EditButton.PerformClick()
+            ' Edit splits "J Smith" into the two name boxes.
+            Assert.Equal("J", editor.txtFam2.Text)
+            Assert.Equal("Smith", editor.NameBox.Text)
+            editor.CodeBox.Text = "John"
+            editor.SaveButton.PerformClick()
+        End Using
+        Assert.Equal("John", Query(con, "SELECT txtPeople_FirstName FROM tblPeople WHERE txtPeople_Initial_LastName = 'J Smith'"))
+        Assert.Equal("Smith", Query(con, "SELECT txtPeople_MiddleName FROM tblPeople WHERE txtPeople_Initial_LastName = 'J Smith'"))
+    End Sub
+
+    <Fact>
+    Public Sub LicenseExpiryFormListsTheExpiryRows()
+        NewDatabase("CREATE TABLE AGGRPRIVS (ID INTEGER PRIMARY KEY, Title TEXT, StartDate DATETIME, EndDate DATETIME, UserName TEXT, LicenceKey TEXT, " &
+                    "Notes1 TEXT, Notes2 TEXT, Notes3 TEXT, Notes4 TEXT, Reference TEXT, Seats TEXT, Cost TEXT, ExpiryDate DATETIME, SupplierName TEXT, " &
+                    "SupplierNotes1 TEXT, SupplierNotes2 TEXT, SupplierNotes3 TEXT, SupplierNotes4 TEXT, SupplierRef TEXT);" &
+                    "CREATE TABLE EXPIRY (Item TEXT, ExpiryFrom DATETIME, ExpiryTo DATETIME);" &
+                    "INSERT INTO AGGRPRIVS (Title, UserName, LicenceKey) VALUES ('CPL', 'Pilot', 'K1');" &
+                    "INSERT INTO EXPIRY VALUES ('Medical', '2026-01-10', '2027-01-10');" &
+                    "INSERT INTO EXPIRY VALUES ('SEP rating', '2026-02-01', '2028-02-01')")
+        Using expiry As New LicenseExpiryForm()
+            expiry.Show()
+            WaitFor(Function() expiry.TitleTextBox.Text = "CPL")
+            ' Two stored rows and the grid's blank new-row line.
+            Assert.Equal(3, expiry.UserGrid.RowCount)
+            Assert.Equal("Medical", expiry.UserGrid.Rows(0).Cells(0).Value)
+            Assert.Equal(New Date(2027, 1, 10), CDate(expiry.UserGrid.Rows(0).Cells(2).Value))
+            ' The end picker cannot go before the latest expiry date.
+            Assert.Equal(New Date(2028, 2, 1), expiry.EndDatePicker.MinDate.Date)
         End Using
     End Sub
 End Class
