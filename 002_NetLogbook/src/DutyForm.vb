@@ -487,7 +487,7 @@ Public NotInheritable Class DutyForm
 
         ' Days after the last record, up to SelectedDate plus MarginTop, get empty rows that keep
         ' rolling the windows on.
-        j = DateAdd(DateInterval.Day, 1, CDate(DutyGrid.Rows(DutyGrid.Rows.Count - 2).Cells(1).Value))
+        j = DateAdd(DateInterval.Day, 1, Date.ParseExact(CStr(DutyGrid.Rows(DutyGrid.Rows.Count - 2).Cells(1).Value), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
         lastDate = DateAdd(DateInterval.Day, MarginTop, SelectedDate)
         While j < lastDate
             bldCounter += 1

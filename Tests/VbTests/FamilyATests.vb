@@ -235,4 +235,23 @@ Public Class FamilyATests
             Assert.Equal(New Date(2028, 2, 1), expiry.EndDatePicker.MinDate.Date)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DutyFormListsTheScheduleAroundToday()
+        Dim day As String = Today.AddDays(-3).ToString("yyyy-MM-dd")
+        Dim con As Object = NewDatabase("CREATE TABLE SchedDays (ID INTEGER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT, " &
+                                        "ArrDateZ DATETIME, DepFltZ TEXT, ArrFltZ TEXT, SchedNumber INTEGER, ShiftOrDayIndicator INTEGER);" &
+                                        "INSERT INTO SchedDays (SchedDate, DepDateZ, ShiftOrDay, Note, ShiftOrDayIndicator) VALUES ('" & day & "', '" & day & "', 1, 'Early', 1)")
+        Settings.LocDuty = con.DataSource
+        AppHelpers.Margin = 7
+        AppHelpers.MarginTop = 7
+        Using duty As New DutyForm()
+            duty.Show()
+            Dim shown As DataGridViewRow = duty.DutyGrid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "SHIFT".Equals(r.Cells(4).Value))
+            Assert.Equal(Today.AddDays(-3).ToString("dd/MM/yyyy"), shown.Cells(1).Value)
+            Assert.Equal("Early", shown.Cells(9).Value)
+        End Using
+        ' Load copied the shift type into the schedule number of the flagged day.
+        Assert.Equal(1L, CLng(Query(con, "SELECT SchedNumber FROM SchedDays")))
+    End Sub
 End Class
