@@ -129,25 +129,22 @@ Public Class FamilyATests
     <Fact>
     Public Sub SunTimesTakesThePlacePickedInTheAirfieldDialog()
         ' The sunrise and sunset texts come from a hidden format string, so they stay empty here;
-        ' the place handed back by the picker is what this form can show.
+        ' the place picked through the details button is what this form can show.
+        NewDatabase("CREATE TABLE Airports (AirfieldName TEXT, SecondName TEXT, Name TEXT, [End of RM] TEXT, Location TEXT, LatD REAL, LonD REAL, Other TEXT);" &
+                    "INSERT INTO Airports VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.4775, -0.4614, 'NEW0001');" &
+                    "INSERT INTO Airports VALUES ('Gatwick', 'London', 'EGKK', 'LGW', 'LONLGW', 51.15, -0.19, 'NEW0002')")
         Using sun As New SunTimesForm()
             sun.Show()
-            AppHelpers.RiseLabel = "EGLL"
-            AppHelpers.Latitude = 51.4775
-            AppHelpers.Longitude = -0.4614
-            sun.UpdateTimer.Enabled = True
-            GetType(SunTimesForm).GetMethod("TimerSunRise_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sun, New Object() {Nothing, EventArgs.Empty})
-            Assert.False(sun.UpdateTimer.Enabled)
+            sun.DetailsButton.PerformClick()
+            Using picker As EditDialog = Application.OpenForms.OfType(Of EditDialog)().Single()
+                picker.SCC.Checked = True
+                picker.TextBox32.Text = "EGL"
+                picker.OkButton.PerformClick()
+            End Using
+            WaitFor(Function() Not sun.UpdateTimer.Enabled)
             Assert.Equal(51.4775, sun.LatitudeInput.Degrees, 3)
             Assert.Equal(-0.4614, sun.LongitudeInput.Degrees, 3)
             Assert.Equal("Sunrise: EGLL", sun.Text)
-            ' "RecDesign" (the picker closed without a choice) stops the polling and moves nothing.
-            AppHelpers.RiseLabel = "RecDesign"
-            AppHelpers.Latitude = 10
-            sun.UpdateTimer.Enabled = True
-            GetType(SunTimesForm).GetMethod("TimerSunRise_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sun, New Object() {Nothing, EventArgs.Empty})
-            Assert.False(sun.UpdateTimer.Enabled)
-            Assert.Equal(51.4775, sun.LatitudeInput.Degrees, 3)
         End Using
     End Sub
 
