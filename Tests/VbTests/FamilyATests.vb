@@ -9,12 +9,22 @@ Imports Xunit
 Public Class FamilyATests
     Private Shared ReadOnly Settings As NetLogbook.My.MySettings = NetLogbook.My.MySettings.GetInstance()
 
-    ''' <summary>A new database through the data library the program loads, made the cache and session connection.</summary>
-    Private Shared Function NewDatabase(ByVal ddl As String) As Object
+    ''' <summary>
+    ''' A new database from a shipped schema (or, given no schema, from the DDL alone) through the data
+    ''' library the program loads, made the cache and session connection; sql then adds rows.
+    ''' </summary>
+    Private Shared Function NewDatabase(ByVal schema As String, ByVal sql As String) As Object
         If AppHelpers.HostAssembly Is Nothing Then AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
         Dim con As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
         con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.GetTempFileName()
-        Query(con, ddl)
+        If schema <> String.Empty Then
+            Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+            Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
+                dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+            Loop
+            Query(con, File.ReadAllText(Path.Combine(dir, "002_NetLogbook", "src", "Schema", schema)))
+        End If
+        Query(con, sql)
         AppHelpers.SetCacheValue(con)
         AppHelpers.SetSessionValue(con)
         Return con
@@ -130,9 +140,8 @@ Public Class FamilyATests
     Public Sub SunTimesTakesThePlacePickedInTheAirfieldDialog()
         ' The sunrise and sunset texts come from a hidden format string, so they stay empty here;
         ' the place picked through the details button is what this form can show.
-        NewDatabase("CREATE TABLE Airports (AirfieldName TEXT, SecondName TEXT, Name TEXT, [End of RM] TEXT, Location TEXT, LatD REAL, LonD REAL, Other TEXT);" &
-                    "INSERT INTO Airports VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.4775, -0.4614, 'NEW0001');" &
-                    "INSERT INTO Airports VALUES ('Gatwick', 'London', 'EGKK', 'LGW', 'LONLGW', 51.15, -0.19, 'NEW0002')")
+        NewDatabase("airports.sql", "INSERT INTO AIRPORTS (AirfieldName, Name, LatD, LonD, Other) VALUES ('Heathrow', 'EGLL', 51.4775, -0.4614, 'NEW0001');" &
+                                    "INSERT INTO AIRPORTS (AirfieldName, Name, LatD, LonD, Other) VALUES ('Gatwick', 'EGKK', 51.15, -0.19, 'NEW0002')")
         Using sun As New SunTimesForm()
             sun.Show()
             sun.DetailsButton.PerformClick()
@@ -150,9 +159,8 @@ Public Class FamilyATests
 
     <Fact>
     Public Sub DateReportListsFlownLegsNewestFirst()
-        NewDatabase("CREATE TABLE Flights (Flight_To TEXT, Flight_Date DATETIME);" &
-                    "INSERT INTO Flights VALUES ('EGLL', '" & Today.AddDays(-5).ToString("yyyy-MM-dd") & "');" &
-                    "INSERT INTO Flights VALUES ('EGKK', '" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "')")
+        NewDatabase("logbook.sql", "INSERT INTO Flights (Flight_To, Flight_Date) VALUES ('EGLL', '" & Today.AddDays(-5).ToString("yyyy-MM-dd") & "');" &
+                                   "INSERT INTO Flights (Flight_To, Flight_Date) VALUES ('EGKK', '" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "')")
         Using report As New DateReportForm()
             report.Show()
             report.OptionTwo.PerformClick()
@@ -168,8 +176,8 @@ Public Class FamilyATests
 
     <Fact>
     Public Sub AirfieldEditorAddsAnAirport()
-        Dim con As Object = NewDatabase("CREATE TABLE Airports (AirfieldName TEXT, SecondName TEXT, Name TEXT, [End of RM] TEXT, Location TEXT, LatD REAL, LonD REAL, Other TEXT PRIMARY KEY);" &
-                                        "INSERT INTO Airports VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.47, -0.46, 'NEW0007')")
+        Dim con As Object = NewDatabase("airports.sql", "INSERT INTO AIRPORTS (AirfieldName, SecondName, Name, [End of RM], Location, LatD, LonD, Other) " &
+                                                        "VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.47, -0.46, 'NEW0007')")
         ' No key handed in: the editor opens on a new record, numbered after the highest key.
         AppHelpers.TimeZoneName = String.Empty
         Using editor As New AirfieldEditor()
@@ -190,11 +198,7 @@ Public Class FamilyATests
 
     <Fact>
     Public Sub PersonEditorSavesANewPerson()
-        Dim con As Object = NewDatabase("CREATE TABLE tblPeople (txtPeople_Initial_LastName TEXT, txtPeople_LastName TEXT, txtPeople_MiddleName TEXT, " &
-            "txtPeople_FirstName TEXT, txtPeople_Unique TEXT, txtPeople_Unit TEXT, txtPeople_CP TEXT, txtPeople_Grade TEXT, txtPeople_Nation1 TEXT, " &
-            "txtPeople_Nation2 TEXT, txtPeople_Prefix1 TEXT, txtPeople_Prefix2 TEXT, txtPeople_Rank1 TEXT, txtPeople_Rank2 TEXT, txtPeople_Ref1 TEXT, " &
-            "txtPeople_Ref2 TEXT, txtPeople_Ref3 TEXT, txtPeople_Ref4 TEXT, txtPeople_Notes TEXT, imgPicFrom BLOB);" &
-            "INSERT INTO tblPeople (txtPeople_Initial_LastName) VALUES ('A Jones')")
+        Dim con As Object = NewDatabase("logbook.sql", "INSERT INTO tblPeople (txtPeople_Initial_LastName) VALUES ('A Jones')")
         ' A new name comes in from the caller (RecordEditorForm's crew lookups) through LicenseKey
         ' and is added to the list of those stored.
         AppHelpers.LicenseKey = "J Smith"
@@ -214,13 +218,9 @@ Public Class FamilyATests
 
     <Fact>
     Public Sub LicenseExpiryFormListsTheExpiryRows()
-        NewDatabase("CREATE TABLE AGGRPRIVS (ID INTEGER PRIMARY KEY, Title TEXT, StartDate DATETIME, EndDate DATETIME, UserName TEXT, LicenceKey TEXT, " &
-                    "Notes1 TEXT, Notes2 TEXT, Notes3 TEXT, Notes4 TEXT, Reference TEXT, Seats TEXT, Cost TEXT, ExpiryDate DATETIME, SupplierName TEXT, " &
-                    "SupplierNotes1 TEXT, SupplierNotes2 TEXT, SupplierNotes3 TEXT, SupplierNotes4 TEXT, SupplierRef TEXT);" &
-                    "CREATE TABLE EXPIRY (Item TEXT, ExpiryFrom DATETIME, ExpiryTo DATETIME);" &
-                    "INSERT INTO AGGRPRIVS (Title, UserName, LicenceKey) VALUES ('CPL', 'Pilot', 'K1');" &
-                    "INSERT INTO EXPIRY VALUES ('Medical', '2026-01-10', '2027-01-10');" &
-                    "INSERT INTO EXPIRY VALUES ('SEP rating', '2026-02-01', '2028-02-01')")
+        NewDatabase("logbook.sql", "INSERT INTO AGGRPRIVS (Title, UserName, LicenceKey) VALUES ('CPL', 'Pilot', 'K1');" &
+                    "INSERT INTO EXPIRY (Item, ExpiryFrom, ExpiryTo) VALUES ('Medical', '2026-01-10', '2027-01-10');" &
+                    "INSERT INTO EXPIRY (Item, ExpiryFrom, ExpiryTo) VALUES ('SEP rating', '2026-02-01', '2028-02-01')")
         Using expiry As New LicenseExpiryForm()
             expiry.Show()
             WaitFor(Function() expiry.TitleTextBox.Text = "CPL")
@@ -236,7 +236,8 @@ Public Class FamilyATests
     <Fact>
     Public Sub DutyFormListsTheScheduleAroundToday()
         Dim day As String = Today.AddDays(-3).ToString("yyyy-MM-dd")
-        Dim con As Object = NewDatabase("CREATE TABLE SchedDays (ID INTEGER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT, " &
+        ' The schedule is its own file, made by the DutyForm's DDL (CreateSchedDef).
+        Dim con As Object = NewDatabase(String.Empty, "CREATE TABLE SchedDays (ID INTEGER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT, " &
                                         "ArrDateZ DATETIME, DepFltZ TEXT, ArrFltZ TEXT, SchedNumber INTEGER, ShiftOrDayIndicator INTEGER);" &
                                         "INSERT INTO SchedDays (SchedDate, DepDateZ, ShiftOrDay, Note, ShiftOrDayIndicator) VALUES ('" & day & "', '" & day & "', 1, 'Early', 1)")
         Settings.LocDuty = con.DataSource
