@@ -1,8 +1,9 @@
 ''' <summary>
 ''' Dialog that adds one simulator row, or copies the fields of an existing simulator under a new
-''' type code. The database objects are created on load and used late-bound.
+''' type code. The database objects are created on load and used late-bound. TimeEntryForm's
+''' aircraft button opens it by this name (the file keeps its first name).
 ''' </summary>
-Public NotInheritable Class EntryForm
+Public NotInheritable Class ProfileForm
 
     ''' <summary>
     ''' Declared As Object, so every member used on these is resolved at run time, and a missing
@@ -11,6 +12,15 @@ Public NotInheritable Class EntryForm
     Private aConnection As Object
     Private aAdapter As Object
     Private aCommandBuilder As Object
+
+    ''' <summary>
+    ''' The type code box, under the name TimeEntryForm fills it by before showing this dialog.
+    ''' </summary>
+    Friend ReadOnly Property ProfileNameTextBox As TextBox
+        Get
+            Return txtModel
+        End Get
+    End Property
 
     Private Sub dbOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dbOK.Click
 

@@ -1,9 +1,10 @@
 Imports System.Text
 
 ''' <summary>
-''' Modal error dialog; the caller sets ReportedException before showing it.
+''' Modal error dialog; the caller sets ReportedException before showing it. MainForm2's support
+''' command opens it by this name (the file keeps its first name).
 ''' </summary>
-Public NotInheritable Class ErrorReportForm
+Public NotInheritable Class SupportDialog
     Private _reportedException As System.Exception
     Private _isFirstRun As Boolean = True
 

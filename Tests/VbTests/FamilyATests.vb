@@ -104,13 +104,13 @@ Public Class FamilyATests
 
     <Fact>
     Public Sub ErrorReportTextIsOneLineWithTheException()
-        Using report As New ErrorReportForm()
+        Using report As New SupportDialog()
             Try
                 Throw New InvalidOperationException("wheels up")
             Catch ex As Exception
                 report.ReportedException = ex
             End Try
-            Dim body As String = CStr(GetType(ErrorReportForm).GetMethod("MakeExceptionBody", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, Nothing))
+            Dim body As String = CStr(GetType(SupportDialog).GetMethod("MakeExceptionBody", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, Nothing))
             Assert.Contains("wheels up", body)
             Assert.DoesNotContain(Environment.NewLine, body)
         End Using
