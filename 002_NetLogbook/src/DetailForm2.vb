@@ -42,6 +42,7 @@ Public Class DetailForm2
     Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         If weekAdapter Is Nothing Then Return
         WeekGrid.EndEdit()
+        Me.BindingContext(weekTable).EndCurrentEdit()
         weekAdapter.Update(weekTable)
         For Each child As Form In If(Me.MdiParent?.MdiChildren, New Form() {})
             If TypeOf child Is DutyForm Then CType(child, DutyForm).RefreshGrid()
