@@ -348,7 +348,7 @@ L0:
         Catch
             gafldID = ""
         End Try
-        Dim EARF As New EditAirfields
+        Dim EARF As New AirfieldEditor
         ' The selector is hidden while the editor is open modally. Setting Txt afterwards searches
         ' again for gname.
         Me.Hide()
@@ -360,9 +360,9 @@ L0:
 
     Private Sub ButAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButAdd.Click
         gafldID = ""
-        Dim EARF As New EditAirfields
+        Dim EARF As New AirfieldEditor
         ' The editor's Add button is clicked before the editor is shown.
-        EARF.ButAdd.PerformClick()
+        EARF.AddButton.PerformClick()
         Me.Hide()
         EARF.ShowDialog()
         Me.Show()

@@ -77,8 +77,8 @@ Public Class Cover
         ' expiry date, hidden.
         ExpiryDGV.ColumnCount = 2
 
-        Dim CalColumn As New CalendarColumn()
-        Dim CalColumn2 As New CalendarColumn()
+        Dim CalColumn As New ExpiryColumn()
+        Dim CalColumn2 As New ExpiryColumn()
 
         ExpiryDGV.Columns.Insert(1, CalColumn)
         ExpiryDGV.Columns.Insert(2, CalColumn2)

@@ -69,4 +69,8 @@ Partial Public Class FrmImportExport
         sqlbuilder3.DataAdapter = SQLceDAaircraft
     End Sub
     
+    ' A workbook with the Flights, Simulator and Aircraft sheets and their headers: AppHelpers.ExportWorkbook.
+    Private Sub CreateXLS(ByVal fileName As String, ByVal version As Integer, ByVal xlApp As Object, ByVal xlBook As Object, ByVal xlSheet As Object)
+        ExportWorkbook(fileName, version, xlApp, xlBook, xlSheet)
+    End Sub
 End Class

@@ -225,7 +225,7 @@ Public Class ImportPPC
           F3.CBregistration.Text = areg
         Else    ' if registration not in list
           MsgBox("Add Aircraft Details for " & areg, , "Add Aircraft")
-          Dim aircraf As Aircraft = New Aircraft()
+          Dim aircraf As AddAircraft = New AddAircraft()
           aircraf.ShowDialog()
           F3.LoadRegs()   ' load new registrations list and look for last reg
           If gReg <> "" Then

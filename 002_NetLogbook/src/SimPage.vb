@@ -122,16 +122,16 @@ Public Class SimPage
             ' "Simulator Entry" is told to find the row and brought to the front.
             For ix = 0 To Me.MdiParent.MdiChildren.Length - 1  ' look for a property of owner class called mdichildren(ix), class being common mdi child
                 If Me.MdiParent.MdiChildren(ix).Text = "Simulator Entry" Then
-                    DirectCast(Me.MdiParent.MdiChildren(ix), SimEntry).FindEntry(rn)
+                    DirectCast(Me.MdiParent.MdiChildren(ix), RecordEditorForm).MoveToRecord(rn)
                     alreadyopen = True
                     Me.MdiParent.MdiChildren(ix).BringToFront()
                 End If
             Next
             If alreadyopen = False Then
-                Dim x As New SimEntry
+                Dim x As New RecordEditorForm
                 x.MdiParent = Me.MdiParent
                 x.Show()
-                x.FindEntry(rn)
+                x.MoveToRecord(rn)
             End If
         Catch
         End Try

@@ -1,0 +1,39 @@
+''' <summary>
+''' Adds an aircraft to the logbook's aircraft table: its registration (TxtREG) and make. OK stores
+''' it and leaves the registration in gReg; Cancel stores nothing.
+''' </summary>
+Public Class AddAircraft
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtREG As New TextBox With {.Location = New Point(90, 12), .Width = 150, .CharacterCasing = CharacterCasing.Upper}
+    Friend WithEvents TxtMake As New TextBox With {.Location = New Point(90, 40), .Width = 150}
+    Friend WithEvents ButOK As New Button With {.Text = "OK", .Location = New Point(84, 72)}
+    Friend WithEvents ButCancel As New Button With {.Text = "Cancel", .Location = New Point(165, 72), .DialogResult = DialogResult.Cancel}
+
+    Public Sub New()
+        Text = "Add Aircraft"
+        ClientSize = New Size(255, 106)
+        FormBorderStyle = FormBorderStyle.FixedDialog
+        Controls.AddRange(New Control() {New Label With {.Text = "Registration", .Location = New Point(8, 15)}, TxtREG,
+                                         New Label With {.Text = "Make", .Location = New Point(8, 43)}, TxtMake, ButOK, ButCancel})
+        AcceptButton = ButOK
+        CancelButton = ButCancel
+    End Sub
+
+    Private Sub ButOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButOK.Click
+        If Trim(TxtREG.Text) = "" Then Exit Sub
+        Dim com As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeCommand")
+        com.Connection = LogEntryCon
+        com.CommandText = "INSERT INTO aircraft (registration, make) VALUES (@reg, @make)"
+        com.Parameters.AddWithValue("@reg", Trim(TxtREG.Text))
+        com.Parameters.AddWithValue("@make", Trim(TxtMake.Text))
+        LogEntryCon.Open()
+        Try
+            com.ExecuteNonQuery()
+        Finally
+            LogEntryCon.Close()
+        End Try
+        gReg = Trim(TxtREG.Text)
+        DialogResult = DialogResult.OK
+    End Sub
+End Class
