@@ -291,10 +291,12 @@ Public Class Find
         AddHandler Me.ListSource.MouseDown, AddressOf List_MouseDown
         AddHandler Me.ListSource.DragDrop, AddressOf List_DragDrop
         AddHandler Me.ListSource.DragOver, AddressOf List_DragOver
+        AddHandler Me.ListSource.DragLeave, AddressOf List_DragLeave
 
         AddHandler Me.ListSelected.MouseDown, AddressOf List_MouseDown
         AddHandler Me.ListSelected.DragDrop, AddressOf List_DragDrop
         AddHandler Me.ListSelected.DragOver, AddressOf List_DragOver
+        AddHandler Me.ListSelected.DragLeave, AddressOf List_DragLeave
         ' Nineteen headers. Their order sets the meaning of each FGTotal cell filled in
         ' ButGenerate_Click.
         tl(0) = "Day" & vbCrLf & "PIC"
