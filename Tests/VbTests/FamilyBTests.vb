@@ -1,0 +1,155 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NetLogbook
+Imports Xunit
+
+''' <summary>
+''' The family-B screens on logbook and airfield databases made from the shipped schema, through
+''' their own handlers. An unlicensed user: the licence level stays as the program finds it.
+''' </summary>
+Public Class FamilyBTests
+
+    Private Shared Function SchemaFile(ByVal name As String) As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
+            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return Path.Combine(dir, "002_NetLogbook", "src", "Schema", name)
+    End Function
+
+    ''' <summary>Points con at a new database file made from a shipped schema; returns the file.</summary>
+    Friend Shared Function NewDatabase(ByVal schema As String, ByVal con As Object) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        IO.File.WriteAllBytes(file, New Byte() {})
+        con.ConnectionString = "Data Source=" & file
+        Exec(con, IO.File.ReadAllText(SchemaFile(schema)))
+        Return file
+    End Function
+
+    ''' <summary>Runs sql on con with the values as @p0, @p1, ... and returns the first value of the result.</summary>
+    Friend Shared Function Exec(ByVal con As Object, ByVal sql As String, ParamArray values() As Object) As Object
+        Dim cmd As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeCommand")
+        cmd.Connection = con
+        cmd.CommandText = sql
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        con.Open()
+        Try
+            Return cmd.ExecuteScalar()
+        Finally
+            con.Close()
+        End Try
+    End Function
+
+    ''' <summary>A logbook with aircraft G-ABCD and Heathrow and Gatwick airfields, and these flights from Heathrow to Gatwick.</summary>
+    Friend Shared Sub NewLogbook(ParamArray departures() As Date)
+        NetLogbook.My.Settings.Book = NewDatabase("logbook.sql", LogEntryCon)
+        NewDatabase("airports.sql", SecureCon)
+        Exec(LogEntryCon, "INSERT INTO aircraft (registration, make) VALUES ('G-ABCD', 'Piper')")
+        Exec(SecureCon, "INSERT INTO AIRPORTS (Ident, ICAO, IATA, FAA, AName, SName, lat, lon) VALUES ('EGLL', 'EGLL', 'LHR', '', 'London Heathrow', 'Heathrow', 51.47, -0.45)")
+        Exec(SecureCon, "INSERT INTO AIRPORTS (Ident, ICAO, IATA, FAA, AName, SName, lat, lon) VALUES ('EGKK', 'EGKK', 'LGW', '', 'London Gatwick', 'Gatwick', 51.15, -0.18)")
+        For Each atd As Date In departures
+            Exec(LogEntryCon, "INSERT INTO log_entry (reg, p1, p2, [from], [to], FromID, ToID, atd, ata, dp1, dp1s, dp2, dd, np1, np1s, np2, nd, IFR, other, Xctry, InstD, InstN, TOday, TOnight, LAday, LAnight, App, remarks) " &
+                 "VALUES ('G-ABCD', 'Self', 'A Pilot', 'Heathrow', 'Gatwick', 'EGLL', 'EGKK', @p0, @p1, 90, 0, 0, 0, 15, 0, 0, 0, 0, 0, 105, 0, 0, 1, 0, 0, 1, 'ILS', 'ok')", atd, atd.AddMinutes(105))
+        Next
+    End Sub
+
+    ' Raises a protected event method (OnLeave, OnTick) the way a user or the clock would.
+    Friend Shared Sub Raise(ByVal target As Object, ByVal method As String)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {GetType(EventArgs)}, Nothing).Invoke(target, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub LogEntryStepsEditsAddsAndDeletesFlights()
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0), New Date(2026, 1, 2, 10, 0, 0))
+        Using answers As New Answerer(), le As New Log_Entry()
+            le.Show()
+            Assert.Equal("Entry 2 of 2", le.TxtNav.Text)
+            le.ButBackOne.PerformClick()
+            Assert.Equal("Entry 1 of 2", le.TxtNav.Text)
+            Assert.Equal("Heathrow", le.TxtFrom.Text)
+            Assert.Equal({"G-ABCD"}, le.CBregistration.Items.Cast(Of String).ToArray())
+
+            ' Edit: the arrival airfield typed by its IATA code is found and stored by ident.
+            le.ButEdit.PerformClick()
+            le.TxtTo.Text = "LHR"
+            Raise(le.TxtTo, "OnLeave")
+            Assert.Equal("Heathrow", le.TxtTo.Text)
+            Raise(le.Timer1, "OnTick")
+            Assert.Equal("1:45", le.LabTBS1.Text)
+            le.ButUpdate.PerformClick()
+            Assert.Equal("EGLL", Exec(LogEntryCon, "SELECT ToID FROM log_entry WHERE atd = @p0", New Date(2026, 1, 1, 10, 0, 0)))
+
+            le.ButAdd.PerformClick()
+            Assert.Equal("Entry 3 of 3", le.TxtNav.Text)
+            le.ButUpdate.PerformClick()
+            le.ButDelete.PerformClick()
+            Assert.Contains("Deletion Confirmation", answers.Captions)
+            Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM log_entry")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportExportRoundTripsDelimitedAndXmlAndWritesBlankTemplates()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(dir)
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
+        Exec(LogEntryCon, "INSERT INTO sim (SimDate, make, stime, practice, Instructor, SimPartner) VALUES (@p0, 'B737', 120, 'Engine fire', 'Smith', 'Jones')", New Date(2026, 2, 1))
+        Using answers As New Answerer(), form As New FrmImportExport()
+            form.Show()
+            For Each job In {({form.ButExDelim}, "book.csv"), ({form.ButExXML}, "book.xml"), ({form.ButBlankDelim}, "blank.csv"), ({form.ButBlankXML}, "blank.xml")}
+                answers.Files.Enqueue(Path.Combine(dir, job.Item2))
+                job.Item1(0).PerformClick()
+            Next
+            Assert.Contains("Evaluation Restriction", answers.Captions)
+            Assert.Equal({"Flights", "Date,reg,p1,p2,from,FromICAO,FromIATA,FromFAA,to,ToICAO,ToIATA,ToFAA,atd,ata,dp1,dp1s,dp2,dd,np1,np1s,np2,nd,IFR,other,TOday,TOnight,LAday,LAnight,Xctry,InstD,InstN,App,remarks"},
+                         File.ReadAllLines(Path.Combine(dir, "blank.csv")).Take(2).ToArray())
+            Dim blank As New DataSet()
+            blank.ReadXml(Path.Combine(dir, "blank.xml"))
+            Assert.Equal({"Flights", "Simulator", "Aircraft"}, blank.Tables.Cast(Of DataTable).Select(Function(t) t.TableName).ToArray())
+
+            ' Its own exports go back into an empty logbook.
+            NewDatabase("logbook.sql", LogEntryCon)
+            answers.Files.Enqueue(Path.Combine(dir, "book.csv"))
+            form.ButIMdelim.PerformClick()
+            answers.Files.Enqueue(Path.Combine(dir, "book.xml"))
+            form.ButimXML.PerformClick()
+        End Using
+        Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM log_entry WHERE FromID = 'EGLL' AND ToID = 'EGKK' AND dp1 = 90 AND np1 = 15 AND LAnight = 1 AND ata = @p0", New Date(2026, 1, 1, 11, 45, 0))))
+        Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM sim WHERE stime = 120 AND practice = 'Engine fire'")))
+        Assert.Equal(1L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM aircraft")))
+    End Sub
+End Class
+
+''' <summary>
+''' Answers the modal dialogs a screen opens: a message box with Yes (or OK), a file dialog with the
+''' next file queued. It keeps the captions of the message boxes.
+''' </summary>
+Friend Class Answerer
+    Implements IDisposable
+
+    Public ReadOnly Files As New Queue(Of String)
+    Public ReadOnly Captions As New List(Of String)
+    Private WithEvents Clock As New Timer With {.Interval = 50, .Enabled = True}
+
+    Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal Then Continue For
+            Dim buttons = f.Controls.OfType(Of Button).ToDictionary(Function(b) b.Text)
+            If f.GetType().Name = "MessageBoxForm" Then
+                Captions.Add(f.Text)
+                If buttons.ContainsKey("Yes") Then buttons("Yes").PerformClick() Else buttons.Values.First().PerformClick()
+            ElseIf Files.Count > 0 Then
+                Dim name As ComboBox = f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).Last()
+                name.Text = Files.Dequeue()
+                If buttons.ContainsKey("Save") Then buttons("Save").PerformClick() Else buttons("Open").PerformClick()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clock.Dispose()
+    End Sub
+End Class
