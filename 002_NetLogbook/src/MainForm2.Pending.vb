@@ -4,12 +4,7 @@
 Partial Class OptionsDialog : Inherits Form : End Class
 Partial Class TimeEntryForm : Inherits Form : End Class
 Partial Class MonthlyReportForm : Inherits Form : End Class
-Partial Class RecordEditorForm : Inherits Form : End Class
-Partial Class ResultGridForm : Inherits Form : End Class
 Partial Class AboutWindow : Inherits Form : End Class
-Partial Class SunTimesForm : Inherits Form : End Class
-Partial Class PersonEditorForm : Inherits Form : End Class
-Partial Class DateReportForm : Inherits Form : End Class
 Partial Class OptionsForm : Inherits Form : End Class
 Partial Class SupportDialog : Inherits Form : End Class
 Partial Class SplashForm : Inherits Form : End Class

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports NetLogbook
@@ -7,6 +8,48 @@ Imports Xunit
 ' unlicensed user can run.
 Public Class FamilyATests
     Private Shared ReadOnly Settings As NetLogbook.My.MySettings = NetLogbook.My.MySettings.GetInstance()
+
+    ''' <summary>
+    ''' A new database from a shipped schema (or, given no schema, from the DDL alone) through the data
+    ''' library the program loads, made the cache and session connection; sql then adds rows.
+    ''' </summary>
+    Private Shared Function NewDatabase(ByVal schema As String, ByVal sql As String) As Object
+        If AppHelpers.HostAssembly Is Nothing Then AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
+        Dim con As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
+        con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.GetTempFileName()
+        If schema <> String.Empty Then
+            Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+            Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
+                dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+            Loop
+            Query(con, File.ReadAllText(Path.Combine(dir, "002_NetLogbook", "src", "Schema", schema)))
+        End If
+        Query(con, sql)
+        AppHelpers.SetCacheValue(con)
+        AppHelpers.SetSessionValue(con)
+        Return con
+    End Function
+
+    Private Shared Function Query(ByVal con As Object, ByVal sql As String) As Object
+        Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
+        cmd.Connection = con
+        cmd.CommandText = sql
+        con.Open()
+        Try
+            Return cmd.ExecuteScalar()
+        Finally
+            con.Close()
+        End Try
+    End Function
+
+    ''' <summary>Lets the form's background workers finish and their completion handlers run.</summary>
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
+        Dim giveUp As Date = Now.AddSeconds(10)
+        Do Until done() OrElse Now > giveUp
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
 
     Private Shared Function Key(form As Form, text As String) As Button
         Return form.Controls.OfType(Of Button)().First(Function(b) b.Text = text)
@@ -61,15 +104,152 @@ Public Class FamilyATests
 
     <Fact>
     Public Sub ErrorReportTextIsOneLineWithTheException()
-        Using report As New ErrorReportForm()
+        Using report As New SupportDialog()
             Try
                 Throw New InvalidOperationException("wheels up")
             Catch ex As Exception
                 report.ReportedException = ex
             End Try
-            Dim body As String = CStr(GetType(ErrorReportForm).GetMethod("MakeExceptionBody", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, Nothing))
+            Dim body As String = CStr(GetType(SupportDialog).GetMethod("MakeExceptionBody", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(report, Nothing))
             Assert.Contains("wheels up", body)
             Assert.DoesNotContain(Environment.NewLine, body)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DateFormatDialogReturnsTheChosenOrTypedFormat()
+        Using dialog As New DateFormatDialog()
+            dialog.Show()
+            dialog.CB_FormatSelector.SelectedIndex = 3
+            dialog.BTN_OK.PerformClick()
+            Assert.Equal("dd/MM/yyyy HH:mm", dialog.GetSelectedFormat())
+        End Using
+        Using dialog As New DateFormatDialog()
+            dialog.Show()
+            ' The last item is the custom entry, which opens the free-text box.
+            dialog.CB_FormatSelector.SelectedIndex = dialog.CB_FormatSelector.Items.Count - 1
+            Assert.True(dialog.TB_new_format.Visible)
+            dialog.TB_new_format.Text = "yyyy-MM-dd"
+            Assert.Equal(Date.Now.ToString("yyyy-MM-dd"), dialog.LB_Output.Text)
+            dialog.BTN_OK.PerformClick()
+            Assert.Equal("yyyy-MM-dd", dialog.GetSelectedFormat())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SunTimesTakesThePlacePickedInTheAirfieldDialog()
+        ' The sunrise and sunset texts come from a hidden format string, so they stay empty here;
+        ' the place picked through the details button is what this form can show.
+        NewDatabase("airports.sql", "INSERT INTO AIRPORTS (AirfieldName, Name, LatD, LonD, Other) VALUES ('Heathrow', 'EGLL', 51.4775, -0.4614, 'NEW0001');" &
+                                    "INSERT INTO AIRPORTS (AirfieldName, Name, LatD, LonD, Other) VALUES ('Gatwick', 'EGKK', 51.15, -0.19, 'NEW0002')")
+        Using sun As New SunTimesForm()
+            sun.Show()
+            sun.DetailsButton.PerformClick()
+            Using picker As EditDialog = Application.OpenForms.OfType(Of EditDialog)().Single()
+                picker.SCC.Checked = True
+                picker.TextBox32.Text = "EGL"
+                picker.OkButton.PerformClick()
+            End Using
+            WaitFor(Function() Not sun.UpdateTimer.Enabled)
+            Assert.Equal(51.4775, sun.LatitudeInput.Degrees, 3)
+            Assert.Equal(-0.4614, sun.LongitudeInput.Degrees, 3)
+            Assert.Equal("Sunrise: EGLL", sun.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DateReportListsFlownLegsNewestFirst()
+        NewDatabase("logbook.sql", "INSERT INTO Flights (Flight_To, Flight_Date) VALUES ('EGLL', '" & Today.AddDays(-5).ToString("yyyy-MM-dd") & "');" &
+                                   "INSERT INTO Flights (Flight_To, Flight_Date) VALUES ('EGKK', '" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "')")
+        Using report As New DateReportForm()
+            report.Show()
+            report.OptionTwo.PerformClick()
+            WaitFor(Function() report.ReportBox.Visible)
+            Dim legs() As String = report.ReportBox.Text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal(2, legs.Length)
+            Assert.StartsWith("EGKK", legs(0))
+            Assert.Contains(Today.AddDays(-1).ToString("dd/MM/yyyy"), legs(0))
+            Assert.Contains("Yesterday", legs(0))
+            Assert.Contains("5 days ago", legs(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AirfieldEditorAddsAnAirport()
+        Dim con As Object = NewDatabase("airports.sql", "INSERT INTO AIRPORTS (AirfieldName, SecondName, Name, [End of RM], Location, LatD, LonD, Other) " &
+                                                        "VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.47, -0.46, 'NEW0007')")
+        ' No key handed in: the editor opens on a new record, numbered after the highest key.
+        AppHelpers.TimeZoneName = String.Empty
+        Using editor As New AirfieldEditor()
+            editor.Show()
+            WaitFor(Function() editor.SaveButton.Enabled)
+            Assert.Equal("NEW0008", editor.KeyTextBox.Text)
+            editor.NameTextBox.Text = "Gatwick"
+            editor.SecondNameTextBox.Text = "London"
+            editor.CodeTextBox.Text = "egkk"
+            editor.LatitudeControl.Degrees = 51.15
+            editor.LongitudeControl.Degrees = -0.19
+            editor.SaveButton.PerformClick()
+            Assert.False(editor.SaveButton.Enabled)
+        End Using
+        Assert.Equal("EGKK", Query(con, "SELECT Name FROM Airports WHERE AirfieldName = 'Gatwick'"))
+        Assert.Equal(51.15, CDbl(Query(con, "SELECT LatD FROM Airports WHERE Other = 'NEW0008'")), 2)
+    End Sub
+
+    <Fact>
+    Public Sub PersonEditorSavesANewPerson()
+        Dim con As Object = NewDatabase("logbook.sql", "INSERT INTO tblPeople (txtPeople_Initial_LastName) VALUES ('A Jones')")
+        ' A new name comes in from the caller (RecordEditorForm's crew lookups) through LicenseKey
+        ' and is added to the list of those stored.
+        AppHelpers.LicenseKey = "J Smith"
+        Using editor As New PersonEditorForm()
+            editor.Show()
+            WaitFor(Function() editor.EditButton.Enabled)
+            editor.EditButton.PerformClick()
+            ' Edit splits "J Smith" into the two name boxes.
+            Assert.Equal("J", editor.txtFam2.Text)
+            Assert.Equal("Smith", editor.NameBox.Text)
+            editor.CodeBox.Text = "John"
+            editor.SaveButton.PerformClick()
+        End Using
+        Assert.Equal("John", Query(con, "SELECT txtPeople_FirstName FROM tblPeople WHERE txtPeople_Initial_LastName = 'J Smith'"))
+        Assert.Equal("Smith", Query(con, "SELECT txtPeople_MiddleName FROM tblPeople WHERE txtPeople_Initial_LastName = 'J Smith'"))
+    End Sub
+
+    <Fact>
+    Public Sub LicenseExpiryFormListsTheExpiryRows()
+        NewDatabase("logbook.sql", "INSERT INTO AGGRPRIVS (Title, UserName, LicenceKey) VALUES ('CPL', 'Pilot', 'K1');" &
+                    "INSERT INTO EXPIRY (Item, ExpiryFrom, ExpiryTo) VALUES ('Medical', '2026-01-10', '2027-01-10');" &
+                    "INSERT INTO EXPIRY (Item, ExpiryFrom, ExpiryTo) VALUES ('SEP rating', '2026-02-01', '2028-02-01')")
+        Using expiry As New LicenseExpiryForm()
+            expiry.Show()
+            WaitFor(Function() expiry.TitleTextBox.Text = "CPL")
+            ' Two stored rows and the grid's blank new-row line.
+            Assert.Equal(3, expiry.UserGrid.RowCount)
+            Assert.Equal("Medical", expiry.UserGrid.Rows(0).Cells(0).Value)
+            Assert.Equal(New Date(2027, 1, 10), CDate(expiry.UserGrid.Rows(0).Cells(2).Value))
+            ' The end picker cannot go before the latest expiry date.
+            Assert.Equal(New Date(2028, 2, 1), expiry.EndDatePicker.MinDate.Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DutyFormListsTheScheduleAroundToday()
+        Dim day As String = Today.AddDays(-3).ToString("yyyy-MM-dd")
+        ' The schedule is its own file, made by the DutyForm's DDL (CreateSchedDef).
+        Dim con As Object = NewDatabase(String.Empty, "CREATE TABLE SchedDays (ID INTEGER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT, " &
+                                        "ArrDateZ DATETIME, DepFltZ TEXT, ArrFltZ TEXT, SchedNumber INTEGER, ShiftOrDayIndicator INTEGER);" &
+                                        "INSERT INTO SchedDays (SchedDate, DepDateZ, ShiftOrDay, Note, ShiftOrDayIndicator) VALUES ('" & day & "', '" & day & "', 1, 'Early', 1)")
+        Settings.LocDuty = con.DataSource
+        AppHelpers.Margin = 7
+        AppHelpers.MarginTop = 7
+        Using duty As New DutyForm()
+            duty.Show()
+            Dim shown As DataGridViewRow = duty.DutyGrid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "SHIFT".Equals(r.Cells(4).Value))
+            Assert.Equal(Today.AddDays(-3).ToString("dd/MM/yyyy"), shown.Cells(1).Value)
+            Assert.Equal("Early", shown.Cells(9).Value)
+        End Using
+        ' Load copied the shift type into the schedule number of the flagged day.
+        Assert.Equal(1L, CLng(Query(con, "SELECT SchedNumber FROM SchedDays")))
     End Sub
 End Class
