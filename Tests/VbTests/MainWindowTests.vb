@@ -83,6 +83,11 @@ Public Class MainWindowTests
     <InlineData("FindToolStripMenuItem", "DetailForm")>
     <InlineData("EditDatabaseToolStripButton", "NewDatabaseForm")>
     <InlineData("AttachDatabaseToolStripMenuItem", "ImportForm")>
+    <InlineData("NewPassengerToolStripButton", "PersonEditorForm")>
+    <InlineData("NewAircraftToolStripMenuItem", "RecordEditorForm")>
+    <InlineData("NewCountryToolStripMenuItem", "SunTimesForm")>
+    <InlineData("NewLocationToolStripButton", "DateReportForm")>
+    <InlineData("AddItem10ToolStripMenuItem", "ResultGridForm")>
     Public Sub MenuCommandOpensItsScreenAsChildWindow(itemName As String, screen As String)
         Using window = NewMainWindow()
             RunAnsweringDialogs(Sub() Item(window, itemName).PerformClick())
