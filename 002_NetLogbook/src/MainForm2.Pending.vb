@@ -6,6 +6,5 @@ Partial Class TimeEntryForm : Inherits Form : End Class
 Partial Class MonthlyReportForm : Inherits Form : End Class
 Partial Class AboutWindow : Inherits Form : End Class
 Partial Class OptionsForm : Inherits Form : End Class
-Partial Class SupportDialog : Inherits Form : End Class
 Partial Class SplashForm : Inherits Form : End Class
 Partial Class uj : Inherits Form : End Class
