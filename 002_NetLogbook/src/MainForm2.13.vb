@@ -7,7 +7,7 @@ Partial Public NotInheritable Class MainForm2
     Private Sub OnStartup(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
         Try
             Me.BringToFront()
-            My.Forms.uj.Hide()
+            My.Forms.About.Hide()
         Catch
         End Try
 
@@ -208,7 +208,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenOptionsPrompt(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem11ToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286709454)) = False Then
-            Dim obr As New OptionsDialog
+            Dim obr As New PrintSelector
             If AppHelpers.GetCacheValue() IsNot Nothing Then
                 If obr.ShowDialog() = DialogResult.OK Then
                     uPrintDialog()
@@ -220,7 +220,7 @@ Partial Public NotInheritable Class MainForm2
     Private Sub OpenAndApplyOption(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem10ToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286709454)) = False Then
             If AppHelpers.GetCacheValue() IsNot Nothing Then
-                Dim obr As New OptionsDialog
+                Dim obr As New PrintSelector
                 If obr.ShowDialog() = DialogResult.OK Then
                     ShowPrintPreview()
                 End If
@@ -295,7 +295,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenAboutWindow(ByVal sender As Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615713)) = False Then
-            Dim obr As New AboutWindow()
+            Dim obr As New About()
             obr.MdiParent = Me
             Me.Refresh()
             obr.Show()

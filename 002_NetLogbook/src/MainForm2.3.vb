@@ -360,7 +360,7 @@ Partial Public NotInheritable Class MainForm2
                 Try
                     ' The splash screen is hidden so that the message box is not covered. A
                     ' failure while hiding it is ignored.
-                    My.Forms.SplashForm.Opacity = 0 : My.Application.SplashScreen.Opacity = 0
+                    My.Forms.About.Opacity = 0 : My.Application.SplashScreen.Opacity = 0
                 Catch
                 End Try
                 MessageBox.Show(LoadErrorText & Environment.NewLine & Environment.NewLine & LoadErrorHint, LoadErrorCaption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Me.Close()

@@ -22,7 +22,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateSplashScreen()
-            Me.SplashScreen = Global.NetLogbook.SplashForm
+            Me.SplashScreen = Global.NetLogbook.About
         End Sub
     End Class
 
