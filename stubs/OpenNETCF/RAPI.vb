@@ -20,16 +20,20 @@ Namespace Global.OpenNETCF.Desktop.Communication
         End Sub
 
         Public Sub CopyFileFromDevice(LocalFileName As String, RemoteFileName As String, Overwrite As Boolean)
-            File.Copy(DevicePath(RemoteFileName), LocalFileName, Overwrite)
+            File.Copy(DevicePath(RemoteFileName), WindowsPath(LocalFileName), Overwrite)
         End Sub
 
         Public Sub CopyFileToDevice(LocalFileName As String, RemoteFileName As String, Overwrite As Boolean)
-            File.Copy(LocalFileName, DevicePath(RemoteFileName), Overwrite)
+            File.Copy(WindowsPath(LocalFileName), DevicePath(RemoteFileName), Overwrite)
         End Sub
 
-        ' Device paths use backslashes, as on the device.
+        ' Device paths, and the program's own, use backslashes as on Windows.
         Private Function DevicePath(remoteFile As String) As String
-            Return Path.Combine(_folder, remoteFile.TrimStart("\"c).Replace("\"c, Path.DirectorySeparatorChar))
+            Return Path.Combine(_folder, WindowsPath(remoteFile.TrimStart("\"c)))
+        End Function
+
+        Private Shared Function WindowsPath(file As String) As String
+            Return file.Replace("\"c, Path.DirectorySeparatorChar)
         End Function
     End Class
 
