@@ -115,10 +115,10 @@ Namespace Excel
             _book = book
         End Sub
 
-        Default Public ReadOnly Property Item(Index As Object) As Worksheet
+        Default Public ReadOnly Property Item(Name As String) As Worksheet
             Get
-                Dim sheet As ISheet = If(TypeOf Index Is String, _book.Book.GetSheet(CStr(Index)), _book.Book.GetSheetAt(CInt(Index) - 1))
-                If sheet Is Nothing Then Throw New ArgumentException("No sheet " & Index.ToString())
+                Dim sheet As ISheet = _book.Book.GetSheet(Name)
+                If sheet Is Nothing Then Throw New ArgumentException("No sheet " & Name)
                 Return New Worksheet(sheet)
             End Get
         End Property
@@ -131,7 +131,6 @@ Namespace Excel
             Loop
             Dim sheet As ISheet = _book.Book.CreateSheet("Sheet" & number)
             _book.Book.SetSheetOrder(sheet.SheetName, 0)
-            _book.Book.SetActiveSheet(0)
             Return New Worksheet(sheet)
         End Function
     End Class
@@ -142,15 +141,6 @@ Namespace Excel
         Friend Sub New(sheet As ISheet)
             _sheet = sheet
         End Sub
-
-        Public Property Name As String
-            Get
-                Return _sheet.SheetName
-            End Get
-            Set(value As String)
-                _sheet.Workbook.SetSheetName(_sheet.Workbook.GetSheetIndex(_sheet), value)
-            End Set
-        End Property
 
         ' Rows and columns count from 1, as in Excel.
         Public Function Cells(RowIndex As Integer, ColumnIndex As Integer) As Range
