@@ -1,5 +1,6 @@
 ''' <summary>
-''' Adds an aircraft to the logbook's aircraft table: its registration (TxtREG) and make. OK stores
+''' Adds an aircraft to the logbook's aircraft table: its registration (TxtREG), make and number of
+''' engines, which the totals group by. OK stores
 ''' it and leaves the registration in gReg; Cancel stores nothing.
 ''' </summary>
 Public Class AddAircraft
@@ -7,15 +8,17 @@ Public Class AddAircraft
 
     Friend WithEvents TxtREG As New TextBox With {.Location = New Point(90, 12), .Width = 150, .CharacterCasing = CharacterCasing.Upper}
     Friend WithEvents TxtMake As New TextBox With {.Location = New Point(90, 40), .Width = 150}
-    Friend WithEvents ButOK As New Button With {.Text = "OK", .Location = New Point(84, 72)}
-    Friend WithEvents ButCancel As New Button With {.Text = "Cancel", .Location = New Point(165, 72), .DialogResult = DialogResult.Cancel}
+    Friend WithEvents TxtEngNo As New TextBox With {.Location = New Point(90, 68), .Width = 40, .Text = "1"}
+    Friend WithEvents ButOK As New Button With {.Text = "OK", .Location = New Point(84, 100)}
+    Friend WithEvents ButCancel As New Button With {.Text = "Cancel", .Location = New Point(165, 100), .DialogResult = DialogResult.Cancel}
 
     Public Sub New()
         Text = "Add Aircraft"
-        ClientSize = New Size(255, 106)
+        ClientSize = New Size(255, 134)
         FormBorderStyle = FormBorderStyle.FixedDialog
         Controls.AddRange(New Control() {New Label With {.Text = "Registration", .Location = New Point(8, 15)}, TxtREG,
-                                         New Label With {.Text = "Make", .Location = New Point(8, 43)}, TxtMake, ButOK, ButCancel})
+                                         New Label With {.Text = "Make", .Location = New Point(8, 43)}, TxtMake,
+                                         New Label With {.Text = "Engines", .Location = New Point(8, 71)}, TxtEngNo, ButOK, ButCancel})
         AcceptButton = ButOK
         CancelButton = ButCancel
     End Sub
@@ -24,9 +27,10 @@ Public Class AddAircraft
         If Trim(TxtREG.Text) = "" Then Exit Sub
         Dim com As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeCommand")
         com.Connection = LogEntryCon
-        com.CommandText = "INSERT INTO aircraft (registration, make) VALUES (@reg, @make)"
+        com.CommandText = "INSERT INTO aircraft (registration, make, EngNo) VALUES (@reg, @make, @engno)"
         com.Parameters.AddWithValue("@reg", Trim(TxtREG.Text))
         com.Parameters.AddWithValue("@make", Trim(TxtMake.Text))
+        com.Parameters.AddWithValue("@engno", Trim(TxtEngNo.Text))
         LogEntryCon.Open()
         Try
             com.ExecuteNonQuery()

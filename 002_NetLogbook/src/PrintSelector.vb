@@ -51,10 +51,10 @@ Public Class PrintSelector
         PsCom.Connection = LogEntryCon
         dsPs.Clear()
         PsDA.Fill(dsPs)
-        FromDate.Text = dsPs.Tables(0).Rows(0).Item("atd")
+        FromDate.Value = dsPs.Tables(0).Rows(0).Item("atd")
         ' Keeps the first flight date so that leaving "From Last Printed" can restore it.
         fdate = FromDate.Value
-        ToDate.Text = dsPs.Tables(0).Rows(dsPs.Tables(0).Rows.Count - 1).Item("atd")
+        ToDate.Value = dsPs.Tables(0).Rows(dsPs.Tables(0).Rows.Count - 1).Item("atd")
         Dim export = CType(My.Settings.LastPrintedDate, String)
         If export = "" Then
             RadLastPrinted.Enabled = False

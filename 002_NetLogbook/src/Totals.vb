@@ -111,32 +111,32 @@ Public Class Totals
         End Try
 
 
-        FromDate.Text = FirstDate
+        FromDate.Value = FirstDate
         ' Dropping the time makes the range start at midnight, so every entry of the first day is
         ' counted.
         FromDate.Value = FromDate.Value.Date
 
         ' The range ends at the moment the option was chosen, not when Total is pressed.
-        ToDate.Text = Now
+        ToDate.Value = Now
         ToDate.Enabled = False
         FromDate.Enabled = False
 
     End Sub
     Private Sub RadLYear_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadLYear.CheckedChanged
-        ToDate.Text = Now
+        ToDate.Value = Now
 
         danum = DateAdd(DateInterval.Year, -1, Now)
-        FromDate.Text = danum
+        FromDate.Value = danum
         FromDate.Value = FromDate.Value.Date
 
         ToDate.Enabled = False
         FromDate.Enabled = False
     End Sub
     Private Sub RadL28_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadL28.CheckedChanged
-        ToDate.Text = Now
+        ToDate.Value = Now
 
         danum = DateAdd(DateInterval.Day, -28, Now)
-        FromDate.Text = danum
+        FromDate.Value = danum
         ' For example, chosen at 14:30 on 29 March, this runs from 00:00 on 1 March.
         FromDate.Value = FromDate.Value.Date
 
@@ -144,10 +144,10 @@ Public Class Totals
         FromDate.Enabled = False
     End Sub
     Private Sub RadL7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadL7.CheckedChanged
-        ToDate.Text = Now
+        ToDate.Value = Now
 
         danum = DateAdd(DateInterval.Day, -7, Now)
-        FromDate.Text = danum
+        FromDate.Value = danum
         FromDate.Value = FromDate.Value.Date
 
         ToDate.Enabled = False

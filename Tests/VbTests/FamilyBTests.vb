@@ -22,6 +22,7 @@ Public Class FamilyBTests
     Friend Shared Function NewDatabase(ByVal schema As String, ByVal con As Object) As String
         Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         IO.File.WriteAllBytes(file, New Byte() {})
+        If con.State = ConnectionState.Open Then con.Close()
         con.ConnectionString = "Data Source=" & file
         Exec(con, IO.File.ReadAllText(SchemaFile(schema)))
         Return file
@@ -47,7 +48,7 @@ Public Class FamilyBTests
     Friend Shared Sub NewLogbook(ParamArray departures() As Date)
         NetLogbook.My.Settings.Book = NewDatabase("logbook.sql", LogEntryCon)
         NewDatabase("airports.sql", SecureCon)
-        Exec(LogEntryCon, "INSERT INTO aircraft (registration, make) VALUES ('G-ABCD', 'Piper')")
+        Exec(LogEntryCon, "INSERT INTO aircraft (registration, make, EngNo) VALUES ('G-ABCD', 'Piper', '1')")
         Exec(SecureCon, "INSERT INTO AIRPORTS (Ident, ICAO, IATA, FAA, AName, SName, lat, lon) VALUES ('EGLL', 'EGLL', 'LHR', '', 'London Heathrow', 'Heathrow', 51.47, -0.45)")
         Exec(SecureCon, "INSERT INTO AIRPORTS (Ident, ICAO, IATA, FAA, AName, SName, lat, lon) VALUES ('EGKK', 'EGKK', 'LGW', '', 'London Gatwick', 'Gatwick', 51.15, -0.18)")
         For Each atd As Date In departures
@@ -121,17 +122,126 @@ Public Class FamilyBTests
         Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM sim WHERE stime = 120 AND practice = 'Engine fire'")))
         Assert.Equal(1L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM aircraft")))
     End Sub
+    ' Shows a form and lets its Shown handler run.
+    Friend Shared Sub ShowNow(ByVal f As Form)
+        f.Show()
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ReportsTotalTheKnownFlights()
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0), New Date(2026, 1, 2, 10, 0, 0))
+        Using answers As New Answerer(), page As New LogPage(), totals As New Totals(), graphs As New Graphs(), flown As New LFlown()
+            ShowNow(page)
+            Assert.Equal("01/02/2026", page.FGlogpage.Rows(3).Cells(0).Value)
+            Assert.Equal("3:00", page.FGlogpage.Rows(5).Cells(9).Value)
+            Assert.Equal("3:30", page.FGlogpage.Rows(6).Cells(1).Value)
+
+            ShowNow(totals)
+            totals.ButTotal.PerformClick()
+            Dim rows = totals.FGTotal.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Take(7).Select(Function(c) c.Value & ""))).ToList()
+            Assert.Contains("Piper|G-ABCD|3:00|0:00|0:00|0:00|3:00", rows)
+
+            ShowNow(graphs)
+            Assert.Equal(2.9, CDbl(graphs.FGrid.Rows(0).Cells(12).Value), 1)
+
+            ShowNow(flown)
+            flown.RadType.PerformClick()
+            Assert.StartsWith("Piper" & vbTab, flown.RtxtLFlown.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SimPageAndCoverShowTheirRows()
+        NewLogbook()
+        Exec(LogEntryCon, "INSERT INTO sim (SimDate, make, stime, practice, Instructor, SimPartner) VALUES (@p0, 'B737', 120, 'Engine fire', 'Smith', 'Jones')", New Date(2026, 2, 1))
+        Exec(LogEntryCon, "INSERT INTO personal (title, username, full_name, licence_no) VALUES ('Pilot Logbook', 'A Pilot', 'A Pilot', 'L123')")
+        Exec(LogEntryCon, "INSERT INTO expiry (expiry_item, last_date, expiry_date) VALUES ('Medical', @p0, @p1)", New Date(2026, 1, 1), New Date(2027, 1, 1))
+        Using answers As New Answerer(), sims As New SimPage(), cover As New Cover()
+            ShowNow(sims)
+            Assert.Equal({"B737", "2:00", "Engine fire"}, {sims.FGSimPage.Rows(0).Cells(1).Value, sims.FGSimPage.Rows(0).Cells(2).Value, sims.FGSimPage.Rows(0).Cells(3).Value})
+            ShowNow(cover)
+            Assert.Equal("Pilot Logbook", cover.TxtTitle.Text)
+            Assert.Equal("Medical", cover.ExpiryDGV.Rows(0).Cells(0).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FindListsTheFlightsOfARegistrationWithTheirAirfields()
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0), New Date(2026, 1, 2, 10, 0, 0))
+        Using answers As New Answerer(), find As New Find()
+            ShowNow(find)
+            find.ListSelected.Items.Clear()
+            find.ListSelected.Items.AddRange({"Registration", "Departure ICAO", "Destination Name"})
+            find.CbField1.Text = "Registration"
+            find.CbComp1.Text = "="
+            find.TxtValue1.Text = "G-ABCD"
+            find.ButGenerate.PerformClick()
+            Assert.Equal(2, find.dgDetails.RowCount)
+            Assert.Equal({"G-ABCD", "EGLL", "London Gatwick"}, find.dgDetails.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value & "").ToArray())
+            Assert.Equal("03:00", find.FGTotal.Rows(0).Cells(0).Value)
+        End Using
+    End Sub
+
+    ' Choosing a registration reads its make on the command whose first reader is still open; SQL
+    ' CE closes that reader with the connection, the data library stand-in does not yet.
+    <Fact(Skip:="the data library stand-in keeps a reader open after its connection closes")>
+    Public Sub CloneDialogReturnsTheChosenAndNewRegistrations()
+        NewLogbook()
+        Using answers As New Answerer(), dlg As New CloneDlg()
+            answers.Actions.Enqueue(Sub(f)
+                                        Dim clone As CloneDlg = f
+                                        clone.CBreg.SelectedIndex = 0
+                                        clone.OK_Button.PerformClick()
+                                    End Sub)
+            Dim chosen As String = "", newReg As String = "G-NEWW"
+            Assert.Equal(DialogResult.OK, dlg.ShowDialog(chosen, newReg))
+            Assert.Equal("G-ABCD", chosen)
+            Assert.Equal("Piper", dlg.LabMake.Text)
+            Assert.Equal("G-NEWW", newReg)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AirfieldSelectorFindsAnAirfieldByIataCode()
+        NewLogbook()
+        Using answers As New Answerer(), selector As New AirfieldSelector()
+            ShowNow(selector)
+            selector.RadIATA.PerformClick()
+            selector.Txt.Text = "LGW"
+            Assert.Equal("London Gatwick", selector.LabName.Text)
+            selector.ButOK.PerformClick()
+        End Using
+        Assert.Equal("EGKK", gafldID)
+        Assert.Equal("Gatwick", gSname)
+    End Sub
+
+    <Fact>
+    Public Sub ValidateMendsTimesAndListsUnknownAircraft()
+        NewLogbook(New Date(2026, 1, 1, 23, 0, 0))
+        Exec(LogEntryCon, "UPDATE log_entry SET ata = @p0, reg = 'g-wxyz'", New Date(2026, 1, 1, 1, 0, 0))
+        Using answers As New Answerer(), validate As New Validate()
+            ShowNow(validate)
+            validate.ButValidate.PerformClick()
+            Assert.Contains("Missing Aircraft Reg :G-WXYZ", validate.TxtErrorList.Text)
+            Assert.Equal("Close", validate.ButValidate.Text)
+        End Using
+        Assert.Equal(New Date(2026, 1, 2, 1, 0, 0), CDate(Exec(LogEntryCon, "SELECT ata FROM log_entry")))
+    End Sub
 End Class
 
 ''' <summary>
 ''' Answers the modal dialogs a screen opens: a message box with Yes (or OK), a file dialog with the
-''' next file queued. It keeps the captions of the message boxes.
+''' next file queued, another form with the next action queued, or else by closing it. It keeps the captions of the message boxes.
 ''' </summary>
 Friend Class Answerer
     Implements IDisposable
 
     Public ReadOnly Files As New Queue(Of String)
     Public ReadOnly Captions As New List(Of String)
+    Public ReadOnly Actions As New Queue(Of Action(Of Form))
     Private WithEvents Clock As New Timer With {.Interval = 50, .Enabled = True}
 
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
@@ -145,6 +255,8 @@ Friend Class Answerer
                 Dim name As ComboBox = f.Controls.OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).Last()
                 name.Text = Files.Dequeue()
                 If buttons.ContainsKey("Save") Then buttons("Save").PerformClick() Else buttons("Open").PerformClick()
+            ElseIf f.GetType().Name <> "DialogForm" Then
+                If Actions.Count > 0 Then Actions.Dequeue()(f) Else f.Close()
             End If
         Next
     End Sub
