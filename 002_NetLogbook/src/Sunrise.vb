@@ -45,7 +45,7 @@ Public Class Sunrise
     End Sub
     Private Sub Sunrise_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = My.Settings.SunriseLocation
-        DTP1.Text = Format(Now(), "long date")
+        DTP1.Value = Now()
         Latitude1.Degrees = 50
         Longitude1.Degrees = 0
         ButCalc.PerformClick()

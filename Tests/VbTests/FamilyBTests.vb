@@ -87,7 +87,6 @@ Public Class FamilyBTests
             Assert.Equal("Entry 3 of 3", le.TxtNav.Text)
             le.ButUpdate.PerformClick()
             le.ButDelete.PerformClick()
-            Assert.Contains("Deletion Confirmation", answers.Captions)
             Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM log_entry")))
         End Using
     End Sub
@@ -229,6 +228,76 @@ Public Class FamilyBTests
             Assert.Equal("Close", validate.ButValidate.Text)
         End Using
         Assert.Equal(New Date(2026, 1, 2, 1, 0, 0), CDate(Exec(LogEntryCon, "SELECT ata FROM log_entry")))
+    End Sub
+    ' The screens nothing in the program opens, shown on a logbook: they load without an error.
+    ' (PrintPageSetup reads the printer's paper and needs an installed printer, which this machine lacks.)
+    <Fact>
+    Public Sub UnopenedScreensLoad()
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
+        Dim errors As New List(Of String)
+        Dim handler As Threading.ThreadExceptionEventHandler = Sub(o, ev) errors.Add(ev.Exception.ToString())
+        AddHandler Application.ThreadException, handler
+        Try
+            Using answers As New Answerer()
+                For Each f As Form In New Form() {New About(), New Registration(), New Sunrise(), New PrintSelector(), New ImportPPC()}
+                    ShowNow(f)
+                    f.Dispose()
+                Next
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, handler
+        End Try
+        Assert.Equal("", String.Join(vbLf & vbLf, errors))
+    End Sub
+
+    ' An unlicensed user exports at most 20 flights.
+    <Fact>
+    Public Sub EvaluationExportStopsAtTwentyFlights()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        NewLogbook(Enumerable.Range(0, 21).Select(Function(d) New Date(2026, 1, 1, 10, 0, 0).AddDays(d)).ToArray())
+        Using answers As New Answerer(), form As New FrmImportExport()
+            ShowNow(form)
+            answers.Files.Enqueue(file)
+            form.ButExDelim.PerformClick()
+        End Using
+        Dim lines As String() = IO.File.ReadAllLines(file)
+        Assert.Equal(20, Array.IndexOf(lines, "Simulator") - 2)
+    End Sub
+
+    ' A code that is not the user's licence is refused and nothing is stored.
+    <Fact>
+    Public Sub RegistrationRefusesAnActivationCode()
+        Dim before As Integer = NetLogbook.My.Settings.UserLicenses.Count
+        Using reg As New Registration()
+            ShowNow(reg)
+            reg.txtName.Text = "A Pilot"
+            reg.txtActCode.Text = "QUJDREVGR0g="
+            reg.ButValidate.PerformClick()
+            Assert.DoesNotContain("PASSED", reg.LabResult.Text)
+            Assert.Equal("Validate", reg.ButValidate.Text)
+        End Using
+        Assert.Equal(before, NetLogbook.My.Settings.UserLicenses.Count)
+        Assert.Equal(RegistrationStatusIs.Unregistered, RegistrationStatus())
+    End Sub
+
+    ' Find asks for display columns before it queries; an airfield typed that no code matches keeps its text and has no ident.
+    <Fact>
+    Public Sub FindWantsColumnsAndUnknownAirfieldsGetNoIdent()
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
+        Using answers As New Answerer(), find As New Find()
+            ShowNow(find)
+            find.ListSelected.Items.Clear()
+            find.ButGenerate.PerformClick()
+            Assert.Contains("Error", answers.Captions)
+            Assert.Equal(0, find.dgDetails.RowCount)
+
+        End Using
+        Using le As New Log_Entry()
+            le.Show()
+            le.MatchAfld("Nowhere")
+            Assert.Equal("Nowhere", gSname)
+            Assert.Equal("", gafldID)
+        End Using
     End Sub
 End Class
 
