@@ -1,6 +1,10 @@
 Partial Public NotInheritable Class OptionsForm
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Friend WithEvents RunButton As Button
     Friend WithEvents StopButton As Button
     Friend WithEvents ResetButton As Button

@@ -128,6 +128,8 @@ Partial Public NotInheritable Class OptionsForm
         SettingsAccess.Settings.GraphColors(13) = TabButton14.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(14) = TabButton15.BackColor.ToArgb.ToString
         SettingsAccess.Settings.GraphColors(15) = TabButton16.BackColor.ToArgb.ToString
+        ' The collection is changed in place; setting it back marks it changed, so Save writes it.
+        SettingsAccess.Settings.GraphColors = SettingsAccess.Settings.GraphColors
 
         SettingsAccess.Settings.LogBookStyle = AppHelpers.LogBookStyle
 

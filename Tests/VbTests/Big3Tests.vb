@@ -1,0 +1,121 @@
+Imports System.Windows.Forms
+Imports NetLogbook
+Imports Xunit
+
+' TimeEntryForm and OptionsForm through their own code, with no licence stored (what an unlicensed
+' user can run). DataExportForm has no test: its construction stops at a hidden type name (README).
+Public Class Big3Tests
+    Private Shared ReadOnly Settings As NetLogbook.My.MySettings = NetLogbook.My.SettingsAccess.Settings
+
+    ' The flight screen without its Load and FormClosing, which stop at hidden type and member names.
+    Private Shared Function NewFlightScreen() As TimeEntryForm
+        Dim screen As New TimeEntryForm
+        For Each joined In {("Load", GetType(EventHandler), "LoadFormData"), ("FormClosing", GetType(FormClosingEventHandler), "SaveSettingsOnClose")}
+            GetType(Form).GetEvent(joined.Item1).RemoveEventHandler(screen, [Delegate].CreateDelegate(joined.Item2, screen, joined.Item3))
+        Next
+        screen.Show()
+        Return screen
+    End Function
+
+    ' The options window, with the duty limits and display font the start reads from the settings.
+    Private Shared Function NewOptionsWindow() As OptionsForm
+        AppHelpers.Margin = Settings.LastDutyHours : AppHelpers.MarginTop = Settings.NextDutyHours
+        AppHelpers.MarginBottom = Settings.day7C : AppHelpers.MarginLeft = Settings.day14C : AppHelpers.MarginRight = Settings.day28C
+        AppHelpers.RowHeight = Settings.day7L : AppHelpers.ColumnGap = Settings.day14L : AppHelpers.ColumnWidth = Settings.day28L
+        AppHelpers.DisplayFont = Settings.NormFont
+        Dim window As New OptionsForm
+        window.Show()
+        Return window
+    End Function
+
+    <Fact>
+    Public Sub EditThenPicColumnTakesTheComputedDayAndNightTime()
+        Using screen = NewFlightScreen()
+            Assert.False(screen.TimeRowButton0.Enabled)
+            screen.UndoButton.PerformClick()
+            Assert.True(screen.TimeRowButton0.Enabled)
+            screen.DepartureBlockTimeBox.Mins = 40
+            AppHelpers.PositiveCount = 95 : AppHelpers.NegativeCount = 25
+            AppHelpers.OptionValues(14) = 0 : AppHelpers.OptionValues(15) = 0
+            screen.TimeRowButton0.PerformClick()
+            Assert.Equal({95L, 25L, 0L}, {screen.BeginFlightTimeBox.Mins, screen.ToV6TimeBox.Mins, screen.DepartureBlockTimeBox.Mins})
+            Assert.Equal({0L, 0L}, {AppHelpers.PositiveCount, AppHelpers.NegativeCount})
+            Assert.False(screen.TimeRowButton1.Enabled)
+        End Using
+    End Sub
+
+    ' The instructor column copies the first column when no time is waiting, and takes the waiting time otherwise.
+    <Fact>
+    Public Sub InstructorColumnCopiesTheFirstColumnWhenNoTimeIsWaiting()
+        Using screen = NewFlightScreen()
+            screen.UndoButton.PerformClick()
+            screen.BeginFlightTimeBox.Mins = 60 : screen.ToV6TimeBox.Mins = 0
+            AppHelpers.PositiveCount = 0 : AppHelpers.NegativeCount = 30
+            AppHelpers.OptionValues(11) = 0 : AppHelpers.OptionValues(12) = 0 : AppHelpers.OptionValues(13) = 0 : AppHelpers.OptionValues(14) = 0
+            screen.TimeRowButton4.PerformClick()
+            Assert.Equal({60L, 30L, 30L}, {screen.ToFlightTimeBox.Mins, screen.EndFlightTimeBox.Mins, screen.ToV6TimeBox.Mins})
+            Assert.False(screen.TimeRowButton4.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SwapExchangesDepartureAndDestination()
+        Using screen = NewFlightScreen()
+            screen.UndoButton.PerformClick()
+            AppHelpers.ServerAddress = String.Empty : AppHelpers.ApiUrl = String.Empty
+            screen.DescriptionBox.Text = "EGLL" : screen.ReferenceBox.Text = "LFPG"
+            screen.BrowseButton.PerformClick()
+            Assert.Equal({"LFPG", "EGLL"}, {screen.DescriptionBox.Text, screen.ReferenceBox.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OptionChangedAndSavedIsReadBackAtTheNextLoad()
+        Using window = NewOptionsWindow()
+            window.DeleteOnSelectionCheck.Checked = True
+            window.CountNumeric.Value = 12
+            window.OkDialogButton.PerformClick()
+        End Using
+        Settings.Reload()
+        Assert.Equal({"-1", "12"}, {Settings.et10, Settings.DaysBeforeBackup.ToString})
+        Using window = NewOptionsWindow()
+            Assert.True(window.DeleteOnSelectionCheck.Checked)
+            Assert.Equal(12D, window.CountNumeric.Value)
+            window.CancelDialogButton.PerformClick()
+        End Using
+    End Sub
+
+    ' The password choice is saved at once, so Cancel keeps it; it enables the change-password button.
+    <Fact>
+    Public Sub UsePasswordIsSavedEvenWhenCancelled()
+        Settings.UsePassword = "False" : Settings.Save()
+        Using window = NewOptionsWindow()
+            Assert.False(window.ServiceButton.Enabled)
+            window.EnableCheck.Checked = True
+            Assert.True(window.ServiceButton.Enabled)
+            window.CancelDialogButton.PerformClick()
+        End Using
+        Settings.Reload()
+        Assert.True(CBool(Settings.UsePassword))
+        Settings.UsePassword = "False" : Settings.Save()
+    End Sub
+
+    <Fact>
+    Public Sub PickedColourIsSavedAsTheGraphColour()
+        Using window = NewOptionsWindow()
+            Dim answer As New Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                                        If dialog IsNot Nothing Then answer.Stop() : dialog.DialogResult = DialogResult.OK
+                                    End Sub
+            window.ColorChooser.Color = Drawing.Color.FromArgb(255, 10, 20, 30)
+            window.MainTabs.SelectedTab = window.WindowTab
+            answer.Start()
+            window.TabButton9.PerformClick()
+            answer.Dispose()
+            window.OkDialogButton.PerformClick()
+        End Using
+        Settings.Reload()
+        Assert.Equal(Drawing.Color.FromArgb(255, 10, 20, 30).ToArgb.ToString, Settings.GraphColors(8))
+    End Sub
+End Class
