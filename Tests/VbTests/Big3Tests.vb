@@ -85,6 +85,22 @@ Public Class Big3Tests
         End Using
     End Sub
 
+    ' A deduction that is not a number is reset to 31 when the box is left; the box is usable only while its check is set.
+    <Fact>
+    Public Sub IfrDeductionBoxFollowsItsCheckAndTakesOnlyNumbers()
+        Using window = NewOptionsWindow()
+            window.ShowAircraftTypeCheck.Checked = False
+            Assert.False(window.PlaceholderTextBox.Enabled)
+            window.ShowAircraftTypeCheck.Checked = True
+            window.PlaceholderTextBox.Focus()
+            window.PlaceholderTextBox.Text = "ten"
+            window.PatternCombo.Focus()
+            Application.DoEvents()
+            Assert.Equal("31", window.PlaceholderTextBox.Text)
+            window.CancelDialogButton.PerformClick()
+        End Using
+    End Sub
+
     ' The password choice is saved at once, so Cancel keeps it; it enables the change-password button.
     <Fact>
     Public Sub UsePasswordIsSavedEvenWhenCancelled()
