@@ -350,6 +350,8 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Public Sub Recalculate() Handles RefreshTimer.Tick
+        ' Each change turns the timer on again, so one tick recalculates once.
+        RefreshTimer.Enabled = False
 
         ' Clearing the labels first means no previous result stays on screen while the new totals
         ' are computed.
