@@ -252,4 +252,16 @@ Public Class FamilyATests
         ' Load copied the shift type into the schedule number of the flagged day.
         Assert.Equal(1L, CLng(Query(con, "SELECT SchedNumber FROM SchedDays")))
     End Sub
+    <Fact>
+    Public Sub ProfileFormAddsAType()
+        Dim con As Object = NewDatabase("logbook.sql", "INSERT INTO Simulators (AircraftType, AircraftDescription) VALUES ('*B737', 'Boeing')")
+        Using form As New ProfileForm()
+            form.Show()
+            Assert.Equal(1, form.DsPilotData.Tables(0).Rows.Count)
+            form.txtModel.Text = " a320"
+            form.txtMake.Text = "Airbus"
+            form.dbOK.PerformClick()
+        End Using
+        Assert.Equal("Airbus", Query(con, "SELECT AircraftDescription FROM Simulators WHERE AircraftType = 'A320'"))
+    End Sub
 End Class

@@ -357,8 +357,8 @@ Namespace DataHost
         ''' <summary>
         ''' TOP(n) or TOP n becomes LIMIT n; + next to a string literal, or between two bracketed
         ''' names, becomes ||; a Jet #date# literal, or a local date string compared with &lt; or &gt;,
-        ''' becomes an ISO date string. placeholders counts
-        ''' Jet's ? placeholders.
+        ''' becomes an ISO date string; BINARY before a name, which SQLite lacks, is
+        ''' dropped. placeholders counts Jet's ? placeholders.
         ''' </summary>
         Function Translate(sql As String, ByRef placeholders As Integer) As String
             Dim t As New List(Of String)
@@ -386,6 +386,8 @@ Namespace DataHost
                     ' A date written in the local short form and compared with a date column.
                     Dim d As Date
                     If Date.TryParse(tok.Trim("'"c), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then t(i) = IsoLiteral(d)
+                ElseIf tok.Equals("BINARY", StringComparison.OrdinalIgnoreCase) AndAlso Neighbour(t, i, 1) <> "(" Then
+                    t(i) = ""
                 ElseIf tok = "+" Then
                     Dim before = Neighbour(t, i, -1), after = Neighbour(t, i, 1)
                     If before.StartsWith("'") OrElse after.StartsWith("'") OrElse (before.StartsWith("[") AndAlso after.StartsWith("[")) Then t(i) = "||"
