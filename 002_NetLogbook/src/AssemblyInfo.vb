@@ -5,7 +5,7 @@ Public Class AssemblyInfo
 
     Private myType As System.Type
     Public Sub New()
-        myType = GetType(AssemblyInfo)
+        myType = GetType(MainForm2)
     End Sub
 
     Public ReadOnly Property AsmName() As String
