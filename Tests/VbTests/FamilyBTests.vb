@@ -184,9 +184,7 @@ Public Class FamilyBTests
         End Using
     End Sub
 
-    ' Choosing a registration reads its make on the command whose first reader is still open; SQL
-    ' CE closes that reader with the connection, the data library stand-in does not yet.
-    <Fact(Skip:="the data library stand-in keeps a reader open after its connection closes")>
+    <Fact>
     Public Sub CloneDialogReturnsTheChosenAndNewRegistrations()
         NewLogbook()
         Using answers As New Answerer(), dlg As New CloneDlg()

@@ -9,6 +9,7 @@ Namespace DataHost
     Public Class HostConnection
         Inherits DbConnection
         Friend ReadOnly Inner As New SqliteConnection()
+        Friend ReadOnly Readers As New List(Of DbDataReader)
         Private given As String = ""
 
         Public Overrides Property ConnectionString As String
@@ -56,6 +57,11 @@ Namespace DataHost
         End Sub
 
         Public Overrides Sub Close()
+            ' Closing the connection closes the readers still open on it, as SQL CE does.
+            For Each reader As DbDataReader In Readers
+                reader.Close()
+            Next
+            Readers.Clear()
             Inner.Close()
         End Sub
 
@@ -128,7 +134,9 @@ Namespace DataHost
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
-            Return Bind().ExecuteReader(behavior)
+            Dim reader As DbDataReader = Bind().ExecuteReader(behavior)
+            If conn IsNot Nothing Then conn.Readers.Add(reader)
+            Return reader
         End Function
 
         Public Overrides Function ExecuteNonQuery() As Integer
