@@ -9,6 +9,7 @@ Namespace DataHost
     Public Class HostConnection
         Inherits DbConnection
         Friend ReadOnly Inner As New SqliteConnection()
+        Friend ReadOnly Readers As New List(Of DbDataReader)
         Private given As String = ""
 
         Public Overrides Property ConnectionString As String
@@ -56,6 +57,11 @@ Namespace DataHost
         End Sub
 
         Public Overrides Sub Close()
+            ' Closing the connection closes the readers still open on it, as SQL CE does.
+            For Each reader As DbDataReader In Readers
+                reader.Close()
+            Next
+            Readers.Clear()
             Inner.Close()
         End Sub
 
@@ -128,7 +134,9 @@ Namespace DataHost
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
-            Return Bind().ExecuteReader(behavior)
+            Dim reader As DbDataReader = Bind().ExecuteReader(behavior)
+            If conn IsNot Nothing Then conn.Readers.Add(reader)
+            Return reader
         End Function
 
         Public Overrides Function ExecuteNonQuery() As Integer
@@ -357,8 +365,8 @@ Namespace DataHost
         ''' <summary>
         ''' TOP(n) or TOP n becomes LIMIT n; + next to a string literal, or between two bracketed
         ''' names, becomes ||; a Jet #date# literal, or a local date string compared with &lt; or &gt;,
-        ''' becomes an ISO date string. placeholders counts
-        ''' Jet's ? placeholders.
+        ''' becomes an ISO date string; BINARY before a name, which SQLite lacks, is
+        ''' dropped. placeholders counts Jet's ? placeholders.
         ''' </summary>
         Function Translate(sql As String, ByRef placeholders As Integer) As String
             Dim t As New List(Of String)
@@ -386,6 +394,8 @@ Namespace DataHost
                     ' A date written in the local short form and compared with a date column.
                     Dim d As Date
                     If Date.TryParse(tok.Trim("'"c), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then t(i) = IsoLiteral(d)
+                ElseIf tok.Equals("BINARY", StringComparison.OrdinalIgnoreCase) AndAlso Neighbour(t, i, 1) <> "(" Then
+                    t(i) = ""
                 ElseIf tok = "+" Then
                     Dim before = Neighbour(t, i, -1), after = Neighbour(t, i, 1)
                     If before.StartsWith("'") OrElse after.StartsWith("'") OrElse (before.StartsWith("[") AndAlso after.StartsWith("[")) Then t(i) = "||"
