@@ -260,7 +260,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenLogWindow(ByVal sender As Object, ByVal e As EventArgs) Handles NewFlightToolStripMenuItem.Click, NewFlightToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615859)) = False Then
-            Dim obr As New TimeEntryForm
+            Dim obr As New Log_Entry
             obr.MdiParent = Me
             obr.Show()
         End If
@@ -268,7 +268,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenColorWindow(ByVal sender As Object, ByVal e As EventArgs) Handles TasageFlightsToolStripMenuItem.Click, TasageFlightsToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286616019)) = False Then
-            Dim obr As New MonthlyReportForm()
+            Dim obr As New LogPage()
             obr.MdiParent = Me
             Me.Refresh()
             obr.Show()
@@ -286,7 +286,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenExportWindow(ByVal sender As Object, ByVal e As EventArgs) Handles AddItem10ToolStripMenuItem.Click, AddItem10ToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286615578)) = False Then
-            Dim obr As New ResultGridForm()
+            Dim obr As New SimPage()
             obr.MdiParent = Me
             Me.Refresh()
             obr.Show()
@@ -313,7 +313,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenStatsWindow(ByVal sender As Object, ByVal e As EventArgs) Handles AircraftFlightsToolStripMenuItem.Click, AircraftFlightsToolStripButton.Click
         If ActivateChildByTitle(StackGuard.cr(-1286624775)) = False Then
-            Dim obr As New ReportForm()
+            Dim obr As New Graphs()
             obr.MdiParent = Me
             Me.Refresh()
             obr.Show()

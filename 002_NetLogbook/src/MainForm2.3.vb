@@ -67,7 +67,7 @@ Partial Public NotInheritable Class MainForm2
         ' Each open routine allows only one child per title, because ActivateChildByTitle brings
         ' an existing one forward.
         If ActivateChildByTitle(DataExportTitle) Then Exit Sub
-        Dim bar1 As New DataExportForm : bar1.MdiParent = Me
+        Dim bar1 As New FrmImportExport : bar1.MdiParent = Me
         bar1.Show()
     End Sub
 

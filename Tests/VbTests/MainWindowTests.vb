@@ -74,7 +74,10 @@ Public Class MainWindowTests
     <Theory>
     <InlineData("NewRouteToolStripMenuItem", "AirfieldsForm")>
     <InlineData("NewRoleToolStripMenuItem", "LicenseExpiryForm")>
-    <InlineData("AircraftFlightsToolStripButton", "ReportForm")>
+    <InlineData("AircraftFlightsToolStripButton", "Graphs")>
+    <InlineData("NewFlightToolStripMenuItem", "Log_Entry")>
+    <InlineData("TasageFlightsToolStripButton", "LogPage")>
+    <InlineData("AttachMontionToolStripMenuItem", "FrmImportExport")>
     <InlineData("FlightsMontionsToolStripMenuItem", "CalculatorForm")>
     <InlineData("FlightsNotesToolStripMenuItem", "MainForm")>
     <InlineData("NewSalutationToolStripButton", "EditDialog")>
@@ -87,7 +90,7 @@ Public Class MainWindowTests
     <InlineData("NewAircraftToolStripMenuItem", "RecordEditorForm")>
     <InlineData("NewCountryToolStripMenuItem", "SunTimesForm")>
     <InlineData("NewLocationToolStripButton", "DateReportForm")>
-    <InlineData("AddItem10ToolStripMenuItem", "ResultGridForm")>
+    <InlineData("AddItem10ToolStripMenuItem", "SimPage")>
     Public Sub MenuCommandOpensItsScreenAsChildWindow(itemName As String, screen As String)
         Using window = NewMainWindow()
             RunAnsweringDialogs(Sub() Item(window, itemName).PerformClick())
