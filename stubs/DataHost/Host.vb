@@ -3,7 +3,7 @@ Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 
-Namespace DataHost
+Namespace Global.DataHost
 
     ''' <summary>A connection to the SQLite file named by the Data Source of a connection string in the form the program wrote it.</summary>
     Public Class HostConnection

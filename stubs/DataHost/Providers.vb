@@ -210,52 +210,6 @@ Namespace Global.ADOX
     End Class
 End Namespace
 
-Namespace Global.SwiftEDbl
-    Public Class clsLogbook
-        Inherits HostCommand
-    End Class
-
-    ''' <summary>An adapter whose setters, as the program wires them at start, give it its select command.</summary>
-    Public Class clsLogbook2
-        Inherits HostAdapter
-
-        Public WriteOnly Property SetEnvironment As Object
-            Set(value As Object)
-                SelectCommand = value
-            End Set
-        End Property
-
-        Public WriteOnly Property SetEncEnvironment As Object
-            Set(value As Object)
-                SelectCommand = value
-            End Set
-        End Property
-
-        Public WriteOnly Property SetEnvironment2 As Object
-            Set(value As Object)
-                SelectCommand = value
-            End Set
-        End Property
-
-        Public WriteOnly Property SetUtils As Object
-            Set(value As Object)
-                SelectCommand = value
-            End Set
-        End Property
-
-        Public WriteOnly Property SetCurrency As Object
-            Set(value As Object)
-                SelectCommand = value
-            End Set
-        End Property
-    End Class
-
-    ''' <summary>Holds the adapter the program hands it at start.</summary>
-    Public Class clsEnv
-        Public Property SetCryptoObject As Object
-    End Class
-End Namespace
-
 Namespace Global.myeval
     ''' <summary>Holds the object whose rows the program's result grid sorts by.</summary>
     Public Class ColumnSort
@@ -263,7 +217,9 @@ Namespace Global.myeval
     End Class
 End Namespace
 
-''' <summary>The command the program asks for by its short name.</summary>
-Public Class SqlCeCommand
-    Inherits HostCommand
-End Class
+Namespace Global
+    ''' <summary>The command the program asks for by its short name.</summary>
+    Public Class SqlCeCommand
+        Inherits HostCommand
+    End Class
+End Namespace
