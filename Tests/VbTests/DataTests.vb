@@ -8,14 +8,6 @@ Imports Xunit
 ''' </summary>
 Public Class DataTests
 
-    Private Shared Function SchemaFile(ByVal name As String) As String
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
-            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Return Path.Combine(dir, "002_NetLogbook", "src", "Schema", name)
-    End Function
-
     ''' <summary>Points con at a new database file made from a shipped schema, through the provider's command.</summary>
     Private Shared Sub NewDatabase(ByVal schema As String, ByVal con As Object, Optional ByVal prefix As String = "Data Source=", Optional ByVal suffix As String = "")
         Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
@@ -23,7 +15,7 @@ Public Class DataTests
         con.ConnectionString = prefix & file & suffix
         Dim cmd As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeCommand")
         cmd.Connection = con
-        cmd.CommandText = IO.File.ReadAllText(SchemaFile(schema))
+        cmd.CommandText = IO.File.ReadAllText(FamilyBTests.SchemaFile(schema))
         con.Open()
         cmd.ExecuteNonQuery()
         con.Close()

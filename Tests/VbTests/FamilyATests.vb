@@ -18,11 +18,7 @@ Public Class FamilyATests
         Dim con As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
         con.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.GetTempFileName()
         If schema <> String.Empty Then
-            Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-            Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
-                dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-            Loop
-            Query(con, File.ReadAllText(Path.Combine(dir, "002_NetLogbook", "src", "Schema", schema)))
+            Query(con, File.ReadAllText(FamilyBTests.SchemaFile(schema)))
         End If
         Query(con, sql)
         AppHelpers.SetCacheValue(con)

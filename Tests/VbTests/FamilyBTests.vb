@@ -10,7 +10,8 @@ Imports Xunit
 ''' </summary>
 Public Class FamilyBTests
 
-    Private Shared Function SchemaFile(ByVal name As String) As String
+    ''' <summary>A shipped schema file, found above the test's folder.</summary>
+    Friend Shared Function SchemaFile(ByVal name As String) As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
             dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))

@@ -56,17 +56,13 @@ Public Class MainWindowTests
     ' The data library and a logbook made from the shipped schema, as the start and a new logbook give them.
     Private Shared Function NewLogbook() As String
         AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
-            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
         Dim book As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".ldb")
         File.WriteAllBytes(book, New Byte() {})
         Dim con As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
         Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
         con.ConnectionString = "Data Source=" & book
         cmd.Connection = con
-        cmd.CommandText = File.ReadAllText(Path.Combine(dir, "002_NetLogbook", "src", "Schema", "logbook.sql"))
+        cmd.CommandText = File.ReadAllText(FamilyBTests.SchemaFile("logbook.sql"))
         con.Open() : cmd.ExecuteNonQuery() : con.Close()
         Return book
     End Function
