@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Adds an aircraft to the logbook's aircraft table: its registration (TxtREG), make and number of
 ''' engines, which the totals group by. OK stores
-''' it and leaves the registration in gReg; Cancel stores nothing.
+''' it and leaves the registration in gReg, or shows why it could not; Cancel stores nothing.
 ''' </summary>
 Public Class AddAircraft
     Inherits System.Windows.Forms.Form
@@ -34,6 +34,10 @@ Public Class AddAircraft
         LogEntryCon.Open()
         Try
             com.ExecuteNonQuery()
+        Catch ex As Exception
+            ' A registration that is already stored, for one.
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")
+            Exit Sub
         Finally
             LogEntryCon.Close()
         End Try

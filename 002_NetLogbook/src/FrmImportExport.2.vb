@@ -203,8 +203,9 @@ Partial Public Class FrmImportExport
         For Each a As DataRow In book.Tables("Aircraft").Rows
             If DSaircraft.Tables("aircraft").Select("registration = '" & Replace(a("registration") & "", "'", "''") & "'").Length = 0 Then
                 Dim r As DataRow = DSaircraft.Tables("aircraft").NewRow
+                ' An empty value stays empty (NULL) in the typed columns (EngNo, MTOM, Press).
                 For Each col As DataColumn In book.Tables("Aircraft").Columns
-                    r(col.ColumnName) = a(col) & ""
+                    If a(col) & "" <> "" Then r(col.ColumnName) = a(col)
                 Next
                 DSaircraft.Tables("aircraft").Rows.Add(r)
             End If

@@ -230,7 +230,7 @@ Partial Public Class Log_Entry
         ' A fresh dataset is filled from the database, which discards unsaved edits. The position
         ' is saved first because the new table gets its own binding position.
         DsLogEntry1 = New DataSet
-        SqlCeDAlogEntry.Fill(DsLogEntry1) ' get version of database without changes
+        SqlCeDAlogEntry.Fill(DsLogEntry1, "log_entry") ' get version of database without changes
         BindingContext(DsLogEntry1.Tables("log_entry")).Position = position ' reset original pointer
         UpdateDisplay()
         lock()

@@ -132,8 +132,8 @@ Partial Public NotInheritable Class MainForm2
             sfdf.FileName = StackGuard.cr(-1286709363)
             sfdf.Filter = StackGuard.cr(-1286709346)
             If sfdf.ShowDialog() = DialogResult.OK Then
-                Dim configFile As System.Configuration.Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal)
-                configFile.SaveAs(sfdf.FileName)
+                Dim configFile As System.Configuration.Configuration = My.MySettings.UserConfiguration()
+                System.IO.File.Copy(configFile.FilePath, sfdf.FileName, True)
                 MessageBox.Show(StackGuard.cr(-1286709312))
             End If
         Catch ex As Exception
@@ -147,7 +147,7 @@ Partial Public NotInheritable Class MainForm2
             ofdf.FileName = StackGuard.cr(-1286709363)
             ofdf.Filter = StackGuard.cr(-1286709346)
             If ofdf.ShowDialog() = DialogResult.OK Then
-                Dim configFile As System.Configuration.Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal)
+                Dim configFile As System.Configuration.Configuration = My.MySettings.UserConfiguration()
                 System.IO.File.Copy(ofdf.FileName, configFile.FilePath, True)
 
                 My.Settings.Reload()

@@ -214,7 +214,7 @@ Partial Public NotInheritable Class MainForm2
         Dim data As IDataObject = Clipboard.GetDataObject
         ' Cut is enabled only while the clipboard holds text. Paste is always re-enabled, even
         ' after uCut turned it off.
-        CutToolStripMenuItem.Enabled = data.GetDataPresent(DataFormats.Text)
+        CutToolStripMenuItem.Enabled = data IsNot Nothing AndAlso data.GetDataPresent(DataFormats.Text)
         PasteToolStripMenuItem.Enabled = True
     End Sub
 

@@ -1,7 +1,7 @@
 Partial Class SunTimesForm
-    ' The date format of the date picker: the twin Sunrise sets the same picker from
-    ' Format(Now(), "long date"). It is nested here because a global gc would hide System.GC.
+    ' The date format of the date picker: its CustomFormat, which Mono's picker parses its Text
+    ' with. It is nested here because a global gc would hide System.GC.
     Private NotInheritable Class gc
-        Public Const cOD33 As String = "long date"
+        Public Const cOD33 As String = "dd MMM yyyy"
     End Class
 End Class

@@ -140,6 +140,8 @@ Public Class FamilyATests
                                     "INSERT INTO AIRPORTS (AirfieldName, Name, LatD, LonD, Other) VALUES ('Gatwick', 'EGKK', 51.15, -0.19, 'NEW0002')")
         Using sun As New SunTimesForm()
             sun.Show()
+            ' Load sets today's date in the picker and goes on to its starting place.
+            Assert.Equal(50, sun.LatitudeInput.Degrees, 3)
             sun.DetailsButton.PerformClick()
             Using picker As EditDialog = Application.OpenForms.OfType(Of EditDialog)().Single()
                 picker.SCC.Checked = True

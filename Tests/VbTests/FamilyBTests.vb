@@ -74,9 +74,9 @@ Public Class FamilyBTests
             Assert.Equal("Heathrow", le.TxtFrom.Text)
             Assert.Equal({"G-ABCD"}, le.CBregistration.Items.Cast(Of String).ToArray())
 
-            ' Edit: the arrival airfield typed by its IATA code is found and stored by ident.
+            ' Edit: the arrival airfield typed by its IATA code, in any case, is found and stored by ident.
             le.ButEdit.PerformClick()
-            le.TxtTo.Text = "LHR"
+            le.TxtTo.Text = "lhr"
             Raise(le.TxtTo, "OnLeave")
             Assert.Equal("Heathrow", le.TxtTo.Text)
             Raise(le.Timer1, "OnTick")
@@ -90,6 +90,29 @@ Public Class FamilyBTests
             le.ButDelete.PerformClick()
             Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM log_entry")))
         End Using
+    End Sub
+
+    ' Cancel drops an edit, and the screen goes on saving; a registration that is already stored ends in a message.
+    <Fact>
+    Public Sub LogEntryCancelsAnEditAndRefusesAStoredRegistration()
+        NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
+        Using answers As New Answerer(), le As New Log_Entry()
+            le.Show()
+            le.ButEdit.PerformClick()
+            le.TxtCaptain.Text = "Someone"
+            le.ButCancel.PerformClick()
+            Assert.Equal("Self", le.TxtCaptain.Text)
+            le.ButEdit.PerformClick()
+            le.TxtP2.Text = "B Pilot"
+            le.ButUpdate.PerformClick()
+            Assert.Equal("B Pilot", Exec(LogEntryCon, "SELECT p2 FROM log_entry"))
+
+            le.ButEdit.PerformClick()
+            answers.Actions.Enqueue(Sub(f) f.BeginInvoke(New Action(AddressOf CType(f, AddAircraft).ButOK.PerformClick)))
+            le.ButAircraft.PerformClick()
+            Assert.Equal({"Error"}, answers.Captions)
+        End Using
+        Assert.Equal(1L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM aircraft")))
     End Sub
 
     <Fact>
@@ -214,6 +237,32 @@ Public Class FamilyBTests
         End Using
         Assert.Equal("EGKK", gafldID)
         Assert.Equal("Gatwick", gSname)
+    End Sub
+
+    ' An airfield added through the selector's editor is the one picked when the editor closes.
+    <Fact>
+    Public Sub AirfieldSelectorPicksTheAirfieldItsEditorAdds()
+        NewLogbook()
+        If AppHelpers.HostAssembly Is Nothing Then AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
+        AppHelpers.SetSessionValue(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
+        AppHelpers.GetSessionValue().ConnectionString = SecureCon.ConnectionString
+        Using answers As New Answerer(), selector As New AirfieldSelector()
+            ShowNow(selector)
+            answers.Actions.Enqueue(Sub(f)
+                                        Dim editor As AirfieldEditor = f
+                                        Do Until editor.SaveButton.Enabled
+                                            Application.DoEvents()
+                                        Loop
+                                        editor.NameTextBox.Text = "Edinburgh"
+                                        editor.SecondNameTextBox.Text = "Turnhouse"
+                                        editor.CodeTextBox.Text = "EGPH"
+                                        editor.LatitudeControl.Degrees = 55.95
+                                        editor.SaveButton.PerformClick()
+                                        editor.Close()
+                                    End Sub)
+            selector.ButAdd.PerformClick()
+        End Using
+        Assert.Equal("NEW0001", gafldID)
     End Sub
 
     <Fact>

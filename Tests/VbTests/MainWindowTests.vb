@@ -113,7 +113,26 @@ Public Class MainWindowTests
             window.CopyToolStripMenuItem.PerformClick()
             Assert.Equal("de", Clipboard.GetText())
             Assert.Equal("defabc", box.Text)
+
+            ' With no window to cut from and an empty clipboard, Cut turns itself off.
+            child.Close()
+            Clipboard.Clear()
+            window.CutToolStripMenuItem.PerformClick()
+            Assert.False(window.CutToolStripMenuItem.Enabled)
         End Using
+    End Sub
+
+    ' File Item 1 exports the saved settings to a file, and File Item 2 brings them back.
+    <Fact>
+    Public Sub SettingsAreExportedAndImportedBack()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".config")
+        Settings.Recent3 = "exported.lbk" : Settings.Save()
+        Using window = NewMainWindow()
+            RunAnsweringDialogs(Sub() window.FileSubItem1ToolStripMenuItem.PerformClick(), file)
+            Settings.Recent3 = "changed.lbk" : Settings.Save()
+            RunAnsweringDialogs(Sub() window.FileSubItem2ToolStripMenuItem.PerformClick(), file)
+        End Using
+        Assert.Equal("exported.lbk", Settings.Recent3)
     End Sub
 
     ' Licence Information with no licence stored: the activation screen, then the main window closes.

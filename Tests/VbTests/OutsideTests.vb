@@ -41,16 +41,26 @@ Public Class OutsideTests
             template.Write(stream)
         End Using
         FamilyBTests.NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
+        FamilyBTests.Exec(LogEntryCon, "INSERT INTO aircraft (registration, make, EngNo, MTOM, Press) VALUES ('G-WXYZ', 'Beech', 2, 5700, 1)")
         Using answers As New Answerer(), form As New FrmImportExport()
             form.Show()
             answers.Files.Enqueue(file)
             form.ButExportXLS.PerformClick()
+            Using stream As FileStream = IO.File.OpenRead(file)
+                Dim sheets As IWorkbook = WorkbookFactory.Create(stream)
+                Dim flight As IRow = sheets.GetSheet("Flights").GetRow(1)
+                Assert.Equal({"G-ABCD", "EGLL", "LHR", "10:00", "11:45", "1:30"},
+                             {1, 5, 6, 12, 13, 14}.Select(Function(c) flight.GetCell(c).StringCellValue).ToArray())
+                Assert.Equal(5700, sheets.GetSheet("Aircraft").GetRow(2).GetCell(7).NumericCellValue)
+            End Using
+
+            ' Every aircraft goes back into an empty logbook.
+            FamilyBTests.NewDatabase("logbook.sql", LogEntryCon)
+            answers.Files.Enqueue(file)
+            form.ButImportXLS.PerformClick()
         End Using
-        Using stream As FileStream = IO.File.OpenRead(file)
-            Dim flight As IRow = WorkbookFactory.Create(stream).GetSheet("Flights").GetRow(1)
-            Assert.Equal({"G-ABCD", "EGLL", "LHR", "10:00", "11:45", "1:30"},
-                         {1, 5, 6, 12, 13, 14}.Select(Function(c) flight.GetCell(c).StringCellValue).ToArray())
-        End Using
+        Assert.Equal(1L, CLng(FamilyBTests.Exec(LogEntryCon, "SELECT count(*) FROM aircraft WHERE registration = 'G-WXYZ' AND EngNo = 2 AND MTOM = 5700 AND Press = 1")))
+        Assert.Equal(2L, CLng(FamilyBTests.Exec(LogEntryCon, "SELECT count(*) FROM aircraft")))
     End Sub
 
     ' The calendar the Outlook stand-in keeps, emptied and given one entry of the user's own.

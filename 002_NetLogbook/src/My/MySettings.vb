@@ -1,3 +1,5 @@
+Imports System.Configuration
+
 Namespace My
     Partial Friend NotInheritable Class MySettings
         ' Mono's settings provider writes a setting that was not changed as an empty value, so the
@@ -7,5 +9,16 @@ Namespace My
                 value.PropertyValue = value.PropertyValue
             Next
         End Sub
+
+        ' The configuration whose user file holds these settings. Mono's settings provider keeps that file
+        ' at a path of its own, which OpenExeConfiguration does not name, so the path is asked of it.
+        Friend Shared Function UserConfiguration() As Configuration
+            Dim provider As Type = GetType(SettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider")
+            If provider Is Nothing Then Return ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal)
+            Dim userFile As Func(Of String, String) = Function(name) CStr(provider.GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+            Dim map As New ExeConfigurationFileMap With {.ExeConfigFilename = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).FilePath,
+                .RoamingUserConfigFilename = userFile("UserRoamingFullPath"), .LocalUserConfigFilename = userFile("UserLocalFullPath")}
+            Return ConfigurationManager.OpenMappedExeConfiguration(map, ConfigurationUserLevel.PerUserRoamingAndLocal)
+        End Function
     End Class
 End Namespace
