@@ -57,23 +57,12 @@ Partial Public Class Latitude
     Private MaskedValue As String = "N"
 
     Private Shared Function FormatText(ByVal value As Double, ByVal marked As Boolean) As String
-        Dim seconds As Long = CLng(Math.Round(Math.Abs(value) * 3600))
-        Dim hemisphere As String = If(value < 0, "S", "N")
-        If Not marked Then
-            Return hemisphere & Format(seconds \ 3600, "00") & Format((seconds \ 60) Mod 60, "00") & Format(seconds Mod 60, "00")
-        End If
-        Return hemisphere & Format(seconds \ 3600, "00") & "°" & Format((seconds \ 60) Mod 60, "00") & "'" & Format(seconds Mod 60, "00") & """"
+        Return Coordinate.FormatText(value, marked, 2, "N", "S")
     End Function
 
     Private Sub LatTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LatTextBox.TextChanged
         ' The digits fill DDMMSS from the left, so "N5" already reads as 50 degrees.
-        Dim digits As String = ""
-        For Each c As Char In LatTextBox.Text
-            If Char.IsDigit(c) Then digits &= c
-        Next
-        digits = (digits & "000000").Substring(0, 6)
-        DegreesValue = CInt(digits.Substring(0, 2)) + CInt(digits.Substring(2, 2)) / 60 + CInt(digits.Substring(4, 2)) / 3600
-        If LatTextBox.Text.Trim().ToUpper().StartsWith("S") Then DegreesValue = -DegreesValue
+        DegreesValue = Coordinate.ParseText(LatTextBox.Text, 2, "S")
     End Sub
 
     Private Sub LatTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LatTextBox.Leave

@@ -57,23 +57,12 @@ Partial Public Class Longitude
     Private MaskedValue As String = "N"
 
     Private Shared Function FormatText(ByVal value As Double, ByVal marked As Boolean) As String
-        Dim seconds As Long = CLng(Math.Round(Math.Abs(value) * 3600))
-        Dim hemisphere As String = If(value < 0, "W", "E")
-        If Not marked Then
-            Return hemisphere & Format(seconds \ 3600, "000") & Format((seconds \ 60) Mod 60, "00") & Format(seconds Mod 60, "00")
-        End If
-        Return hemisphere & Format(seconds \ 3600, "000") & "°" & Format((seconds \ 60) Mod 60, "00") & "'" & Format(seconds Mod 60, "00") & """"
+        Return Coordinate.FormatText(value, marked, 3, "E", "W")
     End Function
 
     Private Sub LongTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LongTextBox.TextChanged
         ' The digits fill DDDMMSS from the left, so "E01" already reads as 10 degrees.
-        Dim digits As String = ""
-        For Each c As Char In LongTextBox.Text
-            If Char.IsDigit(c) Then digits &= c
-        Next
-        digits = (digits & "0000000").Substring(0, 7)
-        DegreesValue = CInt(digits.Substring(0, 3)) + CInt(digits.Substring(3, 2)) / 60 + CInt(digits.Substring(5, 2)) / 3600
-        If LongTextBox.Text.Trim().ToUpper().StartsWith("W") Then DegreesValue = -DegreesValue
+        DegreesValue = Coordinate.ParseText(LongTextBox.Text, 3, "W")
     End Sub
 
     Private Sub LongTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LongTextBox.Leave
