@@ -16,7 +16,7 @@ Namespace My
             Dim provider As Type = GetType(SettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider")
             If provider Is Nothing Then Return ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.PerUserRoamingAndLocal)
             Dim userFile As Func(Of String, String) = Function(name) CStr(provider.GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
-            Dim map As New ExeConfigurationFileMap With {.ExeConfigFilename = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).FilePath,
+            Dim map As New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile,
                 .RoamingUserConfigFilename = userFile("UserRoamingFullPath"), .LocalUserConfigFilename = userFile("UserLocalFullPath")}
             Return ConfigurationManager.OpenMappedExeConfiguration(map, ConfigurationUserLevel.PerUserRoamingAndLocal)
         End Function
