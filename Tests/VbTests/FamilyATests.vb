@@ -85,14 +85,23 @@ Public Class FamilyATests
         Assert.Equal(0, AppHelpers.GetLicenseLevel())
     End Sub
 
+    ' The main window's page setup on the stand-in printer (stubs/printer.sh): the paper and orientation
+    ' chosen reach the window's PrintDocument1, and the margins typed in are saved.
     <Fact>
     Public Sub PrintSetupSavesTheTypedMargins()
-        ' With no printer installed, Load stops at the paper list, so the boxes are typed in here.
-        Using setup As New PrintSetupDialog()
-            setup.Show()
-            setup.LeftMarginBox.Text = "12"
-            setup.BottomMarginBox.Text = "9"
-            setup.OkButton.PerformClick()
+        Using window = MainWindowTests.NewMainWindow(), answers As New Answerer()
+            answers.Actions.Enqueue(
+                Sub(f)
+                    Dim setup = CType(f, PrintSetupDialog)
+                    setup.PaperSizeCombo.SelectedItem = "A4"
+                    setup.LandscapeRadio.Checked = True
+                    setup.LeftMarginBox.Text = "12"
+                    setup.BottomMarginBox.Text = "9"
+                    setup.OkButton.PerformClick()
+                End Sub)
+            window.FileItem9ToolStripMenuItem.PerformClick()
+            Assert.Equal("A4", window.PrintDocument1.DefaultPageSettings.PaperSize.PaperName)
+            Assert.True(window.PrintDocument1.DefaultPageSettings.Landscape)
         End Using
         Assert.Equal(12, Settings.PMarginLeft)
         Assert.Equal(9, Settings.PMarginBottom)

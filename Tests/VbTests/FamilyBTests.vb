@@ -278,7 +278,7 @@ Public Class FamilyBTests
         Assert.Equal(New Date(2026, 1, 2, 1, 0, 0), CDate(Exec(LogEntryCon, "SELECT ata FROM log_entry")))
     End Sub
     ' The screens nothing in the program opens, shown on a logbook: they load without an error.
-    ' (PrintPageSetup reads the printer's paper and needs an installed printer, which this machine lacks.)
+    ' (PrintPageSetup lists the stand-in printer's paper, stubs/printer.sh.)
     <Fact>
     Public Sub UnopenedScreensLoad()
         NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
@@ -287,7 +287,7 @@ Public Class FamilyBTests
         AddHandler Application.ThreadException, handler
         Try
             Using answers As New Answerer()
-                For Each f As Form In New Form() {New About(), New Registration(), New Sunrise(), New PrintSelector(), New ImportPPC()}
+                For Each f As Form In New Form() {New About(), New Registration(), New Sunrise(), New PrintSelector(), New ImportPPC(), New PrintPageSetup()}
                     ShowNow(f)
                     f.Dispose()
                 Next

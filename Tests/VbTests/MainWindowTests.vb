@@ -10,8 +10,9 @@ Public Class MainWindowTests
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
     Private Shared ReadOnly Settings As NetLogbook.My.MySettings = NetLogbook.My.SettingsAccess.Settings
 
-    ' Answers every modal window that opens while action runs: a file dialog gets the next of files and
-    ' is accepted, any other window (message box, modal screen) is closed. Returns the windows' type names.
+    ' Answers every modal window that opens while action runs: a question gets No, a file dialog gets the next
+    ' of files and is accepted, any other window (message box, modal screen) is closed. Returns the windows'
+    ' type names, a message box's with its text.
     Private Shared Function RunAnsweringDialogs(action As Action, ParamArray files As String()) As List(Of String)
         Dim seen As New List(Of String), handled As New HashSet(Of Form), pending As New Queue(Of String)(files), done As Boolean
         Using timer As New Timer With {.Interval = 100}
@@ -20,9 +21,12 @@ Public Class MainWindowTests
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                         ' A tick already queued when the timer stopped must leave later windows alone.
                         If done OrElse f.IsDisposed OrElse Not f.Modal OrElse Not f.Visible OrElse Not handled.Add(f) Then Continue For
-                        seen.Add(f.GetType().Name)
+                        seen.Add(f.GetType().Name & If(f.GetType().Name = "MessageBoxForm", ": " & f.GetType().GetField("msgbox_text", Hidden).GetValue(f), ""))
+                        Dim no As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "No")
                         Dim nameBox = f.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                        If nameBox IsNot Nothing AndAlso pending.Count > 0 Then
+                        If no IsNot Nothing Then
+                            f.BeginInvoke(New Action(AddressOf no.PerformClick))
+                        ElseIf nameBox IsNot Nothing AndAlso pending.Count > 0 Then
                             nameBox.Text = pending.Dequeue()
                             Dim dialog = f
                             f.BeginInvoke(Sub() CType(dialog.AcceptButton, Button).PerformClick())
@@ -40,7 +44,7 @@ Public Class MainWindowTests
     End Function
 
     ' The main window without its start-up (Load, Shown) and without the End that closing it runs.
-    Private Shared Function NewMainWindow() As MainForm2
+    Friend Shared Function NewMainWindow() As MainForm2
         Dim window As New MainForm2
         For Each joined In {("Load", GetType(EventHandler), "OnMainFormLoad"), ("Shown", GetType(EventHandler), "OnStartup"), ("FormClosing", GetType(FormClosingEventHandler), "OnMainFormClosing")}
             GetType(Form).GetEvent(joined.Item1).RemoveEventHandler(window, [Delegate].CreateDelegate(joined.Item2, window, joined.Item3))
@@ -178,5 +182,41 @@ Public Class MainWindowTests
             Assert.Equal("Logbook: " & book, window.ToolStatus.Text)
             Assert.Equal(ConnectionState.Open, AppHelpers.GetCacheValue().State)
         End Using
+    End Sub
+
+    ' Check for updates and Apply update scripts read the update site at http://localhost/, served by the
+    ' test: the newer version is offered (and declined), and the script that ApplyGrid.def lists is applied
+    ' to the airfields file and recorded in bookStyle.
+    <Fact>
+    Public Sub UpdateIsOfferedAndUpdateScriptsAreApplied()
+        Dim site As New Dictionary(Of String, String) From {
+            {"/version.txt", "99.0.0"},
+            {"/TS/ApplyGrid.def", "1;one.def"},
+            {"/TS/one.def", "1;SELECT * FROM country;=;0;INSERT INTO country (des, country) VALUES ('XX','Update Land')"}}
+        AppHelpers.HostAssembly = asm35
+        Dim airfields As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlServerCe.SqlCeConnection")
+        FamilyBTests.NewDatabase("airports.sql", airfields)
+        AppHelpers.SetSessionValue(airfields)
+        Using listener As New Net.HttpListener(), window = NewMainWindow()
+            listener.Prefixes.Add("http://localhost:80/")
+            listener.Start()
+            Dim server As New Threading.Thread(
+                Sub()
+                    Try
+                        Do
+                            Dim context = listener.GetContext()
+                            Dim body = Text.Encoding.UTF8.GetBytes(site(context.Request.Url.AbsolutePath))
+                            context.Response.AddHeader("Last-Modified", Date.UtcNow.ToString("R"))
+                            context.Response.Close(body, False)
+                        Loop
+                    Catch ' the listener is stopped
+                    End Try
+                End Sub) With {.IsBackground = True}
+            server.Start()
+            Assert.Equal({"MessageBoxForm: A new version is available. Open the download page?"}, RunAnsweringDialogs(Sub() window.ObtainingUpdatesToolStripMenuItem.PerformClick()))
+            Assert.StartsWith("MessageBoxForm: Applied No. 1 Script to database.", RunAnsweringDialogs(Sub() window.Far911ToolStripMenuItem.PerformClick()).Single())
+        End Using
+        Assert.Equal("Update Land", FamilyBTests.Exec(airfields, "SELECT country FROM country WHERE des = 'XX'"))
+        Assert.Equal("0,1", FamilyBTests.Exec(airfields, "SELECT group_concat(tId) FROM (SELECT tId FROM bookStyle ORDER BY tId)"))
     End Sub
 End Class

@@ -365,8 +365,8 @@ Namespace Global.DataHost
         ''' <summary>
         ''' TOP(n) or TOP n becomes LIMIT n; + next to a string literal, or between two bracketed
         ''' names, becomes ||; a Jet #date# literal, or a local date string compared with &lt; or &gt;,
-        ''' becomes an ISO date string; BINARY before a name, which SQLite lacks, is
-        ''' dropped. placeholders counts Jet's ? placeholders.
+        ''' becomes an ISO date string; BINARY before a name and Jet's WITH PRIMARY after an
+        ''' index, which SQLite lacks, are dropped. placeholders counts Jet's ? placeholders.
         ''' </summary>
         Function Translate(sql As String, ByRef placeholders As Integer) As String
             Dim t As New List(Of String)
@@ -396,6 +396,8 @@ Namespace Global.DataHost
                     If Date.TryParse(tok.Trim("'"c), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then t(i) = IsoLiteral(d)
                 ElseIf tok.Equals("BINARY", StringComparison.OrdinalIgnoreCase) AndAlso Neighbour(t, i, 1) <> "(" Then
                     t(i) = ""
+                ElseIf tok.Equals("WITH", StringComparison.OrdinalIgnoreCase) AndAlso Neighbour(t, i, 1).Equals("PRIMARY", StringComparison.OrdinalIgnoreCase) Then
+                    t(i) = "" : t(NextWord(t, i)) = ""
                 ElseIf tok = "+" Then
                     Dim before = Neighbour(t, i, -1), after = Neighbour(t, i, 1)
                     If before.StartsWith("'") OrElse after.StartsWith("'") OrElse (before.StartsWith("[") AndAlso after.StartsWith("[")) Then t(i) = "||"
