@@ -10,6 +10,7 @@ Partial Public Class AirfieldSelector
     Private AfldSelCountryCom As Object
     Private AfldCountryDA As Object = New Object
     Private hideMap As Boolean = False
+    Private mapHandlerAdded As Boolean = False
     Private dsAirfields As New DataSet("dsAirfields")
     Private dsCountry As New DataSet("dscountry")
     Private recNO As Integer
@@ -174,7 +175,9 @@ Partial Public Class AirfieldSelector
             SecureCon.open()
 
             Using flagStream As New MemoryStream(CType(AfldSelCountryCom.executescalar(), Byte()), False)
-                PicFlag.Image = System.Drawing.Image.FromStream(flagStream)
+                Using flagImage As System.Drawing.Image = System.Drawing.Image.FromStream(flagStream)
+                    PicFlag.Image = New System.Drawing.Bitmap(flagImage)
+                End Using
             End Using
 
             SecureCon.close()
@@ -199,8 +202,8 @@ Partial Public Class AirfieldSelector
                 Dim lonText As String = String.Empty
                 Dim sb As New System.Text.StringBuilder
 
-                latText = Me.Lat.Degrees.ToString
-                lonText = Me.Lon.Degrees.ToString
+                latText = Me.Lat.Degrees.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                lonText = Me.Lon.Degrees.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
                 sb.Append("http://maps.googleapis.com/maps/api/staticmap?center=")
                 ' %2C is an encoded comma and %7C an encoded pipe, giving for example
@@ -215,7 +218,10 @@ Partial Public Class AirfieldSelector
                 ' A 350x290 image fits inside the 360x300 browser.
                 sb.Append("&size=350x290&maptype=satellite&sensor=false")
 
-                AddHandler WebBrowser1.DocumentCompleted, AddressOf Me.WebpageLoaded
+                If Not mapHandlerAdded Then
+                    AddHandler WebBrowser1.DocumentCompleted, AddressOf Me.WebpageLoaded
+                    mapHandlerAdded = True
+                End If
                 WebBrowser1.Navigate(sb.ToString)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString, "Error")
