@@ -67,7 +67,7 @@ Public NotInheritable Class AirfieldsForm
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
-        SelCommand.CommandText = "SELECT Ruta.AerodromSortida, First(Ruta.DatadeSortida) AS Data_Inici," & _
+        SelCommand.CommandText = "SELECT Ruta.AerodromSortida AS Ident, First(Ruta.DatadeSortida) AS Data_Inici," & _
             " Last(Ruta.DatadeArribada) AS Data_Final, First(Ruta.Ciutat) AS Aerodrom, First(Ruta.Pais) AS Pais" & _
             " FROM Ruta GROUP BY Ruta.AerodromSortida"
         SelAdapter.SelectCommand = SelCommand
@@ -104,6 +104,7 @@ Public NotInheritable Class AirfieldsForm
                 If Not LocRow.IsDBNull(5) Then airf.Item(7) = LocRow.Item(5)
                 airf.Item(8) = AppHelpers.FormatLatitude(CDbl(LocRow.Item(6)))
                 airf.Item(9) = AppHelpers.FormatLongitude(CDbl(LocRow.Item(7)))
+                LocRow.Close()
                 LocRow = Nothing
             Next
 
@@ -163,7 +164,7 @@ Public NotInheritable Class AirfieldsForm
             Case 1
                 CountLabel.Text = "Nombre d'aeroports visitats: 1"
             Case Is > 1
-                CountLabel.Text = AirfieldsGrid.RowCount & "Nombre d'aeroports visitats: "
+                CountLabel.Text = "Nombre d'aeroports visitats: " & AirfieldsGrid.RowCount
             Case Else
                 CountLabel.Text = "Nombre d'aeroports visitats: 0"
         End Select
