@@ -51,13 +51,17 @@ Public Class CloneDlg
         RegCom.Parameters.Clear()
         RegCom.Parameters.AddWithValue("@reg", CBreg.Text)
         LogEntryCon.Open()
-        rdrReg = RegCom.ExecuteReader()
-        ' If there are several rows the last make wins. If there are none, LabMake keeps its
-        ' previous text.
-        Do While rdrReg.Read()
-            LabMake.Text = rdrReg.GetString(0)
-        Loop
-        LogEntryCon.Close()
+        Try
+            rdrReg = RegCom.ExecuteReader()
+            ' If there are several rows the last make wins. If there are none, LabMake keeps its
+            ' previous text.
+            Do While rdrReg.Read()
+                LabMake.Text = rdrReg.GetString(0)
+            Loop
+        Finally
+            If rdrReg IsNot Nothing Then rdrReg.Close()
+            LogEntryCon.Close()
+        End Try
 
     End Sub
 
