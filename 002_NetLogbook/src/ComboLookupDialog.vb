@@ -59,6 +59,10 @@ Public NotInheritable Class ComboLookupDialog
     Private Sub worker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles worker.RunWorkerCompleted
         ' RunWorkerCompleted is raised on the thread that started the worker, so the combo can be
         ' updated here.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
         Cbo_First.Items.Clear()
         Cbo_First.Items.AddRange(_result.ToArray())
     End Sub
@@ -105,15 +109,19 @@ Public NotInheritable Class ComboLookupDialog
         'Execute the query, open the readable stream back to the application
         'and loop through the rows that were read.
 
-        mdr = sqlcmd.ExecuteReader()
+        mdr = Nothing
+        Try
+            mdr = sqlcmd.ExecuteReader()
 
-        ' With several rows the label ends on the last name; with none it keeps its previous text.
-        While mdr.Read()
-            Lbl_First.Text = mdr(0)
-        End While
-
-        ' Close Connection to DB
-        AppHelpers.GetCacheValue().Close()
+            ' With several rows the label ends on the last name; with none it keeps its previous text.
+            While mdr.Read()
+                Lbl_First.Text = mdr(0)
+            End While
+        Finally
+            If mdr IsNot Nothing Then mdr.Close()
+            ' Close Connection to DB
+            AppHelpers.GetCacheValue().Close()
+        End Try
     End Sub
 
 End Class
