@@ -39,7 +39,7 @@ Partial Public NotInheritable Class DataExportForm
 
                 Dim ls_Extension As String = Path.GetExtension(GetOpenDialog().FileName)
 
-                ls_ShortDBFilename = ls_ShortDBFilename.Replace(".tmp", ls_Extension)
+                ls_ShortDBFilename = Path.GetFileNameWithoutExtension(ls_ShortDBFilename) & ls_Extension
                 ' The import reads a copy, not the chosen file. The copy gets a random name in the
                 ' current directory and overwrites any file of that name.
                 File.Copy(GetOpenDialog().FileName, ls_ShortDBFilename, True)
@@ -196,7 +196,7 @@ Partial Public NotInheritable Class DataExportForm
                     ' This is a linear scan of LogTrendCrew for every exported aircraft. A row is
                     ' added only when no existing row has the same Flight Aircraft ID.
                     For li_AcNo = 0 To GetBackupDataSet().Tables("LogTrendCrew").Rows.Count - 1
-                        If GetBackupDataSet().Tables("LogTrendCrew").Rows(li_AcNo)("Flight Aircraft ID") = ldt_Aircraft.Rows(li_Flights)("Flight Aircraft ID") Then
+                        If GetBackupDataSet().Tables("LogTrendCrew").Rows(li_AcNo)("FlightAircraftID") & String.Empty = ldt_Aircraft.Rows(li_Flights)("Flight Aircraft ID") & String.Empty Then
                             lbo_Found = True
                             Exit For
                         End If
@@ -222,7 +222,7 @@ Partial Public NotInheritable Class DataExportForm
                         ldr_Row.Item("AircraftField5") = ldt_Aircraft.Rows(li_Flights)("Aircraft Field 5") & String.Empty
                         ldr_Row.Item("AircraftField6") = ldt_Aircraft.Rows(li_Flights)("Aircraft Field 6") & String.Empty
                         ldr_Row.Item("AircraftField7") = ldt_Aircraft.Rows(li_Flights)("Aircraft Field 7") & String.Empty
-                        ldr_Row.Item("AircraftField8") = ldt_Aircraft.Rows(li_Flights)("AircraftField8") & String.Empty
+                        ldr_Row.Item("AircraftField8") = ldt_Aircraft.Rows(li_Flights)("Aircraft Field 8") & String.Empty
                         ldr_Row.Item("AircraftField9") = ldt_Aircraft.Rows(li_Flights)("Aircraft Field 9")
 
                         GetBackupDataSet().Tables("LogTrendCrew").Rows.Add(ldr_Row)
