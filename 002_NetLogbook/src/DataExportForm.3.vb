@@ -25,6 +25,7 @@ Partial Public NotInheritable Class DataExportForm
         GetSaveDialog().OverwritePrompt = False
         ' Cancelling leaves before any UI state changes, so nothing needs restoring.
         If (GetSaveDialog().ShowDialog() = Windows.Forms.DialogResult.Cancel) Then Exit Sub
+        Try
         GetButtonTab3().Enabled = False
         Me.Cursor = Cursors.WaitCursor
         GetImportProgress().Visible = True
@@ -82,7 +83,7 @@ Partial Public NotInheritable Class DataExportForm
             ' cache connection. A SqlClient connection cannot run a second command while one of
             ' its readers is open unless multiple active result sets are enabled.
             Dim dbPeople As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-            dbPeople.CommandText = "SELECT [Name] FROM dbo.Names WHERE [EntryID] = ?"
+            dbPeople.CommandText = "SELECT * FROM dbo.Names WHERE [EntryID] = @EntryID"
             dbPeople.Connection = AppHelpers.GetSessionValue()
             dbPeople.Parameters.Add("@EntryID", SqlDbType.NVarChar, 15)
             dbPeople.Parameters("@EntryID").Value = 15
@@ -206,11 +207,18 @@ Partial Public NotInheritable Class DataExportForm
             Loop
             AppHelpers.GetCacheValue().Close()
         End Using
-        ' Restores the button, cursor, status text and progress bar set before the export started.
-        GetButtonTab3().Enabled = True
-        Me.Cursor = Cursors.Default
-        GetStatusLabel().Text = String.Empty
-        GetImportProgress().Visible = False
+        Catch
+            If (IO.File.Exists(GetSaveDialog().FileName)) Then IO.File.Delete(GetSaveDialog().FileName)
+            Throw
+        Finally
+            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetSessionValue().Close()
+            ' Restores the button, cursor, status text and progress bar set before the export started.
+            GetButtonTab3().Enabled = True
+            Me.Cursor = Cursors.Default
+            GetStatusLabel().Text = String.Empty
+            GetImportProgress().Visible = False
+        End Try
     End Sub
 
 End Class
