@@ -49,13 +49,13 @@ Partial Public NotInheritable Class DataExportForm
                     newRow(StackGuard.cr(-1286644992)) = Me.ParseMinutes(logTable.Rows(rowIndex)(StackGuard.cr(-1286657501)))
                     Dim startTime As Date
                     If logTable.Rows(rowIndex)(StackGuard.cr(-1286634763)) <> String.Empty Then
-                        startTime = entryDate.Date & StackGuard.cr(-1286636050) & Convert.ToDateTime(logTable.Rows(rowIndex)(StackGuard.cr(-1286634763)))
+                        startTime = entryDate.Date & StackGuard.cr(-1286636050) & Convert.ToDateTime(logTable.Rows(rowIndex)(StackGuard.cr(-1286634763))).TimeOfDay.ToString()
                     Else
                         startTime = StackGuard.cr(-1286636058)
                     End If
                     Dim endTime As Date
                     If logTable.Rows(rowIndex)(StackGuard.cr(-1286634757)) <> String.Empty Then
-                        endTime = entryDate.Date & StackGuard.cr(-1286636050) & Convert.ToDateTime(logTable.Rows(rowIndex)(StackGuard.cr(-1286634757)))
+                        endTime = entryDate.Date & StackGuard.cr(-1286636050) & Convert.ToDateTime(logTable.Rows(rowIndex)(StackGuard.cr(-1286634757))).TimeOfDay.ToString()
                     Else
                         endTime = StackGuard.cr(-1286636058)
                     End If
@@ -198,15 +198,22 @@ Partial Public NotInheritable Class DataExportForm
             If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
                 CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665961), CallType.Method)
             End If
-            CachedValue10 = CallByName(InstanceHandle, StackGuard.cr(-1286626143), CallType.Get)
-            reader = CachedValue10
-            While CBool(CallByName(reader, StackGuard.cr(-1286626112), CallType.Get))
-                If Not CallByName(reader, StackGuard.cr(-1286626118), CallType.Get, 0) Then
-                    foundValue = CStr(CallByName(reader, StackGuard.cr(-1286626121), CallType.Get, 0))
-                End If
-            End While
             reader = Nothing
-            CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653065), CallType.Method)
+            Try
+                CachedValue10 = CallByName(InstanceHandle, StackGuard.cr(-1286626143), CallType.Get)
+                reader = CachedValue10
+                While CBool(CallByName(reader, StackGuard.cr(-1286626112), CallType.Get))
+                    If Not CallByName(reader, StackGuard.cr(-1286626118), CallType.Get, 0) Then
+                        foundValue = CStr(CallByName(reader, StackGuard.cr(-1286626121), CallType.Get, 0))
+                    End If
+                End While
+            Finally
+                If reader IsNot Nothing Then
+                    CallByName(reader, "Close", CallType.Method)
+                End If
+                reader = Nothing
+                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653065), CallType.Method)
+            End Try
             result = foundValue
         End If
         Return result
@@ -216,6 +223,9 @@ Partial Public NotInheritable Class DataExportForm
         Dim separatorIndex As Integer
         Dim textLength As Integer = timeText.Length
         separatorIndex = timeText.IndexOf(StackGuard.cr(-1286658805))
+        If separatorIndex < 0 Then
+            Return CLng(Val(timeText) * 60)
+        End If
         Dim hours As Integer = CInt(Val(timeText.Substring(0, separatorIndex)))
         Dim minutes As Integer = CInt(Val(timeText.Substring(separatorIndex + 1, textLength - separatorIndex - 1)))
         Return hours * 60 + minutes
