@@ -31,6 +31,8 @@ Partial Public NotInheritable Class DataExportForm
         ' Any result other than Cancel goes ahead with the export.
         If GetSaveDialog().ShowDialog <> DialogResult.Cancel Then
             GetButtonTab5().Enabled = False
+            Dim xmlTW As System.Xml.XmlTextWriter = Nothing
+            Try
             If System.IO.File.Exists(GetSaveDialog().FileName) Then
                 System.IO.File.Delete(GetSaveDialog().FileName)
                 ' The half-second pause and message pump sit between deleting the file and
@@ -44,7 +46,7 @@ Partial Public NotInheritable Class DataExportForm
             oRst = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
             ' The constructor creates or truncates the file. Encoding.Unicode writes UTF-16, and
             ' the declaration names that encoding.
-            Dim xmlTW As New System.Xml.XmlTextWriter(GetSaveDialog().FileName, System.Text.Encoding.Unicode)
+            xmlTW = New System.Xml.XmlTextWriter(GetSaveDialog().FileName, System.Text.Encoding.Unicode)
             xmlTW.Formatting = System.Xml.Formatting.Indented
             xmlTW.Indentation = 4
             ' Passing True adds standalone="yes" to the declaration.
@@ -114,16 +116,17 @@ Partial Public NotInheritable Class DataExportForm
                     CallByName(CallByName(cOld, StackGuard.GetString(-1286664214), CallType.Get)(StackGuard.GetString(-1286659390)), StackGuard.GetString(-1286659573), CallType.Let, CallByName(oRstEnum, StackGuard.GetString(-1286627220), CallType.Get, 26))
                     cRdr = CallByName(cOld, StackGuard.GetString(-1286665923), CallType.Get)
                     Dim oRst2 As Object = cRdr
-                    ' Only the first row the lookup returns is used.
-                    CallByName(oRst2, StackGuard.GetString(-1286665894), CallType.Method)
+                    ' Only the first row the lookup returns is used. When it returns none, the
+                    ' three elements are written empty.
+                    Dim hasRow As Boolean = CallByName(oRst2, StackGuard.GetString(-1286665894), CallType.Method)
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626259))
-                    If Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 1) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 1) & String.Empty)
+                    If hasRow AndAlso Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 1) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 1) & String.Empty)
                     xmlTW.WriteEndElement()
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626243))
-                    If Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 2) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 2) & String.Empty)
+                    If hasRow AndAlso Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 2) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 2) & String.Empty)
                     xmlTW.WriteEndElement()
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626227))
-                    If Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 3) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 3) & String.Empty)
+                    If hasRow AndAlso Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 3) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 3) & String.Empty)
                     xmlTW.WriteEndElement()
                     oRst2 = Nothing
                     ' This reader is closed before cOld runs again, either for column 27 or for
@@ -146,15 +149,15 @@ Partial Public NotInheritable Class DataExportForm
                     CallByName(CallByName(cOld, StackGuard.GetString(-1286664214), CallType.Get)(StackGuard.GetString(-1286659390)), StackGuard.GetString(-1286659573), CallType.Let, CallByName(oRstEnum, StackGuard.GetString(-1286627220), CallType.Get, 27))
                     cRdr = CallByName(cOld, StackGuard.GetString(-1286665923), CallType.Get)
                     Dim oRst2 As Object = cRdr
-                    CallByName(oRst2, StackGuard.GetString(-1286665894), CallType.Method)
+                    Dim hasRow As Boolean = CallByName(oRst2, StackGuard.GetString(-1286665894), CallType.Method)
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626214))
-                    If Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 1) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 1) & String.Empty)
+                    If hasRow AndAlso Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 1) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 1) & String.Empty)
                     xmlTW.WriteEndElement()
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626200))
-                    If Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 2) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 2) & String.Empty)
+                    If hasRow AndAlso Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 2) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 2) & String.Empty)
                     xmlTW.WriteEndElement()
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626202))
-                    If Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 3) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 3) & String.Empty)
+                    If hasRow AndAlso Not CallByName(oRst2, StackGuard.GetString(-1286659524), CallType.Get, 3) Then xmlTW.WriteString(CallByName(oRst2, StackGuard.GetString(-1286659540), CallType.Get, 3) & String.Empty)
                     xmlTW.WriteEndElement()
                     oRst2 = Nothing
                     CallByName(cRdr, StackGuard.GetString(-1286665711), CallType.Method)
@@ -378,12 +381,17 @@ Partial Public NotInheritable Class DataExportForm
             ' Close flushes the buffered output and releases the file. Until then the file on disk
             ' may be incomplete.
             xmlTW.Close()
-            ' This is reached only when the export runs to the end, since the button stays
-            ' disabled for the whole run.
-            GetButtonTab5().Enabled = True
             Cursor = Cursors.Default
             GetStatusLabel().Text = String.Empty
             GetImportProgress().Visible = False
+            Finally
+                ' The button is enabled again and the connections and file are released however
+                ' the run ends.
+                GetButtonTab5().Enabled = True
+                CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286665711), CallType.Method)
+                If xmlTW IsNot Nothing Then xmlTW.Close()
+            End Try
         End If
     End Sub
 
