@@ -60,8 +60,8 @@ Partial Public NotInheritable Class DataExportForm
                     dr("SECTN") = ParseMinutes(dt.Rows(i).Item("QSL_SENT"))
                     ' Only the date part of QSO_DATE is kept, and the time of day comes from
                     ' TIME_ON (TIME_OFF on the next line).
-                    Dim rtime As Date = CDate(CStr(odtg.Date) & " " & Convert.ToDateTime(dt.Rows(i).Item("TIME_ON")))
-                    Dim stime As Date = CDate(CStr(odtg.Date) & " " & Convert.ToDateTime(dt.Rows(i).Item("TIME_OFF")))
+                    Dim rtime As Date = odtg.Date.Add(Convert.ToDateTime(dt.Rows(i).Item("TIME_ON")).TimeOfDay)
+                    Dim stime As Date = odtg.Date.Add(Convert.ToDateTime(dt.Rows(i).Item("TIME_OFF")).TimeOfDay)
                     ' An end time earlier than the start time means the contact ran past midnight.
                     ' For example, on 23:50 and off 00:10 gives an off time on the following day,
                     ' 20 minutes after the start.
@@ -80,7 +80,7 @@ Partial Public NotInheritable Class DataExportForm
                     dr("LOC_ID") = dt.Rows(i).Item("MY_CITY") & String.Empty
                     dr("OT") = ComposeAddressKey(CStr(dt.Rows(i).Item("APP_SWIFT_QSLMSG") & String.Empty), CStr(dt.Rows(i).Item("APP_SWIFT_CQZONE") & String.Empty), CStr(dt.Rows(i).Item("APP_SWIFT_ITUZONE") & String.Empty), CStr(dt.Rows(i).Item("MY_ARRL_SECT") & String.Empty))
                     dr("NOTES") = ComposeAddressKey(CStr(dt.Rows(i).Item("APP_SWIFT_CQCONT") & String.Empty), CStr(dt.Rows(i).Item("APP_SWIFT_CQLAT") & String.Empty), CStr(dt.Rows(i).Item("APP_SWIFT_CQLON") & String.Empty), CStr(dt.Rows(i).Item("ARRL_SECT") & String.Empty))
-                    MainDataSet.Tables("Txqso").Rows.Add(dr)
+                    MainDataSet.Tables("QSO").Rows.Add(dr)
                     ImportProgress.Value = i
                 Next
 
@@ -99,9 +99,9 @@ Partial Public NotInheritable Class DataExportForm
                 For i = 0 To dxt.Rows.Count - 1
                     dr = ArchiveDataSet.Tables("DXC").NewRow
                     Dim odtg As Date = CDate(dxt.Rows(i).Item("QSO_DATE"))
-                    dr("ODT") = Format(odtg, "yyyymmdd")
+                    dr("ODT") = Format(odtg, "yyyyMMdd")
                     dr("NAME") = CStr(dxt.Rows(i).Item("TXQSOHDR_DXCC") & String.Empty)
-                    dr("CMNT") = ParseMinutes(CStr(dxt.Rows(i).Item("CMNT")))
+                    dr("CMNT") = ParseMinutes(CStr(dxt.Rows(i).Item("CMNT") & String.Empty))
                     dr("ODXC") = CStr(dxt.Rows(i).Item("BDXCC") & String.Empty)
                     dr("SPOTTER") = CStr(dxt.Rows(i).Item("SPOTTER") & String.Empty)
                     dr("CASSOCIATE") = CStr(dxt.Rows(i).Item("CASSOCIATE") & String.Empty)
