@@ -40,6 +40,14 @@ Partial Public NotInheritable Class DataExportForm
             ' is shown.
             MsgBox(StackGuard.cr(-1286621494), MsgBoxStyle.Exclamation, StackGuard.cr(-1286664340))
 
+            If excelApp IsNot Nothing Then
+                CallByName(excelApp, StackGuard.cr(-1286619474), CallType.Let, False)
+                CallByName(excelApp, StackGuard.cr(-1286619422), CallType.Method)
+                If sheet IsNot Nothing AndAlso Runtime.InteropServices.Marshal.IsComObject(sheet) Then Runtime.InteropServices.Marshal.ReleaseComObject(sheet)
+                If workbook IsNot Nothing AndAlso Runtime.InteropServices.Marshal.IsComObject(workbook) Then Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+                If Runtime.InteropServices.Marshal.IsComObject(excelApp) Then Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+            End If
+
             AppHelpers.RestoreCulture()
 
             GC.Collect()
@@ -80,6 +88,7 @@ Partial Public NotInheritable Class DataExportForm
             Dim rowCount As Integer
             Dim fileFormat As Long
             Dim savePath As String
+            Dim exportFailed As Boolean = False
 
             Try
                 AppHelpers.UseInvariantCulture()
@@ -366,7 +375,9 @@ Partial Public NotInheritable Class DataExportForm
 
                 End While
 
-            Catch
+            Catch ex As Exception
+                exportFailed = True
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Finally
                 CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
 
@@ -388,7 +399,9 @@ Partial Public NotInheritable Class DataExportForm
                 savePath = IO.Path.Combine(IO.Path.GetDirectoryName(GetSaveDialog().FileName), IO.Path.GetFileNameWithoutExtension(GetSaveDialog().FileName) + extension)
                 ' Two arguments are passed with one name, so their order in the argument array
                 ' matters when this call is changed.
-                workbook.GetType().InvokeMember(StackGuard.cr(-1286619470), BindingFlags.InvokeMethod, Nothing, workbook, New Object() {fileFormat, savePath}, Nothing, Nothing, New String() {StackGuard.cr(-1286619455)})
+                If Not exportFailed Then
+                    workbook.GetType().InvokeMember(StackGuard.cr(-1286619470), BindingFlags.InvokeMethod, Nothing, workbook, New Object() {fileFormat, savePath}, Nothing, Nothing, New String() {StackGuard.cr(-1286619455)})
+                End If
                 workbook.GetType().InvokeMember(StackGuard.cr(-1286665711), BindingFlags.InvokeMethod, Nothing, workbook, New Object() {False}, Nothing, Nothing, New String() {StackGuard.cr(-1286619440)})
 
                 ' The application is quit before the three references are released, and the
@@ -403,7 +416,7 @@ Partial Public NotInheritable Class DataExportForm
                 GC.Collect()
             End Try
 
-            ' The button is only enabled again after the Finally has saved, quit and released
+            ' The button is only enabled again after the Finally has run, quit and released
             ' everything.
             GetButtonTab4().Enabled = True
         Else
