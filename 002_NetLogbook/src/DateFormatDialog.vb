@@ -65,11 +65,13 @@ Public NotInheritable Class DateFormatDialog
 
 
     Private Sub BTN_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_OK.Click
-        If Me.CB_FormatSelector.SelectedItem.ToString() = My.Resources.Texts.custom _
-            AndAlso Not String.IsNullOrWhiteSpace(Me.TB_new_format.Text) Then
-            SetSelectedFormat(Me.TB_new_format.Text)
-        Else
-            SetSelectedFormat(Me.CB_FormatSelector.SelectedItem.ToString())
+        Dim chosen As String = Me.CB_FormatSelector.Text
+        If chosen = My.Resources.Texts.custom Then
+            If Not String.IsNullOrWhiteSpace(Me.TB_new_format.Text) Then
+                SetSelectedFormat(Me.TB_new_format.Text)
+            End If
+        ElseIf Not String.IsNullOrWhiteSpace(chosen) Then
+            SetSelectedFormat(chosen)
         End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
