@@ -29,7 +29,7 @@ Partial Public NotInheritable Class DateReportForm
     Private Sub ShowManualLegs()
         ' RunWorkerAsync throws if the worker is still running, so a repeated click while loading
         ' is ignored.
-        If BackgroundWorker2.IsBusy Then Return
+        If BackgroundWorker2.IsBusy OrElse BackgroundWorker1.IsBusy Then Return
         ' Hidden until RunWorkerCompleted shows the finished list.
         ReportBox.Visible = False
         ReportBox.Text = String.Empty
@@ -64,8 +64,10 @@ Partial Public NotInheritable Class DateReportForm
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         ' Runs on the UI thread, so the control is updated here rather than in DoWork.
-        Me.ReportBox.Text += strBldr.ToString
+        Me.ReportBox.Text += If(e.Error IsNot Nothing, e.Error.Message, strBldr.ToString)
         Me.ReportBox.Visible = True
+        ' A click on the other list while this one loaded is carried out now.
+        If OptionOne.Checked Then ShowAutomaticLegs()
     End Sub
 
     Private Sub OptionOne_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionOne.Click
@@ -73,7 +75,7 @@ Partial Public NotInheritable Class DateReportForm
     End Sub
 
     Private Sub ShowAutomaticLegs()
-        If BackgroundWorker1.IsBusy Then Return
+        If BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy Then Return
         ReportBox.Visible = False
         ReportBox.Text = String.Empty
         BackgroundWorker1.RunWorkerAsync()
@@ -103,8 +105,9 @@ Partial Public NotInheritable Class DateReportForm
 
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        Me.ReportBox.Text += strBldr.ToString
+        Me.ReportBox.Text += If(e.Error IsNot Nothing, e.Error.Message, strBldr.ToString)
         Me.ReportBox.Visible = True
+        If OptionTwo.Checked Then ShowManualLegs()
     End Sub
 #End Region
 
@@ -134,6 +137,11 @@ Partial Public NotInheritable Class DateReportForm
         dbCommand = AppHelpers.HostAssembly.CreateInstance(ComClass.dbCommand)
         dbAdapter = AppHelpers.HostAssembly.CreateInstance(ComClass.dbAdapter)
         dbAdapter.SelectCommand = dbCommand
+        If OptionOne.Checked Then
+            ShowAutomaticLegs()
+        ElseIf OptionTwo.Checked Then
+            ShowManualLegs()
+        End If
     End Sub
 #End Region
 
