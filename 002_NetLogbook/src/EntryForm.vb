@@ -63,6 +63,9 @@ Public NotInheritable Class ProfileForm
                     txtModel.SelectAll()
                     txtModel.Focus()
                     Exit Sub
+                Case Else
+                    MessageBox.Show(ex.Message, _AircraftType + " Not Saved", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
             End Select
         End Try
         ' DialogResult is set before Close so the caller of ShowDialog receives OK.
@@ -172,12 +175,12 @@ Public NotInheritable Class ProfileForm
                 SESL = Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("SESingle") & String.Empty))
                 cmbCategory.Text = Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("Category") & String.Empty))
                 MKR = CInt(Val(DsPilotData.Tables("Simulator").Rows(0)("AircraftCategoryCode") & String.Empty))
-                ' Convert.ToBoolean accepts only "True" or "False", so a null Complex column
-                ' throws here.
-                ckbComplex.Checked = Convert.ToBoolean(DsPilotData.Tables("Simulator").Rows(0)("Complex") & String.Empty)
-                ' nudSEHours accepts 1 to 12, and a stored value outside that range throws,
-                ' including 0 from a null.
-                nudSEHours.Value = CDec(Val(DsPilotData.Tables("Simulator").Rows(0)("AircraftHours") & String.Empty))
+                ' Only "True", in any case, sets the box, so a null Complex column leaves it
+                ' clear.
+                ckbComplex.Checked = String.Equals(Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("Complex") & String.Empty)), "True", StringComparison.OrdinalIgnoreCase)
+                ' nudSEHours accepts 1 to 12, so a stored value outside that range is held to the
+                ' nearest bound, including 0 from a null.
+                nudSEHours.Value = Math.Max(nudSEHours.Minimum, Math.Min(nudSEHours.Maximum, CDec(Val(DsPilotData.Tables("Simulator").Rows(0)("AircraftHours") & String.Empty))))
                 MESL = Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("AircraftMultiEngine") & String.Empty))
                 CMX = Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("CMLCommercial") & String.Empty))
                 HPG = Trim(CStr(DsPilotData.Tables("Simulator").Rows(0)("HighPerformance") & String.Empty))
@@ -236,6 +239,8 @@ Public NotInheritable Class ProfileForm
                                 txtModel.SelectAll()
                                 txtModel.Focus()
                                 Exit Sub
+                            Case Else
+                                MessageBox.Show(ex.Message, txtModel.Text + " Not Saved", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Select
                     End Try
                 End If
