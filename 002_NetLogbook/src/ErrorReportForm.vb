@@ -58,7 +58,7 @@ Public NotInheritable Class SupportDialog
         Try
             Dim body As String = MakeExceptionBody()
             '*************MailTo command
-            System.Diagnostics.Process.Start("mailto:errors@logbook.example?subject=SwiftE exception report&body=" & body)
+            System.Diagnostics.Process.Start("mailto:errors@logbook.example?subject=SwiftE exception report&body=" & Uri.EscapeDataString(body))
         Catch exce As Exception
             MessageBox.Show("Unable to show e-mail application. Is a default e-mail client installed?" + Environment.NewLine +
                             "Please install a default for SMTP e-mail. A copy of this error report has been copied to the clipboard and can" &
