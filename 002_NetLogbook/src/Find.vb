@@ -53,13 +53,13 @@ Public Class Find
         'Select Log according to Dates and addd Airports for dept/dest
         logDA.Fill(ds, "Airports")
 
-        ' Each click builds a new DataSet, so these relation names never collide. Adding a
-        ' relation also adds constraints, so Ident must be unique and every FromID and ToID must
-        ' match an Ident, or Add throws. The names must match the DeptRelation and DestRelation
+        ' Each click builds a new DataSet, so these relation names never collide. The relations
+        ' are made without constraints, so a FromID or ToID with no matching Ident does not make
+        ' Add throw. The names must match the DeptRelation and DestRelation
         ' prefixes used in Proj.
-        dr1 = New DataRelation("DeptRelation", ds.Tables("Airports").Columns("Ident"), ds.Tables("Log_Entry").Columns("FromID"))
+        dr1 = New DataRelation("DeptRelation", ds.Tables("Airports").Columns("Ident"), ds.Tables("Log_Entry").Columns("FromID"), False)
         ds.Relations.Add(dr1)
-        dr2 = New DataRelation("DestRelation", ds.Tables("Airports").Columns("Ident"), ds.Tables("Log_Entry").Columns("ToID"))
+        dr2 = New DataRelation("DestRelation", ds.Tables("Airports").Columns("Ident"), ds.Tables("Log_Entry").Columns("ToID"), False)
         ds.Relations.Add(dr2)
         ' Turns each display name into the column name (relation.column for airport fields) plus
         ' the header shown, e.g. "P1 Name" into "P1 P1_Name".
