@@ -48,15 +48,28 @@ Partial Public Class FrmImportExport
             SaveFD.Filter = "Excel Workbook (*.xlsx)|*.xlsx|Excel Macro Enabled Workbook (*.xlsm)|*.xlsm|Excel 2000-2003 Workbook (*.xls)|*.xls|Excel Binary Workbook (*.xlsb)|*.xlsb|All Files (*.*)|*.*"
         End If
         SaveFD.OverwritePrompt = False
-        If SaveFD.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If SaveFD.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            xlBook.Close(SaveChanges:=False)
+            xlApp.Quit()
+            If Marshal.IsComObject(xlSheet) Then Marshal.ReleaseComObject(xlSheet)
+            If Marshal.IsComObject(xlBook) Then Marshal.ReleaseComObject(xlBook)
+            If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
+            xlApp = Nothing
+            xlBook = Nothing
+            xlSheet = Nothing
+            ResetCurrentCulture()
+            GC.Collect()
+            Exit Sub
+        End If
         ButExportXLS.Enabled = False
         ' The workbook is reopened from SaveFD.FileName below, so it must exist there with sheets
         ' named Flights, Simulator and Aircraft.
         CreateXLS(SaveFD.FileName, xlVersion, xlApp, xlBook, xlSheet)
+        xlBook.Close(SaveChanges:=False)
+        xlApp.Quit()
         Me.Cursor = Cursors.WaitCursor
         PB1.Visible = True
         Try
-            SetNewCurrentCulture()
             xlApp = CreateObject("Excel.Application")
             xlBook = xlApp.Workbooks
             xlBook = xlApp.Workbooks.Open(SaveFD.FileName)
@@ -101,10 +114,11 @@ Partial Public Class FrmImportExport
                     cmd2.Parameters("@idt").Value = dr1.getstring(26)
                     dra1 = cmd2.ExecuteReader
                     With dra1
-                        .Read()
-                        If Not .IsDBNull(1) Then xlSheet.Cells(iRow, 6).value = .GetString(1)
-                        If Not .IsDBNull(2) Then xlSheet.Cells(iRow, 7).value = .GetString(2)
-                        If Not .IsDBNull(3) Then xlSheet.Cells(iRow, 8).value = .GetString(3)
+                        If .Read() Then
+                            If Not .IsDBNull(1) Then xlSheet.Cells(iRow, 6).value = .GetString(1)
+                            If Not .IsDBNull(2) Then xlSheet.Cells(iRow, 7).value = .GetString(2)
+                            If Not .IsDBNull(3) Then xlSheet.Cells(iRow, 8).value = .GetString(3)
+                        End If
                     End With
                     dra1.Close()
                 End If
@@ -114,10 +128,11 @@ Partial Public Class FrmImportExport
                     cmd2.Parameters("@idt").Value = dr1.getstring(27)
                     dra1 = cmd2.ExecuteReader
                     With dra1
-                        .Read()
-                        If Not .IsDBNull(1) Then xlSheet.Cells(iRow, 10).value = .GetString(1)
-                        If Not .IsDBNull(2) Then xlSheet.Cells(iRow, 11).value = .GetString(2)
-                        If Not .IsDBNull(3) Then xlSheet.Cells(iRow, 12).value = .GetString(3)
+                        If .Read() Then
+                            If Not .IsDBNull(1) Then xlSheet.Cells(iRow, 10).value = .GetString(1)
+                            If Not .IsDBNull(2) Then xlSheet.Cells(iRow, 11).value = .GetString(2)
+                            If Not .IsDBNull(3) Then xlSheet.Cells(iRow, 12).value = .GetString(3)
+                        End If
                     End With
                     dra1.Close()
                 End If
@@ -217,11 +232,12 @@ Partial Public Class FrmImportExport
             Loop
             dr1 = Nothing
         Catch ex As Exception
-
+            MsgBox("The export did not complete: " & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error")
         Finally
             ' Finally always runs, so the workbook is saved with whatever rows were written before
             ' any error.
             LogEntryCon.close()
+            SecureCon.Close()
             Dim extension As String = ""
             Dim FileFormat As Long
             ' Excel below version 12 always saves as .xls in the normal format. Newer versions
