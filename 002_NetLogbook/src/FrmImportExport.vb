@@ -325,6 +325,13 @@ Partial Public Class FrmImportExport
             ButBlankXLS.Enabled = False
             CreateXLS(SaveFD.FileName, tm, XL, WB, WS)
         End If
+        WB.Close(False)
+        XL.Quit()
+        ResetCurrentCulture()
+        XL = Nothing
+        WB = Nothing
+        WS = Nothing
+        GC.Collect()
         ButBlankXLS.Enabled = True
 
     End Sub
