@@ -16,6 +16,7 @@ Public Class Graphs
     Dim Incd(15) As Boolean
     Dim FirstTime As Boolean = True
     Private Sub DrawGraph()
+        If g IsNot Nothing Then g.Dispose()
         g = PanGraph.CreateGraphics
         g.Clear(Color.White)
         On Error Resume Next
@@ -71,6 +72,7 @@ Public Class Graphs
                 tcount = 0
                 tcount = Val(FGrid.Rows(j).Cells(i).Value)
                 R = New Rectangle(1.5 * i * xscale + 25 - xscale, PanGraph.Height - 25 - p * Yscale - tcount * Yscale, xscale, tcount * Yscale) 'col i various heights along height
+                b.Dispose()
                 b = New SolidBrush(colr(j))
                 g.FillRectangle(b, R)
                 g.DrawRectangle(Pens.Black, R)
@@ -79,15 +81,20 @@ Public Class Graphs
         Next
         '  draw labels each column 
         For i = 1 To MaxCol
+            b.Dispose()
             b = New SolidBrush(Color.Black)
             g.DrawString(FGrid.Columns(i).HeaderCell.Value, f, b, 1.5 * i * xscale + 25 - xscale, PanGraph.Height - 25)
         Next
         ' Draw graph Title
         tsz = New SizeF
+        f.Dispose()
         f = New Font("Arial", 10, FontStyle.Bold)
         tsz = g.MeasureString(GraphTitle, f)
+        b.Dispose()
         b = New SolidBrush(Color.Purple)
         g.DrawString(GraphTitle, f, b, (PanGraph.Width - tsz.Width) * 0.5, tsz.Height - 10)
+        f.Dispose()
+        b.Dispose()
     End Sub
     Private Sub ButDraw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDraw.Click
         On Error Resume Next
@@ -96,6 +103,7 @@ Public Class Graphs
         ButDraw.Enabled = False
         TotalCom.Parameters.Clear()
         TotalACCom.Parameters.Clear()
+        If g IsNot Nothing Then g.Dispose()
         g = PanGraph.CreateGraphics
         g.Clear(Color.White)
         FGrid.Rows.Clear()
@@ -177,19 +185,19 @@ Public Class Graphs
                             TotalDA.Fill(dsTotal)
                             tMult = tMult + 1
                             FGrid.Columns(tMult).HeaderCell.Value = yr.ToString
-                            FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") * 0.166)) * 0.1
-                            FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") * 0.166)) * 0.1
-                            FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") * 0.166)) * 0.1
-                            FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") * 0.166)) * 0.1
-                            FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") * 0.166)) * 0.1
-                            FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") * 0.166)) * 0.1
-                            FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") * 0.166)) * 0.1
-                            FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") * 0.166)) * 0.1
-                            FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") * 0.166)) * 0.1
-                            FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") * 0.166)) * 0.1
-                            FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") * 0.166)) * 0.1
-                            FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") * 0.166)) * 0.1
-                            FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") * 0.166)) * 0.1
+                            FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") / 6)) * 0.1
+                            FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") / 6)) * 0.1
+                            FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") / 6)) * 0.1
+                            FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") / 6)) * 0.1
+                            FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") / 6)) * 0.1
+                            FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") / 6)) * 0.1
+                            FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") / 6)) * 0.1
+                            FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") / 6)) * 0.1
+                            FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") / 6)) * 0.1
+                            FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") / 6)) * 0.1
+                            FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") / 6)) * 0.1
+                            FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") / 6)) * 0.1
+                            FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") / 6)) * 0.1
                         Case "Approaches"
                             With TotalCom
                                 .CommandText = "SELECT app, count(app) AS AppNo FROM log_entry WHERE app<>'' and atd >='" + startd + "' and atd <'" + finishd + "' GROUP BY App;"
@@ -256,19 +264,19 @@ Public Class Graphs
                                 tMult = tMult + 1
                                 l = dsTotal.Tables(0).Rows(0)("tdp1") & ""
                                 FGrid.Columns(tMult).HeaderCell.Value = yr.ToString
-                                FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") * 0.166)) * 0.1
-                                FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") * 0.166)) * 0.1
-                                FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") * 0.166)) * 0.1
-                                FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") * 0.166)) * 0.1
-                                FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") * 0.166)) * 0.1
-                                FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") * 0.166)) * 0.1
-                                FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") * 0.166)) * 0.1
-                                FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") * 0.166)) * 0.1
-                                FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") * 0.166)) * 0.1
-                                FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") * 0.166)) * 0.1
-                                FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") * 0.166)) * 0.1
-                                FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") * 0.166)) * 0.1
-                                FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") * 0.166)) * 0.1
+                                FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") / 6)) * 0.1
+                                FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") / 6)) * 0.1
+                                FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") / 6)) * 0.1
+                                FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") / 6)) * 0.1
+                                FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") / 6)) * 0.1
+                                FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") / 6)) * 0.1
+                                FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") / 6)) * 0.1
+                                FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") / 6)) * 0.1
+                                FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") / 6)) * 0.1
+                                FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") / 6)) * 0.1
+                                FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") / 6)) * 0.1
+                                FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") / 6)) * 0.1
+                                FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") / 6)) * 0.1
                             Case "Approaches"
                                 With TotalCom
                                     .CommandText = "SELECT app, count(app) AS AppNo FROM log_entry WHERE app<>'' and atd >= '" + startd + "' and atd <'" + finishd + "' GROUP BY App;"
@@ -336,19 +344,19 @@ Public Class Graphs
                             TotalDA.Fill(dsTotal)
                             tMult = tMult + 1
                             FGrid.Columns(tMult).HeaderCell.Value = MonthName(Month, True)
-                            FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") & "") * 0.166) * 0.1
-                            FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") & "") * 0.166) * 0.1
-                            FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") & "") * 0.166) * 0.1
-                            FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") & "") * 0.166) * 0.1
-                            FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") & "") * 0.166) * 0.1
-                            FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") & "") * 0.166) * 0.1
-                            FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") & "") * 0.166) * 0.1
-                            FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") & "") * 0.166) * 0.1
-                            FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") & "") * 0.166) * 0.1
-                            FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") & "") * 0.166) * 0.1
-                            FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") & "") * 0.166) * 0.1
-                            FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") & "") * 0.166) * 0.1
-                            FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") & "") * 0.166) * 0.1
+                            FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") & "") / 6) * 0.1
+                            FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") & "") / 6) * 0.1
+                            FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") & "") / 6) * 0.1
+                            FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") & "") / 6) * 0.1
+                            FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") & "") / 6) * 0.1
+                            FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") & "") / 6) * 0.1
+                            FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") & "") / 6) * 0.1
+                            FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") & "") / 6) * 0.1
+                            FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") & "") / 6) * 0.1
+                            FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") & "") / 6) * 0.1
+                            FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") & "") / 6) * 0.1
+                            FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") & "") / 6) * 0.1
+                            FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") & "") / 6) * 0.1
                         Case "Approaches"
                             With TotalCom
                                 .CommandText = "SELECT app, count(app) AS AppNo FROM log_entry WHERE app<>'' and atd >='" + startd + "' and atd <'" + finishd + "' GROUP BY App;"
@@ -414,19 +422,19 @@ Public Class Graphs
                             TotalDA.Fill(dsTotal)
                             tMult = tMult + 1
                             FGrid.Columns(tMult).HeaderCell.Value = mcount.ToString
-                            FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") * 0.166)) * 0.1
-                            FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") * 0.166)) * 0.1
-                            FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") * 0.166)) * 0.1
-                            FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") * 0.166)) * 0.1
-                            FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") * 0.166)) * 0.1
-                            FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") * 0.166)) * 0.1
-                            FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") * 0.166)) * 0.1
-                            FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") * 0.166)) * 0.1
-                            FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") * 0.166)) * 0.1
-                            FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") * 0.166)) * 0.1
-                            FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") * 0.166)) * 0.1
-                            FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") * 0.166)) * 0.1
-                            FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") * 0.166)) * 0.1
+                            FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") / 6)) * 0.1
+                            FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") / 6)) * 0.1
+                            FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") / 6)) * 0.1
+                            FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") / 6)) * 0.1
+                            FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") / 6)) * 0.1
+                            FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") / 6)) * 0.1
+                            FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") / 6)) * 0.1
+                            FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") / 6)) * 0.1
+                            FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") / 6)) * 0.1
+                            FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") / 6)) * 0.1
+                            FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") / 6)) * 0.1
+                            FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") / 6)) * 0.1
+                            FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") / 6)) * 0.1
                         Case "Approaches"
                             With TotalCom
                                 .CommandText = "SELECT app, count(app) AS AppNo FROM log_entry WHERE app<>'' and  atd>='" + startd + "'and atd<'" + finishd + "' GROUP BY App;"
@@ -438,7 +446,7 @@ Public Class Graphs
                             tMult = tMult + 1
                             FGrid.Columns(tMult).HeaderCell.Value = mcount.ToString
                             Dim ii, iii, iv As Integer
-                            ii = 1
+                            ii = 0
                             iii = 0
                             iv = dsTotal.Tables(0).Rows.Count
                             If iv > 0 Then
@@ -501,19 +509,19 @@ Public Class Graphs
                                         TotalDA.Fill(dsTotal)
                                         tMult = tMult + 1
                                         FGrid.Columns(tMult).HeaderCell.Value = yr
-                                        FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") * 0.166)) * 0.1
-                                        FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") * 0.166)) * 0.1
-                                        FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") * 0.166)) * 0.1
-                                        FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") * 0.166)) * 0.1
-                                        FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") * 0.166)) * 0.1
-                                        FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") * 0.166)) * 0.1
-                                        FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") * 0.166)) * 0.1
-                                        FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") * 0.166)) * 0.1
-                                        FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") * 0.166)) * 0.1
-                                        FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") * 0.166)) * 0.1
-                                        FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") * 0.166)) * 0.1
-                                        FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") * 0.166)) * 0.1
-                                        FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") * 0.166)) * 0.1
+                                        FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") / 6)) * 0.1
+                                        FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") / 6)) * 0.1
+                                        FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") / 6)) * 0.1
+                                        FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") / 6)) * 0.1
+                                        FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") / 6)) * 0.1
+                                        FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") / 6)) * 0.1
+                                        FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") / 6)) * 0.1
+                                        FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") / 6)) * 0.1
+                                        FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") / 6)) * 0.1
+                                        FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") / 6)) * 0.1
+                                        FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") / 6)) * 0.1
+                                        FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") / 6)) * 0.1
+                                        FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") / 6)) * 0.1
                                     Case "Approaches"
                                         With TotalCom
                                             .CommandText = "SELECT app, count(app) AS AppNo FROM (log_entry inner join aircraft on log_entry.reg=aircraft.registration)WHERE app<>'' and make= @make GROUP BY App;"
@@ -589,19 +597,19 @@ Public Class Graphs
                                     TotalDA.Fill(dsTotal)
                                     tMult = tMult + 1
                                     FGrid.Columns(tMult).HeaderCell.Value = yr
-                                    FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") * 0.166)) * 0.1
-                                    FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") * 0.166)) * 0.1
-                                    FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") * 0.166)) * 0.1
-                                    FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") * 0.166)) * 0.1
-                                    FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") * 0.166)) * 0.1
-                                    FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") * 0.166)) * 0.1
-                                    FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") * 0.166)) * 0.1
-                                    FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") * 0.166)) * 0.1
-                                    FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") * 0.166)) * 0.1
-                                    FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") * 0.166)) * 0.1
-                                    FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") * 0.166)) * 0.1
-                                    FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") * 0.166)) * 0.1
-                                    FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") * 0.166)) * 0.1
+                                    FGrid.Rows(0).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1") / 6)) * 0.1
+                                    FGrid.Rows(1).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp1s") / 6)) * 0.1
+                                    FGrid.Rows(2).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdp2") / 6)) * 0.1
+                                    FGrid.Rows(3).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tdd") / 6)) * 0.1
+                                    FGrid.Rows(4).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1") / 6)) * 0.1
+                                    FGrid.Rows(5).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp1s") / 6)) * 0.1
+                                    FGrid.Rows(6).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnp2") / 6)) * 0.1
+                                    FGrid.Rows(7).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tnd") / 6)) * 0.1
+                                    FGrid.Rows(8).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tifr") / 6)) * 0.1
+                                    FGrid.Rows(9).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tother") / 6)) * 0.1
+                                    FGrid.Rows(10).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("txc") / 6)) * 0.1
+                                    FGrid.Rows(11).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tid") / 6)) * 0.1
+                                    FGrid.Rows(12).Cells(tMult).Value = Int(Val(dsTotal.Tables(0).Rows(0)("tin") / 6)) * 0.1
                                 Case "Approaches"
                                     With TotalCom
                                         .CommandText = "SELECT app, count(app) AS AppNo FROM log_entry WHERE app<>'' and reg= @reg GROUP BY App;"
@@ -743,7 +751,7 @@ Public Class Graphs
         End If
         My.Settings.Save()
     End Sub
-    Private Sub Graphs_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub Graphs_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PanGraph.Paint
         If WindowState <> FormWindowState.Minimized Then
             DrawGraph()
         End If
@@ -754,6 +762,7 @@ Public Class Graphs
             Dim d As Double
             d = e.X
             d = Int((d - (25 + 0.5 * xscale)) / (xscale * 1.5)) + 1
+            If d > MaxCol Then d = MaxCol
             If d < 1 Then d = 1
             Select Case GraphInterval
                 Case "All"

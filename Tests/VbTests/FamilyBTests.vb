@@ -168,7 +168,7 @@ Public Class FamilyBTests
             Assert.Contains("Piper|G-ABCD|3:00|0:00|0:00|0:00|3:00", rows)
 
             ShowNow(graphs)
-            Assert.Equal(2.9, CDbl(graphs.FGrid.Rows(0).Cells(12).Value), 1)
+            Assert.Equal(3.0, CDbl(graphs.FGrid.Rows(0).Cells(12).Value), 1)
 
             ShowNow(flown)
             flown.RadType.PerformClick()
