@@ -13,6 +13,7 @@ Public Class ImportPPC
   Dim display() As String
   Dim Wrkfile As String
   Dim SelectedRec As String
+  Dim Copied As Boolean
 
   Private Sub ImportPPC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     ' ButRemove is enabled only after an import has deleted a row from the local copy, so it
@@ -30,6 +31,10 @@ Public Class ImportPPC
       My.Settings.ImportPpcLocation = Me.RestoreBounds.Location
     End If
     My.Settings.Save()
+    If myrapi IsNot Nothing Then
+      myrapi.Disconnect()
+      myrapi.Dispose()
+    End If
   End Sub
 
   Private Sub ImportPPC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -52,7 +57,7 @@ Public Class ImportPPC
       Exit Sub
     End Try
     ConnectPPC()
-    Disp()
+    If Copied Then Disp()
   End Sub
 
   Private Sub ConnectPPC()
@@ -66,21 +71,25 @@ Public Class ImportPPC
 
     Try
       myrapi.Connect()    ' make RAPI connection
-      ' Leaves the loop only once the device reports present.
-      Do Until myrapi.DevicePresent = True
-        myrapi.Connect()    ' make RAPI connection
-      Loop
+      ' Goes on only when the device reports present.
+      If myrapi.DevicePresent = False Then
+        Throw New Exception("No device is attached")
+      End If
     Catch ex As Exception
       MessageBox.Show("The following error occurred while attempting to connect to your device - " & ex.Message, "Connection Error")
       Application.Exit()
+      Exit Sub
     End Try
 
     Try
       myrapi.CopyFileFromDevice(Wrkfile, devicefile, True)
+      Copied = True
     Catch ex As Exception
       ' Compared as an exact string, including the trailing space.
       If ex.Message.ToString = "Could not open remote file " Then
         MsgBox("Check file is not being used on Device, Settings - System - Memory - Running Programs" & vbNewLine & "Stop all except ActiveSync, then scan again")
+      Else
+        MsgBox(ex.Message, , "Copy From Device")
       End If
     End Try
     Me.Cursor = Cursors.Default
@@ -134,6 +143,8 @@ Public Class ImportPPC
       End If
     Catch ex As Exception
       MsgBox(ex.Message, , "List Flights")
+    Finally
+      conn.Close()
     End Try
   End Sub
 
@@ -152,7 +163,7 @@ Public Class ImportPPC
       Try
         ' The same id selects the row here and deletes it after the flight is saved.
         SelectedRec = Val(key(Listflts.SelectedIndex)) ' get selected flight id value
-        Dim conn As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeConnection")
+        conn = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeConnection")
         conn.ConnectionString = "Data Source=" & Wrkfile
         Dim stmt = "select atd, reg, afrom, ato, ata, P1, P2, remarks, app, dp1, dp1s, dp2, dd, np1, np1s, np2, nd, IFR, other, today, tonight, laday, lanight, xctry, instd, instn, ap1, ap1s, ap2, ad, ai, id from book where id=" & SelectedRec
         Dim cmd As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeCommand")
@@ -318,7 +329,10 @@ Public Class ImportPPC
         Disp()
         ' Marks the copy as changed for FormClosing.
         ButRemove.Enabled = True
-      Catch
+      Catch ex As Exception
+        MsgBox(ex.Message, , "Import Flight")
+      Finally
+        conn.Close()
       End Try
     End If
   End Sub
@@ -334,12 +348,13 @@ Public Class ImportPPC
 
     Try
       myrapi.Connect()    ' make RAPI connection
-      Do Until myrapi.DevicePresent = True
-        myrapi.Connect()    ' make RAPI connection
-      Loop
+      If myrapi.DevicePresent = False Then
+        Throw New Exception("No device is attached")
+      End If
     Catch ex As Exception
       MessageBox.Show("The following error occurred while attempting to connect to your device - " & ex.Message, "Connection Error")
       Application.Exit()
+      Exit Sub
     End Try
 
     Try
@@ -348,7 +363,11 @@ Public Class ImportPPC
     Catch ex As Exception
       If ex.Message.ToString = "Could not open remote file " Then
         MsgBox("Check file is not being used on Device, Settings - System - Memory - Running Programs" & vbNewLine & "Stop all except ActiveSync, then scan again")
+      Else
+        MsgBox(ex.Message, , "Copy To Device")
       End If
+      Me.Cursor = Cursors.Default
+      Exit Sub
     End Try
 
     Me.Cursor = Cursors.Default

@@ -19,6 +19,14 @@ Namespace Global.OpenNETCF.Desktop.Communication
             If Not DevicePresent Then Throw New IOException("No device at the DeviceFolder setting")
         End Sub
 
+        Public Sub Disconnect()
+            _folder = ""
+        End Sub
+
+        Public Sub Dispose()
+            Disconnect()
+        End Sub
+
         Public Sub CopyFileFromDevice(LocalFileName As String, RemoteFileName As String, Overwrite As Boolean)
             File.Copy(DevicePath(RemoteFileName), WindowsPath(LocalFileName), Overwrite)
         End Sub
