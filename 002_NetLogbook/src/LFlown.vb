@@ -121,5 +121,10 @@ Public Class LFlown
         ' ByType and ByReg only replace this command's text, so this must run before either of
         ' them is used.
         LFlownDA.SelectCommand = LFlownCom
+        If RadType.Checked Then
+            ByType()
+        ElseIf RadReg.Checked Then
+            ByReg()
+        End If
     End Sub
 End Class
