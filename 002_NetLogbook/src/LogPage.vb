@@ -357,6 +357,7 @@ Public Class LogPage
         If yr < 1900 Then
             yr = 1900
             mth = 1
+            repaint = True
         End If
         monyr()
 
@@ -375,6 +376,7 @@ Public Class LogPage
         If yr > Year(Now) + 5 Then
             yr -= 1
             mth = 12
+            repaint = True
         End If
         monyr()
 
@@ -459,7 +461,7 @@ Public Class LogPage
             Dim dt As String = FGlogpage.CurrentRow.Cells(0).Value.ToString
             Dim tm As String = FGlogpage.CurrentRow.Cells(7).Value.ToString
             ' FindEntry receives one minute before the departure time shown on the row.
-            Dim dtt As DateTime = DateTime.Parse(dt & " " & Format("s", tm)).AddMinutes(-1)
+            Dim dtt As DateTime = DateTime.Parse(dt & " " & tm).AddMinutes(-1)
 
             Dim logentry_form_exists As Boolean = False
             ' Reuses an open child with this title instead of opening a second entry form.
