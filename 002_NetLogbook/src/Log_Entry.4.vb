@@ -70,7 +70,11 @@ Partial Public Class Log_Entry
 
     Private Sub Log_Entry_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Saved on every close and restored on the next load.
-        My.Settings.LogEntryLocation = Me.Location
+        If Me.WindowState = FormWindowState.Normal Then
+            My.Settings.LogEntryLocation = Me.Location
+        Else
+            My.Settings.LogEntryLocation = Me.RestoreBounds.Location
+        End If
         My.Settings.Save()
     End Sub
 
@@ -205,7 +209,8 @@ Partial Public Class Log_Entry
             x = Me.BindingContext(DsLogEntry1.Tables("log_entry"))
             x.Position = x.Count - 1
             ' Walks back from the newest entry while it departed after the target date, stopping
-            ' at row 0. An empty table gives Rows(-1) here.
+            ' at row 0. An empty table has no entry to go to.
+            If x.Count = 0 Then Exit Sub
             Do While DsLogEntry1.Tables("log_entry").Rows(x.Position).Item("atd") > date1
                 x.Position -= 1
                 If x.Position = 0 Then Exit Do
@@ -247,7 +252,8 @@ Partial Public Class Log_Entry
     End Sub
 
     Private Sub ButAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButAdd.Click
-        ' A failing statement below does not stop the add; the remaining steps still run.
+        ' A failing statement below does not stop the add; the remaining steps still run, except
+        ' after a failed save, which drops the new row.
         On Error Resume Next
 
         Dim revDate As Date
@@ -346,7 +352,13 @@ Partial Public Class Log_Entry
         myrow("remarks") = ""
         DsLogEntry1.Tables("log_entry").Rows.Add(myrow)
 
+        Err.Clear()
         SqlCeDAlogEntry.Update(DsLogEntry1.Tables("log_entry"))
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Add")
+            myrow.RejectChanges()
+            Exit Sub
+        End If
         DsLogEntry1.Clear()
         ' Reloads so the table holds the rows as stored, including values set by the database.
         SqlCeDAlogEntry.Fill(DsLogEntry1, "log_entry")
@@ -387,11 +399,8 @@ Partial Public Class Log_Entry
         GetRow.Delete()
         SqlCeDAlogEntry.Update(DsLogEntry1.Tables("log_entry"))
 
-        ' After the delete the binding moves one record on before the display is refreshed and the
+        ' After the delete the next entry is already current; the display is refreshed and the
         ' entry is locked.
-        Dim z As BindingManagerBase  'stuff triggered
-        z = Me.BindingContext(DsLogEntry1.Tables("log_entry"))
-        z.Position += 1
         UpdateDisplay()
         lock()
         If DsLogEntry1.Tables("log_entry").Rows.Count = 0 Then
