@@ -293,6 +293,8 @@ Partial Public Class Log_Entry
         LabDay1.Text = ""
         LabNight1.Text = ""
         LabGCdist.Text = ""
+        gDay = 0
+        gNight = 0
         ' Single quotes in the ident are doubled so the value stays inside the SQL string literal.
         AfldCom.CommandText = "Select * from AIRPORTS where ident = '" & Replace(gafdID1, "'", "''") & "'"
         AfldCom.CommandType = CommandType.Text
@@ -300,16 +302,16 @@ Partial Public Class Log_Entry
         dsAirfield.Clear()
         On Error Resume Next
         AfdDA.Fill(dsAirfield)
-        ' Leaving here keeps the labels blank and leaves gDay, gNight and allo unchanged from
-        ' before.
-        If dsAirfield.Tables(0).Rows.Count = 0 Then Exit Sub 'exit if no matching airfield
+        ' Leaving here keeps the labels blank and gDay and gNight at 0, and leaves allo unchanged
+        ' from before.
+        If dsAirfield.Tables.Count = 0 OrElse dsAirfield.Tables(0).Rows.Count = 0 Then Exit Sub 'exit if no matching airfield
         D1 = dsAirfield.Tables(0).Rows(0).Item("lat")   'latitude of first airport
         D2 = dsAirfield.Tables(0).Rows(0).Item("lon")   'longitude of first airport
         AfldCom.CommandText = "Select * from AIRPORTS where ident = '" & Replace(gafdID2, "'", "''") & "'"
         dsAirfield.Clear()
         On Error Resume Next
         AfdDA.Fill(dsAirfield)
-        If dsAirfield.Tables(0).Rows.Count = 0 Then Exit Sub 'exit if no matching airfield
+        If dsAirfield.Tables.Count = 0 OrElse dsAirfield.Tables(0).Rows.Count = 0 Then Exit Sub 'exit if no matching airfield
         D3 = dsAirfield.Tables(0).Rows(0).Item("lat")   'latitude of second airport
         D4 = dsAirfield.Tables(0).Rows(0).Item("lon")   'longitude of second airport
         ' This clears the pending error. The Resume Next handler set above stays in force for the
@@ -323,8 +325,6 @@ Partial Public Class Log_Entry
         LabTBS1.Text = MinToStr(allo) 'allo is time in minutes; function converts to hours:minutes
         ' For example, a departure at 14:35 gives 875.
         time1 = TBatd.Value.Hour * 60 + TBatd.Value.Minute 'departure time in minutes after midnight
-        gDay = 0
-        gNight = 0
         ' The date comes from DTPdate, while the clock time comes from TBatd. Results are read
         ' back from gDay, gNight, gGCdist and gSpeed.
         Call DayNight(D1, D2, D3, D4, DTPdate.Value, allo, time1) 'calculates day and night time
