@@ -130,6 +130,7 @@ Partial Public NotInheritable Class MainForm
                 Dim stopCount As String = reader(1).ToString.PadLeft(3)
                 Me.ListStops.Items.Add(String.Format("", stopName, stopCount))
             End While
+            reader.Close()
             Me.LabelStopCount.Text = "Current List: " & Me.ListStops.Items.Count
         Catch
         End Try
@@ -150,6 +151,7 @@ Partial Public NotInheritable Class MainForm
                 Me.GridLookup.RowCount += 1
                 Me.GridLookup.Rows(Me.GridLookup.RowCount - 1).Cells(0).Value = reader(0)
             End While
+            reader.Close()
             Me.LabelLookupCount.Text = "" & Me.GridLookup.RowCount
         Catch
         End Try
@@ -171,6 +173,7 @@ Partial Public NotInheritable Class MainForm
                 Me.GridDaily.Rows(Me.GridDaily.RowCount - 1).Cells(0).Value = reader(0)
                 Me.GridDaily.Rows(Me.GridDaily.RowCount - 1).Cells(1).Value = reader(1)
             End While
+            reader.Close()
             ' Sorted before the per-row lookups, which fill cells by row index, so they follow
             ' this order.
             Me.GridDaily.Sort(Me.GridDaily.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
@@ -194,6 +197,7 @@ Partial Public NotInheritable Class MainForm
                 Me.GridWeekly.Rows(Me.GridWeekly.RowCount - 1).Cells(1).Value = reader(1)
                 Me.GridWeekly.Rows(Me.GridWeekly.RowCount - 1).Cells(2).Value = reader(2)
             End While
+            reader.Close()
             Me.LabelWeeklyCount.Text = "" & Me.GridWeekly.RowCount
         Catch
         End Try
@@ -204,8 +208,7 @@ Partial Public NotInheritable Class MainForm
             For i = 0 To Me.GridWeekly.RowCount - 1
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
-                    Me.LabelDateRange.Text = "" & .Item(0)
+                    If .Read() Then Me.LabelDateRange.Text = "" & .Item(0)
                 End With
                 reader.Close()
             Next
@@ -231,8 +234,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridDaily.Rows(i).Cells(1).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
-                    Me.GridDaily.Rows(i).Cells(8).Value = .Item(0)
+                    If .Read() Then Me.GridDaily.Rows(i).Cells(8).Value = .Item(0)
                 End With
                 reader.Close()
             Next
@@ -247,8 +249,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridDaily.Rows(i).Cells(1).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
-                    Me.GridDaily.Rows(i).Cells(9).Value = .Item(0)
+                    If .Read() Then Me.GridDaily.Rows(i).Cells(9).Value = .Item(0)
                 End With
                 reader.Close()
             Next
@@ -263,8 +264,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridLookup.Rows(i).Cells(0).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
-                    Me.GridLookup.Rows(i).Cells(1).Value = .Item(0)
+                    If .Read() Then Me.GridLookup.Rows(i).Cells(1).Value = .Item(0)
                 End With
                 reader.Close()
             Next
@@ -286,8 +286,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridWeekly.Rows(i).Cells(2).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
-                    Me.GridWeekly.Rows(i).Cells(7).Value = .Item(0)
+                    If .Read() Then Me.GridWeekly.Rows(i).Cells(7).Value = .Item(0)
                 End With
                 reader.Close()
             Next
@@ -324,7 +323,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridDaily.Rows(i).Cells(1).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
+                    If Not .Read() Then reader.Close() : Continue For
                     Me.GridDaily.Rows(i).Cells(2).Value = .Item(0)
                     If Not .IsDBNull(1) Then Me.GridDaily.Rows(i).Cells(3).Value = .Item(1)
                     If Not .IsDBNull(2) Then Me.GridDaily.Rows(i).Cells(4).Value = .Item(2)
@@ -376,10 +375,9 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridDaily.Rows(i).Cells(3).Value.ToString.Substring(0, 2) & " Base"
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
-                    ' FindItemWithText matches items whose text begins with the given text, so
+                    ' FindItemWithText with prefix search off matches the whole item text, so
                     ' each type name is added once with its image.
-                    If Me.ListViewStops.FindItemWithText(.GetString(0)) Is Nothing Then
+                    If .Read() AndAlso (Me.ListViewStops.Items.Count = 0 OrElse Me.ListViewStops.FindItemWithText(.GetString(0), False, 0, False) Is Nothing) Then
                         Using ms As New MemoryStream()
                             ' The image column is read in 512-byte chunks until GetBytes returns
                             ' 0; a 1300-byte image arrives as 512, 512, 276.
@@ -413,7 +411,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridWeekly.Rows(i).Cells(1).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
+                    If Not .Read() Then reader.Close() : Continue For
                     Me.GridWeekly.Rows(i).Cells(3).Value = .Item(0)
                     Me.GridWeekly.Rows(i).Cells(4).Value = .Item(1)
                 End With
@@ -423,7 +421,7 @@ Partial Public NotInheritable Class MainForm
                 cmd.Parameters("@call").Value = Me.GridWeekly.Rows(i).Cells(2).Value
                 reader = cmd.ExecuteReader
                 With reader
-                    .Read()
+                    If Not .Read() Then reader.Close() : Continue For
                     Me.GridWeekly.Rows(i).Cells(5).Value = .Item(0)
                     Me.GridWeekly.Rows(i).Cells(6).Value = .Item(1)
                 End With
