@@ -43,10 +43,11 @@ Partial Public NotInheritable Class MainForm2
                     .Filter = "Swift logbook(*.accdb)|*.accdb"
                 End With
                 If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    ' Only names not ending in .accdb (compared in lower case) are stored as the
+                    ' Only names ending in .accdb (compared in lower case) are stored as the
                     ' current book and added to the recent list.
-                    If Path.GetExtension(OpenFileDialog1.FileName).ToLower = ".accdb" Then
+                    If Path.GetExtension(OpenFileDialog1.FileName).ToLower <> ".accdb" Then
                         RestoreDatabaseBackup(OpenFileDialog1.FileName)
+                        Exit Sub
                     Else
                         myPathname = OpenFileDialog1.FileName
                         Me.AddRecentBook(OpenFileDialog1.FileName)
@@ -56,6 +57,7 @@ Partial Public NotInheritable Class MainForm2
                 Else
                     Windows.Forms.MessageBox.Show("There isn't a logbook - Swift is closing", "Swift", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.Close()
+                    Exit Sub
                 End If
             End If
         End If
@@ -93,7 +95,7 @@ Partial Public NotInheritable Class MainForm2
             Catch
 
             End Try
-            If Not myCN.State Then
+            If myCN.State = ConnectionState.Closed Then
                 MessageBox.Show("CN State is Closed")
                 Try
                     myCN.ChangePassword(Nothing, myCN.Properties.Password)
@@ -101,12 +103,18 @@ Partial Public NotInheritable Class MainForm2
 
                 End Try
             End If
+            myCN.Dispose()
 
-            AppHelpers.GetCacheValue().Open()
-            accessConString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & myPathname & ";Jet OLEDB:Database Password=" & dbpwd & ";"
-            AppHelpers.SetCacheValue(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
-            AppHelpers.GetCacheValue().ConnectionString = accessConString
-            AppHelpers.GetCacheValue().Open()
+            Try
+                AppHelpers.GetCacheValue().Open()
+                accessConString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & myPathname & ";Jet OLEDB:Database Password=" & dbpwd & ";"
+                AppHelpers.SetCacheValue(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
+                AppHelpers.GetCacheValue().ConnectionString = accessConString
+                AppHelpers.GetCacheValue().Open()
+            Catch ex2 As Exception
+                MessageBox.Show(ex2.Message, "Swift", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End Try
 
         End Try
 
@@ -237,7 +245,7 @@ Partial Public NotInheritable Class MainForm2
             PrintDocument1.PrinterSettings = thisPrint.PrinterSettings
             ' The black-and-white setting is applied after the dialog and overrides the colour
             ' choice made there.
-            If My.Settings.PrinterBW = True Then PrintDocument1.PrinterSettings.DefaultPageSettings.Color = False
+            If My.Settings.PrinterBW = True Then PrintDocument1.DefaultPageSettings.Color = False
             Me.PrintDocument1.Print()
         End If
 
