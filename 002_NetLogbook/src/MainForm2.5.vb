@@ -40,12 +40,12 @@ Partial Public NotInheritable Class MainForm2
             connectionString = CStr(AppHelpers.GetCacheValue().ConnectionString)
             Dim sourceIndex = connectionString.IndexOf("Source=")
             Dim modeIndex = connectionString.IndexOf("mode=")
-            Dim prefix As String = connectionString.Substring(0, sourceIndex + 1)
+            Dim prefix As String = connectionString.Substring(0, sourceIndex + "Source=".Length)
             Dim suffix As String = connectionString.Substring(modeIndex)
             ' The connection string must contain both "Source=" and "mode=", matched
             ' case-sensitively; if either is missing, IndexOf gives -1, Substring throws, and the
             ' outer handler shows the exception.
-            connectionString = prefix + _tempFilePath + suffix + "Mode=ReadWrite;"
+            connectionString = prefix + _tempFilePath + ";" + suffix + "Mode=ReadWrite;"
             AppHelpers.GetCacheValue().ConnectionString = connectionString
             _workCommand.CommandType = CommandType.Text
             _workCommand.Connection = AppHelpers.GetCacheValue()
@@ -67,6 +67,7 @@ Partial Public NotInheritable Class MainForm2
                         count += 1
                     End While
                 Catch ex As Exception
+                    MessageBox.Show(ex.ToString, String.Empty, MessageBoxButtons.OK)
                 End Try
             Finally
                 AppHelpers.GetCacheValue().Close()
@@ -81,7 +82,7 @@ Partial Public NotInheritable Class MainForm2
             fieldOrder(Array.IndexOf(fieldOrder, "Date")) = "Flight_Date"
             ' Newest flights come first, so the single row read for each aircraft is its most
             ' recent flight. The ? is bound to each aircraft's MFD in the loop below.
-            LoadedInstanceD.CommandText = "SELECT " & fieldOrder(0) & "," & fieldOrder(1) & "," & fieldOrder(2) & "," & fieldOrder(3) & " FROM Flights INNER JOIN Aircraft ON Flights.Flight_Aircraft = Aircraft.MFD WHERE (Aircraft.acInUse =?) ORDER BY Flights.Flight_Date Desc"
+            LoadedInstanceD.CommandText = "SELECT " & fieldOrder(0) & "," & fieldOrder(1) & "," & fieldOrder(2) & "," & fieldOrder(3) & " FROM Flights INNER JOIN Aircraft ON Flights.Flight_Aircraft = Aircraft.MFD WHERE (Aircraft.MFD =?) ORDER BY Flights.Flight_Date Desc"
             LoadedInstanceD.Connection = AppHelpers.GetSessionValue()
             LoadedInstanceD.Parameters.Clear()
             LoadedInstanceD.Parameters.Add("pMFD", SqlDbType.NVarChar, 15)
@@ -104,9 +105,9 @@ Partial Public NotInheritable Class MainForm2
                 End If
                 reader = LoadedInstanceD.ExecuteReader
                 currentReader = reader
-                currentReader.Read()
                 firstValue = String.Empty
                 fieldIndex = 0
+                If Not currentReader.Read() Then fieldIndex = 4
                 ' Takes the first non-empty field in the configured order. A Time field counts
                 ' only if it is longer than two characters, so a value such as "00" is passed
                 ' over.
@@ -167,10 +168,6 @@ Partial Public NotInheritable Class MainForm2
             Next
 
             _workCommand.CommandText = "INSERT INTO Printing(Printing_Aircraft,Printing_MFD) VALUES(?,?)"
-            Try
-                _workCommand.ExecuteNonQuery()
-            Catch ex As Exception
-            End Try
             For i = 0 To count
                 Try
                     If firstValues(i) <> String.Empty Then
@@ -263,7 +260,7 @@ Partial Public NotInheritable Class MainForm2
                         If formula.Length <> 0 Then
                             ' The substituted formula goes to JSUtil.Util.Eval. Without a formula,
                             ' the last column value read is used as it is.
-                            result = JSUtil.Util.Eval(formula).ToString
+                            result = Convert.ToString(JSUtil.Util.Eval(formula), System.Globalization.CultureInfo.InvariantCulture)
                         Else
                             result = cellValue
                         End If
@@ -293,7 +290,10 @@ Partial Public NotInheritable Class MainForm2
             If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
                 AppHelpers.GetCacheValue().Open()
             End If
-            LoadedInstanceAE.ExecuteNonQuery()
+            Try
+                LoadedInstanceAE.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
             AppHelpers.GetCacheValue().Close()
         End If
 
