@@ -98,6 +98,7 @@ Partial Public NotInheritable Class MainForm2
                     lrect = New Rectangle(CInt(ComputeHeaderX(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 3)))), CInt(OffsetVertical(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 4)))), CInt(Me.ScaleHorizontal(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 5)))), CInt(ScaleVertical(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 6)))))
                     lgbrush = New LinearGradientBrush(lrect, AppHelpers.PrimaryColor, AppHelpers.SecondaryColor, LinearGradientMode.Horizontal)
                     e.Graphics.FillRectangle(lgbrush, lrect)
+                    lgbrush.Dispose()
             End Select
         Loop
         ' The recordset is closed after each pass because rs is reused for the next query.
@@ -130,6 +131,7 @@ Partial Public NotInheritable Class MainForm2
             '
             ' Cover page
             lrect = New Rectangle(e.PageBounds.Left, e.PageBounds.Top, e.PageBounds.Right - e.PageBounds.Left, e.PageBounds.Bottom - e.PageBounds.Top)
+            If _coverImage IsNot Nothing Then _coverImage.Dispose()
             _coverImage = Nothing
             CallByName(_printCommand, StackGuard.GetText(-1286727756), CallType.Let, StackGuard.GetText(-1286727743))
             CallByName(CallByName(_printCommand, StackGuard.GetText(-1286727911), CallType.Get)(StackGuard.GetText(-1286729234)), StackGuard.GetText(-1286659573), CallType.Let, StackGuard.GetText(-1286651170))
@@ -137,12 +139,17 @@ Partial Public NotInheritable Class MainForm2
             If CBool(CallByName(rs, StackGuard.GetText(-1286665894), CallType.Get)) Then
                 Dim coverBytes As Byte() = CType(CallByName(rs, StackGuard.GetText(-1286665919), CallType.Get, StackGuard.GetText(-1286664395)), Byte())
                 Using coverStream As New MemoryStream(coverBytes)
-                    _coverImage = CType(Image.FromStream(coverStream), Bitmap)
+                    Using coverSource As Image = Image.FromStream(coverStream)
+                        _coverImage = New Bitmap(coverSource)
+                    End Using
                 End Using
             End If
-            If _invertColors Then
-                e.Graphics.DrawImage(ImageTools.ConvertToLight(_coverImage), lrect)
-            Else
+            CallByName(rs, StackGuard.GetText(-1286665711), CallType.Method)
+            If _coverImage IsNot Nothing AndAlso _invertColors Then
+                Using lightCover As Bitmap = ImageTools.ConvertToLight(_coverImage)
+                    e.Graphics.DrawImage(lightCover, lrect)
+                End Using
+            ElseIf _coverImage IsNot Nothing Then
                 e.Graphics.DrawImage(_coverImage, lrect)
             End If
             Dim titleFont As New Font(AppHelpers.DisplayFont.Name, 40.0F, FontStyle.Bold Or FontStyle.Italic)
@@ -158,6 +165,8 @@ Partial Public NotInheritable Class MainForm2
             End If
             e.Graphics.DrawString(AppHelpers.UserName, titleFont, titleBrush, ComputeHeaderX(400), OffsetVertical(150))
             e.Graphics.DrawString(StackGuard.GetText(-1286727889), titleFont, titleBrush, ComputeHeaderX(500), OffsetVertical(350))
+            titleBrush.Dispose()
+            titleFont.Dispose()
             Me.PrintWatermark(e)
             _printCoverPage = False
             ' When AppHelpers.TitleText matches this section's value, the job ends after it;
@@ -176,6 +185,7 @@ Partial Public NotInheritable Class MainForm2
             ' Only the very first profile page, with both list counters at 0, draws the photo and
             ' the profile fields. Continuation pages draw only the lists.
             If _firstListPage = 0 AndAlso _secondListPage = 0 Then
+                If _profileImage IsNot Nothing Then _profileImage.Dispose()
                 _profileImage = Nothing
                 CallByName(_printCommand, StackGuard.GetText(-1286727872), CallType.Let, StackGuard.GetText(-1286727743))
                 CallByName(CallByName(_printCommand, StackGuard.GetText(-1286727843), CallType.Get)(StackGuard.GetText(-1286729234)), StackGuard.GetText(-1286659573), CallType.Let, StackGuard.GetText(-1286729370))
@@ -183,19 +193,25 @@ Partial Public NotInheritable Class MainForm2
                 If CBool(CallByName(rs, StackGuard.GetText(-1286665894), CallType.Get)) Then
                     Dim photoBytes As Byte() = CType(CallByName(rs, StackGuard.GetText(-1286665919), CallType.Get, StackGuard.GetText(-1286664395)), Byte())
                     Using photoStream As New MemoryStream(photoBytes)
-                        _profileImage = CType(Image.FromStream(photoStream), Bitmap)
+                        Using photoSource As Image = Image.FromStream(photoStream)
+                            _profileImage = New Bitmap(photoSource)
+                        End Using
                     End Using
                 End If
+                CallByName(rs, StackGuard.GetText(-1286665711), CallType.Method)
                 lrect = New Rectangle(CInt(ComputeHeaderX(500)), CInt(OffsetVertical(100)), CInt(Me.ScaleHorizontal(200)), CInt(ScaleVertical(120)))
-                If _invertColors Then
-                    e.Graphics.DrawImage(ImageTools.ConvertToLight(_profileImage), lrect)
-                Else
+                If _profileImage IsNot Nothing AndAlso _invertColors Then
+                    Using lightProfile As Bitmap = ImageTools.ConvertToLight(_profileImage)
+                        e.Graphics.DrawImage(lightProfile, lrect)
+                    End Using
+                ElseIf _profileImage IsNot Nothing Then
                     e.Graphics.DrawImage(_profileImage, lrect)
                 End If
                 Dim headingFont As New Font(StackGuard.GetText(-1286727837), 45.0F, FontStyle.Italic)
                 ' headingFont is never drawn here; it is used only for its height, which pushes
                 ' the two italic lines below the heading area.
                 Dim headingHeight As Single = headingFont.GetHeight(e.Graphics)
+                headingFont.Dispose()
                 e.Graphics.DrawString(StackGuard.GetText(-1286728567), New Font(AppHelpers.DisplayFont.Name, 12.0F, FontStyle.Italic), New SolidBrush(Color.Black), ComputeHeaderX(500), OffsetVertical(150) + headingHeight)
                 If _profileData.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(_profileData.Tables(0).Rows(0)(StackGuard.GetText(-1286638361))) Then
                     _messageCaption = _profileData.Tables(0).Rows(0)(StackGuard.GetText(-1286638361)).ToString
@@ -502,30 +518,31 @@ Partial Public NotInheritable Class MainForm2
                     Dim nRowIdx As Integer = nIdx + _locationPage * 44
                     Dim rec As DataRow = _airportsData.Tables(0).Rows(nRowIdx)
                     Dim l_ss As String = CStr(rec(StackGuard.GetText(-1286659199)))
-                    ' Each location key is looked up separately. Column 2 is always appended.
+                    ' Each location key is looked up separately. Column 2 is appended when the key is found.
                     ' Columns 3 to 5 are appended through their format strings only when they are
                     ' not null and not empty.
                     CallByName(CallByName(LoadedInstanceD, StackGuard.GetText(-1286728463), CallType.Get)(StackGuard.GetText(-1286659390)), StackGuard.GetText(-1286659573), CallType.Let, l_ss)
                     Dim locationReader As Object = CallByName(LoadedInstanceD, StackGuard.GetText(-1286728694), CallType.Get)
                     sb.Clear()
-                    CallByName(locationReader, StackGuard.GetText(-1286665894), CallType.Method)
-                    sb.Append(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 2))
-                    If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 3) Then
-                        Dim l_ss1 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 3), StackGuard.GetText(-1286636834), CallType.Get))
-                        If l_ss1.Length > 0 Then
-                            sb.Append(String.Format(StackGuard.GetText(-1286728697), l_ss1))
+                    If CBool(CallByName(locationReader, StackGuard.GetText(-1286665894), CallType.Method)) Then
+                        sb.Append(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 2))
+                        If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 3) Then
+                            Dim l_ss1 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 3), StackGuard.GetText(-1286636834), CallType.Get))
+                            If l_ss1.Length > 0 Then
+                                sb.Append(String.Format(StackGuard.GetText(-1286728697), l_ss1))
+                            End If
                         End If
-                    End If
-                    If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 4) Then
-                        Dim l_ss2 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 4), StackGuard.GetText(-1286636834), CallType.Get))
-                        If l_ss2.Length > 0 Then
-                            sb.Append(String.Format(StackGuard.GetText(-1286728686), l_ss2))
+                        If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 4) Then
+                            Dim l_ss2 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 4), StackGuard.GetText(-1286636834), CallType.Get))
+                            If l_ss2.Length > 0 Then
+                                sb.Append(String.Format(StackGuard.GetText(-1286728686), l_ss2))
+                            End If
                         End If
-                    End If
-                    If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 5) Then
-                        Dim l_ss3 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 5), StackGuard.GetText(-1286636834), CallType.Get))
-                        If l_ss3.Length > 0 Then
-                            sb.Append(String.Format(StackGuard.GetText(-1286728686), l_ss3))
+                        If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 5) Then
+                            Dim l_ss3 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 5), StackGuard.GetText(-1286636834), CallType.Get))
+                            If l_ss3.Length > 0 Then
+                                sb.Append(String.Format(StackGuard.GetText(-1286728686), l_ss3))
+                            End If
                         End If
                     End If
                     ' A trailing slash left by the appended parts is trimmed, so a location with
@@ -637,6 +654,7 @@ Partial Public NotInheritable Class MainForm2
                                     lrect = New Rectangle(CInt(OffsetHorizontal(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 3)))), CInt(OffsetVertical(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 4)))), CInt(Me.ScaleHorizontal(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 5)))), CInt(ScaleVertical(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 6)))))
                                     lgbrush = New LinearGradientBrush(lrect, AppHelpers.PrimaryColor, AppHelpers.SecondaryColor, LinearGradientMode.Horizontal)
                                     e.Graphics.FillRectangle(lgbrush, lrect)
+                                    lgbrush.Dispose()
                                 End If
                         End Select
                     Loop
@@ -664,9 +682,12 @@ Partial Public NotInheritable Class MainForm2
                     e.Graphics.DrawString(AppHelpers.UserName, _textFont, _textBrush, OffsetHorizontal(40), OffsetVertical(1310))
                     Dim imgIcon As Bitmap = Icon.ToBitmap
                     If _invertColors Then
-                        imgIcon = ImageTools.ConvertToLight(imgIcon)
+                        Dim iconSource As Bitmap = imgIcon
+                        imgIcon = ImageTools.ConvertToLight(iconSource)
+                        iconSource.Dispose()
                     End If
                     e.Graphics.DrawImage(imgIcon, OffsetHorizontal(400), OffsetVertical(1360), Me.ScaleHorizontal(50), ScaleVertical(50))
+                    imgIcon.Dispose()
                     '
                     ' Read the row layout
                     CallByName(_printCommand, StackGuard.GetText(-1286728297), CallType.Let, StackGuard.GetText(-1286728288))
@@ -700,6 +721,7 @@ Partial Public NotInheritable Class MainForm2
                         totalIndex = 0
                         Do While CBool(CallByName(rs, StackGuard.GetText(-1286665894), CallType.Get))
                             formatCode = CStr(CallByName(rs, StackGuard.GetText(-1286659540), CallType.Get, 3))
+                            cellText = String.Empty
                             Dim columnList As String = CStr(CallByName(rs, StackGuard.GetText(-1286659540), CallType.Get, 8))
                             ' Column 6 holds comma-separated data column names. The loop below
                             ' runs once per character of the column 8 text, so that text must not
@@ -721,7 +743,7 @@ Partial Public NotInheritable Class MainForm2
                                 ' With no expression, the cell shows the raw value of the last
                                 ' listed column. With an expression, it shows the evaluated result
                                 ' as text.
-                                cellValue = JSUtil.Util.Eval(expression).ToString
+                                cellValue = Convert.ToString(JSUtil.Util.Eval(expression), CultureInfo.InvariantCulture)
                             Else
                                 cellValue = cellText
                             End If
@@ -767,7 +789,7 @@ Partial Public NotInheritable Class MainForm2
                             ' before this page, and the new running total. For example, a carried
                             ' 120.5 with a page sum of 7.25 prints 7.25, 120.5 and 127.75. The
                             ' page slot is reset to 0 so the next page starts fresh.
-                            cellValue = CStr(_pageTotals(totalIndex))
+                            cellValue = Convert.ToString(_pageTotals(totalIndex), CultureInfo.InvariantCulture)
                             Dim previousTotal As Double = _runningTotals(totalIndex)
                             _runningTotals(totalIndex) += _pageTotals(totalIndex)
                             _pageTotals(totalIndex) = 0
@@ -834,6 +856,7 @@ Partial Public NotInheritable Class MainForm2
                                     ' the two halves mirror each other.
                                     lgbrush = New LinearGradientBrush(lrect, AppHelpers.SecondaryColor, AppHelpers.PrimaryColor, LinearGradientMode.Horizontal)
                                     e.Graphics.FillRectangle(lgbrush, lrect)
+                                    lgbrush.Dispose()
                                 End If
                         End Select
                     Loop
@@ -897,7 +920,7 @@ Partial Public NotInheritable Class MainForm2
                                 End If
                             Next
                             If expression.Length <> 0 Then
-                                cellValue = JSUtil.Util.Eval(expression).ToString
+                                cellValue = Convert.ToString(JSUtil.Util.Eval(expression), CultureInfo.InvariantCulture)
                             Else
                                 cellValue = cellText
                             End If
@@ -939,9 +962,12 @@ Partial Public NotInheritable Class MainForm2
                                         ' bands underneath show through its transparent pixels.
                                         cellImage.MakeTransparent()
                                         If _invertColors Then
-                                            cellImage = ImageTools.ConvertToLight(cellImage)
+                                            Dim sourceImage As Bitmap = cellImage
+                                            cellImage = ImageTools.ConvertToLight(sourceImage)
+                                            If sourceImage IsNot cellImage Then sourceImage.Dispose()
                                         End If
                                         e.Graphics.DrawImage(cellImage, lrect)
+                                        cellImage.Dispose()
                                         cellImage = Nothing
                                     End If
                                 Case Else
@@ -1011,6 +1037,7 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             lrect = New Rectangle(e.PageBounds.Left, e.PageBounds.Top, e.PageBounds.Right - e.PageBounds.Left, e.PageBounds.Bottom - e.PageBounds.Top)
+            If _coverImage IsNot Nothing Then _coverImage.Dispose()
             _coverImage = Nothing
             CallByName(_printCommand, StackGuard.GetText(-1286727092), CallType.Let, StackGuard.GetText(-1286727743))
             CallByName(CallByName(_printCommand, StackGuard.GetText(-1286727079), CallType.Get)(StackGuard.GetText(-1286729234)), StackGuard.GetText(-1286659573), CallType.Let, StackGuard.GetText(-1286651170))
@@ -1018,15 +1045,22 @@ Partial Public NotInheritable Class MainForm2
             If CBool(CallByName(rs, StackGuard.GetText(-1286665894), CallType.Get)) Then
                 Dim coverBytes As Byte() = CType(CallByName(rs, StackGuard.GetText(-1286665919), CallType.Get, StackGuard.GetText(-1286664395)), Byte())
                 Using coverStream As New MemoryStream(coverBytes)
-                    _coverImage = CType(Image.FromStream(coverStream), Bitmap)
+                    Using coverSource As Image = Image.FromStream(coverStream)
+                        _coverImage = New Bitmap(coverSource)
+                    End Using
                 End Using
             End If
+            CallByName(rs, StackGuard.GetText(-1286665711), CallType.Method)
             Dim footerBrush As SolidBrush
             If _invertColors Then
-                e.Graphics.DrawImage(ImageTools.ConvertToLight(_coverImage), lrect)
+                If _coverImage IsNot Nothing Then
+                    Using lightCover As Bitmap = ImageTools.ConvertToLight(_coverImage)
+                        e.Graphics.DrawImage(lightCover, lrect)
+                    End Using
+                End If
                 footerBrush = New SolidBrush(Color.White)
             Else
-                e.Graphics.DrawImage(_coverImage, lrect)
+                If _coverImage IsNot Nothing Then e.Graphics.DrawImage(_coverImage, lrect)
                 footerBrush = New SolidBrush(Color.Gold)
             End If
             Dim footerFont As New Font(StackGuard.GetText(-1286650584), 16.0F, FontStyle.Bold Or FontStyle.Italic)
@@ -1035,6 +1069,8 @@ Partial Public NotInheritable Class MainForm2
             ' the page bottom in device units, not layout units.
             e.Graphics.DrawString(StackGuard.GetText(-1286727057) & AppHelpers.UserName, footerFont, _textBrush, ComputeHeaderX(505), e.PageBounds.Bottom - 58)
             e.Graphics.DrawString(StackGuard.GetText(-1286727057) & AppHelpers.UserName, footerFont, footerBrush, ComputeHeaderX(500), e.PageBounds.Bottom - 60)
+            footerBrush.Dispose()
+            footerFont.Dispose()
             _printBackCover = False
             Me.PrintWatermark(e)
             If AppHelpers.TitleText = StackGuard.GetText(-1286726784) Then e.HasMorePages = False Else e.HasMorePages = True
