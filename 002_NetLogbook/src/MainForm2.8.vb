@@ -50,7 +50,9 @@ Partial Public NotInheritable Class MainForm2
 
 				' The zoom is stored after the dialog closes so the next preview reopens at it.
 				' CInt rounds, so a zoom of 0.75 is saved as 1.
-				SettingsAccess.Settings.PreviewCol = CInt(.PrintPreviewControl.Zoom)
+				If CInt(.PrintPreviewControl.Zoom) > 0 Then
+					SettingsAccess.Settings.PreviewCol = CInt(.PrintPreviewControl.Zoom)
+				End If
 				SettingsAccess.Settings.Save()
 
 			Catch
@@ -306,7 +308,7 @@ Partial Public NotInheritable Class MainForm2
 				l_strMsg.Append(_expiryReminders.Tables(0).Rows(expiredIndex).Item("ProjectID") & _
 				" (")
 				l_strMsg.AppendLine(Format( _
-					_expiryReminders.Tables(0).Rows(expiredIndex).Item("ProjectName"), _
+					_expiryReminders.Tables(0).Rows(expiredIndex).Item("ExpireDate"), _
 				"dd/MMM/yyyy"))
 			End If
 		Next
@@ -331,7 +333,7 @@ Partial Public NotInheritable Class MainForm2
 				l_strMsg.Append(_expiryReminders.Tables(0).Rows(dueIndex).Item("ProjectID") & _
 				" (")
 				l_strMsg.AppendLine(Format( _
-					_expiryReminders.Tables(0).Rows(dueIndex).Item("ProjectName"), _
+					_expiryReminders.Tables(0).Rows(dueIndex).Item("ExpireDate"), _
 				"dd/MMM/yyyy"))
 			End If
 		Next
