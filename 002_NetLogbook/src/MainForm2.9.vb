@@ -41,11 +41,13 @@ Partial Public NotInheritable Class MainForm2
 
             nf = SaveFileDialog1.FileName 'Gets the file name
 
-            If IO.File.Exists(nf) Then
+            Do While IO.File.Exists(nf)
                 MessageBox.Show(StackGuard.cr(-1286726066) & nf, StackGuard.cr(-1286664340), MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Me.Close()
-                Exit Sub
-            End If
+                If fdl.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+                    Exit Sub
+                End If
+                nf = fdl.FileName
+            Loop
 
             Cursor = Cursors.WaitCursor
 
@@ -462,7 +464,7 @@ Partial Public NotInheritable Class MainForm2
                 For i = 0 To lastDetail
                     keyText = CStr(_detailData.Tables(StackGuard.cr(-1286651979)).Rows(i)(StackGuard.cr(-1286643932)))
                     If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then AppHelpers.GetSessionValue().Open()
-                    LoadedInstanceA.Parameters.Add(StackGuard.cr(-1286645229), SqlDbType.NVarChar, 15)
+                    LoadedInstanceA.Parameters.Add(StackGuard.cr(-1286645229), SqlDbType.NVarChar, 15).Value = keyText
                     scalarText = LoadedInstanceA.ExecuteScalar()
                     AppHelpers.GetSessionValue().Close()
                     _detailData.Tables(StackGuard.cr(-1286651979)).Rows(i)(StackGuard.cr(-1286644892)) = scalarText
