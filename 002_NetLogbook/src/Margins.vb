@@ -35,15 +35,17 @@ Public Module PrinterMargins
     ''' </summary>
     Public Function FixMargins(ByRef BrokenMargins As System.Drawing.Printing.Margins, ByVal PrintPageGraphics As Graphics) As Boolean
 
+        Dim PrintPageHandle As IntPtr = IntPtr.Zero
         Try
-            Dim PrintPageHandle As IntPtr = PrintPageGraphics.GetHdc 'Take the handle of device context
+            PrintPageHandle = PrintPageGraphics.GetHdc 'Take the handle of device context
             If FixMargins(BrokenMargins, PrintPageHandle) = False Then Return False
-            PrintPageGraphics.ReleaseHdc(PrintPageHandle)
             Return True
         Catch ex As Exception
             ' This restores the margins saved by the IntPtr overload.
             BrokenMargins = BackupMargins
             Return False
+        Finally
+            If PrintPageHandle <> IntPtr.Zero Then PrintPageGraphics.ReleaseHdc(PrintPageHandle)
         End Try
 
     End Function
@@ -66,8 +68,8 @@ Public Module PrinterMargins
 
             ' Dots per inch is the resolution divided by the page size in inches. For example, a
             ' 60-dot offset at 600 dots per inch is 0.1 inch, or 10 hundredths.
-            TopMinimumMargin = ((TopMinimumMargin / (HorizontalResolution / HorizontalSize)) * 100) 'Top minimum margin in hundredths of inches
-            LeftMinimumMargin = ((LeftMinimumMargin / (VerticalResolution / VerticalSize)) * 100) 'Left minimum margin in hundredths of inches
+            TopMinimumMargin = ((TopMinimumMargin / (VerticalResolution / VerticalSize)) * 100) 'Top minimum margin in hundredths of inches
+            LeftMinimumMargin = ((LeftMinimumMargin / (HorizontalResolution / HorizontalSize)) * 100) 'Left minimum margin in hundredths of inches
 
             'Fix the printer margins by removing printer unprintable margins
             TopFixedMargin = BrokenMargins.Top - TopMinimumMargin 'The fixed top margin
