@@ -61,7 +61,7 @@ Public NotInheritable Class MonthlyReportForm
         checkCommand = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
 
         Me.DoubleBuffered = True
-        YearUpDown.Maximum = Year(Now)
+        YearUpDown.Maximum = Year(Now) + 5
         Me.Location = My.Settings.LogPageLocation
         Me.Size = My.Settings.LogPageSize
         ReportGrid.ColumnCount = 28
@@ -239,6 +239,7 @@ Public NotInheritable Class MonthlyReportForm
             ClearRow(rowIndex)
             rowIndex = rowIndex + 1
             FillTotalsRows(rowIndex, totals)
+            ReportGrid.RowCount = rowIndex + 2
             ReportGrid.Visible = True
             Me.Cursor = Cursors.Default
         End If
@@ -347,7 +348,7 @@ Public NotInheritable Class MonthlyReportForm
     End Sub
 
     Private Sub AddToTotals(ByVal rw As DataRow, ByRef Marr() As Double)
-        For column As Integer = 7 To 25
+        For column As Integer = 9 To 25
             Marr(column - 7) += Convert.ToDouble(rw(columnNames(column)))
         Next
     End Sub
@@ -402,6 +403,7 @@ Public NotInheritable Class MonthlyReportForm
         If currentYear < 1900 Then
             currentYear = 1900
             currentMonth = 1
+            monthChangeReady = True
         End If
 
         RefreshSelectors()
@@ -417,6 +419,7 @@ Public NotInheritable Class MonthlyReportForm
         If currentYear > Year(Now) + 5 Then
             currentYear -= 1
             currentMonth = 12
+            monthChangeReady = True
         End If
         RefreshSelectors()
     End Sub
@@ -454,7 +457,7 @@ Public NotInheritable Class MonthlyReportForm
         Handles LoadWorker.DoWork
         With logCommand
             .CommandText = "get_log_page"
-            .CommandType = CommandType.Text
+            .CommandType = CommandType.StoredProcedure
 
             .Connection = AppHelpers.GetCacheValue()
 
@@ -462,10 +465,14 @@ Public NotInheritable Class MonthlyReportForm
         If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
         ' With no parameters added yet, the command's scalar result is taken as the date that
         ' picks the opening month. If it is null or DBNull, the current date is used.
-        Dim lastDate As Object = logCommand.ExecuteScalar()
+        Dim lastDate As Object = Nothing
+        Try
+            lastDate = logCommand.ExecuteScalar()
+        Finally
+            AppHelpers.GetCacheValue().Close()
+        End Try
         Dim PassedDate As DateTime
         If Not lastDate Is Nothing AndAlso lastDate IsNot DBNull.Value Then PassedDate = Convert.ToDateTime(lastDate) Else PassedDate = Now
-        AppHelpers.GetCacheValue().Close()
         currentYear = Year(PassedDate)
         currentMonth = Month(PassedDate)
 
@@ -479,6 +486,7 @@ Public NotInheritable Class MonthlyReportForm
         End With
         With checkCommand
             .CommandText = "check_for_log_page"
+            .CommandType = CommandType.StoredProcedure
             .Parameters.Add("@StartTime", SqlDbType.DateTime)
         End With
 
@@ -489,6 +497,10 @@ Public NotInheritable Class MonthlyReportForm
 
     Private Sub LoadWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) _
         Handles LoadWorker.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message.ToString)
+            Return
+        End If
         RefreshSelectors()
     End Sub
     Private Sub ReportGrid_CellDoubleClick(ByVal sender As System.Object, ByVal e As DataGridViewCellEventArgs) Handles ReportGrid.CellDoubleClick
@@ -497,7 +509,7 @@ Public NotInheritable Class MonthlyReportForm
             ' caught, so double-clicking them does nothing.
             Dim dateText As String = ReportGrid.CurrentRow.Cells.Item(0).Value.ToString
             Dim timeText As String = ReportGrid.CurrentRow.Cells.Item(7).Value.ToString
-            Dim Datum As DateTime = DateTime.Parse(dateText + " " + Format("HH:mm", timeText)).AddMinutes(-1)
+            Dim Datum As DateTime = DateTime.Parse(dateText + " " + timeText).AddMinutes(-1)
 
             Dim flag As Boolean = False
             Dim i As Integer
