@@ -18,8 +18,8 @@ Public Class PrintPageSetup
     Private Sub PrintPageSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Get settings and fill forms
         Location = My.Settings.PrintPageSetupLocation
-        printdocument3.PrinterSettings = printdocument2.PrinterSettings
-        printdocument3.DefaultPageSettings = printdocument2.DefaultPageSettings
+        printdocument3.PrinterSettings = CType(printdocument2.PrinterSettings.Clone(), Printing.PrinterSettings)
+        printdocument3.DefaultPageSettings = CType(printdocument2.DefaultPageSettings.Clone(), Printing.PageSettings)
         'Printer Name
         Dim printername As String = printdocument2.PrinterSettings.PrinterName
         Dim astring As String
@@ -111,27 +111,31 @@ Public Class PrintPageSetup
             Dim r As System.Drawing.Rectangle = New Rectangle(5, 5, paperwidth, paperlength)
             Dim myBrush2 As New SolidBrush(Color.Gray)
             g.FillRectangle(myBrush2, r)
+            myBrush2.Dispose()
 
             'draw scale paper
             r = New Rectangle(0, 0, maxx, maxy)
             myBrush2 = New SolidBrush(Color.White)
             g.FillRectangle(myBrush2, r)
+            myBrush2.Dispose()
 
             'draw gutter hatch
             Dim hatch As New Drawing2D.HatchBrush(Drawing2D.HatchStyle.LightUpwardDiagonal, Color.Blue)
             ' mm times 0.3973 gives preview pixels, so 20 mm is about 8.
-            r = New Rectangle(0, 0, gutter * 0.3973, maxy)
+            r = New Rectangle(0, 0, gut * 0.3973, maxy)
             g.FillRectangle(hatch, r)
+            hatch.Dispose()
             'draw margins
             Dim leftmargin As Integer = Val(TextTop.Text) * 0.3973
             ' The inner rectangle starts after the gutter plus the left margin. Its width and
             ' height subtract the far-side margin and that start offset.
-            Dim topmargin As Integer = Val(TextLeft.Text) * 0.3973 + gutter * 0.3973
+            Dim topmargin As Integer = Val(TextLeft.Text) * 0.3973 + gut * 0.3973
             Dim rightmargin As Integer = maxx - CInt(Val(TextRight.Text) * 0.3973) - topmargin
             Dim botmargin As Integer = maxy - CInt(Val(TextBottom.Text) * 0.3973) - leftmargin
             r = New Rectangle(topmargin, leftmargin, rightmargin, botmargin)
             Dim hatch2 As New Drawing2D.HatchBrush(Drawing2D.HatchStyle.SmallGrid, Color.DimGray)
             g.FillRectangle(hatch2, r)
+            hatch2.Dispose()
         End If
     End Sub
 
@@ -150,12 +154,13 @@ Public Class PrintPageSetup
     ''' </summary>
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         'just set this
-        printdocument2.PrinterSettings.DefaultPageSettings.PaperSource = printdocument2.PrinterSettings.PaperSources.Item(ComboBox2.SelectedIndex)
+        printdocument2.DefaultPageSettings.PaperSource = printdocument2.PrinterSettings.PaperSources.Item(ComboBox2.SelectedIndex)
 
     End Sub
 
-    Private Sub PrintPageSetup_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        ' draw does nothing until g exists, so the preview first appears when the form paints.
+    Private Sub PrintPageSetup_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicPaper.Paint
+        ' draw does nothing until g exists, so the preview first appears when the paper box paints.
+        If g IsNot Nothing Then g.Dispose()
         g = PicPaper.CreateGraphics
 
         draw()
