@@ -111,7 +111,7 @@ Partial Class PrintSetupDialog
         Me.HelpProvider.SetShowHelp(Me.PaperSizeLabel, True)
         Me.PaperSizeLabel.Size = New System.Drawing.Size(40, 16)
         Me.PaperSizeLabel.TabIndex = 0
-        Me.PaperSizeLabel.Text = "Printer"
+        Me.PaperSizeLabel.Text = "Size"
         Me.PaperSizeLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'PaperSizeCombo
@@ -145,7 +145,7 @@ Partial Class PrintSetupDialog
         Me.HelpProvider.SetShowHelp(Me.PaperSourceLabel, True)
         Me.PaperSourceLabel.Size = New System.Drawing.Size(48, 16)
         Me.PaperSourceLabel.TabIndex = 2
-        Me.PaperSourceLabel.Text = "Paper Size"
+        Me.PaperSourceLabel.Text = "Source"
         Me.PaperSourceLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'MarginsGroup
