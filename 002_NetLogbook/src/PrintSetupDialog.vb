@@ -31,8 +31,8 @@ Public NotInheritable Class PrintSetupDialog
         ' again.
         Me.Location = My.Settings.PrintPageSetupLocation
 
-        PrintPS.PrinterSettings = AppHelpers.PrintJob.PrinterSettings
-        PrintPS.DefaultPageSettings = AppHelpers.PrintJob.DefaultPageSettings
+        PrintPS.PrinterSettings = CType(AppHelpers.PrintJob.PrinterSettings.Clone(), PrinterSettings)
+        PrintPS.DefaultPageSettings = CType(AppHelpers.PrintJob.DefaultPageSettings.Clone(), PageSettings)
 
         ' Fill combo boxes
         Dim PrinterName As String = AppHelpers.PrintJob.PrinterSettings.PrinterName
@@ -87,7 +87,7 @@ Public NotInheritable Class PrintSetupDialog
     End Sub
 
     Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
-        ' This assigns back the settings objects that Load took from PrintJob.
+        ' This assigns back the copies of PrintJob's settings that Load took.
         AppHelpers.PrintJob.PrinterSettings = PrintPS.PrinterSettings
         AppHelpers.PrintJob.DefaultPageSettings = PrintPS.DefaultPageSettings
         Me.Close()
@@ -184,11 +184,12 @@ Public NotInheritable Class PrintSetupDialog
 
     Private Sub PaperSourceCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaperSourceCombo.SelectedIndexChanged
         'Paper Source
-        AppHelpers.PrintJob.PrinterSettings.DefaultPageSettings.PaperSource = AppHelpers.PrintJob.PrinterSettings.PaperSources(PaperSourceCombo.SelectedIndex)
+        AppHelpers.PrintJob.DefaultPageSettings.PaperSource = AppHelpers.PrintJob.PrinterSettings.PaperSources(PaperSourceCombo.SelectedIndex)
     End Sub
 
     Private Sub PrintSetupDialog_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Drawing through CreateGraphics is not retained, so each paint has to redraw the preview.
+        If grfx IsNot Nothing Then grfx.Dispose()
         grfx = Me.PreviewPicture.CreateGraphics
 
         PreviewImage()
