@@ -66,6 +66,8 @@ Partial Public NotInheritable Class ReportForm
     Private Sub RefreshButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
         ' A failing statement is skipped and the refresh carries on, so the cursor and button are
         ' still restored at the end.
+        ' The startup worker uses the same command and dataset, and its completion runs a refresh.
+        If PrintTimes.IsBusy Then Exit Sub
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         RefreshButton.Enabled = False
@@ -263,19 +265,19 @@ Partial Public NotInheritable Class ReportForm
                                 timesDataset.Clear()
                                 Select Case ViewModeBox.Text
                                     Case "Calendar Year"
-                                        timesCommand.CommandText = "exec LogTimesTypeQuery '" & FTType & "'"
+                                        timesCommand.CommandText = "exec LogTimesTypeQuery '" & FTType.Replace("'", "''") & "'"
                                         timesAdapter.Fill(timesDataset)
                                         C += 1
                                         MainGrid.Columns(C).HeaderCell.Value = FTType
                                         FillTimesColumn(C)
                                     Case "Financial Year"
-                                        timesCommand.CommandText = "exec LogTypesTypeQuery '" & FTType & "'"
+                                        timesCommand.CommandText = "exec LogTypesTypeQuery '" & FTType.Replace("'", "''") & "'"
                                         timesAdapter.Fill(timesDataset)
                                         C += 1
                                         MainGrid.Columns(C).HeaderCell.Value = FTType
                                         FillTypesColumn(C)
                                     Case "Date Period"
-                                        timesCommand.CommandText = "exec LogCountsTypeQuery '" & FTType & "'"
+                                        timesCommand.CommandText = "exec LogCountsTypeQuery '" & FTType.Replace("'", "''") & "'"
                                         timesAdapter.Fill(timesDataset)
                                         C += 1
                                         MainGrid.Columns(C).HeaderCell.Value = FTType
@@ -285,7 +287,7 @@ Partial Public NotInheritable Class ReportForm
                         Next
                     End If
                 Else
-                    printtimesCommand.CommandText = "exec LogFTTypeQuery '" & DayBox.Text & "'"
+                    printtimesCommand.CommandText = "exec LogFTTypeQuery '" & DayBox.Text.Replace("'", "''") & "'"
                     printtimesDataset.Clear()
                     printtimesAdapter.Fill(printtimesDataset)
                     TypeCount = printtimesDataset.Tables(0).Rows.Count
@@ -296,19 +298,19 @@ Partial Public NotInheritable Class ReportForm
                             MainGrid.ColumnCount += 1
                             Select Case ViewModeBox.Text
                                 Case "Calendar Year"
-                                    timesCommand.CommandText = "exec LogTimesTypeQuery '" & SubType & "'"
+                                    timesCommand.CommandText = "exec LogTimesTypeQuery '" & SubType.Replace("'", "''") & "'"
                                     timesAdapter.Fill(timesDataset)
                                     C += 1
                                     MainGrid.Columns(C).HeaderCell.Value = SubType
                                     FillTimesColumn(C)
                                 Case "Financial Year"
-                                    timesCommand.CommandText = "exec LogTypesTypeQuery '" & SubType & "'"
+                                    timesCommand.CommandText = "exec LogTypesTypeQuery '" & SubType.Replace("'", "''") & "'"
                                     timesAdapter.Fill(timesDataset)
                                     C += 1
                                     MainGrid.Columns(C).HeaderCell.Value = SubType
                                     FillTypesColumn(C)
                                 Case "Date Period"
-                                    timesCommand.CommandText = "exec LogCountsTypeQuery '" & SubType & "'"
+                                    timesCommand.CommandText = "exec LogCountsTypeQuery '" & SubType.Replace("'", "''") & "'"
                                     timesAdapter.Fill(timesDataset)
                                     C += 1
                                     MainGrid.Columns(C).HeaderCell.Value = SubType
@@ -333,7 +335,7 @@ Partial Public NotInheritable Class ReportForm
         For I = 0 To GHighPeriodRow
             ' ShadowGrid was just cleared, so the swap moves a deselected row's values out of
             ' MainGrid and leaves its cells empty there.
-            If Not BarSelected(I) Then
+            If I <= UBound(BarSelected) AndAlso Not BarSelected(I) Then
                 TimesGridColour(I)
             Else
                 MainGrid.Rows(I).Cells(0).Style.BackColor = GraphColors(I)
@@ -386,11 +388,11 @@ Partial Public NotInheritable Class ReportForm
 
     Private Sub FillTimesColumn(ByVal Column As Integer)
         Dim I As Integer
-        For I = 0 To MainGrid.RowCount - 1
+        For I = 0 To TimeColumns.Length - 1
             Dim ColumnName As String = TimeColumns(I)
-            ' Truncates rather than rounds to one decimal. For example, 95 × 0.166 = 15.77, Int
+            ' Truncates rather than rounds to one decimal. For example, 95 / 6 = 15.83, Int
             ' gives 15, and × 0.1 gives 1.5.
-            Dim Hours As Double = Int(Val(timesDataset.Tables(0).Rows(0).Item(ColumnName) * 0.166)) * 0.1
+            Dim Hours As Double = Int(Val(timesDataset.Tables(0).Rows(0).Item(ColumnName) / 6)) * 0.1
             MainGrid.Rows(I).Cells(Column).Value = Hours
         Next
     End Sub
@@ -406,7 +408,7 @@ Partial Public NotInheritable Class ReportForm
 
     Private Sub FillCountsColumn(ByVal Column As Integer)
         Dim I As Integer
-        For I = 0 To MainGrid.RowCount - 1
+        For I = 0 To CountColumns.Length - 1
             Dim ColumnName As String = CountColumns(I)
             MainGrid.Rows(I).Cells(Column).Value = timesDataset.Tables(0).Rows(0).Item(ColumnName)
         Next
@@ -541,6 +543,10 @@ Partial Public NotInheritable Class ReportForm
             GX = Int((GX - (25 + 0.5 * GGridColumnWidth)) / (GGridColumnWidth * 1.5)) + 1
             ' Column 0 holds the row labels, so the lowest drillable column is 1.
             If GX < 1 Then GX = 1
+            If GX > GHighPeriodColumn Then
+                PrintingTimes = False
+                Exit Sub
+            End If
 
             Dim I As Integer
             Select Case SharedDateType
@@ -794,8 +800,8 @@ Partial Public NotInheritable Class ReportForm
     Private Sub MainGrid_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles MainGrid.CellDoubleClick
         On Error Resume Next
 
-        If MainGrid.CurrentRow.Index <= GHighPeriodRow Then
-            Dim Z As Integer = Int(MainGrid.CurrentRow.Index)
+        If e.RowIndex >= 0 AndAlso e.RowIndex <= GHighPeriodRow Then
+            Dim Z As Integer = e.RowIndex
 
             BarSelected(Z) = Not BarSelected(Z)
             TimesGridColour(Z)
@@ -911,8 +917,9 @@ Partial Public NotInheritable Class ReportForm
 
         timesAdapter.Fill(timesDataset)
         If timesDataset.Tables(0).Rows.Count = 0 Then
-            ' With no log entries there is nothing to graph, so the form closes.
-            Close()
+            ' With no log entries there is nothing to graph, so the form closes once the worker
+            ' completes.
+            e.Cancel = True
         Else
             GLowPeriod = CDate(timesDataset.Tables(0).Rows(0).Item("LogPageDate"))
             ' The first row is taken as the earliest date and the last row as the latest. Years
@@ -927,6 +934,10 @@ Partial Public NotInheritable Class ReportForm
     End Sub
 
     Private Sub PrintTimes_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles PrintTimes.RunWorkerCompleted
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            Close()
+            Exit Sub
+        End If
         ' The period limits must exist before the type list is loaded and the first refresh runs.
         LoadPeriodLimitsFromDataTables()
 
