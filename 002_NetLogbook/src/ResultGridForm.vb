@@ -46,7 +46,7 @@ Public NotInheritable Class ResultGridForm
         Me.Size = SettingsAccess.Settings.SimPageSize
         cmd = AppHelpers.HostAssembly.CreateInstance("ADODB.Command")
         ColumnMan = AppHelpers.HostAssembly.CreateInstance("myeval.ColumnSort")
-        ColumnMan.DataGridView = cmd
+        ColumnMan.DataGridView = ResultGrid
         ResultGrid.ColumnCount = 6
         HeaderCategory = {"Simulator", "Simulator", "Op. Date", "Departure", "Dest", "Type"}
         For i = 0 To 5
@@ -73,8 +73,8 @@ Public NotInheritable Class ResultGridForm
     Public Sub LoadResults()
         Dim shadeRow As Boolean = False
         Try
-            ' The connection is opened only for this load and is closed again in the inner
-            ' Finally.
+            ' The connection is opened only for this load and is closed again in the Finally
+            ' blocks.
             If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
             cmdReader = cmd.Execute
             Try
@@ -104,16 +104,17 @@ Public NotInheritable Class ResultGridForm
                     Row += 1
                 Loop
             Catch
-
+                Throw
             Finally
                 ' The reader and connection are closed even when reading a row throws, and the
                 ' rows read so far stay in the grid.
                 cmdReader.Close()
                 AppHelpers.GetCacheValue().Close()
             End Try
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
+            If AppHelpers.GetCacheValue().State <> ConnectionState.Closed Then AppHelpers.GetCacheValue().Close()
             ResultGrid.ResumeLayout()
             Me.Refresh()
         End Try
