@@ -101,6 +101,7 @@ Public Class SimPage
             Next
 
         Catch ex As Exception
+            MsgBox("Simulator sessions could not be loaded: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
         ' Runs after the Try, so the grid is shown again even if the fill fails.
         FGSimPage.Visible = True
