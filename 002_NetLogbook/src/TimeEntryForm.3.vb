@@ -379,8 +379,10 @@ Partial Public NotInheritable Class TimeEntryForm
             Dim latPIC As Double = 0, latDEPT As Double = 0
             Dim lonPIC As Double = 0, lonDEPT As Double = 0
 
-            ' Both place codes are needed. Returning here also skips the reset of PositiveCount
-            ' and NegativeCount below, so ShowTotals shows whatever values they held before.
+            ' Both place codes are needed. PositiveCount and NegativeCount are reset first, so
+            ' returning here leaves ShowTotals showing zero rather than earlier values.
+            AppHelpers.PositiveCount = 0
+            AppHelpers.NegativeCount = 0
             If String.IsNullOrEmpty(AppHelpers.ServerAddress) OrElse String.IsNullOrEmpty(AppHelpers.ApiUrl) Then
                 Return
             End If
@@ -460,14 +462,16 @@ Partial Public NotInheritable Class TimeEntryForm
 
             CallByName(_dataAdapter, StackGuard.cr(-1286704072), CallType.Method, _customerData)
 
-            ' Only the first matching row is used. If no row matches, or the fill throws, lat and
-            ' lng keep the caller's values, which are 0 in ComputeTotals.
+            ' Only the first matching row is used. If no row matches, lat and lng keep the
+            ' caller's values, which are 0 in ComputeTotals. A failed fill is passed on to the caller.
             If (_customerData.Tables(0).Rows.Count > 0) Then
                 lat = System.Convert.ToDouble(_customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659475)))
                 lng = System.Convert.ToDouble(_customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659465)))
             End If
 
         Catch
+            _customerData.Clear()
+            Throw
         End Try
 
         _customerData.Clear()
