@@ -271,6 +271,7 @@ Public Class Totals
         ' i counts distinct makes and engine counts; zero means no entries matched.
         If i = 0 Then
             MsgBox("No Entries Found Between the Selected Dates", vbExclamation, "No Entries")
+            FGTotal.Visible = True
             GoTo 0
         End If
 
@@ -329,6 +330,10 @@ Public Class Totals
                     ' A type with no day or night time gets no total line; this cancels the
                     ' increment below so the row is reused.
                     l -= 1
+                    For i = 0 To 18
+                        M(i, 2) += M(i, 1)
+                        M(i, 1) = 0
+                    Next
                 End If
                 l += 1
                 'refresh the type
@@ -368,9 +373,15 @@ Public Class Totals
                         M(i, 2) = 0
                     Next
 
-                    ' ThisMulti only moves on once a non-empty block has been written.
-                    ThisMulti = Multi(dsTotal.Tables(0).Rows(count).Item("engno"))
+                Else
+                    For i = 0 To 18
+                        M(i, 3) += M(i, 2)
+                        M(i, 2) = 0
+                    Next
                 End If
+
+                ' ThisMulti moves on at every change, whether or not the block had any time.
+                ThisMulti = Multi(dsTotal.Tables(0).Rows(count).Item("engno"))
             End If
 
             'print each line
@@ -457,7 +468,10 @@ Public Class Totals
             Loop
             l += 1
         Else
-            l -= 2
+            For i = 0 To 18
+                M(i, 2) += M(i, 1)
+                M(i, 1) = 0
+            Next
         End If
 
         If M(4, 2) <> 0 OrElse M(9, 2) <> 0 Then
@@ -486,6 +500,10 @@ Public Class Totals
                 M(i, 3) += M(i, 2)
                 i += 1
             Loop
+        Else
+            For i = 0 To 18
+                M(i, 3) += M(i, 2)
+            Next
         End If
 
 
