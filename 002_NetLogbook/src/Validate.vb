@@ -104,7 +104,7 @@ Public Class Validate
         pasc = ""
         If usePassword Then pasc = InputBox("Password", "Enter Logbook Password")
 
-        newloc = My.Settings.Book
+        newloc = loc
         Constr = "Data Source=" & newloc & "; " & "Persist Security Info=False; Password='" & pasc & "';"
         Dim ceEngine = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeEngine")
         ceEngine.LocalConnectionString = Constr
@@ -425,7 +425,7 @@ Public Class Validate
                 sqlCeDaAirports.SelectCommand.parameters("ident").value = rcr
                 DSairports1.Clear()
                 sqlCeDaAirports.Fill(DSairports1)
-                rci = DSairports1.Tables(0).Rows(0).Item("SName") & ""
+                rci = Trim(DSairports1.Tables(0).Rows(0).Item("SName") & "")
                 If rFIELD <> rci Then
                     If MsgBox("change " & rFIELD & " to " & rci, MsgBoxStyle.YesNo, "Airfield Name") = MsgBoxResult.Yes Then
                         FieldName = "update log_entry set [From]=@name where [FromID] = @ident"
@@ -497,7 +497,7 @@ Public Class Validate
         For Sct = 0 To Sqc
             rc0 = Trim(DsLog_Entry1.Tables(0).Rows(Sct).Item("reg") & "")
             If rc0 <> "" Then
-                OleDbDAaircraft.SelectCommand.Parameters("@reg").Value = rc0
+                OleDbDAaircraft.SelectCommand.Parameters("reg").Value = rc0
                 DSaircraft1.Clear()
                 OleDbDAaircraft.Fill(DSaircraft1)
                 If DSaircraft1.Tables(0).Rows.Count = 0 Then
