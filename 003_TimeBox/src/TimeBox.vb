@@ -94,15 +94,15 @@ Partial Public Class TimeBox
             Exit Sub
         End If
 
-        ' Every character outside 0 to 9 is marked handled, control characters included.
-        If e.KeyChar < "0"c OrElse e.KeyChar > "9"c Then
+        ' Every character outside 0 to 9 is marked handled, except control characters.
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
 
     Private Sub SecTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SecTextBox.KeyDown
-        ' Because of Or, any key pressed with Shift held returns focus to the hour box.
-        If e.KeyCode = Keys.OemSemicolon Or Convert.ToInt32(e.Shift) = 1 Then
+        ' The semicolon key with Shift held returns focus to the hour box.
+        If e.KeyCode = Keys.OemSemicolon And Convert.ToInt32(e.Shift) = 1 Then
             MinTextBox.Focus()
         End If
 
@@ -139,7 +139,7 @@ Partial Public Class TimeBox
     End Sub
 
     Private Sub SecTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SecTextBox.KeyPress
-        If e.KeyChar < "0"c OrElse e.KeyChar > "9"c Then
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
