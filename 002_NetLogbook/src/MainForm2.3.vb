@@ -425,10 +425,10 @@ Partial Public NotInheritable Class MainForm2
 
         'Default Page margins
         AppHelpers.PageHeight = SettingsAccess.Settings.PMarginGutter
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop
-        PrintDocument1.PrinterSettings.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom
+        PrintDocument1.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft
+        PrintDocument1.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight
+        PrintDocument1.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop
+        PrintDocument1.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom
 
 
         Me.Opacity = 100 : Me.Visible = True

@@ -49,8 +49,8 @@ Public Module PrintMarginHelper
 
             ' Pixels per inch turns pixels into hundredths of an inch, as Margins uses: 50 px at
             ' 600 px/in gives about 8.33.
-            physicalTop = physicalTop / (horizontalPixels / horizontalSizeInches) * 100
-            physicalLeft = physicalLeft / (verticalPixels / verticalSizeInches) * 100
+            physicalTop = physicalTop / (verticalPixels / verticalSizeInches) * 100
+            physicalLeft = physicalLeft / (horizontalPixels / horizontalSizeInches) * 100
             adjustedTop = margins.Top - physicalTop
             adjustedLeft = margins.Left - physicalLeft
             ' A margin smaller than the offset is clamped to zero, never negative.
