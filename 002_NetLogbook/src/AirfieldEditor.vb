@@ -156,8 +156,6 @@ Public NotInheritable Class AirfieldEditor
         If ans = DialogResult.Yes Then
             CurrentRow.Delete()
             adapterObject.Update(AirfieldData.Tables("Airports"))
-            Dim bm As BindingManagerBase = Me.BindingContext(Me.AirfieldData.Tables("Airports"))
-            bm.Position += 1        ' zur nächsten Liste weiterschalten
             BindAirfieldsControls()
             DisableEdits()
         End If

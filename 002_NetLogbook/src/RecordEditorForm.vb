@@ -397,7 +397,6 @@ Public NotInheritable Class RecordEditorForm
       GetCurrentRow().Delete()
       sqlCmd.Update(DataSet.Tables(0))
 
-      Me.BindingContext(DataSet.Tables(0)).Position += 1
       displayrecord()
       disableforms()
       loadacfs()
