@@ -517,7 +517,9 @@ Public NotInheritable Class PersonEditorForm
                 Dim picByte As Object = datos("imgPicFrom")
                 If picByte IsNot DBNull.Value Then
                     Using ms As New MemoryStream(DirectCast(picByte, Byte()))
-                        img = Image.FromStream(ms)
+                        Using picture As Image = Image.FromStream(ms)
+                            img = New Bitmap(picture)
+                        End Using
                     End Using
                 End If
             End If

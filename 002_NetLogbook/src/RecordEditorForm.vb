@@ -255,7 +255,9 @@ Public NotInheritable Class RecordEditorForm
     ' the previous record's picture when the next line is skipped.
     PictureBox.Image = Nothing
     Using ms As New IO.MemoryStream(byteData)
-      PictureBox.Image = Image.FromStream(ms)
+      Using picture As Image = Image.FromStream(ms)
+        PictureBox.Image = New Bitmap(picture)
+      End Using
     End Using
   End Sub
 
