@@ -16,7 +16,7 @@ Public NotInheritable Class DutyForm
         '-Saving Settings to file.
 
         ' Memorizzo la posizione della Main form
-        SettingsAccess.Settings.FrmDutyLocation = Me.Location
+        SettingsAccess.Settings.FrmDutyLocation = If(Me.WindowState = FormWindowState.Normal, Me.Location, Me.RestoreBounds.Location)
         ' The saved location is restored on the next load.
         SettingsAccess.Settings.Save()
 

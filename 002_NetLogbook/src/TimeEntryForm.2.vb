@@ -50,7 +50,7 @@ Partial Public NotInheritable Class TimeEntryForm
 
     Private Sub SaveSettingsOnClose(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286653065), CallType.Method)
-        SettingsAccess.Settings.LogEntryLocation = Location
+        SettingsAccess.Settings.LogEntryLocation = If(WindowState = FormWindowState.Normal, Location, RestoreBounds.Location)
         SettingsAccess.Settings.Save()
     End Sub
 
