@@ -102,6 +102,16 @@ Public Class FamilyATests
             window.FileItem9ToolStripMenuItem.PerformClick()
             Assert.Equal("A4", window.PrintDocument1.DefaultPageSettings.PaperSize.PaperName)
             Assert.True(window.PrintDocument1.DefaultPageSettings.Landscape)
+
+            ' Cancel leaves the page as it was.
+            answers.Actions.Enqueue(
+                Sub(f)
+                    Dim setup = CType(f, PrintSetupDialog)
+                    setup.PortraitRadio.Checked = True
+                    setup.CancelButton.PerformClick()
+                End Sub)
+            window.FileItem9ToolStripMenuItem.PerformClick()
+            Assert.True(window.PrintDocument1.DefaultPageSettings.Landscape)
         End Using
         Assert.Equal(12, Settings.PMarginLeft)
         Assert.Equal(9, Settings.PMarginBottom)

@@ -89,6 +89,21 @@ Public Class FamilyBTests
             le.ButUpdate.PerformClick()
             le.ButDelete.PerformClick()
             Assert.Equal(2L, CLng(Exec(LogEntryCon, "SELECT count(*) FROM log_entry")))
+
+            ' Deleting the first of three shows the one after it; with none left, Goto has nothing to go to.
+            le.ButAdd.PerformClick()
+            le.ButUpdate.PerformClick()
+            le.ButBackStart.PerformClick()
+            le.ButDelete.PerformClick()
+            Assert.Equal("Entry 1 of 2", le.TxtNav.Text)
+            Assert.Equal(New Date(2026, 1, 2), le.DTPdate.Value.Date)
+            le.ButDelete.PerformClick()
+            le.ButDelete.PerformClick()
+            answers.Actions.Enqueue(Sub(f)
+                                        f.Controls.OfType(Of TextBox).First().Text = "01/01/2026"
+                                        f.AcceptButton.PerformClick()
+                                    End Sub)
+            le.ButGoto.PerformClick()
         End Using
     End Sub
 
@@ -166,11 +181,17 @@ Public Class FamilyBTests
             totals.ButTotal.PerformClick()
             Dim rows = totals.FGTotal.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Take(7).Select(Function(c) c.Value & ""))).ToList()
             Assert.Contains("Piper|G-ABCD|3:00|0:00|0:00|0:00|3:00", rows)
+            ' A period without flights ends in a message and leaves the grid shown.
+            totals.RadL7.Checked = True
+            totals.ButTotal.PerformClick()
+            Assert.Contains("No Entries", answers.Captions)
+            Assert.True(totals.FGTotal.Visible)
 
             ShowNow(graphs)
             Assert.Equal(3.0, CDbl(graphs.FGrid.Rows(0).Cells(12).Value), 1)
 
             ShowNow(flown)
+            Assert.StartsWith("Piper" & vbTab, flown.RtxtLFlown.Text)
             flown.RadType.PerformClick()
             Assert.StartsWith("Piper" & vbTab, flown.RtxtLFlown.Text)
         End Using
@@ -205,6 +226,10 @@ Public Class FamilyBTests
             Assert.Equal(2, find.dgDetails.RowCount)
             Assert.Equal({"G-ABCD", "EGLL", "London Gatwick"}, find.dgDetails.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value & "").ToArray())
             Assert.Equal("03:00", find.FGTotal.Rows(0).Cells(0).Value)
+            ' A flight from an airfield that no code matched (stored without an ident) is listed too.
+            Exec(LogEntryCon, "UPDATE log_entry SET FromID = ''")
+            find.ButGenerate.PerformClick()
+            Assert.Equal(2, find.dgDetails.RowCount)
         End Using
     End Sub
 

@@ -181,6 +181,15 @@ Public Class MainWindowTests
             Assert.Equal({book, other}, {Settings.Recent1, Settings.Recent2})
             Assert.Equal("Logbook: " & book, window.ToolStatus.Text)
             Assert.Equal(ConnectionState.Open, AppHelpers.GetCacheValue().State)
+
+            ' A recent book that is gone: no new one is wanted, and the logbook (*.accdb) picked instead is opened.
+            Dim picked As String = Path.ChangeExtension(other, ".accdb")
+            File.Move(other, picked)
+            GetType(MainForm2).GetMethod("RebuildRecentMenu", Hidden).Invoke(window, Nothing)
+            recent = window.FileToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "02 - " & other)
+            RunAnsweringDialogs(Sub() recent.PerformClick(), picked)
+            Assert.Equal(picked, Settings.Book)
+            Assert.Equal("Logbook: " & picked, window.ToolStatus.Text)
         End Using
     End Sub
 

@@ -42,10 +42,16 @@ Public Class OutsideTests
         End Using
         FamilyBTests.NewLogbook(New Date(2026, 1, 1, 10, 0, 0))
         FamilyBTests.Exec(LogEntryCon, "INSERT INTO aircraft (registration, make, EngNo, MTOM, Press) VALUES ('G-WXYZ', 'Beech', 2, 5700, 1)")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Using answers As New Answerer(), form As New FrmImportExport()
             form.Show()
             answers.Files.Enqueue(file)
             form.ButExportXLS.PerformClick()
+            ' The export works in the invariant culture and gives the user's back when it is done.
+            Dim after As String = Threading.Thread.CurrentThread.CurrentCulture.Name
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Assert.Equal("en-GB", after)
             Using stream As FileStream = IO.File.OpenRead(file)
                 Dim sheets As IWorkbook = WorkbookFactory.Create(stream)
                 Dim flight As IRow = sheets.GetSheet("Flights").GetRow(1)

@@ -21,6 +21,10 @@ Public Class TimeBoxTests
         Box(timeBox, "SecTextBox").Text = minuteText
         Assert.Equal(typedMins, timeBox.Mins)
         Assert.Equal(typedText, timeBox.TimeText)
+        ' Backspace is left to the box, so a typed digit can be corrected.
+        Dim backspace As New KeyPressEventArgs(ChrW(Keys.Back))
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Box(timeBox, "SecTextBox"), {backspace})
+        Assert.False(backspace.Handled)
 
         PressKey(Box(timeBox, "SecTextBox"), Keys.Up)
         Assert.Equal(upMins, timeBox.Mins)
