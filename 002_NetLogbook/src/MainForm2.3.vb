@@ -11,16 +11,16 @@ Partial Public NotInheritable Class MainForm2
     'Dynamic variables for data interchange .dll
     Dim LoadedInstanceA As Object
     Dim LoadedInstanceB As Object
-    Dim LoadedInstanceC As Object
+    Dim TotalsCommand As Object
     Dim LoadedInstanceD As Object
-    Dim LoadedInstanceE As Object
-    Dim LoadedInstanceF As Object
+    Dim AircraftCommand As Object
+    Dim AirportsCommand As Object
     Dim LoadedInstanceG As Object
     Dim LoadedInstanceH As Object
-    Dim LoadedInstanceI As Object
+    Dim PrintingCommand As Object
     Dim LoadedInstanceJ As Object
-    Dim LoadedInstanceK As Object
-    Dim LoadedInstanceL As Object
+    Dim PreviousPilotsCommand As Object
+    Dim SummaryCommand As Object
     Dim LoadedInstanceM As Object
     Dim LoadedInstanceN As Object
     Dim LoadedInstanceO As Object
@@ -28,17 +28,17 @@ Partial Public NotInheritable Class MainForm2
     Dim LoadedInstanceQ As Object
     Dim LoadedInstanceR As Object
     Dim LoadedInstanceS As Object
-    Dim LoadedInstanceT As Object
-    Dim LoadedInstanceU As Object
-    Dim LoadedInstanceV As Object
+    Dim TotalsAdapter As Object
+    Dim PreviousPilotsAdapter As Object
+    Dim SummaryAdapter As Object
     Dim LoadedInstanceW As Object
     Dim LoadedInstanceX As Object
     Dim LoadedInstanceY As Object
-    Dim LoadedInstanceZ As Object
+    Dim FlightsAdapter As Object
     Dim LoadedInstanceAA As Object
-    Dim LoadedInstanceAB As Object
-    Dim LoadedInstanceAC As Object
-    Dim LoadedInstanceAD As Object
+    Dim PrintingAdapter As Object
+    Dim CatalogAdapter As Object
+    Dim AircraftAdapter As Object
     Dim LoadedInstanceAE As Object
 
     ''//*******************************************************************
@@ -308,32 +308,32 @@ Partial Public NotInheritable Class MainForm2
             AppHelpers.HostAssembly = System.Reflection.Assembly.LoadFrom(loc)
             LoadedInstanceA = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceB = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceC = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
+            TotalsCommand = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceD = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceE = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceF = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
+            AircraftCommand = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
+            AirportsCommand = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceG = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceH = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceI = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
+            PrintingCommand = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceJ = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceK = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceL = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
+            PreviousPilotsCommand = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
+            SummaryCommand = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceM = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceN = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceO = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceP = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsEnv")
             LoadedInstanceQ = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceR = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
-            LoadedInstanceT = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
-            LoadedInstanceU = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
-            LoadedInstanceV = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            TotalsAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            PreviousPilotsAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            SummaryAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceW = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceX = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
-            LoadedInstanceZ = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            FlightsAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceAA = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
-            LoadedInstanceAB = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
-            LoadedInstanceAC = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
-            LoadedInstanceAD = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            PrintingAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            CatalogAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
+            AircraftAdapter = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceY = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
             LoadedInstanceS = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook2")
             LoadedInstanceAE = AppHelpers.HostAssembly.CreateInstance("SwiftEDbl.clsLogbook")
@@ -341,17 +341,17 @@ Partial Public NotInheritable Class MainForm2
             ' Wiring can only start once every instance above exists. Each call uses CallType.Let
             ' to set the named property on the first object to the second object.
             CallByName(LoadedInstanceN, "SetEnvironment", CallType.Let, LoadedInstanceB)
-            CallByName(LoadedInstanceO, "SetEncEnvironment", CallType.Let, LoadedInstanceF)
+            CallByName(LoadedInstanceO, "SetEncEnvironment", CallType.Let, AirportsCommand)
             CallByName(LoadedInstanceP, "SetCryptoObject", CallType.Let, LoadedInstanceO)
             CallByName(LoadedInstanceR, "", CallType.Let, LoadedInstanceX)
-            CallByName(LoadedInstanceT, "SetEnvironment2", CallType.Let, LoadedInstanceC)
-            CallByName(LoadedInstanceU, "SetUtils", CallType.Let, LoadedInstanceK)
-            CallByName(LoadedInstanceV, "", CallType.Let, LoadedInstanceL)
-            CallByName(LoadedInstanceZ, "", CallType.Let, LoadedInstanceG)
+            CallByName(TotalsAdapter, "SetEnvironment2", CallType.Let, TotalsCommand)
+            CallByName(PreviousPilotsAdapter, "SetUtils", CallType.Let, PreviousPilotsCommand)
+            CallByName(SummaryAdapter, "", CallType.Let, SummaryCommand)
+            CallByName(FlightsAdapter, "", CallType.Let, LoadedInstanceG)
             CallByName(LoadedInstanceAA, "", CallType.Let, LoadedInstanceH)
-            CallByName(LoadedInstanceAB, "", CallType.Let, LoadedInstanceI)
-            CallByName(LoadedInstanceAC, "", CallType.Let, LoadedInstanceM)
-            CallByName(LoadedInstanceAD, "", CallType.Let, LoadedInstanceE)
+            CallByName(PrintingAdapter, "", CallType.Let, PrintingCommand)
+            CallByName(CatalogAdapter, "", CallType.Let, LoadedInstanceM)
+            CallByName(AircraftAdapter, "", CallType.Let, AircraftCommand)
             CallByName(LoadedInstanceS, "SetCurrency", CallType.Let, LoadedInstanceY)
         Catch ex As Exception
             ' Only errors whose message contains LoadErrorMarker are reported, and those close the

@@ -226,7 +226,7 @@ Partial Public NotInheritable Class MainForm2
             _workCommand.Parameters.Clear()
             _workCommand.Parameters.AddWithValue("Min_Date", fromDate)
             _flightsData.Clear()
-            LoadedInstanceZ.Fill(_flightsData)
+            FlightsAdapter.Fill(_flightsData)
             sqlCommand.CommandText = "SELECT Flight_No,Flight_Aircraft,Flight_Date,Flight_Day,Flight_From,Flight_To,Flight_night,IDd From Flights WHERE Flight_Date = @FilterValue"
             cellValue = String.Empty
             Dim columnCodes, placeholder As String
@@ -280,7 +280,7 @@ Partial Public NotInheritable Class MainForm2
             _workCommand.Parameters.AddWithValue("Max_Date", toDate)
 
             _flightsData.Clear()
-            LoadedInstanceZ.Fill(_flightsData)
+            FlightsAdapter.Fill(_flightsData)
 
             LoadedInstanceAE.CommandType = CommandType.Text
             LoadedInstanceAE.Connection = AppHelpers.GetCacheValue()
@@ -299,11 +299,11 @@ Partial Public NotInheritable Class MainForm2
 
         _logbookRow = 0
         If _printTotalsPages = True Then
-            LoadedInstanceK.CommandText = "SELECT * FROM PreviousPilots"
-            LoadedInstanceK.CommandType = CommandType.Text
-            LoadedInstanceK.Connection = AppHelpers.GetCacheValue()
+            PreviousPilotsCommand.CommandText = "SELECT * FROM PreviousPilots"
+            PreviousPilotsCommand.CommandType = CommandType.Text
+            PreviousPilotsCommand.Connection = AppHelpers.GetCacheValue()
             _totalsData.Clear()
-            LoadedInstanceU.Fill(_totalsData)
+            PreviousPilotsAdapter.Fill(_totalsData)
             _previousCount = _totalsData.Tables(0).Rows.Count
             ' Int truncates, so 45 previous pilots at 22 per page give 2 pages, and 21 give 0.
             _totalsPageCount = Int(_previousCount / 22)
@@ -323,11 +323,11 @@ Partial Public NotInheritable Class MainForm2
         End If
 
         If _printAircraftTotalsPages = True Then
-            LoadedInstanceL.CommandText = "SELECT * FROM Flights WHERE Flight_From='N/A'"
-            LoadedInstanceL.CommandType = CommandType.Text
-            LoadedInstanceL.Connection = AppHelpers.GetCacheValue()
+            SummaryCommand.CommandText = "SELECT * FROM Flights WHERE Flight_From='N/A'"
+            SummaryCommand.CommandType = CommandType.Text
+            SummaryCommand.Connection = AppHelpers.GetCacheValue()
             _summaryData.Clear()
-            LoadedInstanceV.Fill(_summaryData)
+            SummaryAdapter.Fill(_summaryData)
             _summaryCount = _summaryData.Tables(0).Rows.Count
             ' Summary rows use 22 per page, as previous pilots do.
             _summaryPages = Int(_summaryCount / 22)
@@ -335,11 +335,11 @@ Partial Public NotInheritable Class MainForm2
         End If
 
         If _printLocationPages = True Then
-            LoadedInstanceF.CommandText = "SELECT * FROM Airports_Aircraft"
-            LoadedInstanceF.CommandType = CommandType.Text
-            LoadedInstanceF.Connection = AppHelpers.GetCacheValue()
+            AirportsCommand.CommandText = "SELECT * FROM Airports_Aircraft"
+            AirportsCommand.CommandType = CommandType.Text
+            AirportsCommand.Connection = AppHelpers.GetCacheValue()
             _airportsData.Clear()
-            LoadedInstanceO.SelectCommand = LoadedInstanceF
+            LoadedInstanceO.SelectCommand = AirportsCommand
             LoadedInstanceO.Fill(_airportsData)
             LoadedInstanceD.CommandText = "SELECT * FROM Aircraft WHERE MFD=?"
             LoadedInstanceD.Connection = AppHelpers.GetSessionValue()
@@ -358,21 +358,21 @@ Partial Public NotInheritable Class MainForm2
 
         If _printCodePages = True Then
             ' TOP 66 matches the 66 rows per page below, so _aircraftPages is 0 or 1.
-            LoadedInstanceE.CommandText = "Select Top 66 * FROM Aircraft Where MFD >= '!'"
-            LoadedInstanceE.CommandType = CommandType.Text
-            LoadedInstanceE.Connection = AppHelpers.GetCacheValue()
+            AircraftCommand.CommandText = "Select Top 66 * FROM Aircraft Where MFD >= '!'"
+            AircraftCommand.CommandType = CommandType.Text
+            AircraftCommand.Connection = AppHelpers.GetCacheValue()
             _aircraftData.Clear()
-            LoadedInstanceAD.Fill(_aircraftData)
+            AircraftAdapter.Fill(_aircraftData)
             _aircraftCount = _aircraftData.Tables(0).Rows.Count
             _aircraftPages = Int(_aircraftCount / 66)
             _codePage = 0
         End If
 
-        LoadedInstanceI.CommandText = "DELETE FROM Printing WHERE Not Printing_Case=0"
-        LoadedInstanceI.CommandType = CommandType.Text
-        LoadedInstanceI.Connection = AppHelpers.GetCacheValue()
+        PrintingCommand.CommandText = "DELETE FROM Printing WHERE Not Printing_Case=0"
+        PrintingCommand.CommandType = CommandType.Text
+        PrintingCommand.Connection = AppHelpers.GetCacheValue()
         _printingData.Clear()
-        LoadedInstanceAB.Fill(_printingData)
+        PrintingAdapter.Fill(_printingData)
 
         _firstListPage = 0 : _secondListPage = 0 : _secondListRow = 0 : _firstListRow = 0
         ' The label in the first Printing row names the print job. If that row has an empty or

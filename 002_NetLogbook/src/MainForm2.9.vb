@@ -366,12 +366,12 @@ Partial Public NotInheritable Class MainForm2
                 updateCmd.ExecuteNonQuery()
                 AppHelpers.GetCacheValue().Close()
 
-                LoadedInstanceC.CommandText = StackGuard.cr(-1286731762)
-                LoadedInstanceC.CommandType = CommandType.Text
-                LoadedInstanceC.Connection = AppHelpers.GetCacheValue()
-                AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceT
+                TotalsCommand.CommandText = StackGuard.cr(-1286731762)
+                TotalsCommand.CommandType = CommandType.Text
+                TotalsCommand.Connection = AppHelpers.GetCacheValue()
+                AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = TotalsAdapter
                 _totalsData.Clear()
-                LoadedInstanceT.Fill(_totalsData)
+                TotalsAdapter.Fill(_totalsData)
 
                 Dim total As Long
                 Dim lastTotal As Integer = _totalsData.Tables(0).Rows.Count - 1
@@ -380,9 +380,9 @@ Partial Public NotInheritable Class MainForm2
                         total = total + _totalsData.Tables(0).Rows(i)(StackGuard.cr(-1286645290))
                     Next
                     Dim lastDate As Date = CDate(_totalsData.Tables(0).Rows(i - 1)(StackGuard.cr(-1286645278)))
-                    LoadedInstanceT.SelectCommand.Connection = connected2
+                    TotalsAdapter.SelectCommand.Connection = connected2
                     _totalsData.Clear()
-                    LoadedInstanceT.Fill(_totalsData)
+                    TotalsAdapter.Fill(_totalsData)
 
                     Dim totalRow As DataRow = _totalsData.Tables(0).NewRow()
                     totalRow(StackGuard.cr(-1286645278)) = lastDate
@@ -390,7 +390,7 @@ Partial Public NotInheritable Class MainForm2
                     totalRow(StackGuard.cr(-1286645290)) = total
                     totalRow(StackGuard.cr(-1286644092)) = StackGuard.cr(-1286645661)
                     _totalsData.Tables(0).Rows.Add(totalRow)
-                    LoadedInstanceT.Update(_totalsData)
+                    TotalsAdapter.Update(_totalsData)
                 End If
 
                 create1 = StackGuard.cr(-1286731672)
@@ -574,12 +574,12 @@ Partial Public NotInheritable Class MainForm2
                     LoadedInstanceO.Update(_detailData, StackGuard.cr(-1286651979))
                 Next
 
-                LoadedInstanceAC.SelectCommand.CommandText = StackGuard.cr(-1286662347)
-                LoadedInstanceAC.SelectCommand.CommandType = CommandType.Text
-                LoadedInstanceAC.SelectCommand.Connection = AppHelpers.GetCacheValue()
+                CatalogAdapter.SelectCommand.CommandText = StackGuard.cr(-1286662347)
+                CatalogAdapter.SelectCommand.CommandType = CommandType.Text
+                CatalogAdapter.SelectCommand.Connection = AppHelpers.GetCacheValue()
                 _catalogData.Clear()
-                LoadedInstanceAC.FillSchema(_catalogData, SchemaType.Source, StackGuard.cr(-1286662974))
-                LoadedInstanceAC.Fill(_catalogData, StackGuard.cr(-1286662974))
+                CatalogAdapter.FillSchema(_catalogData, SchemaType.Source, StackGuard.cr(-1286662974))
+                CatalogAdapter.Fill(_catalogData, StackGuard.cr(-1286662974))
 
                 Dim lastRow As Long = _catalogData.Tables(0).Rows.Count - 1
                 Dim catCol1(lastRow) As String
@@ -621,12 +621,12 @@ Partial Public NotInheritable Class MainForm2
                     catCol18(i) = CBool(_catalogData.Tables(StackGuard.cr(-1286662974)).Rows(i)(StackGuard.cr(-1286662437)))
                 Next
 
-                LoadedInstanceAC.SelectCommand.Connection = connected2
-                AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceAC
+                CatalogAdapter.SelectCommand.Connection = connected2
+                AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = CatalogAdapter
                 _catalogData.Clear()
-                LoadedInstanceAC.SelectCommand.CommandText = StackGuard.cr(-1286662347)
-                LoadedInstanceAC.FillSchema(_catalogData, SchemaType.Source, StackGuard.cr(-1286662974))
-                LoadedInstanceAC.Fill(_catalogData, StackGuard.cr(-1286662974))
+                CatalogAdapter.SelectCommand.CommandText = StackGuard.cr(-1286662347)
+                CatalogAdapter.FillSchema(_catalogData, SchemaType.Source, StackGuard.cr(-1286662974))
+                CatalogAdapter.Fill(_catalogData, StackGuard.cr(-1286662974))
 
                 Dim catalogRow As DataRow
                 For i = 0 To lastRow
@@ -650,7 +650,7 @@ Partial Public NotInheritable Class MainForm2
                     catalogRow(StackGuard.cr(-1286662765)) = catCol17(i)
                     catalogRow(StackGuard.cr(-1286662437)) = catCol18(i)
                     _catalogData.Tables(StackGuard.cr(-1286662974)).Rows.Add(catalogRow)
-                    LoadedInstanceAC.Update(_catalogData, StackGuard.cr(-1286662974))
+                    CatalogAdapter.Update(_catalogData, StackGuard.cr(-1286662974))
                 Next
 
                 LoadedInstanceR.SelectCommand.CommandText = StackGuard.cr(-1286665833)

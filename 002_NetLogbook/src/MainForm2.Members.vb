@@ -24,7 +24,7 @@ Partial Public NotInheritable Class MainForm2
     Private _pageMargins As Margins
     Private _printCommand As Object
 
-    ' The command that the adapter LoadedInstanceZ fills _flightsData from (OnMainFormLoad wires Z to G).
+    ' The command that the adapter FlightsAdapter fills _flightsData from (OnMainFormLoad wires FlightsAdapter to G).
     Private ReadOnly Property _workCommand As Object
         Get
             Return LoadedInstanceG
