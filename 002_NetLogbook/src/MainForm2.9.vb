@@ -3,7 +3,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub ExportToFile()
         'ATTENTION: this sub copies an .slg file to a new one (presumably a V2 file)
-        Dim connected2 As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286630758))
+        Dim newBookConnection As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286630758))
         Dim res As DialogResult
 
         If AppHelpers.GetCacheValue() Is Nothing Then
@@ -61,181 +61,181 @@ Partial Public NotInheritable Class MainForm2
 
             CallByName(adoxcat, StackGuard.cr(-1286631860), CallType.Let, connstr)
             CallByName(adoxcat, StackGuard.cr(-1286631832), CallType.Method)
-            connected2.ConnectionString = connstr
+            newBookConnection.ConnectionString = connstr
 
             Dim oleCmd As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
-            oleCmd.Connection = connected2
+            oleCmd.Connection = newBookConnection
             oleCmd.CommandType = CommandType.Text
 
-            Dim create1 As String
+            Dim sqlText As String
 
-            create1 = StackGuard.cr(-1286725704)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286725704)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286726629)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286726629)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286726226)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286726226)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286733079)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286733079)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732891)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732891)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286733800)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286733800)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286733724)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286733724)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732065)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732065)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732177)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732177)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731883)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731883)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731815)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731815)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732019)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732019)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731983)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731983)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731931)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731931)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732639)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732639)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732546)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732546)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732740)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732740)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732704)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732704)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732374)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732374)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732336)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732336)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732542)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732542)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732494)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732494)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286732444)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286732444)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731114)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731114)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731044)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731044)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731260)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731260)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286731198)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286731198)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
-            create1 = StackGuard.cr(-1286730868)
-            oleCmd.CommandText = create1
-            If connected2.State = ConnectionState.Closed Then connected2.Open()
+            sqlText = StackGuard.cr(-1286730868)
+            oleCmd.CommandText = sqlText
+            If newBookConnection.State = ConnectionState.Closed Then newBookConnection.Open()
             oleCmd.ExecuteNonQuery()
-            connected2.Close()
+            newBookConnection.Close()
 
             'ok...here we have created an empty base, now it is populated with the data of the open logbook
             Dim i As Long
@@ -270,7 +270,7 @@ Partial Public NotInheritable Class MainForm2
                 Dim value13 As String = _licenseData.Tables(StackGuard.cr(-1286647876)).Rows(0)(StackGuard.cr(-1286638111)) & ""
                 Dim value14 As String = _licenseData.Tables(StackGuard.cr(-1286647876)).Rows(0)(StackGuard.cr(-1286638081)) & ""
 
-                LoadedInstanceN.SelectCommand.Connection = connected2
+                LoadedInstanceN.SelectCommand.Connection = newBookConnection
                 LoadedInstanceN.Fill(_licenseData, StackGuard.cr(-1286647876))
 
                 Dim appdel As DataRow
@@ -312,7 +312,7 @@ Partial Public NotInheritable Class MainForm2
                     reminderCol3(i) = CDate(_expiryReminders.Tables(0).Rows(i)(StackGuard.cr(-1286728495)))
                 Next
 
-                LoadedInstanceW.SelectCommand.Connection = connected2
+                LoadedInstanceW.SelectCommand.Connection = newBookConnection
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceW
                 LoadedInstanceW.Fill(_expiryReminders)
 
@@ -328,7 +328,7 @@ Partial Public NotInheritable Class MainForm2
             Else
                 LoadedInstanceN.SelectCommand.CommandText = StackGuard.cr(-1286729664)
                 LoadedInstanceN.SelectCommand.CommandType = CommandType.Text
-                LoadedInstanceN.SelectCommand.Connection = connected2
+                LoadedInstanceN.SelectCommand.Connection = newBookConnection
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceN
                 _licenseData.Clear()
                 LoadedInstanceN.FillSchema(_licenseData, SchemaType.Source, StackGuard.cr(-1286647876))
@@ -380,7 +380,7 @@ Partial Public NotInheritable Class MainForm2
                         total = total + _totalsData.Tables(0).Rows(i)(StackGuard.cr(-1286645290))
                     Next
                     Dim lastDate As Date = CDate(_totalsData.Tables(0).Rows(i - 1)(StackGuard.cr(-1286645278)))
-                    TotalsAdapter.SelectCommand.Connection = connected2
+                    TotalsAdapter.SelectCommand.Connection = newBookConnection
                     _totalsData.Clear()
                     TotalsAdapter.Fill(_totalsData)
 
@@ -393,11 +393,11 @@ Partial Public NotInheritable Class MainForm2
                     TotalsAdapter.Update(_totalsData)
                 End If
 
-                create1 = StackGuard.cr(-1286731672)
-                LoadedInstanceD.CommandText = create1
+                sqlText = StackGuard.cr(-1286731672)
+                LoadedInstanceD.CommandText = sqlText
                 LoadedInstanceD.Connection = AppHelpers.GetCacheValue()
                 LoadedInstanceO.SelectCommand.CommandText = StackGuard.cr(-1286731444)
-                LoadedInstanceO.SelectCommand.Connection = connected2
+                LoadedInstanceO.SelectCommand.Connection = newBookConnection
                 _detailData.Clear()
                 LoadedInstanceO.FillSchema(_detailData, SchemaType.Source, StackGuard.cr(-1286651979))
                 LoadedInstanceO.Fill(_detailData, StackGuard.cr(-1286651979))
@@ -444,18 +444,18 @@ Partial Public NotInheritable Class MainForm2
                 End While
                 AppHelpers.GetCacheValue().Close()
 
-                create1 = StackGuard.cr(-1286730093)
+                sqlText = StackGuard.cr(-1286730093)
                 LoadedInstanceA.Parameters.Clear()
                 LoadedInstanceA.Connection = AppHelpers.GetSessionValue()
-                LoadedInstanceA.CommandText = create1
+                LoadedInstanceA.CommandText = sqlText
                 Try
                     LoadedInstanceA.ExecuteNonQuery()
                 Catch ex As Exception
                 End Try
 
-                create1 = StackGuard.cr(-1286729995)
-                LoadedInstanceO.SelectCommand.CommandText = create1
-                LoadedInstanceO.SelectCommand.Connection = connected2
+                sqlText = StackGuard.cr(-1286729995)
+                LoadedInstanceO.SelectCommand.CommandText = sqlText
+                LoadedInstanceO.SelectCommand.Connection = newBookConnection
                 _detailData.Clear()
                 LoadedInstanceO.Fill(_detailData, StackGuard.cr(-1286651979))
 
@@ -473,8 +473,8 @@ Partial Public NotInheritable Class MainForm2
                 Next
                 LoadedInstanceO.Update(_detailData, StackGuard.cr(-1286651979))
 
-                create1 = StackGuard.cr(-1286730130)
-                LoadedInstanceD.CommandText = create1
+                sqlText = StackGuard.cr(-1286730130)
+                LoadedInstanceD.CommandText = sqlText
                 LoadedInstanceD.Connection = AppHelpers.GetCacheValue()
                 Dim keys() As String = Nothing
                 If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
@@ -491,9 +491,9 @@ Partial Public NotInheritable Class MainForm2
                 LoadedInstanceD.Connection = AppHelpers.GetCacheValue()
                 Dim j As Long
                 For j = 1 To i
-                    create1 = StackGuard.cr(-1286729776) & keys(j) & StackGuard.cr(-1286729944)
+                    sqlText = StackGuard.cr(-1286729776) & keys(j) & StackGuard.cr(-1286729944)
                     LoadedInstanceD.CommandType = CommandType.Text
-                    LoadedInstanceD.CommandText = create1
+                    LoadedInstanceD.CommandText = sqlText
                     If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
                     rdr = LoadedInstanceD.ExecuteReader()
                     While rdr.Read()
@@ -503,9 +503,9 @@ Partial Public NotInheritable Class MainForm2
                     End While
                     AppHelpers.GetCacheValue().Close()
 
-                    create1 = StackGuard.cr(-1286729890) & keys(j) & StackGuard.cr(-1286730606)
+                    sqlText = StackGuard.cr(-1286729890) & keys(j) & StackGuard.cr(-1286730606)
                     LoadedInstanceD.CommandType = CommandType.Text
-                    LoadedInstanceD.CommandText = create1
+                    LoadedInstanceD.CommandText = sqlText
                     If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
                     rdr = LoadedInstanceD.ExecuteReader()
                     While rdr.Read()
@@ -621,7 +621,7 @@ Partial Public NotInheritable Class MainForm2
                     catCol18(i) = CBool(_catalogData.Tables(StackGuard.cr(-1286662974)).Rows(i)(StackGuard.cr(-1286662437)))
                 Next
 
-                CatalogAdapter.SelectCommand.Connection = connected2
+                CatalogAdapter.SelectCommand.Connection = newBookConnection
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = CatalogAdapter
                 _catalogData.Clear()
                 CatalogAdapter.SelectCommand.CommandText = StackGuard.cr(-1286662347)
@@ -671,7 +671,7 @@ Partial Public NotInheritable Class MainForm2
                     listCol3(i) = listSet.Tables(0).Rows(i)(StackGuard.cr(-1286720824))
                 Next
 
-                LoadedInstanceR.SelectCommand.Connection = connected2
+                LoadedInstanceR.SelectCommand.Connection = newBookConnection
                 LoadedInstanceR.SelectCommand.CommandText = StackGuard.cr(-1286665833)
                 listSet.Clear()
                 LoadedInstanceR.Fill(listSet, StackGuard.cr(-1286720896))
@@ -735,7 +735,7 @@ Partial Public NotInheritable Class MainForm2
                     extraCol19(i) = extraSet.Tables(StackGuard.cr(-1286720952)).Rows(i)(StackGuard.cr(-1286720686))
                 Next
 
-                LoadedInstanceS.SelectCommand.Connection = connected2
+                LoadedInstanceS.SelectCommand.Connection = newBookConnection
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceS
                 extraSet.Clear()
                 LoadedInstanceS.SelectCommand.CommandText = StackGuard.cr(-1286721012)
