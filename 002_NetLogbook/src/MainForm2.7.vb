@@ -517,31 +517,31 @@ Partial Public NotInheritable Class MainForm2
                 For nIdx As Integer = 0 To lastIndex
                     Dim nRowIdx As Integer = nIdx + _locationPage * 44
                     Dim rec As DataRow = _airportsData.Tables(0).Rows(nRowIdx)
-                    Dim l_ss As String = CStr(rec(StackGuard.GetText(-1286659199)))
+                    Dim locationKey As String = CStr(rec(StackGuard.GetText(-1286659199)))
                     ' Each location key is looked up separately. Column 2 is appended when the key is found.
                     ' Columns 3 to 5 are appended through their format strings only when they are
                     ' not null and not empty.
-                    CallByName(CallByName(LoadedInstanceD, StackGuard.GetText(-1286728463), CallType.Get)(StackGuard.GetText(-1286659390)), StackGuard.GetText(-1286659573), CallType.Let, l_ss)
+                    CallByName(CallByName(LoadedInstanceD, StackGuard.GetText(-1286728463), CallType.Get)(StackGuard.GetText(-1286659390)), StackGuard.GetText(-1286659573), CallType.Let, locationKey)
                     Dim locationReader As Object = CallByName(LoadedInstanceD, StackGuard.GetText(-1286728694), CallType.Get)
                     sb.Clear()
                     If CBool(CallByName(locationReader, StackGuard.GetText(-1286665894), CallType.Method)) Then
                         sb.Append(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 2))
                         If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 3) Then
-                            Dim l_ss1 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 3), StackGuard.GetText(-1286636834), CallType.Get))
-                            If l_ss1.Length > 0 Then
-                                sb.Append(String.Format(StackGuard.GetText(-1286728697), l_ss1))
+                            Dim column3Text As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 3), StackGuard.GetText(-1286636834), CallType.Get))
+                            If column3Text.Length > 0 Then
+                                sb.Append(String.Format(StackGuard.GetText(-1286728697), column3Text))
                             End If
                         End If
                         If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 4) Then
-                            Dim l_ss2 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 4), StackGuard.GetText(-1286636834), CallType.Get))
-                            If l_ss2.Length > 0 Then
-                                sb.Append(String.Format(StackGuard.GetText(-1286728686), l_ss2))
+                            Dim column4Text As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 4), StackGuard.GetText(-1286636834), CallType.Get))
+                            If column4Text.Length > 0 Then
+                                sb.Append(String.Format(StackGuard.GetText(-1286728686), column4Text))
                             End If
                         End If
                         If Not CallByName(locationReader, StackGuard.GetText(-1286659524), CallType.Get, 5) Then
-                            Dim l_ss3 As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 5), StackGuard.GetText(-1286636834), CallType.Get))
-                            If l_ss3.Length > 0 Then
-                                sb.Append(String.Format(StackGuard.GetText(-1286728686), l_ss3))
+                            Dim column5Text As String = CStr(CallByName(CallByName(locationReader, StackGuard.GetText(-1286659540), CallType.Get, 5), StackGuard.GetText(-1286636834), CallType.Get))
+                            If column5Text.Length > 0 Then
+                                sb.Append(String.Format(StackGuard.GetText(-1286728686), column5Text))
                             End If
                         End If
                     End If
