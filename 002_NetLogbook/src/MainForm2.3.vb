@@ -67,14 +67,14 @@ Partial Public NotInheritable Class MainForm2
         ' Each open routine allows only one child per title, because ActivateChildByTitle brings
         ' an existing one forward.
         If ActivateChildByTitle(DataExportTitle) Then Exit Sub
-        Dim bar1 As New FrmImportExport : bar1.MdiParent = Me
-        bar1.Show()
+        Dim importExport As New FrmImportExport : importExport.MdiParent = Me
+        importExport.Show()
     End Sub
 
     Private Sub OpenBaForm(ByVal sender As Object, ByVal e As EventArgs) Handles EditDatabaseToolStripButton.Click
         If ActivateChildByTitle(NewDatabaseTitle) Then Exit Sub
-        Dim newDB1 As New NewDatabaseForm : newDB1.MdiParent = Me
-        newDB1.Show()
+        Dim newDatabase As New NewDatabaseForm : newDatabase.MdiParent = Me
+        newDatabase.Show()
     End Sub
 
     Private Sub TileChildWindows(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem6ToolStripMenuItem.Click, ToolStripButton6.Click
@@ -91,30 +91,30 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenApForm(ByVal sender As Object, ByVal e As EventArgs) Handles FindToolStripMenuItem.Click
         If ActivateChildByTitle(DetailTitle) Then Exit Sub
-        Dim frmmgmt1 As New DetailForm : frmmgmt1.MdiParent = Me
-        frmmgmt1.Show()
+        Dim details As New DetailForm : details.MdiParent = Me
+        details.Show()
     End Sub
 
     Private Sub OpenTForm(ByVal sender As Object, ByVal e As EventArgs) Handles NewLocationToolStripMenuItem.Click, NewLocationToolStripButton.Click
         If ActivateChildByTitle(DateReportTitle) Then Exit Sub
-        Dim FAircraftCrewMgmt1 As New DateReportForm : FAircraftCrewMgmt1.MdiParent = Me
-        FAircraftCrewMgmt1.Show()
+        Dim dateReport As New DateReportForm : dateReport.MdiParent = Me
+        dateReport.Show()
     End Sub
 
     Private Sub OpenAfForm(ByVal sender As Object, ByVal e As EventArgs) Handles AddItem11ToolStripMenuItem.Click
         If ActivateChildByTitle(RecordsTitle) Then Exit Sub
-        Dim anc1 As New RecordsForm : anc1.MdiParent = Me
-        anc1.Show()
+        Dim records As New RecordsForm : records.MdiParent = Me
+        records.Show()
     End Sub
 
     Private Sub OpenLForm(ByVal sender As Object, ByVal e As EventArgs) Handles AddItem14ToolStripMenuItem.Click
         If ActivateChildByTitle(OptionsTitle) Then Exit Sub
-        Dim cts1 As New OptionsForm : cts1.MdiParent = Me : Refresh() : cts1.Show()
+        Dim options As New OptionsForm : options.MdiParent = Me : Refresh() : options.Show()
     End Sub
 
     Private Sub OpenBwForm(ByVal sender As Object, ByVal e As EventArgs) Handles AttachDatabaseToolStripMenuItem.Click, AttachDatabaseToolStripButton.Click
         If ActivateChildByTitle(ImportTitle) Then Exit Sub
-        Dim NUT1 As New ImportForm : NUT1.MdiParent = Me : Refresh() : NUT1.Show()
+        Dim import As New ImportForm : import.MdiParent = Me : Refresh() : import.Show()
     End Sub
 
     Private Sub CheckForUpdates(ByVal sender As Object, ByVal e As EventArgs) Handles ObtainingUpdatesToolStripMenuItem.Click
@@ -128,13 +128,13 @@ Partial Public NotInheritable Class MainForm2
             Dim strVersionCheck As String = client.DownloadString(UpdateVersionUrl())
             ' The downloaded text must parse as a Version, which means two to four numeric parts.
             ' Otherwise the Catch shows the error.
-            Dim intVerCheck As New System.Version(strVersionCheck)
+            Dim remoteVersion As New System.Version(strVersionCheck)
             ' Only major.minor.build is compared. The revision of the running build is ignored, so
             ' a remote "3.2.1" counts as no update for 3.2.1.7.
-            Dim intVerCurrent As New System.Version(My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build)
+            Dim currentVersion As New System.Version(My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build)
             Cursor = Cursors.Default
 
-            If intVerCheck.CompareTo(intVerCurrent) <= 0 Then
+            If remoteVersion.CompareTo(currentVersion) <= 0 Then
                 MessageBox.Show("No updates available to " + My.Application.Info.Title, UpdateCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 If MessageBox.Show(UpdateAvailablePrompt(), UpdateCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
