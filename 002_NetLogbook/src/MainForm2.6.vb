@@ -29,9 +29,9 @@ Partial Public NotInheritable Class MainForm2
             ' the second marker on, so Book replaces what lies between. For example, markers at 4
             ' and 10 keep 0–4 and 10 onward. A missing first marker keeps nothing before; a
             ' missing second one throws.
-            Dim str0 As String = strtosearch.Substring(0, searchStringIndex + 1)
-            Dim str1 As String = strtosearch.Substring(searchStringIndex2)
-            strtosearch = str0 & SettingsAccess.Settings.Book & str1
+            Dim prefix As String = strtosearch.Substring(0, searchStringIndex + 1)
+            Dim suffix As String = strtosearch.Substring(searchStringIndex2)
+            strtosearch = prefix & SettingsAccess.Settings.Book & suffix
             CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286631723), CallType.Let, strtosearch)
             SettingsAccess.Settings.pAirfieldOrder = String.Empty
             ' Deleting a missing file does not throw.
