@@ -258,14 +258,14 @@ Partial Public NotInheritable Class MainForm2
             Me.Cursor = Cursors.Default
             Return
         End If
-        Dim lappRich As RichTextBox, lCount, lGridApply(), x(), lVl(), lVar() As String, p As Integer, lv As Integer
+        Dim lappRich As RichTextBox, scriptPath, lGridApply(), scriptLines(), gridFields(), scriptFields() As String, p As Integer, lv As Integer
         Using lTmpl As New RichTextBox
             lTmpl.LoadFile(lPath, RichTextBoxStreamType.PlainText)
             lGridApply = Split(lTmpl.Text, vbCrLf, , CompareMethod.Binary)
         End Using
 
         Dim lUpper As Integer = lGridApply.GetUpperBound(0)
-        Dim lpIns As Integer = 0
+        Dim appliedMark As Integer = 0
         lCommand.CommandText = "SELECT * FROM bookStyle"
         If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then
             AppHelpers.GetSessionValue().open()
@@ -277,64 +277,64 @@ Partial Public NotInheritable Class MainForm2
             lCommand.execute()
         Else
             lCommand.CommandText = "SELECT MAX(ID) FROM bookStyle"
-            lpIns = CInt(lCommand.RecordCount)
+            appliedMark = CInt(lCommand.RecordCount)
         End If
-        Dim a As Integer = 0
+        Dim appliedCount As Integer = 0
         For p = 0 To lUpper
             If (lGridApply(p).Trim.Length > 0) Then
-                lVl = Split(lGridApply(p), ";", , CompareMethod.Binary)
-                If Val(lVl(0)) <= lpIns Then Continue For
-                lCount = Path.Combine(Path.GetTempPath, IO.Path.GetRandomFileName.Replace(Chr(46), String.Empty) & ".def")
-                If DownloadFile(UpdateScriptsUrl & lVl(1), lCount) Then
+                gridFields = Split(lGridApply(p), ";", , CompareMethod.Binary)
+                If Val(gridFields(0)) <= appliedMark Then Continue For
+                scriptPath = Path.Combine(Path.GetTempPath, IO.Path.GetRandomFileName.Replace(Chr(46), String.Empty) & ".def")
+                If DownloadFile(UpdateScriptsUrl & gridFields(1), scriptPath) Then
                     lappRich = New RichTextBox
                     Using lappRich
-                        lappRich.LoadFile(lCount, RichTextBoxStreamType.PlainText)
-                        x = Split(lappRich.Text, vbCrLf, , CompareMethod.Binary)
+                        lappRich.LoadFile(scriptPath, RichTextBoxStreamType.PlainText)
+                        scriptLines = Split(lappRich.Text, vbCrLf, , CompareMethod.Binary)
                     End Using
-                    Dim s As Integer = x.GetUpperBound(0)
+                    Dim lastLine As Integer = scriptLines.GetUpperBound(0)
 
-                    Dim lSQL As Boolean = False
+                    Dim runSql As Boolean = False
 
-                    For lv = 0 To s
-                        If Not (x(lv).Trim.Length > 0) Then Continue For
-                        lVar = Split(x(lv), ";", , CompareMethod.Binary)
-                        Dim l As String
-                        l = lVar(1)
-                        If l = "readme" Then
-                            lSQL = True
-                        ElseIf l = "ignore" Then
-                            lSQL = False
-                        ElseIf l = "apply" Then
+                    For lv = 0 To lastLine
+                        If Not (scriptLines(lv).Trim.Length > 0) Then Continue For
+                        scriptFields = Split(scriptLines(lv), ";", , CompareMethod.Binary)
+                        Dim query As String
+                        query = scriptFields(1)
+                        If query = "readme" Then
+                            runSql = True
+                        ElseIf query = "ignore" Then
+                            runSql = False
+                        ElseIf query = "apply" Then
                         Else
-                            lCommand.CommandText = lVar(1)
-                            Dim mStart As Integer = CInt(lCommand.RecordCount)
-                            Dim lLevel As Integer = CInt(Val(lVar(3)))
-                            Dim lStart As String = lVar(2)
-                            If lStart = ">" Then
-                                lSQL = (mStart > lLevel)
-                            ElseIf lStart = "<" Then
-                                lSQL = (mStart < lLevel)
-                            ElseIf lStart = "=" Then
-                                lSQL = mStart = lLevel
+                            lCommand.CommandText = scriptFields(1)
+                            Dim rowCount As Integer = CInt(lCommand.RecordCount)
+                            Dim lLevel As Integer = CInt(Val(scriptFields(3)))
+                            Dim comparison As String = scriptFields(2)
+                            If comparison = ">" Then
+                                runSql = (rowCount > lLevel)
+                            ElseIf comparison = "<" Then
+                                runSql = (rowCount < lLevel)
+                            ElseIf comparison = "=" Then
+                                runSql = rowCount = lLevel
                             End If
                         End If
 
-                        If lSQL Then
-                            lCommand.CommandText = lVar(4)
+                        If runSql Then
+                            lCommand.CommandText = scriptFields(4)
                             lCommand.Execute()
                         End If
 
                     Next
-                    a += 1
-                    lCommand.commandText = vbCrLf & "INSERT INTO bookStyle (tId) VALUES (" & CLng(Val(lVl(0))) & ")"
+                    appliedCount += 1
+                    lCommand.commandText = vbCrLf & "INSERT INTO bookStyle (tId) VALUES (" & CLng(Val(gridFields(0))) & ")"
                     lCommand.execute()
                 End If
             End If
         Next
         Me.Cursor = Cursors.Default
 
-        If a > 0 Then
-            MessageBox.Show("Applied No. " & a & " Script to database." & vbNewLine & "You can see the comment, in plain text, about Applied Script in adopted directory(ies).", "Troubleshooting", MessageBoxButtons.OK)
+        If appliedCount > 0 Then
+            MessageBox.Show("Applied No. " & appliedCount & " Script to database." & vbNewLine & "You can see the comment, in plain text, about Applied Script in adopted directory(ies).", "Troubleshooting", MessageBoxButtons.OK)
         Else
             MessageBox.Show("Not Founds Script to Apply in your Data", "Troubleshooting", MessageBoxButtons.OK)
         End If
