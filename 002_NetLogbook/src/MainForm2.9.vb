@@ -18,10 +18,10 @@ Partial Public NotInheritable Class MainForm2
         End If
 
         If resp = Windows.Forms.DialogResult.Yes Then
-            Dim dtm As New ImportForm
-            dtm.Dymn.Visible = False
-            dtm.RadioButton4.Enabled = True
-            dtm.ShowDialog()
+            Dim import As New ImportForm
+            import.Dymn.Visible = False
+            import.RadioButton4.Enabled = True
+            import.ShowDialog()
         End If
 
         Dim fdl As SaveFileDialog = SaveFileDialog1  'here we define the Save DialogBox...
@@ -52,11 +52,11 @@ Partial Public NotInheritable Class MainForm2
             Cursor = Cursors.WaitCursor
 
             'ok, now we have the file, we make the structure...
-            Dim p As String = String.Empty
+            Dim password As String = String.Empty
             If AppHelpers.IsBusy Then
-                p = InputBox(StackGuard.cr(-1286726037), StackGuard.cr(-1286726024))
+                password = InputBox(StackGuard.cr(-1286726037), StackGuard.cr(-1286726024))
             End If
-            Dim connstr As String = StackGuard.cr(-1286631686) & nf & StackGuard.cr(-1286725733) & p & StackGuard.cr(-1286609785)
+            Dim connstr As String = StackGuard.cr(-1286631686) & nf & StackGuard.cr(-1286725733) & password & StackGuard.cr(-1286609785)
             Dim adoxcat As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286631918))
 
             CallByName(adoxcat, StackGuard.cr(-1286631860), CallType.Let, connstr)
