@@ -99,8 +99,7 @@ Partial Public NotInheritable Class MainForm2
                         If cpp.State <> ConnectionState.Open Then cpp.Open()
                         cpp.BeginTrans()
                         cpp.Close()
-                        Dim lTMPDb As String = TMPFile
-                        IO.File.Delete(lTMPDb)
+                        IO.File.Delete(TMPFile)
                     Catch
                         MessageBox.Show("Internal error while manipulating file " & .FileName, String.Empty, MessageBoxButtons.OK)
                     End Try
