@@ -53,16 +53,16 @@ Partial Public NotInheritable Class DataExportForm
 
                 ldt_Flights = lds_Data.Tables("Flights")
                 GetRecordsGrid().DataSource = ldt_Flights
-                ' CachedValue1 is declared As Object, so these members are bound at run time, and
+                ' MainAdapter is declared As Object, so these members are bound at run time, and
                 ' a missing member throws MissingMemberException.
-                CachedValue1.LogBookDB.CommandTimeout = AppHelpers.GetCacheValue()
-                CachedValue1.LogBookCommand.Truncate = "LogTrendFlights"
+                MainAdapter.LogBookDB.CommandTimeout = AppHelpers.GetCacheValue()
+                MainAdapter.LogBookCommand.Truncate = "LogTrendFlights"
                 ' The set is cleared before any rows are added, so the loop below only holds rows
                 ' from this file.
                 GetMainDataSet().Clear()
 
                 lds_Main = GetMainDataSet()
-                CachedValue1.Update(lds_Main, "LogTrendFlights")
+                MainAdapter.Update(lds_Main, "LogTrendFlights")
                 SetMainDataSet(lds_Main)
 
                 GetImportProgress().Maximum = ldt_Flights.Rows.Count
@@ -139,15 +139,15 @@ Partial Public NotInheritable Class DataExportForm
                 Next
 
                 lds_Main = GetMainDataSet()
-                CachedValue1.Update(lds_Main, "LogTrendFlights")
+                MainAdapter.Update(lds_Main, "LogTrendFlights")
                 SetMainDataSet(lds_Main)
 
                 ldt_MT = lds_Data.Tables("AircraftName")
-                CachedValue2.LogTrendDB.CommandTimeout = AppHelpers.GetCacheValue()
+                ArchiveAdapter.LogTrendDB.CommandTimeout = AppHelpers.GetCacheValue()
                 GetArchiveDataSet().Clear()
 
                 lds_Archive = GetArchiveDataSet()
-                CachedValue2.Update(lds_Archive, "LogTrendData")
+                ArchiveAdapter.Update(lds_Archive, "LogTrendData")
                 SetArchiveDataSet(lds_Archive)
 
                 ' Each stage resets Maximum and Value, so the bar shows progress for the current
@@ -173,16 +173,16 @@ Partial Public NotInheritable Class DataExportForm
                 Next
 
                 lds_Archive = GetArchiveDataSet()
-                CachedValue2.Update(lds_Archive, "LogTrendData")
+                ArchiveAdapter.Update(lds_Archive, "LogTrendData")
                 SetArchiveDataSet(lds_Archive)
 
                 ldt_Aircraft = lds_Data.Tables("Aircraft")
-                CachedValue3.LogCrewDB.CommandTimeout = AppHelpers.GetCacheValue()
-                CachedValue3.LogCrewCommand.Truncate = "LogTrendCrew"
+                BackupAdapter.LogCrewDB.CommandTimeout = AppHelpers.GetCacheValue()
+                BackupAdapter.LogCrewCommand.Truncate = "LogTrendCrew"
                 GetBackupDataSet().Clear()
 
                 lds_Backup = GetBackupDataSet()
-                CachedValue3.Update(lds_Backup, "LogTrendCrew")
+                BackupAdapter.Update(lds_Backup, "LogTrendCrew")
                 SetBackupDataSet(lds_Backup)
 
                 GetImportProgress().Maximum = ldt_Aircraft.Rows.Count
@@ -231,7 +231,7 @@ Partial Public NotInheritable Class DataExportForm
                 Next
 
                 lds_Backup = GetBackupDataSet()
-                CachedValue3.Update(lds_Backup, "LogTrendCrew")
+                BackupAdapter.Update(lds_Backup, "LogTrendCrew")
                 SetBackupDataSet(lds_Backup)
 
             Catch ex As Exception

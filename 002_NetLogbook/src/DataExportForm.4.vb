@@ -20,10 +20,10 @@ Partial Public NotInheritable Class DataExportForm
                 dsLogProgram = AppHelpers.LoadDataSetFromTextFile(GetOpenDialog().FileName)
                 Dim logTable As DataTable = dsLogProgram.Tables(StackGuard.cr(-1286620453))
                 GetRecordsGrid().DataSource = logTable
-                CallByName(CallByName(CachedValue1, StackGuard.cr(-1286625716), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
-                CallByName(CallByName(CachedValue1, StackGuard.cr(-1286625703), CallType.Get), StackGuard.cr(-1286662365), CallType.Set, StackGuard.cr(-1286619564))
+                CallByName(CallByName(MainAdapter, StackGuard.cr(-1286625716), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+                CallByName(CallByName(MainAdapter, StackGuard.cr(-1286625703), CallType.Get), StackGuard.cr(-1286662365), CallType.Set, StackGuard.cr(-1286619564))
                 GetMainDataSet().Clear()
-                CallByName(CachedValue1, StackGuard.cr(-1286625710), CallType.Method, GetMainDataSet(), StackGuard.cr(-1286619249))
+                CallByName(MainAdapter, StackGuard.cr(-1286625710), CallType.Method, GetMainDataSet(), StackGuard.cr(-1286619249))
                 GetImportProgress().Maximum = logTable.Rows.Count
                 GetStatusLabel().Text = StackGuard.cr(-1286619233)
                 GetStatusLabel().Refresh()
@@ -79,15 +79,15 @@ Partial Public NotInheritable Class DataExportForm
                     GetImportProgress().Value = rowIndex
                 Next
 
-                CallByName(CachedValue1, StackGuard.cr(-1286625681), CallType.Method, GetMainDataSet(), StackGuard.cr(-1286619249))
+                CallByName(MainAdapter, StackGuard.cr(-1286625681), CallType.Method, GetMainDataSet(), StackGuard.cr(-1286619249))
                 'End of Update()
 
                 Dim Log10book As DataTable
                 Log10book = dsLogProgram.Tables(StackGuard.cr(-1286658391))
-                CallByName(CallByName(CachedValue2, StackGuard.cr(-1286625672), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue()) 'Set the connection for the command Class
+                CallByName(CallByName(ArchiveAdapter, StackGuard.cr(-1286625672), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue()) 'Set the connection for the command Class
                 GetArchiveDataSet().Clear()
 
-                CallByName(CachedValue2, StackGuard.cr(-1286625675), CallType.Method, GetArchiveDataSet(), StackGuard.cr(-1286620087))
+                CallByName(ArchiveAdapter, StackGuard.cr(-1286625675), CallType.Method, GetArchiveDataSet(), StackGuard.cr(-1286620087))
                 GetImportProgress().Maximum = Log10book.Rows.Count
                 GetImportProgress().Value = 0
                 GetStatusLabel().Text = StackGuard.cr(-1286620093)
@@ -106,15 +106,15 @@ Partial Public NotInheritable Class DataExportForm
                     GetImportProgress().Value = rowIndex
                 Next
 
-                CallByName(CachedValue2, StackGuard.cr(-1286625394), CallType.Method, GetArchiveDataSet(), StackGuard.cr(-1286620087))
+                CallByName(ArchiveAdapter, StackGuard.cr(-1286625394), CallType.Method, GetArchiveDataSet(), StackGuard.cr(-1286620087))
                 'End of Update()
 
                 Dim Log10block As DataTable
                 Log10block = dsLogProgram.Tables(StackGuard.cr(-1286662932))
-                CallByName(CallByName(CachedValue3, StackGuard.cr(-1286625381), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue()) 'Set the connection for the command Class
-                CallByName(CallByName(CachedValue3, StackGuard.cr(-1286625388), CallType.Get), StackGuard.cr(-1286662365), CallType.Set, StackGuard.cr(-1286662347))
+                CallByName(CallByName(BackupAdapter, StackGuard.cr(-1286625381), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue()) 'Set the connection for the command Class
+                CallByName(CallByName(BackupAdapter, StackGuard.cr(-1286625388), CallType.Get), StackGuard.cr(-1286662365), CallType.Set, StackGuard.cr(-1286662347))
                 GetBackupDataSet().Clear()
-                CallByName(CachedValue3, StackGuard.cr(-1286625375), CallType.Method, GetBackupDataSet(), StackGuard.cr(-1286662974)) 'Fill the Dataset
+                CallByName(BackupAdapter, StackGuard.cr(-1286625375), CallType.Method, GetBackupDataSet(), StackGuard.cr(-1286662974)) 'Fill the Dataset
                 GetImportProgress().Maximum = Log10block.Rows.Count
                 GetImportProgress().Value = 0
                 GetStatusLabel().Text = StackGuard.cr(-1286619692)
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class DataExportForm
 
                 Try
 
-                    CallByName(CachedValue3, StackGuard.cr(-1286625350), CallType.Method, GetBackupDataSet(), StackGuard.cr(-1286662974))
+                    CallByName(BackupAdapter, StackGuard.cr(-1286625350), CallType.Method, GetBackupDataSet(), StackGuard.cr(-1286662974))
 
                 Catch
                     MessageBox.Show(StackGuard.cr(-1286625353), String.Empty, MessageBoxButtons.OK)

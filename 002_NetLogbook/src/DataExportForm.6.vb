@@ -26,12 +26,12 @@ Partial Public NotInheritable Class DataExportForm
                 Dim ds As DataSet = AppHelpers.LoadDataSetFromXml(OpenDialog.FileName)
                 dt = ds.Tables("QSOTable")
                 RecordsGrid.DataSource = dt
-                CachedValue1.DataConnection.Path = AppHelpers.GetCacheValue()
-                CachedValue1.DataConnection.Enabled = "True"
+                MainAdapter.DataConnection.Path = AppHelpers.GetCacheValue()
+                MainAdapter.DataConnection.Enabled = "True"
                 ' Clearing before the fill keeps rows from an earlier import in this session out
                 ' of the table.
                 MainDataSet.Clear()
-                CachedValue1.Fill(MainDataSet, "QSO")
+                MainAdapter.Fill(MainDataSet, "QSO")
 
                 ' Append xml records to QSO table
                 ImportProgress.Maximum = dt.Rows.Count : StatusLabel.Text = "Editing table" : StatusLabel.Refresh()
@@ -86,13 +86,13 @@ Partial Public NotInheritable Class DataExportForm
 
                 ' The QSO rows are committed here. A failure in the DXC or Lookup stage later on
                 ' does not undo them.
-                CachedValue1.Update(MainDataSet, "QSO")
+                MainAdapter.Update(MainDataSet, "QSO")
 
                 ' Now Obtain the data for from the imported log
                 dxt = ds.Tables("RxQSO")
-                CachedValue2.DataConnection.Path = AppHelpers.GetCacheValue()
+                ArchiveAdapter.DataConnection.Path = AppHelpers.GetCacheValue()
                 ArchiveDataSet.Clear()
-                CachedValue2.Fill(ArchiveDataSet, "DXC")
+                ArchiveAdapter.Fill(ArchiveDataSet, "DXC")
                 ' The progress bar is reset for each stage because each table has its own row
                 ' count.
                 ImportProgress.Maximum = dxt.Rows.Count : ImportProgress.Value = 0 : StatusLabel.Text = "DxCData" : StatusLabel.Refresh()
@@ -111,14 +111,14 @@ Partial Public NotInheritable Class DataExportForm
 
                 ' The DXC rows are committed before the Lookup stage runs, so they stay written if
                 ' that stage fails.
-                CachedValue2.Update(ArchiveDataSet, "DXC")
+                ArchiveAdapter.Update(ArchiveDataSet, "DXC")
 
                 ' Now Obtain the data for from the imported log
                 ddt = ds.Tables("LookUpTable")
-                CachedValue3.DataConnection.Path = AppHelpers.GetCacheValue()
-                CachedValue3.DataConnection.Enabled = "True"
+                BackupAdapter.DataConnection.Path = AppHelpers.GetCacheValue()
+                BackupAdapter.DataConnection.Enabled = "True"
                 BackupDataSet.Clear()
-                CachedValue3.Fill(BackupDataSet, "Lookup")
+                BackupAdapter.Fill(BackupDataSet, "Lookup")
                 ImportProgress.Maximum = ddt.Rows.Count : ImportProgress.Value = 0 : StatusLabel.Text = "LookUpTable" : StatusLabel.Refresh()
                 For i = 0 To ddt.Rows.Count - 1
                     dr = BackupDataSet.Tables("Lookup").NewRow
@@ -147,7 +147,7 @@ Partial Public NotInheritable Class DataExportForm
                     ImportProgress.Value = i
                 Next
 
-                CachedValue3.Update(BackupDataSet, "Lookup")
+                BackupAdapter.Update(BackupDataSet, "Lookup")
 
             Catch ex As Exception
                 MessageBox.Show("Error reading XML File", String.Empty, MessageBoxButtons.OK)

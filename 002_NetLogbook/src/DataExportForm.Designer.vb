@@ -23,9 +23,9 @@ Partial Public NotInheritable Class DataExportForm
     Friend WithEvents ButtonTab2 As Button
     Friend WithEvents ContextHelp As HelpProvider
     Private _initialDirectory As String
-    Private CachedValue1 As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662242))
-    Private CachedValue2 As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662242))
-    Private CachedValue3 As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662242))
+    Private MainAdapter As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662242))
+    Private ArchiveAdapter As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662242))
+    Private BackupAdapter As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662242))
     Private CachedValue4 As Object
     Private CachedValue5 As Object
     Private CachedValue6 As Object
