@@ -192,16 +192,16 @@ Partial Public NotInheritable Class DataExportForm
             If sqlBuilder.ToString().EndsWith(StackGuard.cr(-1286626161)) Then
                 sqlBuilder.Length -= 5
             End If
-            CallByName(InstanceHandle, StackGuard.cr(-1286626149), CallType.Set, sqlBuilder.ToString())
+            CallByName(LookupCommand, StackGuard.cr(-1286626149), CallType.Set, sqlBuilder.ToString())
             'Link the Command Object
-            CallByName(InstanceHandle, StackGuard.cr(-1286626156), CallType.Set, AppHelpers.GetSessionValue())
+            CallByName(LookupCommand, StackGuard.cr(-1286626156), CallType.Set, AppHelpers.GetSessionValue())
             If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
                 CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             reader = Nothing
             Try
-                CachedValue10 = CallByName(InstanceHandle, StackGuard.cr(-1286626143), CallType.Get)
-                reader = CachedValue10
+                LookupDataReader = CallByName(LookupCommand, StackGuard.cr(-1286626143), CallType.Get)
+                reader = LookupDataReader
                 While CBool(CallByName(reader, StackGuard.cr(-1286626112), CallType.Get))
                     If Not CallByName(reader, StackGuard.cr(-1286626118), CallType.Get, 0) Then
                         foundValue = CStr(CallByName(reader, StackGuard.cr(-1286626121), CallType.Get, 0))

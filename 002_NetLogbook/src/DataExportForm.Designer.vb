@@ -32,7 +32,7 @@ Partial Public NotInheritable Class DataExportForm
     Private CachedValue7 As Object
     Private CachedValue8 As Object
     Private CachedValue9 As Object
-    Private CachedValue10 As Object
+    Private LookupDataReader As Object
     Private ReadOnly GetSaveDialog As Func(Of SaveFileDialog) = Function() SaveDialog
     Private ReadOnly GetImportProgress As Func(Of ProgressBar) = Function() ImportProgress
     Private ReadOnly GetStatusLabel As Func(Of Label) = Function() StatusLabel
@@ -50,7 +50,7 @@ Partial Public NotInheritable Class DataExportForm
     Private ReadOnly SetMainDataSet As Action(Of DataSet) = Sub(value) MainDataSet = value
     Private ReadOnly SetBackupDataSet As Action(Of DataSet) = Sub(value) BackupDataSet = value
     Private ReadOnly SetArchiveDataSet As Action(Of DataSet) = Sub(value) ArchiveDataSet = value
-    Private ReadOnly InstanceHandle As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
+    Private ReadOnly LookupCommand As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
 
     Public Sub New()
         InitializeComponent()
