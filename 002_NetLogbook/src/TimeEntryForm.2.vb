@@ -71,23 +71,23 @@ Partial Public NotInheritable Class TimeEntryForm
         _parameterValue = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
         _parameterFormatter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
 
-        _parameterCounter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
-        _connectionHolder = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
+        _equipmentCommand = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
+        _equipmentAdapter = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662242))
 
 
         ' Each object is wired to its partner through late-bound property sets, so all of them
         ' must exist before this step runs.
         CallByName(_dataAdapter, StackGuard.GetString(-1286704830), CallType.Set, _command)
         CallByName(_parameterFormatter, StackGuard.GetString(-1286704801), CallType.Set, _parameterValue)
-        CallByName(_connectionHolder, StackGuard.GetString(-1286704792), CallType.Set, _parameterCounter)
+        CallByName(_equipmentAdapter, StackGuard.GetString(-1286704792), CallType.Set, _equipmentCommand)
         CallByName(_autoCompleteAdapter, StackGuard.GetString(-1286704795), CallType.Set, _autoCompleteCommand)
         CallByName(_commandObject, StackGuard.GetString(-1286704770), CallType.Set, AppHelpers.GetCacheValue())
         CallByName(_adapter, StackGuard.GetString(-1286703477), CallType.Set, _commandObject)
 
 
-        ' The inner call reads an object from _connectionHolder, and the value is then set on that
-        ' object rather than on the holder.
-        CallByName(CallByName(_connectionHolder, StackGuard.GetString(-1286703484), CallType.Get), StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+        ' The inner call reads an object from _equipmentAdapter, and the value is then set on that
+        ' object rather than on the adapter.
+        CallByName(CallByName(_equipmentAdapter, StackGuard.GetString(-1286703484), CallType.Get), StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
 
 
         _reportObject = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662193))

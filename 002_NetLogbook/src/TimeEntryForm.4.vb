@@ -284,16 +284,16 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub LoadSelectedDescription(sender As Object, e As EventArgs) Handles BaseComboBox.SelectedIndexChanged
-        _parameterCounter.CommandText = "SELECT * FROM Equipment WHERE [Model]=@Model"
-        _parameterCounter.Parameters.Clear()
-        _parameterCounter.Parameters.AddWithValue("@Model", BaseComboBox.Text)
-        _parameterCounter.CommandType = CommandType.Text
-        _parameterCounter.Connection = AppHelpers.GetCacheValue()
+        _equipmentCommand.CommandText = "SELECT * FROM Equipment WHERE [Model]=@Model"
+        _equipmentCommand.Parameters.Clear()
+        _equipmentCommand.Parameters.AddWithValue("@Model", BaseComboBox.Text)
+        _equipmentCommand.CommandType = CommandType.Text
+        _equipmentCommand.Connection = AppHelpers.GetCacheValue()
         _detailData.Clear()
         ' From here on, errors are skipped. When no row matches, the tooltip is set with whatever
         ' _currentFilter already held.
         On Error Resume Next
-        _connectionHolder.Fill(_detailData)
+        _equipmentAdapter.Fill(_detailData)
         _currentFilter = _detailData.Tables(0).Rows(0)("Description")
         HintToolTip.SetToolTip(BaseComboBox, _currentFilter)
     End Sub

@@ -121,7 +121,7 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' These are typed As Object, so member calls on them bind late and any mistakes only surface
     ''' at run time.
     ''' </summary>
-    Private _autoCompleteCommand, _autoCompleteAdapter, _adapter, _commandObject, _reportObject, _command, _dataAdapter, _parameterValue, _parameterFormatter, _parameterCounter, _connectionHolder As Object
+    Private _autoCompleteCommand, _autoCompleteAdapter, _adapter, _commandObject, _reportObject, _command, _dataAdapter, _parameterValue, _parameterFormatter, _equipmentCommand, _equipmentAdapter As Object
     ''' <summary>
     ''' As New gives each worker its own instance. WithEvents lets methods attach to their events
     ''' with Handles clauses.
