@@ -131,7 +131,7 @@ Partial Public NotInheritable Class TimeEntryForm
             Me.NightTimeBox3.DecHM = True
         End If
 
-        _isInitialized = False
+        _isLoading = False
 
     End Sub
 

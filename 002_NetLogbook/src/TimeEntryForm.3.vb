@@ -456,25 +456,25 @@ Partial Public NotInheritable Class TimeEntryForm
 
         ' The dataset is cleared before the fill so that Tables(0) holds only this lookup's rows.
         ' It is cleared again afterwards so nothing is left for the next call.
-        _customerData.Clear()
+        _placeData.Clear()
 
         Try
 
-            CallByName(_dataAdapter, StackGuard.cr(-1286704072), CallType.Method, _customerData)
+            CallByName(_dataAdapter, StackGuard.cr(-1286704072), CallType.Method, _placeData)
 
             ' Only the first matching row is used. If no row matches, lat and lng keep the
             ' caller's values, which are 0 in ComputeTotals. A failed fill is passed on to the caller.
-            If (_customerData.Tables(0).Rows.Count > 0) Then
-                lat = System.Convert.ToDouble(_customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659475)))
-                lng = System.Convert.ToDouble(_customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659465)))
+            If (_placeData.Tables(0).Rows.Count > 0) Then
+                lat = System.Convert.ToDouble(_placeData.Tables(0).Rows(0)(StackGuard.cr(-1286659475)))
+                lng = System.Convert.ToDouble(_placeData.Tables(0).Rows(0)(StackGuard.cr(-1286659465)))
             End If
 
         Catch
-            _customerData.Clear()
+            _placeData.Clear()
             Throw
         End Try
 
-        _customerData.Clear()
+        _placeData.Clear()
 
     End Sub
 

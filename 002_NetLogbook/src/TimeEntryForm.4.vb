@@ -291,18 +291,18 @@ Partial Public NotInheritable Class TimeEntryForm
         _equipmentCommand.Connection = AppHelpers.GetCacheValue()
         _detailData.Clear()
         ' From here on, errors are skipped. When no row matches, the tooltip is set with whatever
-        ' _currentFilter already held.
+        ' _modelDescription already held.
         On Error Resume Next
         _equipmentAdapter.Fill(_detailData)
-        _currentFilter = _detailData.Tables(0).Rows(0)("Description")
-        HintToolTip.SetToolTip(BaseComboBox, _currentFilter)
+        _modelDescription = _detailData.Tables(0).Rows(0)("Description")
+        HintToolTip.SetToolTip(BaseComboBox, _modelDescription)
     End Sub
 
     Public Sub RunSearch(searchValue As String)
-        _pendingStatus = Trim(searchValue)
+        _pendingSearchText = Trim(searchValue)
         ' RunWorkerAsync throws while the worker is busy, so this waits for the previous search to
         ' finish. DoEvents keeps messages flowing so the completion handler can run. The new text
-        ' is already in _pendingStatus, and LookupWorker copies it at start.
+        ' is already in _pendingSearchText, and LookupWorker copies it at start.
         Do While LoadWorker.IsBusy
             Application.DoEvents()
         Loop
@@ -310,7 +310,7 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub LookupWorker(sender As Object, e As DoWorkEventArgs) Handles LoadWorker.DoWork
-        Dim searchText As String = _pendingStatus
+        Dim searchText As String = _pendingSearchText
         Dim searchTextNormalized As String = StrConv(searchText, VbStrConv.ProperCase)
 
         ' The first attempt uses the title-cased text. The fallbacks for 3- and 4-character input
@@ -331,10 +331,10 @@ Partial Public NotInheritable Class TimeEntryForm
 
         ' Copying only happens when the last query, including the one run after the edit dialog,
         ' returned rows. Otherwise the AppHelpers values keep their earlier contents.
-        If _customerData.Tables(0).Rows.Count > 0 Then
-            AppHelpers.RiseLabel = _customerData.Tables(0).Rows(0)(StackGuard.cr(-1286659568)).ToString.Trim
-            AppHelpers.ReportFooter = _customerData.Tables(0).Rows(0)(StackGuard.cr(-1286653030)).ToString.Trim
-            AppHelpers.TimeZoneName = _customerData.Tables(0).Rows(0)(StackGuard.cr(-1286653034)).ToString.Trim
+        If _placeData.Tables(0).Rows.Count > 0 Then
+            AppHelpers.RiseLabel = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286659568)).ToString.Trim
+            AppHelpers.ReportFooter = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286653030)).ToString.Trim
+            AppHelpers.TimeZoneName = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286653034)).ToString.Trim
         End If
     End Sub
 
@@ -345,9 +345,9 @@ Partial Public NotInheritable Class TimeEntryForm
             _command.CommandText = String.Format(StackGuard.cr(-1286702473), columnName)
             _command.Parameters.Clear()
             _command.Parameters.AddWithValue(StackGuard.cr(-1286702131), searchValue)
-            _customerData.Clear()
-            _dataAdapter.Fill(_customerData)
-            Return _customerData.Tables(0).Rows.Count > 0
+            _placeData.Clear()
+            _dataAdapter.Fill(_placeData)
+            Return _placeData.Tables(0).Rows.Count > 0
         Catch ex As Exception
             Return False
         End Try
@@ -358,7 +358,7 @@ Partial Public NotInheritable Class TimeEntryForm
         dialog.SCC.Checked = True
         dialog.TextBox32.Text = searchText
         dialog.ShowDialog()
-        ' This re-queries with the current TimeZoneName so that _customerData holds a row for
+        ' This re-queries with the current TimeZoneName so that _placeData holds a row for
         ' LookupWorker to copy.
         TryExecuteQuery(StackGuard.cr(-1286653034), AppHelpers.TimeZoneName)
     End Sub
@@ -393,15 +393,15 @@ Partial Public NotInheritable Class TimeEntryForm
         _command.Parameters.Clear()
         _command.CommandText = StackGuard.cr(-1286703875)
         _command.Parameters.AddWithValue(StackGuard.cr(-1286645229), searchValue)
-        _customerData.Clear()
+        _placeData.Clear()
 
         ' Any failure returns an empty string, including no row or a latitude or longitude that
-        ' CDbl cannot convert. Because _customerData is cleared on success too, lookup data must
+        ' CDbl cannot convert. Because _placeData is cleared on success too, lookup data must
         ' be copied out before this is called.
         Try
-            _dataAdapter.Fill(_customerData)
+            _dataAdapter.Fill(_placeData)
 
-            currentRow = _customerData.Tables(0).Rows(0)
+            currentRow = _placeData.Tables(0).Rows(0)
 
             Dim titleText As String = currentRow.Item(StackGuard.cr(-1286653030)).ToString.Trim
             Dim subtitleText As String = currentRow.Item(StackGuard.cr(-1286659568)).ToString.Trim
@@ -419,7 +419,7 @@ Partial Public NotInheritable Class TimeEntryForm
             If Not String.IsNullOrEmpty(fifthText) Then sb.AppendLine.Append(fifthText)
             sb.AppendLine.Append(latitudeText)
             sb.AppendLine.Append(longitudeText)
-            _customerData.Clear()
+            _placeData.Clear()
         Catch
             Return String.Empty
         End Try

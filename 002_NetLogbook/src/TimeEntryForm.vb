@@ -13,7 +13,7 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' Each of the four names gets its own DataSet from As New. ReadOnly only fixes the reference,
     ''' so tables and rows can still be added or cleared.
     ''' </summary>
-    ReadOnly _customerData, _orderData, _detailData, _autoCompleteData As New DataSet
+    ReadOnly _placeData, _orderData, _detailData, _autoCompleteData As New DataSet
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
     Friend WithEvents DateLabel As System.Windows.Forms.Label
     Friend WithEvents TimeLabel As System.Windows.Forms.Label
@@ -109,7 +109,7 @@ Partial Public NotInheritable Class TimeEntryForm
     Friend WithEvents BaseComboBox As WildCombo.EasyCompletionComboBox
     Private _entryCode, _entryName, _entryNote, _entryDetail As String
     Private _currentTotal As Long
-    Private _currentFilter As String
+    Private _modelDescription As String
     ''' <summary>
     ''' The suggestion lists are created once per form and the reference never changes, so refill
     ''' them in place rather than replacing them.
@@ -127,12 +127,12 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' with Handles clauses.
     ''' </summary>
     Friend WithEvents LoadWorker, SaveWorker, RefreshWorker As New System.ComponentModel.BackgroundWorker
-    Private _isInitialized As Boolean = True
+    Private _isLoading As Boolean = True
     ''' <summary>
     ''' Nothing until assigned, so check it before reading it.
     ''' </summary>
     Private _itemList As List(Of String)
-    Private _pendingStatus As String
+    Private _pendingSearchText As String
     Private _firstComboActive As Boolean
 
     ''' <summary>
