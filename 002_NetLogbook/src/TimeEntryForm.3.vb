@@ -387,8 +387,8 @@ Partial Public NotInheritable Class TimeEntryForm
                 Return
             End If
 
-            LookupRate(AppHelpers.ServerAddress, latPIC, lonPIC)
-            LookupRate(AppHelpers.ApiUrl, latDEPT, lonDEPT)
+            LookupCoordinates(AppHelpers.ServerAddress, latPIC, lonPIC)
+            LookupCoordinates(AppHelpers.ApiUrl, latDEPT, lonDEPT)
 
             Dim difference As TimeSpan = ArrivalTimePicker.Value - ArrivalDatePicker.Value
             ' Convert.ToInt32 rounds to the nearest whole minute, with halves going to the even
@@ -446,13 +446,13 @@ Partial Public NotInheritable Class TimeEntryForm
 
     End Sub
 
-    Private Sub LookupRate(ByVal prov As String, ByRef lat As Double, ByRef lng As Double)
+    Private Sub LookupCoordinates(ByVal placeCode As String, ByRef lat As Double, ByRef lng As Double)
 
         ' The command is configured by late-bound calls, and the place code goes in as the last
         ' argument of the third call. Member names here are resolved only at run time.
         CallByName(CallByName(_command, StackGuard.cr(-1286703913), CallType.Get), StackGuard.cr(-1286664195), CallType.Method)
         CallByName(_command, StackGuard.cr(-1286703904), CallType.Let, StackGuard.cr(-1286703875))
-        CallByName(CallByName(_command, StackGuard.cr(-1286704081), CallType.Get), StackGuard.cr(-1286664446), CallType.Method, StackGuard.cr(-1286645229), prov)
+        CallByName(CallByName(_command, StackGuard.cr(-1286704081), CallType.Get), StackGuard.cr(-1286664446), CallType.Method, StackGuard.cr(-1286645229), placeCode)
 
         ' The dataset is cleared before the fill so that Tables(0) holds only this lookup's rows.
         ' It is cleared again afterwards so nothing is left for the next call.
