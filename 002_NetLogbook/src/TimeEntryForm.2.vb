@@ -136,8 +136,8 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub EditFirstValue(ByVal sender As Object, ByVal e As EventArgs) Handles PrintButton.Click
-        Dim mu As New EditDialog
-        mu.ShowDialog()
+        Dim dialog As New EditDialog
+        dialog.ShowDialog()
         ' The description is replaced only when RiseLabel differs from the compared string, but
         ' ServerAddress is overwritten in every case.
         If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
@@ -151,8 +151,8 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub EditSecondValue(ByVal sender As Object, ByVal e As EventArgs) Handles NextButton.Click
-        Dim mu As New EditDialog
-        mu.ShowDialog()
+        Dim dialog As New EditDialog
+        dialog.ShowDialog()
         If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
             Me.ReferenceBox.Text = AppHelpers.ReportFooter
         End If
@@ -291,10 +291,10 @@ Partial Public NotInheritable Class TimeEntryForm
             ' Every counter column listed here starts at 0 in a new row.
             newcols = {StackGuard.GetString(-1286644816), StackGuard.GetString(-1286644790), StackGuard.GetString(-1286644793), StackGuard.GetString(-1286644783), StackGuard.GetString(-1286644760), StackGuard.GetString(-1286644766), StackGuard.GetString(-1286644737), StackGuard.GetString(-1286644983), StackGuard.GetString(-1286657495), StackGuard.GetString(-1286644992), StackGuard.GetString(-1286644964), StackGuard.GetString(-1286644954), StackGuard.GetString(-1286644952), StackGuard.GetString(-1286644942), StackGuard.GetString(-1286644928), StackGuard.GetString(-1286644900), StackGuard.GetString(-1286644888)}
             i = 0
-            Dim mygn As String
+            Dim columnName As String
             Do While i < newcols.Length
-                mygn = newcols(i)
-                srow(mygn) = 0
+                columnName = newcols(i)
+                srow(columnName) = 0
                 i += 1
             Loop
 

@@ -7,45 +7,45 @@ Partial Public NotInheritable Class TimeEntryForm
 
             If (index >= 0) Then
 
-                Dim DT As DataRow = _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(index)
+                Dim row As DataRow = _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(index)
 
                 ' Every column is checked for DBNull first. Missing dates fall back to the current
                 ' time, and missing minute fields fall back to 0.
-                DateTimePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
-                CType(BaseComboBox, ComboBox).Text = If(IsDBNull(DT(StackGuard.cr(-1286645728))) = False, DT(StackGuard.cr(-1286645728)).ToString, String.Empty)
-                StartTextBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286634061))) = False, DT(StackGuard.cr(-1286634061)).ToString, String.Empty)
-                EndTextBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286657528))) = False, DT(StackGuard.cr(-1286657528)).ToString, String.Empty)
-                DescriptionBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644892))) = False, DT(StackGuard.cr(-1286644892)).ToString, String.Empty)
-                ReferenceBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286645626))) = False, DT(StackGuard.cr(-1286645626)).ToString, String.Empty)
+                DateTimePicker.Value = If(IsDBNull(row(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(row(StackGuard.cr(-1286644879))), Now)
+                CType(BaseComboBox, ComboBox).Text = If(IsDBNull(row(StackGuard.cr(-1286645728))) = False, row(StackGuard.cr(-1286645728)).ToString, String.Empty)
+                StartTextBox.Text = If(IsDBNull(row(StackGuard.cr(-1286634061))) = False, row(StackGuard.cr(-1286634061)).ToString, String.Empty)
+                EndTextBox.Text = If(IsDBNull(row(StackGuard.cr(-1286657528))) = False, row(StackGuard.cr(-1286657528)).ToString, String.Empty)
+                DescriptionBox.Text = If(IsDBNull(row(StackGuard.cr(-1286644892))) = False, row(StackGuard.cr(-1286644892)).ToString, String.Empty)
+                ReferenceBox.Text = If(IsDBNull(row(StackGuard.cr(-1286645626))) = False, row(StackGuard.cr(-1286645626)).ToString, String.Empty)
                 ' These two AppHelpers values are not bound to controls. They carry the row's
                 ' place codes to ComputeTotals and SwapEntries, so they must be loaded and cleared
                 ' together with the text boxes.
-                AppHelpers.ServerAddress = If(IsDBNull(DT(StackGuard.cr(-1286645621))) = False, DT(StackGuard.cr(-1286645621)).ToString, String.Empty)
-                AppHelpers.ApiUrl = If(IsDBNull(DT(StackGuard.cr(-1286645589))) = False, DT(StackGuard.cr(-1286645589)).ToString, String.Empty)
+                AppHelpers.ServerAddress = If(IsDBNull(row(StackGuard.cr(-1286645621))) = False, row(StackGuard.cr(-1286645621)).ToString, String.Empty)
+                AppHelpers.ApiUrl = If(IsDBNull(row(StackGuard.cr(-1286645589))) = False, row(StackGuard.cr(-1286645589)).ToString, String.Empty)
                 ' Off-block time reads the same column as the date picker on the line that loads
                 ' DateTimePicker.
-                ArrivalDatePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286644879))), Now)
-                ArrivalTimePicker.Value = If(IsDBNull(DT(StackGuard.cr(-1286645615))) = False, Convert.ToDateTime(DT(StackGuard.cr(-1286645615))), Now)
+                ArrivalDatePicker.Value = If(IsDBNull(row(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(row(StackGuard.cr(-1286644879))), Now)
+                ArrivalTimePicker.Value = If(IsDBNull(row(StackGuard.cr(-1286645615))) = False, Convert.ToDateTime(row(StackGuard.cr(-1286645615))), Now)
 
-                BeginFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644816))) = False, Val(DT(StackGuard.cr(-1286644816)).ToString), 0)
-                PostFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644790))) = False, Val(DT(StackGuard.cr(-1286644790)).ToString), 0)
-                DepartureBlockTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644793))) = False, Val(DT(StackGuard.cr(-1286644793)).ToString), 0)
-                ArrivalBlockTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644783))) = False, Val(DT(StackGuard.cr(-1286644783)).ToString), 0)
-                ToV6TimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644760))) = False, Val(DT(StackGuard.cr(-1286644760)).ToString), 0)
-                ToV8TimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644766))) = False, Val(DT(StackGuard.cr(-1286644766)).ToString), 0)
-                PreFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644737))) = False, Val(DT(StackGuard.cr(-1286644737)).ToString), 0)
-                CrewTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644983))) = False, Val(DT(StackGuard.cr(-1286644983)).ToString), 0)
-                NightTimeBox1.Mins = If(IsDBNull(DT(StackGuard.cr(-1286657495))) = False, Val(DT(StackGuard.cr(-1286657495)).ToString), 0)
-                NightTimeBox3.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644992))) = False, Val(DT(StackGuard.cr(-1286644992)).ToString), 0)
-                CommentBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286645675))) = False, DT(StackGuard.cr(-1286645675)).ToString, String.Empty)
-                NightBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644964))) = False, DT(StackGuard.cr(-1286644964)).ToString, String.Empty)
-                IdBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644952))) = False, DT(StackGuard.cr(-1286644952)).ToString, String.Empty)
-                NameBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644954))) = False, DT(StackGuard.cr(-1286644954)).ToString, String.Empty)
-                CodeBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286644942))) = False, DT(StackGuard.cr(-1286644942)).ToString, String.Empty)
-                NightTimeBox2.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644928))) = False, Val(DT(StackGuard.cr(-1286644928)).ToString), 0)
-                ToFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644900))) = False, Val(DT(StackGuard.cr(-1286644900)).ToString), 0)
-                EndFlightTimeBox.Mins = If(IsDBNull(DT(StackGuard.cr(-1286644888))) = False, Val(DT(StackGuard.cr(-1286644888)).ToString), 0)
-                HomeBaseComboBox.Text = If(IsDBNull(DT(StackGuard.cr(-1286634038))) = False, DT(StackGuard.cr(-1286634038)).ToString, String.Empty)
+                BeginFlightTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644816))) = False, Val(row(StackGuard.cr(-1286644816)).ToString), 0)
+                PostFlightTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644790))) = False, Val(row(StackGuard.cr(-1286644790)).ToString), 0)
+                DepartureBlockTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644793))) = False, Val(row(StackGuard.cr(-1286644793)).ToString), 0)
+                ArrivalBlockTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644783))) = False, Val(row(StackGuard.cr(-1286644783)).ToString), 0)
+                ToV6TimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644760))) = False, Val(row(StackGuard.cr(-1286644760)).ToString), 0)
+                ToV8TimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644766))) = False, Val(row(StackGuard.cr(-1286644766)).ToString), 0)
+                PreFlightTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644737))) = False, Val(row(StackGuard.cr(-1286644737)).ToString), 0)
+                CrewTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644983))) = False, Val(row(StackGuard.cr(-1286644983)).ToString), 0)
+                NightTimeBox1.Mins = If(IsDBNull(row(StackGuard.cr(-1286657495))) = False, Val(row(StackGuard.cr(-1286657495)).ToString), 0)
+                NightTimeBox3.Mins = If(IsDBNull(row(StackGuard.cr(-1286644992))) = False, Val(row(StackGuard.cr(-1286644992)).ToString), 0)
+                CommentBox.Text = If(IsDBNull(row(StackGuard.cr(-1286645675))) = False, row(StackGuard.cr(-1286645675)).ToString, String.Empty)
+                NightBox.Text = If(IsDBNull(row(StackGuard.cr(-1286644964))) = False, row(StackGuard.cr(-1286644964)).ToString, String.Empty)
+                IdBox.Text = If(IsDBNull(row(StackGuard.cr(-1286644952))) = False, row(StackGuard.cr(-1286644952)).ToString, String.Empty)
+                NameBox.Text = If(IsDBNull(row(StackGuard.cr(-1286644954))) = False, row(StackGuard.cr(-1286644954)).ToString, String.Empty)
+                CodeBox.Text = If(IsDBNull(row(StackGuard.cr(-1286644942))) = False, row(StackGuard.cr(-1286644942)).ToString, String.Empty)
+                NightTimeBox2.Mins = If(IsDBNull(row(StackGuard.cr(-1286644928))) = False, Val(row(StackGuard.cr(-1286644928)).ToString), 0)
+                ToFlightTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644900))) = False, Val(row(StackGuard.cr(-1286644900)).ToString), 0)
+                EndFlightTimeBox.Mins = If(IsDBNull(row(StackGuard.cr(-1286644888))) = False, Val(row(StackGuard.cr(-1286644888)).ToString), 0)
+                HomeBaseComboBox.Text = If(IsDBNull(row(StackGuard.cr(-1286634038))) = False, row(StackGuard.cr(-1286634038)).ToString, String.Empty)
                 ' The position shown is 1-based. For example, index 0 in a 12-row table shows 1
                 ' and 12.
                 SearchTextBox.Text = String.Format(StackGuard.cr(-1286703324), index + 1, Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979))).Count)
