@@ -17,10 +17,10 @@ Partial Public NotInheritable Class OptionsForm
     Dim _currentFont As System.Drawing.Font
     Private WithEvents _worker As New System.ComponentModel.BackgroundWorker
     ''' <summary>
-    ''' Filled by FetchContacts on the worker thread and read only in OnContactsLoaded on the UI
+    ''' Filled by FetchStyleNames on the worker thread and read only in OnStyleNamesLoaded on the UI
     ''' thread.
     ''' </summary>
-    Private ReadOnly _results As New List(Of String)
+    Private ReadOnly _styleNames As New List(Of String)
 
     ''' <summary>
     ''' Launches Colour Dialog and applies the selected colour to the sender
@@ -256,7 +256,7 @@ Partial Public NotInheritable Class OptionsForm
 
         ' The style list fills asynchronously; TabsCombo stays empty until the worker
         ' completes.
-        LoadContacts()
+        LoadStyleNames()
 
         ExitButton.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(0))
         TabButton2.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(1))
@@ -355,17 +355,17 @@ Partial Public NotInheritable Class OptionsForm
         End If
     End Sub
 
-    Private Sub LoadContacts()
+    Private Sub LoadStyleNames()
         _worker.RunWorkerAsync()
     End Sub
 
     ''' <summary>
     ''' Runs on the worker thread, so it must not touch controls; results are passed through
-    ''' _results to OnContactsLoaded.
+    ''' _styleNames to OnStyleNamesLoaded.
     ''' </summary>
-    Private Sub FetchContacts(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles _worker.DoWork
+    Private Sub FetchStyleNames(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles _worker.DoWork
         ' Cleared first so a repeated run does not duplicate styles.
-        _results.Clear()
+        _styleNames.Clear()
 
         Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
         cmd.Connection = AppHelpers.GetDisplayValue()
@@ -379,17 +379,17 @@ Partial Public NotInheritable Class OptionsForm
         Dim VariationFact As Object = cmd.ExecuteReader
 
         While VariationFact.Read
-            _results.Add(VariationFact.Item(0))
+            _styleNames.Add(VariationFact.Item(0))
         End While
 
         VariationFact = Nothing
         AppHelpers.GetDisplayValue().Close()
     End Sub
 
-    Private Sub OnContactsLoaded(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
+    Private Sub OnStyleNamesLoaded(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
         TabsCombo.Items.Clear()
 
-        For Each style As String In _results
+        For Each style As String In _styleNames
             TabsCombo.Items.Add(style)
         Next
 
