@@ -80,11 +80,11 @@ Partial Public NotInheritable Class OptionsForm
         ' fill as "102003".
         Dim PrefBuilded As New System.Text.StringBuilder
 
-        Dim lx As Int64 = 0
+        Dim optionIndex As Int64 = 0
 
-        While lx <= 5
-            PrefBuilded.Append(AppHelpers.OptionValues(lx))
-            lx += 1
+        While optionIndex <= 5
+            PrefBuilded.Append(AppHelpers.OptionValues(optionIndex))
+            optionIndex += 1
         End While
 
         ' These two values are stored as entered, without the 60 scaling used below.
@@ -305,8 +305,8 @@ Partial Public NotInheritable Class OptionsForm
     End Sub
 
     Private Sub PickFromId(ByVal sender As Object, ByVal e As EventArgs) Handles UpperPickButton.Click
-        Dim exp As New EditDialog()
-        exp.ShowDialog()
+        Dim dialog As New EditDialog()
+        dialog.ShowDialog()
 
         ' When RiseLabel is "Cndl" the text box keeps its value, but LabelTexts(5) takes
         ' TimeZoneName either way and is later saved as FromID.
@@ -315,8 +315,8 @@ Partial Public NotInheritable Class OptionsForm
     End Sub
 
     Private Sub PickToId(ByVal sender As Object, ByVal e As EventArgs) Handles LowerPickButton.Click
-        Dim exp As New EditDialog()
-        exp.ShowDialog()
+        Dim dialog As New EditDialog()
+        dialog.ShowDialog()
 
         ' As in PickFromId, "Cndl" leaves the text box unchanged while LabelTexts(6) is still set.
         If AppHelpers.RiseLabel <> "Cndl" Then LowerPathTextBox.Text = AppHelpers.RiseLabel
@@ -376,13 +376,13 @@ Partial Public NotInheritable Class OptionsForm
         ' reading, so callers must not expect it to stay open.
         If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then AppHelpers.GetDisplayValue().Open()
 
-        Dim VariationFact As Object = cmd.ExecuteReader
+        Dim styleReader As Object = cmd.ExecuteReader
 
-        While VariationFact.Read
-            _styleNames.Add(VariationFact.Item(0))
+        While styleReader.Read
+            _styleNames.Add(styleReader.Item(0))
         End While
 
-        VariationFact = Nothing
+        styleReader = Nothing
         AppHelpers.GetDisplayValue().Close()
     End Sub
 
@@ -435,12 +435,12 @@ Partial Public NotInheritable Class OptionsForm
         End If
 
         Try
-            Dim pass = SettingsAccess.Settings.Book
+            Dim bookPath = SettingsAccess.Settings.Book
             ' ValueTextBox holds the current password used to open the database file named by
             ' Settings.Book.
-            Dim connstring = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pass & ";Jet OLEDB:DataBase Password=" & ValueTextBox.Text & ";"
+            Dim connstring = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & bookPath & ";Jet OLEDB:DataBase Password=" & ValueTextBox.Text & ";"
 
-            Dim newconnstring = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pass & ";Jet OLEDB:DataBase Password=" & PathTextBox.Text & ";"
+            Dim newconnstring = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & bookPath & ";Jet OLEDB:DataBase Password=" & PathTextBox.Text & ";"
 
             Dim myConn As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
             myConn.ConnectionString = connstring
@@ -461,15 +461,15 @@ Partial Public NotInheritable Class OptionsForm
     End Sub
 
     Private Sub ChooseSignatureImage(sender As Object, e As EventArgs) Handles PictureButton.Click
-        Dim t As String = SettingsAccess.Settings.PicFileName
+        Dim startPath As String = SettingsAccess.Settings.PicFileName
         ' With no earlier file, the dialog starts in My Pictures.
-        If t = String.Empty Then t = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
+        If startPath = String.Empty Then startPath = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
 
         ' FileDialog refers to the form's OpenFileDialog component, the same one shown below.
         Dim FileDialog = OpenFileDialog
         FileDialog.Title = "Find your Signature file. (.bmp only) Best results with PrintScreen"
         FileDialog.FileName = String.Empty
-        FileDialog.InitialDirectory = t
+        FileDialog.InitialDirectory = startPath
         FileDialog.Filter = "Bitmap (*.bmp)|*.bmp"
 
         If OpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
