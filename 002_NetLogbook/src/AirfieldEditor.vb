@@ -249,8 +249,8 @@ Public NotInheritable Class AirfieldEditor
         connectionObject = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection")
         adapterObject = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbDataAdapter")
 
-        connectionObject = AppHelpers.GetSessionValue()
-        commandObject.Connection = AppHelpers.GetSessionValue()
+        connectionObject = AppHelpers.GetAirfieldsConnection()
+        commandObject.Connection = AppHelpers.GetAirfieldsConnection()
         commandObject.CommandText = "SELECT * FROM Airports"
         adapterObject.SelectCommand = commandObject
         builderObject.DataAdapter = adapterObject

@@ -35,8 +35,8 @@ Public NotInheritable Class AirfieldsForm
         SQLcommand = AppHelpers.HostAssembly.CreateInstance("")
 
         SelCommand.CommandType = CommandType.Text
-        SelCommand.Connection = AppHelpers.GetCacheValue()
-        SQLcommand.Connection = AppHelpers.GetSessionValue()
+        SelCommand.Connection = AppHelpers.GetLogbookConnection()
+        SQLcommand.Connection = AppHelpers.GetAirfieldsConnection()
         SQLcommand.CommandType = CommandType.Text
 
         Me.Location = My.Settings.AirfieldsLocation
@@ -82,7 +82,7 @@ Public NotInheritable Class AirfieldsForm
 
             ' The connection is opened only if it is closed, and it is closed again once every row
             ' has been looked up.
-            If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then AppHelpers.GetSessionValue().Open()
+            If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed Then AppHelpers.GetAirfieldsConnection().Open()
             ' If Prepare fails, the error is ignored and the command runs unprepared.
             Try
                 SQLcommand.Prepare()
@@ -108,7 +108,7 @@ Public NotInheritable Class AirfieldsForm
                 LocRow = Nothing
             Next
 
-            AppHelpers.GetSessionValue().Close()
+            AppHelpers.GetAirfieldsConnection().Close()
         End If
     End Sub
 

@@ -15,10 +15,10 @@ Module AppHelpers
 #Region "Attribute declearation"
     Public HostAssembly As Assembly
     Public LogBookStyle As String
-    Private sessionValue As Object
-    Private cacheValue As Object
-    Private displayValue As Object
-    Private lastValue As Object
+    Private airfieldsConnection As Object
+    Private logbookConnection As Object
+    Private stylesConnection As Object
+    Private fdpTablesConnection As Object
     Public UserName As String
     Public LicenseKey As String
     Public LicenseStatus As String
@@ -63,33 +63,33 @@ Module AppHelpers
     Public ActiveIndex As Integer = -1
     Private ReadOnly imageConverter As ImageConverter = New ImageConverter
 
-    Friend Function GetSessionValue() As Object
-        Return sessionValue
+    Friend Function GetAirfieldsConnection() As Object
+        Return airfieldsConnection
     End Function
     <MethodImpl(MethodImplOptions.Synchronized)>
-    Friend Sub SetSessionValue(ByVal value As Object)
-        sessionValue = value
+    Friend Sub SetAirfieldsConnection(ByVal value As Object)
+        airfieldsConnection = value
     End Sub
-    Friend Function GetCacheValue() As Object
-        Return cacheValue
+    Friend Function GetLogbookConnection() As Object
+        Return logbookConnection
     End Function
     <MethodImpl(MethodImplOptions.Synchronized)>
-    Friend Sub SetCacheValue(ByVal value As Object)
-        cacheValue = value
+    Friend Sub SetLogbookConnection(ByVal value As Object)
+        logbookConnection = value
     End Sub
-    Friend Function GetDisplayValue() As Object
-        Return displayValue
+    Friend Function GetStylesConnection() As Object
+        Return stylesConnection
     End Function
     <MethodImpl(MethodImplOptions.Synchronized)>
-    Friend Sub SetDisplayValue(ByVal value As Object)
-        displayValue = value
+    Friend Sub SetStylesConnection(ByVal value As Object)
+        stylesConnection = value
     End Sub
-    Friend Function GetLastValue() As Object
-        Return lastValue
+    Friend Function GetFdpTablesConnection() As Object
+        Return fdpTablesConnection
     End Function
     <MethodImpl(MethodImplOptions.Synchronized)>
-    Friend Sub SetLastValue(ByVal value As Object)
-        lastValue = value
+    Friend Sub SetFdpTablesConnection(ByVal value As Object)
+        fdpTablesConnection = value
     End Sub
 #End Region
     Public Function ImageToBase64(ByVal picture As Image) As String

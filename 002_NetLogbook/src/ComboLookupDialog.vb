@@ -24,7 +24,7 @@ Public NotInheritable Class ComboLookupDialog
     Public Function ShowLookup(ByRef Let_First As String, ByRef Let_Second As String) As DialogResult
         Txt_Second.Text = Let_Second
         'Get the data
-        sqlcmd.Connection = AppHelpers.GetCacheValue()
+        sqlcmd.Connection = AppHelpers.GetLogbookConnection()
         sqlcmd.CommandType = CommandType.Text
         sqlcmd.CommandText = "select distinct waypointbaseid from waypoints"
         sqlda.SelectCommand = sqlcmd
@@ -103,8 +103,8 @@ Public NotInheritable Class ComboLookupDialog
 
         'We need to open the connection if it's been closed.
         'otherwise, the next action will cause an error.
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-            AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+            AppHelpers.GetLogbookConnection().Open()
         End If
         'Execute the query, open the readable stream back to the application
         'and loop through the rows that were read.
@@ -120,7 +120,7 @@ Public NotInheritable Class ComboLookupDialog
         Finally
             If mdr IsNot Nothing Then mdr.Close()
             ' Close Connection to DB
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Try
     End Sub
 

@@ -55,7 +55,7 @@ Partial Public NotInheritable Class DataExportForm
                 GetRecordsGrid().DataSource = ldt_Flights
                 ' MainAdapter is declared As Object, so these members are bound at run time, and
                 ' a missing member throws MissingMemberException.
-                MainAdapter.LogBookDB.CommandTimeout = AppHelpers.GetCacheValue()
+                MainAdapter.LogBookDB.CommandTimeout = AppHelpers.GetLogbookConnection()
                 MainAdapter.LogBookCommand.Truncate = "LogTrendFlights"
                 ' The set is cleared before any rows are added, so the loop below only holds rows
                 ' from this file.
@@ -143,7 +143,7 @@ Partial Public NotInheritable Class DataExportForm
                 SetMainDataSet(lds_Main)
 
                 ldt_MT = lds_Data.Tables("AircraftName")
-                ArchiveAdapter.LogTrendDB.CommandTimeout = AppHelpers.GetCacheValue()
+                ArchiveAdapter.LogTrendDB.CommandTimeout = AppHelpers.GetLogbookConnection()
                 GetArchiveDataSet().Clear()
 
                 lds_Archive = GetArchiveDataSet()
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class DataExportForm
                 SetArchiveDataSet(lds_Archive)
 
                 ldt_Aircraft = lds_Data.Tables("Aircraft")
-                BackupAdapter.LogCrewDB.CommandTimeout = AppHelpers.GetCacheValue()
+                BackupAdapter.LogCrewDB.CommandTimeout = AppHelpers.GetLogbookConnection()
                 BackupAdapter.LogCrewCommand.Truncate = "LogTrendCrew"
                 GetBackupDataSet().Clear()
 

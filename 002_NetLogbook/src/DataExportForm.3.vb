@@ -43,16 +43,16 @@ Partial Public NotInheritable Class DataExportForm
             ' The command is created by type name and held as Object, so every member call on it
             ' below is late-bound and resolved at run time.
             dbCmd = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-            dbCmd.Connection = AppHelpers.GetCacheValue()
+            dbCmd.Connection = AppHelpers.GetLogbookConnection()
             dbCmd.CommandText = "SELECT COUNT(*) FROM dbo.LogBookEntries"
             ' Connections are closed after every query, so each step opens them again, but only
             ' when they are closed.
-            If (AppHelpers.GetCacheValue().State = ConnectionState.Closed) Then AppHelpers.GetCacheValue().Open()
+            If (AppHelpers.GetLogbookConnection().State = ConnectionState.Closed) Then AppHelpers.GetLogbookConnection().Open()
             ' Value runs from 2 up to count + 1, so Maximum is count + 2. With 100 entries the bar
             ' ends at 101 of 102 and never exceeds Maximum.
             GetImportProgress().Maximum = CInt(dbCmd.ExecuteScalar + 2)
             GetStatusLabel().Text = "Exporting data from logbook... (this may take a while)"
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
             ' Newest entries come first, so a capped export keeps the 20 most recent flights.
             dbCmd.CommandText = "SELECT " _
     & "[SPAN{A1}] [Date]" _
@@ -79,19 +79,19 @@ Partial Public NotInheritable Class DataExportForm
     & ", [ImportKey]" _
     & " FROM dbo.LogBookEntries" _
     & " ORDER BY dbo.LogBookEntries.[Date] DESC, dbo.LogBookEntries.[StartTime] DESC"
-            ' Name lookups run on the session connection while the main reader stays open on the
-            ' cache connection. A SqlClient connection cannot run a second command while one of
+            ' Name lookups run on the airfields connection while the main reader stays open on the
+            ' logbook connection. A SqlClient connection cannot run a second command while one of
             ' its readers is open unless multiple active result sets are enabled.
             Dim dbPeople As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
             dbPeople.CommandText = "SELECT * FROM dbo.Names WHERE [EntryID] = @EntryID"
-            dbPeople.Connection = AppHelpers.GetSessionValue()
+            dbPeople.Connection = AppHelpers.GetAirfieldsConnection()
             dbPeople.Parameters.Add("@EntryID", SqlDbType.NVarChar, 15)
             dbPeople.Parameters("@EntryID").Value = 15
-            If (AppHelpers.GetSessionValue().State = ConnectionState.Closed) Then AppHelpers.GetSessionValue().Open()
+            If (AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed) Then AppHelpers.GetAirfieldsConnection().Open()
             ' Prepared once and reused for every row; only the parameter value changes per lookup.
             dbPeople.Prepare()
             intRow = 2
-            If (AppHelpers.GetCacheValue().State = ConnectionState.Closed) Then AppHelpers.GetCacheValue().Open()
+            If (AppHelpers.GetLogbookConnection().State = ConnectionState.Closed) Then AppHelpers.GetLogbookConnection().Open()
             dbRead = dbCmd.ExecuteReader
             Do While dbRead.Read
                 writer.Write(String.Format("<entry uid=""{0}"">", Format(dbRead.GetDateTime(5), strDateFormat)))
@@ -142,20 +142,20 @@ Partial Public NotInheritable Class DataExportForm
                 If (AppHelpers.SelectedIndex < 2 AndAlso intRow > 21) Then Exit Do
             Loop
             ' Both connections are closed before the next section, and the next query reopens the
-            ' cache connection.
-            AppHelpers.GetCacheValue().Close()
-            AppHelpers.GetSessionValue().Close()
+            ' logbook connection.
+            AppHelpers.GetLogbookConnection().Close()
+            AppHelpers.GetAirfieldsConnection().Close()
             writer.WriteLine()
             writer.WriteLine("")
             writer.WriteLine("")
             dbCmd.CommandText = ""
-            If (AppHelpers.GetCacheValue().State = ConnectionState.Closed) Then AppHelpers.GetCacheValue().Open()
+            If (AppHelpers.GetLogbookConnection().State = ConnectionState.Closed) Then AppHelpers.GetLogbookConnection().Open()
             ' The progress bar is rescaled for each section, and intRow restarts at 2 below.
             GetImportProgress().Maximum = CInt(dbCmd.ExecuteScalar + 2)
             GetStatusLabel().Text = ""
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
             dbCmd.CommandText = ""
-            If (AppHelpers.GetCacheValue().State = ConnectionState.Closed) Then AppHelpers.GetCacheValue().Open()
+            If (AppHelpers.GetLogbookConnection().State = ConnectionState.Closed) Then AppHelpers.GetLogbookConnection().Open()
             dbRead = dbCmd.ExecuteReader
             intRow = 2
             Do While dbRead.Read
@@ -169,17 +169,17 @@ Partial Public NotInheritable Class DataExportForm
                 intRow += 1
                 If (AppHelpers.SelectedIndex < 2 AndAlso intRow > 21) Then Exit Do
             Loop
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
             writer.WriteLine()
             writer.WriteLine("")
             writer.WriteLine("")
             dbCmd.CommandText = ""
-            If (AppHelpers.GetCacheValue().State = ConnectionState.Closed) Then AppHelpers.GetCacheValue().Open()
+            If (AppHelpers.GetLogbookConnection().State = ConnectionState.Closed) Then AppHelpers.GetLogbookConnection().Open()
             GetImportProgress().Maximum = CInt(dbCmd.ExecuteScalar + 2)
             GetStatusLabel().Text = ""
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
             dbCmd.CommandText = ""
-            If (AppHelpers.GetCacheValue().State = ConnectionState.Closed) Then AppHelpers.GetCacheValue().Open()
+            If (AppHelpers.GetLogbookConnection().State = ConnectionState.Closed) Then AppHelpers.GetLogbookConnection().Open()
             dbRead = dbCmd.ExecuteReader
             intRow = 2
             ' No row limit applies in this section, unlike the two above.
@@ -205,14 +205,14 @@ Partial Public NotInheritable Class DataExportForm
                 GetImportProgress().Value = intRow
                 intRow += 1
             Loop
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Using
         Catch
             If (IO.File.Exists(GetSaveDialog().FileName)) Then IO.File.Delete(GetSaveDialog().FileName)
             Throw
         Finally
-            AppHelpers.GetCacheValue().Close()
-            AppHelpers.GetSessionValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
+            AppHelpers.GetAirfieldsConnection().Close()
             ' Restores the button, cursor, status text and progress bar set before the export started.
             GetButtonTab3().Enabled = True
             Me.Cursor = Cursors.Default

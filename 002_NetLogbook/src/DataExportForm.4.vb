@@ -20,7 +20,7 @@ Partial Public NotInheritable Class DataExportForm
                 dsLogProgram = AppHelpers.LoadDataSetFromTextFile(GetOpenDialog().FileName)
                 Dim logTable As DataTable = dsLogProgram.Tables(StackGuard.cr(-1286620453))
                 GetRecordsGrid().DataSource = logTable
-                CallByName(CallByName(MainAdapter, StackGuard.cr(-1286625716), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+                CallByName(CallByName(MainAdapter, StackGuard.cr(-1286625716), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetLogbookConnection())
                 CallByName(CallByName(MainAdapter, StackGuard.cr(-1286625703), CallType.Get), StackGuard.cr(-1286662365), CallType.Set, StackGuard.cr(-1286619564))
                 GetMainDataSet().Clear()
                 CallByName(MainAdapter, StackGuard.cr(-1286625710), CallType.Method, GetMainDataSet(), StackGuard.cr(-1286619249))
@@ -84,7 +84,7 @@ Partial Public NotInheritable Class DataExportForm
 
                 Dim Log10book As DataTable
                 Log10book = dsLogProgram.Tables(StackGuard.cr(-1286658391))
-                CallByName(CallByName(ArchiveAdapter, StackGuard.cr(-1286625672), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue()) 'Set the connection for the command Class
+                CallByName(CallByName(ArchiveAdapter, StackGuard.cr(-1286625672), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetLogbookConnection()) 'Set the connection for the command Class
                 GetArchiveDataSet().Clear()
 
                 CallByName(ArchiveAdapter, StackGuard.cr(-1286625675), CallType.Method, GetArchiveDataSet(), StackGuard.cr(-1286620087))
@@ -111,7 +111,7 @@ Partial Public NotInheritable Class DataExportForm
 
                 Dim Log10block As DataTable
                 Log10block = dsLogProgram.Tables(StackGuard.cr(-1286662932))
-                CallByName(CallByName(BackupAdapter, StackGuard.cr(-1286625381), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue()) 'Set the connection for the command Class
+                CallByName(CallByName(BackupAdapter, StackGuard.cr(-1286625381), CallType.Get), StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetLogbookConnection()) 'Set the connection for the command Class
                 CallByName(CallByName(BackupAdapter, StackGuard.cr(-1286625388), CallType.Get), StackGuard.cr(-1286662365), CallType.Set, StackGuard.cr(-1286662347))
                 GetBackupDataSet().Clear()
                 CallByName(BackupAdapter, StackGuard.cr(-1286625375), CallType.Method, GetBackupDataSet(), StackGuard.cr(-1286662974)) 'Fill the Dataset
@@ -194,9 +194,9 @@ Partial Public NotInheritable Class DataExportForm
             End If
             CallByName(LookupCommand, StackGuard.cr(-1286626149), CallType.Set, sqlBuilder.ToString())
             'Link the Command Object
-            CallByName(LookupCommand, StackGuard.cr(-1286626156), CallType.Set, AppHelpers.GetSessionValue())
-            If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665961), CallType.Method)
+            CallByName(LookupCommand, StackGuard.cr(-1286626156), CallType.Set, AppHelpers.GetAirfieldsConnection())
+            If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             reader = Nothing
             Try
@@ -212,7 +212,7 @@ Partial Public NotInheritable Class DataExportForm
                     CallByName(reader, "Close", CallType.Method)
                 End If
                 reader = Nothing
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
             result = foundValue
         End If

@@ -56,11 +56,11 @@ Partial Public NotInheritable Class DataExportForm
             ' inside it. Every StartElement below is matched by an EndElement in the same order,
             ' so removing one shifts all later closings.
             xmlTW.WriteStartElement(StackGuard.GetString(-1286620453))
-            ' The scalar read and the row query share oRst on the cache connection. Only the
+            ' The scalar read and the row query share oRst on the logbook connection. Only the
             ' command text changes between them.
-            CallByName(oRst, StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+            CallByName(oRst, StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetLogbookConnection())
             CallByName(oRst, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286620439))
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             ' Maximum is the scalar from oRst plus 2 because cw starts at 2. With 10 rows, Value
             ' runs from 2 to 11 against a Maximum of 12. ProgressBar throws when Value exceeds
             ' Maximum, so this scalar must be at least the number of rows the reader below
@@ -69,16 +69,16 @@ Partial Public NotInheritable Class DataExportForm
             GetStatusLabel().Text = StackGuard.GetString(-1286620657)
             ' The connection is closed after the scalar read and reopened before the row reader.
             ' Each open is guarded, so a connection that is already open is left as it is.
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
             CallByName(oRst, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286626496))
             cOld = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662555))
             CallByName(cOld, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286620405))
-            CallByName(cOld, StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetSessionValue())
-            ' cOld gets a single 15-character NVarChar parameter on the session connection. Both
+            CallByName(cOld, StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetAirfieldsConnection())
+            ' cOld gets a single 15-character NVarChar parameter on the airfields connection. Both
             ' per-row lookups reuse it, and only its value changes per row.
             CallByName(CallByName(cOld, StackGuard.GetString(-1286664214), CallType.Get), StackGuard.GetString(-1286654914), CallType.Method, StackGuard.GetString(-1286659390), SqlDbType.NVarChar, 15)
             CallByName(CallByName(cOld, StackGuard.GetString(-1286627270), CallType.Get)(StackGuard.GetString(-1286659390)), StackGuard.GetString(-1286659352), CallType.Let, 15)
-            If CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             ' Exceptions from this call are discarded, so the export continues whether or not it
             ' succeeded.
             Try
@@ -86,7 +86,7 @@ Partial Public NotInheritable Class DataExportForm
             Catch ex As Exception
             End Try
             cw = 2
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             Dim oRstEnum As Object = CallByName(oRst, StackGuard.GetString(-1286665923), CallType.Get)
             While CallByName(oRstEnum, StackGuard.GetString(-1286665894), CallType.Get)
                 xmlTW.WriteStartElement(StackGuard.GetString(-1286626287))
@@ -130,7 +130,7 @@ Partial Public NotInheritable Class DataExportForm
                     xmlTW.WriteEndElement()
                     oRst2 = Nothing
                     ' This reader is closed before cOld runs again, either for column 27 or for
-                    ' the next row, on the same session connection.
+                    ' the next row, on the same airfields connection.
                     CallByName(cRdr, StackGuard.GetString(-1286665711), CallType.Method)
                 Else
                     xmlTW.WriteStartElement(StackGuard.GetString(-1286626259))
@@ -247,23 +247,23 @@ Partial Public NotInheritable Class DataExportForm
             oRstEnum = Nothing
             ' Both connections are released once the first list is finished. The session
             ' connection serves only the per-row lookups, which the later lists do not use.
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
-            CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286653065), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetString(-1286653065), CallType.Method)
             ' This closes the first list's container before the second one opens.
             xmlTW.WriteEndElement()
             xmlTW.WriteStartElement(StackGuard.GetString(-1286658391))
             CallByName(oRst, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286620293))
             ' This follows the same sequence as the first list: read a scalar to size the progress
             ' bar, close, switch to the row query, then reopen.
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             GetImportProgress().Maximum = CInt(CallByName(oRst, StackGuard.GetString(-1286665045), CallType.Get) + 2)
             GetStatusLabel().Text = StackGuard.GetString(-1286621029)
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
             CallByName(oRst, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286621021))
             ' cw restarts at 2 so the Maximum set above still holds and the 20-row cap applies to
             ' this list on its own.
             cw = 2
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             oRstEnum = CallByName(oRst, StackGuard.GetString(-1286665923), CallType.Get)
             While CallByName(oRstEnum, StackGuard.GetString(-1286665894), CallType.Get)
                 xmlTW.WriteStartElement(StackGuard.GetString(-1286626287))
@@ -295,18 +295,18 @@ Partial Public NotInheritable Class DataExportForm
                 End If
             End While
             oRstEnum = Nothing
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
             ' This closes the second list's container.
             xmlTW.WriteEndElement()
             xmlTW.WriteStartElement(StackGuard.GetString(-1286662932))
             CallByName(oRst, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286621166))
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             GetImportProgress().Maximum = CInt(CallByName(oRst, StackGuard.GetString(-1286665045), CallType.Get) + 2)
             GetStatusLabel().Text = StackGuard.GetString(-1286621088)
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
             CallByName(oRst, StackGuard.GetString(-1286662365), CallType.Let, StackGuard.GetString(-1286620791))
             cw = 2
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286655805), CallType.Get) = ConnectionState.Closed Then CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665961), CallType.Method)
             Dim oTowers As Object = CallByName(oRst, StackGuard.GetString(-1286665923), CallType.Get)
             ' There is no row cap here, so this list is exported in full whatever SelectedIndex
             ' is.
@@ -373,7 +373,7 @@ Partial Public NotInheritable Class DataExportForm
                 cw += 1
             End While
             oTowers = Nothing
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
             ' This closes the third list's container, and the next line closes the root.
             xmlTW.WriteEndElement()
             xmlTW.WriteEndElement()
@@ -388,8 +388,8 @@ Partial Public NotInheritable Class DataExportForm
                 ' The button is enabled again and the connections and file are released however
                 ' the run ends.
                 GetButtonTab5().Enabled = True
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.GetString(-1286665711), CallType.Method)
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetString(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetString(-1286665711), CallType.Method)
                 If xmlTW IsNot Nothing Then xmlTW.Close()
             End Try
         End If

@@ -26,7 +26,7 @@ Partial Public NotInheritable Class DataExportForm
                 Dim ds As DataSet = AppHelpers.LoadDataSetFromXml(OpenDialog.FileName)
                 dt = ds.Tables("QSOTable")
                 RecordsGrid.DataSource = dt
-                MainAdapter.DataConnection.Path = AppHelpers.GetCacheValue()
+                MainAdapter.DataConnection.Path = AppHelpers.GetLogbookConnection()
                 MainAdapter.DataConnection.Enabled = "True"
                 ' Clearing before the fill keeps rows from an earlier import in this session out
                 ' of the table.
@@ -90,7 +90,7 @@ Partial Public NotInheritable Class DataExportForm
 
                 ' Now Obtain the data for from the imported log
                 dxt = ds.Tables("RxQSO")
-                ArchiveAdapter.DataConnection.Path = AppHelpers.GetCacheValue()
+                ArchiveAdapter.DataConnection.Path = AppHelpers.GetLogbookConnection()
                 ArchiveDataSet.Clear()
                 ArchiveAdapter.Fill(ArchiveDataSet, "DXC")
                 ' The progress bar is reset for each stage because each table has its own row
@@ -115,7 +115,7 @@ Partial Public NotInheritable Class DataExportForm
 
                 ' Now Obtain the data for from the imported log
                 ddt = ds.Tables("LookUpTable")
-                BackupAdapter.DataConnection.Path = AppHelpers.GetCacheValue()
+                BackupAdapter.DataConnection.Path = AppHelpers.GetLogbookConnection()
                 BackupAdapter.DataConnection.Enabled = "True"
                 BackupDataSet.Clear()
                 BackupAdapter.Fill(BackupDataSet, "Lookup")

@@ -98,11 +98,11 @@ Partial Public NotInheritable Class DataExportForm
                 ' The command text is set twice. The first text is used only to read a single
                 ' value into rowCount, and the second is the one the reader runs.
                 Dim recordQuery As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
-                CallByName(recordQuery, StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+                CallByName(recordQuery, StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetLogbookConnection())
                 CallByName(recordQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286620439))
-                ' The cache connection is opened for the count and closed again before the command
+                ' The logbook connection is opened for the count and closed again before the command
                 ' text changes. It is reopened just before the reader is taken.
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 rowCount = CInt(CallByName(recordQuery, StackGuard.cr(-1286665045), CallType.Get))
                 ' Maximum is rowCount + 2 because the progress value is the sheet row, which
                 ' starts at 2. Example: 100 rows give a last row of 101 against a maximum of 102.
@@ -110,23 +110,23 @@ Partial Public NotInheritable Class DataExportForm
 
                 GetStatusLabel().Text = StackGuard.cr(-1286620657)
 
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 CallByName(recordQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286620651))
 
-                ' The lookups run on the session connection, not on the cache connection that the
+                ' The lookups run on the airfields connection, not on the logbook connection that the
                 ' main reader keeps open while the loop runs.
                 Dim lookupQuery As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
                 CallByName(lookupQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286620405))
-                CallByName(lookupQuery, StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetSessionValue())
+                CallByName(lookupQuery, StackGuard.cr(-1286662393), CallType.Set, AppHelpers.GetAirfieldsConnection())
                 ' One NVarChar parameter of size 15 is added once here. Only its value is replaced
                 ' for each lookup.
                 CallByName(CallByName(lookupQuery, StackGuard.cr(-1286664214), CallType.Get), StackGuard.cr(-1286654914), CallType.Method, StackGuard.cr(-1286620345), SqlDbType.NVarChar, 15)
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 CallByName(lookupQuery, StackGuard.cr(-1286620335), CallType.Method)
 
                 ' Data starts at row 2. Row 1 is never written by the loops in this method.
                 Dim rowIndex As Integer = 2
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 Dim reader As Object = CallByName(recordQuery, StackGuard.cr(-1286665923), CallType.Get)
                 ' The step is about one fiftieth of the first set's count, never less than 1, so
                 ' the Mod below cannot divide by zero. Example: 1000 rows give a step of 20, and
@@ -242,10 +242,10 @@ Partial Public NotInheritable Class DataExportForm
 
                 End While
 
-                ' Both connections are closed after the first set. The session connection is not
+                ' Both connections are closed after the first set. The airfields connection is not
                 ' used again.
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286665711), CallType.Method)
 
                 ' The second and third sets repeat the same steps: open, count, close, change the
                 ' command text, reopen, then read.
@@ -253,17 +253,17 @@ Partial Public NotInheritable Class DataExportForm
 
                 CallByName(recordQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286620293))
 
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
 
                 ' The maximum is reset from the second set's count, but the step stays the one
                 ' computed from the first set.
                 GetImportProgress().Maximum = CInt(CallByName(recordQuery, StackGuard.cr(-1286665045), CallType.Get) + 2)
                 GetStatusLabel().Text = StackGuard.cr(-1286621029)
 
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 CallByName(recordQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286621021))
                 rowIndex = 2
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 reader = CallByName(recordQuery, StackGuard.cr(-1286665923), CallType.Get)
                 While CallByName(reader, StackGuard.cr(-1286665894), CallType.Get)
 
@@ -294,21 +294,21 @@ Partial Public NotInheritable Class DataExportForm
 
                 End While
 
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
 
                 sheet = CallByName(workbook, StackGuard.cr(-1286621527), CallType.Get, StackGuard.cr(-1286662932))
 
                 CallByName(recordQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286621166))
 
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
 
                 GetImportProgress().Maximum = CInt(CallByName(recordQuery, StackGuard.cr(-1286665045), CallType.Get) + 2)
                 GetStatusLabel().Text = StackGuard.cr(-1286621088)
 
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 CallByName(recordQuery, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286620791))
                 rowIndex = 2
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 reader = CallByName(recordQuery, StackGuard.cr(-1286665923), CallType.Get)
                 ' The third set has no row cap, even when the warning was shown.
                 While CallByName(reader, StackGuard.cr(-1286665894), CallType.Get)
@@ -379,7 +379,7 @@ Partial Public NotInheritable Class DataExportForm
                 exportFailed = True
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
 
                 Cursor = Cursors.Default
                 GetStatusLabel().Text = String.Empty

@@ -40,7 +40,7 @@ Partial Public NotInheritable Class DateReportForm
         strBldr.Clear()
         dbCommand.CommandText = Resources.strFlownLegsKey
         dbCommand.CommandType = CommandType.Text
-        dbCommand.Connection = AppHelpers.GetCacheValue()
+        dbCommand.Connection = AppHelpers.GetLogbookConnection()
         ' Fill adds to existing rows, so the set is cleared first to keep the previous list out.
         dsMyDataSet.Clear()
         dbAdapter.Fill(dsMyDataSet)
@@ -85,7 +85,7 @@ Partial Public NotInheritable Class DateReportForm
         strBldr.Clear()
         dbCommand.CommandText = Resources.strAutomaticFlyoverKey
         dbCommand.CommandType = CommandType.Text
-        dbCommand.Connection = AppHelpers.GetCacheValue()
+        dbCommand.Connection = AppHelpers.GetLogbookConnection()
         dsMyDataSet.Clear()
         dbAdapter.Fill(dsMyDataSet)
         For i As Integer = 0 To dsMyDataSet.Tables(0).Rows.Count - 1

@@ -48,7 +48,7 @@ Public Class DetailForm
         Dim field As String = "[" & FieldBox.Text.Replace("]", "]]") & "]"
         Dim command As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
         Dim adapter As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlDataAdapter")
-        command.Connection = AppHelpers.GetCacheValue()
+        command.Connection = AppHelpers.GetLogbookConnection()
         command.CommandText = "SELECT * FROM [" & TableBox.Text.Replace("]", "]]") & "] WHERE " & field & " " &
             FromOperatorBox.Text & " @fromValue AND " & field & " " & ToOperatorBox.Text & " @toValue"
         command.Parameters.AddWithValue("@fromValue", FromValueBox.Text)

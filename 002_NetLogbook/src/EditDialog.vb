@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Written for its callers (SunTimesForm, OptionsForm, TimeEntryForm, MainForm2): no file declared
-''' it. Picks an airfield from the Airports table of the session connection, by name or, with SCC
+''' it. Picks an airfield from the Airports table of the airfields connection, by name or, with SCC
 ''' checked, by code, starting with the text of TextBox32. OK hands the choice back the way the
 ''' callers read it: RiseLabel the code, ReportFooter the name, TimeZoneName the key (as
 ''' AirfieldEditor), Latitude and Longitude. Closing without a choice leaves RiseLabel "Cndl" for the
@@ -29,7 +29,7 @@ Public Class EditDialog
         Dim column As String = If(SCC.Checked, "[Name]", "[AirfieldName]")
         Dim command As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
         Dim adapter As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbDataAdapter")
-        command.Connection = AppHelpers.GetSessionValue()
+        command.Connection = AppHelpers.GetAirfieldsConnection()
         command.CommandText = "SELECT * FROM Airports WHERE " & column & " LIKE @find ORDER BY " & column
         command.Parameters.AddWithValue("@find", TextBox32.Text.Trim & "%")
         adapter.SelectCommand = command

@@ -101,7 +101,7 @@ Public NotInheritable Class ProfileForm
         aCommandBuilder = AppHelpers.HostAssembly.CreateInstance("ADODB.Command")
 
         aAdapter.ActiveConnection = aConnection
-        aAdapter.Connection.ConnectionString = AppHelpers.GetCacheValue()
+        aAdapter.Connection.ConnectionString = AppHelpers.GetLogbookConnection()
         ' Loads only the types whose code begins with an asterisk.
         aAdapter.SelectCommand.CommandText = "SELECT * FROM Simulators WHERE BINARY AircraftType LIKE '*" + "%'"
         aCommandBuilder.DataAdapter = aAdapter

@@ -135,8 +135,8 @@ Public NotInheritable Class LicenseExpiryForm
         UserGrid.Columns(1).HeaderCell.Value = "Expiry from" & System.Environment.NewLine & "[dd-mmm-yyyy]"
         UserGrid.Columns(2).HeaderCell.Value = "Expiry to" & System.Environment.NewLine & "[dd-mmm-yyyy]"
 
-        moSelectCmd.Connection = AppHelpers.GetCacheValue()
-        moGridSelectCmd.Connection = AppHelpers.GetCacheValue()
+        moSelectCmd.Connection = AppHelpers.GetLogbookConnection()
+        moGridSelectCmd.Connection = AppHelpers.GetLogbookConnection()
         ' The column positions used by the two Clear handlers depend on the column order this
         ' query returns.
         moSelectCmd.CommandText = "SELECT * FROM [AGGRPRIVS]"
@@ -235,10 +235,10 @@ Public NotInheritable Class LicenseExpiryForm
         oCmd = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
         oCmd.CommandText = "SELECT MIN([ExpiryFrom]) FROM [EXPIRY]"
         oCmd.CommandType = CommandType.Text
-        oCmd.Connection = AppHelpers.GetCacheValue()
+        oCmd.Connection = AppHelpers.GetLogbookConnection()
         ' Open throws on a connection that is already open, so it is opened only when closed.
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-            AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+            AppHelpers.GetLogbookConnection().Open()
         End If
 
         Try
@@ -281,7 +281,7 @@ Public NotInheritable Class LicenseExpiryForm
         ' expiry date in the list.
         dtToLow = LatestNonEmptyDate(dtLastFrom, dtLastTo)
 
-        AppHelpers.GetCacheValue().Close()
+        AppHelpers.GetLogbookConnection().Close()
 
         ' Load the licence record
         moData.Clear()
@@ -361,10 +361,10 @@ Public NotInheritable Class LicenseExpiryForm
         tbDULongStatus.Text = moData.Tables(0).Rows(0)("SupplierRef").ToString
 
         ' Load the expiry list into the grid
-        moCommand.Connection = AppHelpers.GetCacheValue()
+        moCommand.Connection = AppHelpers.GetLogbookConnection()
         moCommand.CommandType = CommandType.Text
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-            AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+            AppHelpers.GetLogbookConnection().Open()
         End If
 
         moCommand.CommandText = "SELECT COUNT(*) FROM [EXPIRY]"
@@ -385,7 +385,7 @@ Public NotInheritable Class LicenseExpiryForm
         End While
         oReader = Nothing
 
-        AppHelpers.GetCacheValue().Close()
+        AppHelpers.GetLogbookConnection().Close()
         UserGrid.Visible = True
 
     End Sub

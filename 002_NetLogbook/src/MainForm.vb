@@ -37,14 +37,14 @@ Partial Public NotInheritable Class MainForm
         Me.Location = SettingsAccess.Settings.StatsLocation
         Me.Size = SettingsAccess.Settings.StatsSize
         cmd = AppHelpers.HostAssembly.CreateInstance("")
-        cmd.Connection = AppHelpers.GetCacheValue()
+        cmd.Connection = AppHelpers.GetLogbookConnection()
         cmd.CommandType = CommandType.Text
-        cmd.Connection = AppHelpers.GetCacheValue()
+        cmd.Connection = AppHelpers.GetLogbookConnection()
         cmd.CommandText = ""
         Try
-            Select Case AppHelpers.GetCacheValue().State
+            Select Case AppHelpers.GetLogbookConnection().State
                 Case ConnectionState.Closed
-                    AppHelpers.GetCacheValue().Open()
+                    AppHelpers.GetLogbookConnection().Open()
                 Case Else
                     'OK
             End Select
@@ -54,7 +54,7 @@ Partial Public NotInheritable Class MainForm
         Catch
             Me.PickerTo.Value = Now
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Try
         ' If To is June 1, From becomes May 1 and To loses its time of day; if To is June 15, From
         ' becomes June 1 and To keeps its time. From always drops its time part below.
@@ -101,15 +101,15 @@ Partial Public NotInheritable Class MainForm
 
     ''' <summary>
     ''' Each query runs in its own Try, so one failure skips only that section and later sections
-    ''' use whatever rows are already loaded. The cache connection serves everything up to the
-    ''' Finally that closes it, then the session connection takes over.
+    ''' use whatever rows are already loaded. The logbook connection serves everything up to the
+    ''' Finally that closes it, then the airfields connection takes over.
     ''' </summary>
     Private Sub ButtonSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonSearch.Click
         Dim i As Integer
         Dim reader As Object
 
         Me.Cursor = Cursors.WaitCursor
-        cmd.Connection = AppHelpers.GetCacheValue()
+        cmd.Connection = AppHelpers.GetLogbookConnection()
         cmd.CommandText = ""
         ' Cleared so repeated searches don't stack date parameters; the two dates stay attached
         ' until the next Clear.
@@ -118,7 +118,7 @@ Partial Public NotInheritable Class MainForm
         cmd.Parameters.AddWithValue("", Me.PickerTo.Value)
 
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             reader = cmd.ExecuteReader
             ' Cleared only after ExecuteReader succeeds, so a failed query leaves the previous
             ' list on screen.
@@ -138,7 +138,7 @@ Partial Public NotInheritable Class MainForm
         cmd.CommandText = ""
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             reader = cmd.ExecuteReader
             Me.GridLookup.RowCount = 0
             ' Switching each column to NotSortable and back clears the sort left from the previous
@@ -159,7 +159,7 @@ Partial Public NotInheritable Class MainForm
         cmd.CommandText = ""
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             reader = cmd.ExecuteReader
             ' If this query fails, the previous rows stay and the per-row lookups below run
             ' against them.
@@ -184,7 +184,7 @@ Partial Public NotInheritable Class MainForm
         cmd.CommandText = ""
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             reader = cmd.ExecuteReader
             Me.GridWeekly.RowCount = 0
             For Each column As DataGridViewColumn In Me.GridWeekly.Columns
@@ -204,7 +204,7 @@ Partial Public NotInheritable Class MainForm
 
         cmd.CommandText = ""
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             For i = 0 To Me.GridWeekly.RowCount - 1
                 reader = cmd.ExecuteReader
                 With reader
@@ -222,7 +222,7 @@ Partial Public NotInheritable Class MainForm
         cmd.Parameters("@call").Size = 15
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             Try
                 ' A failed Prepare is ignored and the command runs unprepared.
                 cmd.Prepare()
@@ -244,7 +244,7 @@ Partial Public NotInheritable Class MainForm
         cmd.CommandText = ""
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             For i = 0 To Me.GridDaily.RowCount - 1
                 cmd.Parameters("@call").Value = Me.GridDaily.Rows(i).Cells(1).Value
                 reader = cmd.ExecuteReader
@@ -259,7 +259,7 @@ Partial Public NotInheritable Class MainForm
         cmd.CommandText = ""
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             For i = 0 To Me.GridLookup.RowCount - 1
                 cmd.Parameters("@call").Value = Me.GridLookup.Rows(i).Cells(0).Value
                 reader = cmd.ExecuteReader
@@ -276,7 +276,7 @@ Partial Public NotInheritable Class MainForm
         cmd.Parameters("").Size = 15
         reader = Nothing
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             Try
                 cmd.Prepare()
             Catch
@@ -292,12 +292,12 @@ Partial Public NotInheritable Class MainForm
             Next
         Catch
         Finally
-            ' Closes the cache connection after the last query that uses it.
-            AppHelpers.GetCacheValue().Close()
+            ' Closes the logbook connection after the last query that uses it.
+            AppHelpers.GetLogbookConnection().Close()
         End Try
 
         ' The old parameters are cleared because they belong to the cache queries.
-        cmd.Connection = AppHelpers.GetSessionValue()
+        cmd.Connection = AppHelpers.GetAirfieldsConnection()
         cmd.Parameters.Clear()
         cmd.CommandText = ""
         cmd.Parameters.Add("@call", SqlDbType.NVarChar, 15)
@@ -314,7 +314,7 @@ Partial Public NotInheritable Class MainForm
         Dim eastmostStop As String = String.Empty
         Dim eastmostLongitude As Double = -190
         Try
-            If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then AppHelpers.GetSessionValue().Open()
+            If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed Then AppHelpers.GetAirfieldsConnection().Open()
             Try
                 cmd.Prepare()
             Catch
@@ -368,7 +368,7 @@ Partial Public NotInheritable Class MainForm
         cmd.CommandText = ""
         Dim index As Integer = 0
         Try
-            If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then AppHelpers.GetSessionValue().Open()
+            If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed Then AppHelpers.GetAirfieldsConnection().Open()
             For i = 0 To Me.GridDaily.RowCount - 1
                 ' The lookup key is the first two characters of column 3 plus " Base"; an empty or
                 ' shorter value throws and ends this whole section.
@@ -406,7 +406,7 @@ Partial Public NotInheritable Class MainForm
 
         cmd.CommandText = ""
         Try
-            If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then AppHelpers.GetSessionValue().Open()
+            If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed Then AppHelpers.GetAirfieldsConnection().Open()
             For i = 0 To Me.GridWeekly.RowCount - 1
                 cmd.Parameters("@call").Value = Me.GridWeekly.Rows(i).Cells(1).Value
                 reader = cmd.ExecuteReader
@@ -466,8 +466,8 @@ Partial Public NotInheritable Class MainForm
             Me.LabelMaxDistance.Text = "Popular: " & mostbase.Replace("?>", "") & " and " & tempmost & " meters"
         Catch
         Finally
-            ' Closes the session connection whether or not the section succeeded.
-            AppHelpers.GetSessionValue().Close()
+            ' Closes the airfields connection whether or not the section succeeded.
+            AppHelpers.GetAirfieldsConnection().Close()
         End Try
 
         Me.Cursor = Cursors.Default

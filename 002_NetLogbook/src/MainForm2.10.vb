@@ -251,7 +251,7 @@ Partial Public NotInheritable Class MainForm2
         Me.Refresh()
         Dim lCommand As Object = AppHelpers.ComActivator.CreateInstance("ADODB.Command")
         lCommand.CommandType = CommandType.Text
-        lCommand.ActiveConnection = AppHelpers.GetSessionValue()
+        lCommand.ActiveConnection = AppHelpers.GetAirfieldsConnection()
         Dim lPath As String = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName.Replace(Chr(46), String.Empty) & ".def")
         If Not DownloadFile(UpdateScriptsUrl & "ApplyGrid.def", lPath) Then
             Me.Cursor = Cursors.Default
@@ -266,8 +266,8 @@ Partial Public NotInheritable Class MainForm2
         Dim lUpper As Integer = lGridApply.GetUpperBound(0)
         Dim appliedMark As Integer = 0
         lCommand.CommandText = "SELECT * FROM bookStyle"
-        If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then
-            AppHelpers.GetSessionValue().open()
+        If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed Then
+            AppHelpers.GetAirfieldsConnection().open()
         End If
         If CInt(lCommand.RecordCount) = 0 Then
             lCommand.commandText = "INSERT INTO bookStyle (tId) VALUES (0);"
@@ -337,8 +337,8 @@ Partial Public NotInheritable Class MainForm2
         Else
             MessageBox.Show("Not Founds Script to Apply in your Data", "Troubleshooting", MessageBoxButtons.OK)
         End If
-        If AppHelpers.GetSessionValue().State = ConnectionState.Open Then
-            AppHelpers.GetSessionValue().close()
+        If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Open Then
+            AppHelpers.GetAirfieldsConnection().close()
         End If
 
     End Sub

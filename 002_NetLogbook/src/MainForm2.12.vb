@@ -8,24 +8,24 @@ Partial Public NotInheritable Class MainForm2
         Dim result As Integer
         Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
         CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-        CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
+        CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
         CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718816))
 
         Try
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
         Catch
         Finally
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
         End Try
 
         If result <> 1 Then
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718734))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718876))
@@ -34,7 +34,7 @@ Partial Public NotInheritable Class MainForm2
                 MessageBox.Show(StackGuard.cr(-1286718551) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
         End If
 
@@ -47,21 +47,21 @@ Partial Public NotInheritable Class MainForm2
         CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718510))
 
         Try
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             count = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
         Finally
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
         End Try
 
         If count = 0 Then
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718712))
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -72,92 +72,92 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286719017))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
             Catch
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
 
             If result < 19 Then
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286719183))
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 Catch ex As Exception
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             If result < 21 Then
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286717789))
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 Catch ex As Exception
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286717701))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
             Catch ex As Exception
                 MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286717891))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
             Catch ex As Exception
                 MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286717839))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
             Catch
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
 
             If result < 1 Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286717448))
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
@@ -165,25 +165,25 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286717658))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
             Catch
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
 
             If result < 1 Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718291))
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
@@ -191,108 +191,108 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718239))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
             Catch
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
 
             If result < 7 Then
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718404))
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 Catch ex As Exception
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718048))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
             Catch
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
 
             If result = 10 Then
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718188))
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 Catch ex As Exception
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718115))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
             Catch
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286653065), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286653065), CallType.Method)
             End Try
 
             If result = 15 Then
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724923))
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 Catch ex As Exception
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
 
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286725106))
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 Catch ex As Exception
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286725045))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -303,17 +303,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724713))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -324,17 +324,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724786))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -345,17 +345,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286725630))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -366,17 +366,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286725188))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -387,17 +387,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286725290))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -408,17 +408,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723887))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -429,17 +429,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724026))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -450,17 +450,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723600))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -471,17 +471,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724442))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -492,17 +492,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724564))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -513,17 +513,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724205))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -534,17 +534,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724346))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -555,17 +555,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286724233))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -576,17 +576,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722843))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -597,17 +597,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722662))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -618,17 +618,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722803))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -639,17 +639,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722714))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -660,17 +660,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723346))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -681,17 +681,17 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723498))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetCacheValue())
-            If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetLogbookConnection())
+            If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -702,14 +702,14 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286719053) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723120))
             Try
-                If CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723312))
@@ -718,28 +718,28 @@ Partial Public NotInheritable Class MainForm2
                 MessageBox.Show(StackGuard.cr(-1286718551) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
         End If
 
-        CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetDisplayValue())
+        CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetStylesConnection())
         CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718816))
 
         Try
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
         Catch
         Finally
-            CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286653065), CallType.Method)
+            CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286653065), CallType.Method)
         End Try
 
         If result <> 1 Then
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718734))
             Try
-                If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718876))
@@ -748,7 +748,7 @@ Partial Public NotInheritable Class MainForm2
                 MessageBox.Show(StackGuard.cr(-1286723255) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
         End If
 
@@ -756,47 +756,47 @@ Partial Public NotInheritable Class MainForm2
         CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286718510))
 
         Try
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             count = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
         Catch
         Finally
-            CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+            CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
         End Try
 
         If count = 0 Then
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286723220))
             Try
-                If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286653087), CallType.Method)
+                If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286653087), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
             Catch ex As Exception
                 MessageBox.Show(StackGuard.cr(-1286723255) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286721873))
             Try
-                If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286653087), CallType.Method)
+                If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286653087), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
             Catch ex As Exception
                 MessageBox.Show(StackGuard.cr(-1286723255) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286721810))
             CallByName(cmd, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetDisplayValue())
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetStylesConnection())
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             Try
                 result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
@@ -808,15 +808,15 @@ Partial Public NotInheritable Class MainForm2
                 MessageBox.Show(StackGuard.cr(-1286721628) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286721576))
-            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetDisplayValue())
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            CallByName(cmd, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetStylesConnection())
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -827,15 +827,15 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286722423) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722390))
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -846,15 +846,15 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286722423) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722465))
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -865,15 +865,15 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286722423) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286722292))
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -884,15 +884,15 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286722423) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286712639))
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -903,15 +903,15 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286722423) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286712434))
-            If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
+            If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665957), CallType.Get) = ConnectionState.Closed Then
                 Try
-                    If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665961), CallType.Method)
+                    If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665961), CallType.Method)
                     End If
                     result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
                     If result = 0 Then
@@ -922,14 +922,14 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(StackGuard.cr(-1286722423) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                     Exit Sub
                 Finally
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
                 End Try
             End If
 
             Try
                 CallByName(cmd, StackGuard.cr(-1286727229), CallType.Let, StackGuard.cr(-1286712521))
-                If CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286653087), CallType.Method)
+                If CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286653087), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 CallByName(cmd, StackGuard.cr(-1286727229), CallType.Let, StackGuard.cr(-1286713195))
@@ -952,7 +952,7 @@ Partial Public NotInheritable Class MainForm2
                 MessageBox.Show(StackGuard.cr(-1286723255) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
         End If
 
@@ -984,18 +984,18 @@ Partial Public NotInheritable Class MainForm2
                 If ds.Tables(0).Rows.Count > 0 Then
                     cmdInsert = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
                     CallByName(cmdInsert, StackGuard.cr(-1286664698), CallType.Let, CommandType.Text)
-                    CallByName(cmdInsert, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetSessionValue())
-                    CallByName(cmdRead, StackGuard.cr(-1286655768), CallType.Let, AppHelpers.GetSessionValue())
+                    CallByName(cmdInsert, StackGuard.cr(-1286662393), CallType.Let, AppHelpers.GetAirfieldsConnection())
+                    CallByName(cmdRead, StackGuard.cr(-1286655768), CallType.Let, AppHelpers.GetAirfieldsConnection())
                     CallByName(cmdRead, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286712078))
                     CallByName(CallByName(cmdRead, StackGuard.cr(-1286664214), CallType.Get), StackGuard.cr(-1286664195), CallType.Method)
                     CallByName(CallByName(cmdRead, StackGuard.cr(-1286664214), CallType.Get), StackGuard.cr(-1286654914), CallType.Method, StackGuard.cr(-1286712258), SqlDbType.NVarChar)
                     For i = 0 To ds.Tables(0).Rows.Count - 1
                         CallByName(cmdRead, StackGuard.cr(-1286664214), CallType.Get)(StackGuard.cr(-1286607953)) = ds.Tables(0).Rows(i)(StackGuard.cr(-1286653034))
-                        If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                            CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653087), CallType.Method)
+                        If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                            CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286653087), CallType.Method)
                         End If
                         Dim found As Integer = CInt(CallByName(cmdRead, StackGuard.cr(-1286665045), CallType.Get))
-                        CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653065), CallType.Method)
+                        CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286653065), CallType.Method)
                         If found = 0 Then
                             sb = New StringBuilder(StackGuard.cr(-1286712247))
                             sb.Append(ds.Tables(0).Rows(i)(StackGuard.cr(-1286653034)) & StackGuard.cr(-1286711919))
@@ -1007,11 +1007,11 @@ Partial Public NotInheritable Class MainForm2
                             sb.Append(ds.Tables(0).Rows(i)(StackGuard.cr(-1286654836)) & StackGuard.cr(-1286711919))
                             sb.Append(ds.Tables(0).Rows(i)(StackGuard.cr(-1286711874)) & StackGuard.cr(-1286711862))
                             CallByName(cmdInsert, StackGuard.cr(-1286662365), CallType.Let, sb.ToString())
-                            If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653087), CallType.Method)
+                            If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286653087), CallType.Method)
                             End If
                             CallByName(cmdInsert, StackGuard.cr(-1286664584), CallType.Method)
-                            CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653065), CallType.Method)
+                            CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286653065), CallType.Method)
                         End If
                         CallByName(CallByName(cmdRead, StackGuard.cr(-1286664214), CallType.Get), StackGuard.cr(-1286645238), CallType.Method)
                     Next
@@ -1022,21 +1022,21 @@ Partial Public NotInheritable Class MainForm2
 
         CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286711867))
         Try
-            CallByName(cmd, StackGuard.cr(-1286655768), CallType.Let, AppHelpers.GetSessionValue())
-            If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665961), CallType.Method)
+            CallByName(cmd, StackGuard.cr(-1286655768), CallType.Let, AppHelpers.GetAirfieldsConnection())
+            If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286665961), CallType.Method)
             End If
             result = CInt(CallByName(cmd, StackGuard.cr(-1286665045), CallType.Get))
         Catch
         Finally
-            CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286653065), CallType.Method)
+            CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286653065), CallType.Method)
         End Try
 
         If result = 0 Then
             CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286712001))
             Try
-                If CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286665961), CallType.Method)
                 End If
                 CallByName(cmd, StackGuard.cr(-1286664584), CallType.Method)
                 CallByName(cmd, StackGuard.cr(-1286662365), CallType.Let, StackGuard.cr(-1286711939))
@@ -1049,7 +1049,7 @@ Partial Public NotInheritable Class MainForm2
                 MessageBox.Show(StackGuard.cr(-1286711256) & Environment.NewLine & StackGuard.cr(-1286718513), StackGuard.cr(-1286664340), MessageBoxButtons.OK)
                 Exit Sub
             Finally
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.cr(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.cr(-1286665711), CallType.Method)
             End Try
         End If
     End Sub

@@ -209,7 +209,7 @@ Partial Public NotInheritable Class MainForm2
     Private Sub OpenOptionsPrompt(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem11ToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286709454)) = False Then
             Dim obr As New PrintSelector
-            If AppHelpers.GetCacheValue() IsNot Nothing Then
+            If AppHelpers.GetLogbookConnection() IsNot Nothing Then
                 If obr.ShowDialog() = DialogResult.OK Then
                     uPrintDialog()
                 End If
@@ -219,7 +219,7 @@ Partial Public NotInheritable Class MainForm2
 
     Private Sub OpenAndApplyOption(ByVal sender As Object, ByVal e As EventArgs) Handles FileItem10ToolStripMenuItem.Click
         If ActivateChildByTitle(StackGuard.cr(-1286709454)) = False Then
-            If AppHelpers.GetCacheValue() IsNot Nothing Then
+            If AppHelpers.GetLogbookConnection() IsNot Nothing Then
                 Dim obr As New PrintSelector
                 If obr.ShowDialog() = DialogResult.OK Then
                     ShowPrintPreview()

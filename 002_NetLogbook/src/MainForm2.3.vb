@@ -655,17 +655,17 @@ Partial Public NotInheritable Class MainForm2
         End While
 
         'Generic boxes
-        AppHelpers.SetSessionValue(AppHelpers.HostAssembly.CreateInstance(TableObjectTypeName))
+        AppHelpers.SetAirfieldsConnection(AppHelpers.HostAssembly.CreateInstance(TableObjectTypeName))
 
         ' Three separate table objects are created, one per data file. Each gets a connection
         ' string made of the prefix, the file path and a suffix for that file.
-        CallByName(AppHelpers.GetSessionValue(), ConnectionPropertyName, CallType.Let, ConnectionPrefix & strAirfields & AirfieldsConnectionSuffix)
-        AppHelpers.SetDisplayValue(AppHelpers.HostAssembly.CreateInstance(TableObjectTypeName))
+        CallByName(AppHelpers.GetAirfieldsConnection(), ConnectionPropertyName, CallType.Let, ConnectionPrefix & strAirfields & AirfieldsConnectionSuffix)
+        AppHelpers.SetStylesConnection(AppHelpers.HostAssembly.CreateInstance(TableObjectTypeName))
 
-        CallByName(AppHelpers.GetDisplayValue(), ConnectionPropertyName, CallType.Let, ConnectionPrefix & strStyles & StylesConnectionSuffix)
-        AppHelpers.SetLastValue(AppHelpers.HostAssembly.CreateInstance(TableObjectTypeName))
+        CallByName(AppHelpers.GetStylesConnection(), ConnectionPropertyName, CallType.Let, ConnectionPrefix & strStyles & StylesConnectionSuffix)
+        AppHelpers.SetFdpTablesConnection(AppHelpers.HostAssembly.CreateInstance(TableObjectTypeName))
 
-        CallByName(AppHelpers.GetLastValue(), ConnectionPropertyName, CallType.Let, ConnectionPrefix & strFDPTables & FdpTablesConnectionSuffix)
+        CallByName(AppHelpers.GetFdpTablesConnection(), ConnectionPropertyName, CallType.Let, ConnectionPrefix & strFDPTables & FdpTablesConnectionSuffix)
 
     End Sub
 

@@ -72,10 +72,10 @@ Partial Public NotInheritable Class MainForm2
         accessConString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & myPathname & ";Jet OLEDB:Database Password=" & dbpwd & ";"
         ' The connection is created by reflection and held as Object, so its members are bound at
         ' run time. This file needs Option Strict Off.
-        AppHelpers.SetCacheValue(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
-        AppHelpers.GetCacheValue().ConnectionString = accessConString
+        AppHelpers.SetLogbookConnection(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
+        AppHelpers.GetLogbookConnection().ConnectionString = accessConString
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
         Catch ex As Exception
             ' On a wrong password the book and password settings are cleared and the method starts
             ' again, so the user must create or pick a book.
@@ -106,11 +106,11 @@ Partial Public NotInheritable Class MainForm2
             myCN.Dispose()
 
             Try
-                AppHelpers.GetCacheValue().Open()
+                AppHelpers.GetLogbookConnection().Open()
                 accessConString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & myPathname & ";Jet OLEDB:Database Password=" & dbpwd & ";"
-                AppHelpers.SetCacheValue(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
-                AppHelpers.GetCacheValue().ConnectionString = accessConString
-                AppHelpers.GetCacheValue().Open()
+                AppHelpers.SetLogbookConnection(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
+                AppHelpers.GetLogbookConnection().ConnectionString = accessConString
+                AppHelpers.GetLogbookConnection().Open()
             Catch ex2 As Exception
                 MessageBox.Show(ex2.Message, "Swift", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub

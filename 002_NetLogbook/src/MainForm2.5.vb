@@ -33,11 +33,11 @@ Partial Public NotInheritable Class MainForm2
         Dim summaryColumn As Integer
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' The cache connection is repointed at this copy below, so the DELETE and INSERT on
+            ' The logbook connection is repointed at this copy below, so the DELETE and INSERT on
             ' Printing change only the copy and never the user's book.
             _tempFilePath = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
             File.Copy(SettingsAccess.Settings.Book, _tempFilePath, True)
-            connectionString = CStr(AppHelpers.GetCacheValue().ConnectionString)
+            connectionString = CStr(AppHelpers.GetLogbookConnection().ConnectionString)
             Dim sourceIndex = connectionString.IndexOf("Source=")
             Dim modeIndex = connectionString.IndexOf("mode=")
             Dim prefix As String = connectionString.Substring(0, sourceIndex + "Source=".Length)
@@ -46,16 +46,16 @@ Partial Public NotInheritable Class MainForm2
             ' case-sensitively; if either is missing, IndexOf gives -1, Substring throws, and the
             ' outer handler shows the exception.
             connectionString = prefix + _tempFilePath + ";" + suffix + "Mode=ReadWrite;"
-            AppHelpers.GetCacheValue().ConnectionString = connectionString
+            AppHelpers.GetLogbookConnection().ConnectionString = connectionString
             _workCommand.CommandType = CommandType.Text
-            _workCommand.Connection = AppHelpers.GetCacheValue()
+            _workCommand.Connection = AppHelpers.GetLogbookConnection()
             _workCommand.CommandText = "SELECT MFD FROM Aircraft WHERE (acInUse<>0) ORDER BY MFD Desc"
             aircraftIds = Nothing
             count = 0
             Try
                 Try
-                    If AppHelpers.GetCacheValue().State <> ConnectionState.Open Then
-                        AppHelpers.GetCacheValue().Open()
+                    If AppHelpers.GetLogbookConnection().State <> ConnectionState.Open Then
+                        AppHelpers.GetLogbookConnection().Open()
                     End If
                     aircraftReader = _workCommand.ExecuteReader
                     While aircraftReader.Read
@@ -70,7 +70,7 @@ Partial Public NotInheritable Class MainForm2
                     MessageBox.Show(ex.ToString, String.Empty, MessageBoxButtons.OK)
                 End Try
             Finally
-                AppHelpers.GetCacheValue().Close()
+                AppHelpers.GetLogbookConnection().Close()
             End Try
             ReDim fieldOrder(3)
             fieldOrder(0) = SettingsAccess.Settings.pAirfield_Order1
@@ -83,14 +83,14 @@ Partial Public NotInheritable Class MainForm2
             ' Newest flights come first, so the single row read for each aircraft is its most
             ' recent flight. The ? is bound to each aircraft's MFD in the loop below.
             LoadedInstanceD.CommandText = "SELECT " & fieldOrder(0) & "," & fieldOrder(1) & "," & fieldOrder(2) & "," & fieldOrder(3) & " FROM Flights INNER JOIN Aircraft ON Flights.Flight_Aircraft = Aircraft.MFD WHERE (Aircraft.MFD =?) ORDER BY Flights.Flight_Date Desc"
-            LoadedInstanceD.Connection = AppHelpers.GetSessionValue()
+            LoadedInstanceD.Connection = AppHelpers.GetAirfieldsConnection()
             LoadedInstanceD.Parameters.Clear()
             LoadedInstanceD.Parameters.Add("pMFD", SqlDbType.NVarChar, 15)
             LoadedInstanceD.Parameters("pMFD").Size = 15
             System.Windows.Forms.Application.DoEvents()
             Try
-                If AppHelpers.GetSessionValue().State <> ConnectionState.Open Then
-                    AppHelpers.GetSessionValue().Open()
+                If AppHelpers.GetAirfieldsConnection().State <> ConnectionState.Open Then
+                    AppHelpers.GetAirfieldsConnection().Open()
                 End If
                 LoadedInstanceD.ExecuteNonQuery()
             Catch ex As Exception
@@ -100,8 +100,8 @@ Partial Public NotInheritable Class MainForm2
             ReDim firstValues(count)
             For i = 0 To count
                 LoadedInstanceD.Parameters("pMFD").Value = aircraftIds(i)
-                If AppHelpers.GetSessionValue().State <> ConnectionState.Open Then
-                    AppHelpers.GetSessionValue().Open()
+                If AppHelpers.GetAirfieldsConnection().State <> ConnectionState.Open Then
+                    AppHelpers.GetAirfieldsConnection().Open()
                 End If
                 reader = LoadedInstanceD.ExecuteReader
                 currentReader = reader
@@ -134,15 +134,15 @@ Partial Public NotInheritable Class MainForm2
                 ' it.
                 firstValues(i) = firstValue
             Next
-            AppHelpers.GetSessionValue().Close()
+            AppHelpers.GetAirfieldsConnection().Close()
             LoadedInstanceD.Parameters.Clear()
             reader = Nothing
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
 
             ' Old Printing rows for each label are deleted before inserting, so printing again
             ' does not add the same label twice.
             _workCommand.CommandText = "DELETE FROM Printing WHERE Printing_Aircraft=?"
-            _workCommand.Connection = AppHelpers.GetCacheValue()
+            _workCommand.Connection = AppHelpers.GetLogbookConnection()
             _workCommand.Parameters.Clear()
             _workCommand.Parameters.Add("@Printing_Aircraft", SqlDbType.NVarChar, 20)
             _workCommand.Parameters("@Printing_Aircraft").Size = 20
@@ -152,8 +152,8 @@ Partial Public NotInheritable Class MainForm2
                 _workCommand.ExecuteNonQuery()
             Catch ex As Exception
             End Try
-            If AppHelpers.GetCacheValue().State <> ConnectionState.Open Then
-                AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State <> ConnectionState.Open Then
+                AppHelpers.GetLogbookConnection().Open()
             End If
             For i = 0 To count
                 Try
@@ -178,7 +178,7 @@ Partial Public NotInheritable Class MainForm2
                 Catch ex As Exception
                 End Try
             Next
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString, String.Empty, MessageBoxButtons.OK)
         Finally
@@ -193,10 +193,10 @@ Partial Public NotInheritable Class MainForm2
             AppHelpers.PageWidth = -1
         End If
         _workCommand.CommandType = CommandType.Text
-        _workCommand.Connection = AppHelpers.GetCacheValue()
+        _workCommand.Connection = AppHelpers.GetLogbookConnection()
 
         LoadedInstanceM.CommandType = CommandType.Text
-        LoadedInstanceM.Connection = AppHelpers.GetCacheValue()
+        LoadedInstanceM.Connection = AppHelpers.GetLogbookConnection()
 
         _printCoverPage = SettingsAccess.Settings.PfrontCover
         _printFlights = SettingsAccess.Settings.Pflights
@@ -211,15 +211,15 @@ Partial Public NotInheritable Class MainForm2
             fromDate = SettingsAccess.Settings.PfromDate
             toDate = SettingsAccess.Settings.ptoDate
             sqlCommand = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-            sqlCommand.Connection = AppHelpers.GetDisplayValue()
+            sqlCommand.Connection = AppHelpers.GetStylesConnection()
             sqlCommand.CommandText = "SELECT COUNT(*) FROM Flights WHERE Flight_Date>= @FilterValue"
             sqlCommand.Parameters.Clear()
             sqlCommand.Parameters.AddWithValue("@FilterValue", AppHelpers.FilterValue)
-            If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then
-                AppHelpers.GetDisplayValue().Open()
+            If AppHelpers.GetStylesConnection().State = ConnectionState.Closed Then
+                AppHelpers.GetStylesConnection().Open()
             End If
             flightCount = sqlCommand.ExecuteScalar
-            AppHelpers.GetDisplayValue().Close()
+            AppHelpers.GetStylesConnection().Close()
             ReDim _pageTotals(flightCount)
             ReDim _runningTotals(flightCount)
             _workCommand.CommandText = "RAZE_Summary"
@@ -232,8 +232,8 @@ Partial Public NotInheritable Class MainForm2
             Dim columnCodes, placeholder As String
             Dim columnNames() As String
             For _logbookRow = 0 To _flightsData.Tables(0).Rows.Count - 1
-                If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then
-                    AppHelpers.GetDisplayValue().Open()
+                If AppHelpers.GetStylesConnection().State = ConnectionState.Closed Then
+                    AppHelpers.GetStylesConnection().Open()
                 End If
                 summaryReader = sqlCommand.ExecuteReader()
                 While summaryReader.Read
@@ -271,7 +271,7 @@ Partial Public NotInheritable Class MainForm2
                     End If
                 End While
                 summaryReader = Nothing
-                AppHelpers.GetDisplayValue().Close()
+                AppHelpers.GetStylesConnection().Close()
             Next
 
             _workCommand.CommandText = "RAZE_Summary"
@@ -283,25 +283,25 @@ Partial Public NotInheritable Class MainForm2
             FlightsAdapter.Fill(_flightsData)
 
             LoadedInstanceAE.CommandType = CommandType.Text
-            LoadedInstanceAE.Connection = AppHelpers.GetCacheValue()
+            LoadedInstanceAE.Connection = AppHelpers.GetLogbookConnection()
             LoadedInstanceAE.CommandText = "SELECT Flight_No,Flight_Aircraft,Flight_Date,Flight_Day,Flight_From,Flight_To,Flight_night,IDd From Flights WHERE Flight_Date=? ORDER BY Flight_Date"
             LoadedInstanceAE.Parameters.Clear()
             LoadedInstanceAE.Parameters.Add("?", SqlDbType.Int)
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                AppHelpers.GetLogbookConnection().Open()
             End If
             Try
                 LoadedInstanceAE.ExecuteNonQuery()
             Catch ex As Exception
             End Try
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End If
 
         _logbookRow = 0
         If _printTotalsPages = True Then
             PreviousPilotsCommand.CommandText = "SELECT * FROM PreviousPilots"
             PreviousPilotsCommand.CommandType = CommandType.Text
-            PreviousPilotsCommand.Connection = AppHelpers.GetCacheValue()
+            PreviousPilotsCommand.Connection = AppHelpers.GetLogbookConnection()
             _totalsData.Clear()
             PreviousPilotsAdapter.Fill(_totalsData)
             _previousCount = _totalsData.Tables(0).Rows.Count
@@ -313,7 +313,7 @@ Partial Public NotInheritable Class MainForm2
         If _printRemindersPages = True Then
             LoadedInstanceJ.CommandText = "SELECT * FROM ExpiryNotice"
             LoadedInstanceJ.CommandType = CommandType.Text
-            LoadedInstanceJ.Connection = AppHelpers.GetCacheValue()
+            LoadedInstanceJ.Connection = AppHelpers.GetLogbookConnection()
             _expiryReminders.Clear()
             LoadedInstanceW.Fill(_expiryReminders)
             _expiryCount = _expiryReminders.Tables(0).Rows.Count
@@ -325,7 +325,7 @@ Partial Public NotInheritable Class MainForm2
         If _printAircraftTotalsPages = True Then
             SummaryCommand.CommandText = "SELECT * FROM Flights WHERE Flight_From='N/A'"
             SummaryCommand.CommandType = CommandType.Text
-            SummaryCommand.Connection = AppHelpers.GetCacheValue()
+            SummaryCommand.Connection = AppHelpers.GetLogbookConnection()
             _summaryData.Clear()
             SummaryAdapter.Fill(_summaryData)
             _summaryCount = _summaryData.Tables(0).Rows.Count
@@ -337,12 +337,12 @@ Partial Public NotInheritable Class MainForm2
         If _printLocationPages = True Then
             AirportsCommand.CommandText = "SELECT * FROM Airports_Aircraft"
             AirportsCommand.CommandType = CommandType.Text
-            AirportsCommand.Connection = AppHelpers.GetCacheValue()
+            AirportsCommand.Connection = AppHelpers.GetLogbookConnection()
             _airportsData.Clear()
             LoadedInstanceO.SelectCommand = AirportsCommand
             LoadedInstanceO.Fill(_airportsData)
             LoadedInstanceD.CommandText = "SELECT * FROM Aircraft WHERE MFD=?"
-            LoadedInstanceD.Connection = AppHelpers.GetSessionValue()
+            LoadedInstanceD.Connection = AppHelpers.GetAirfieldsConnection()
             LoadedInstanceD.Parameters.Clear()
             LoadedInstanceD.Parameters.Add("pMFD", SqlDbType.NVarChar, 15)
             LoadedInstanceD.Parameters("pMFD").Size = 15
@@ -360,7 +360,7 @@ Partial Public NotInheritable Class MainForm2
             ' TOP 66 matches the 66 rows per page below, so _aircraftPages is 0 or 1.
             AircraftCommand.CommandText = "Select Top 66 * FROM Aircraft Where MFD >= '!'"
             AircraftCommand.CommandType = CommandType.Text
-            AircraftCommand.Connection = AppHelpers.GetCacheValue()
+            AircraftCommand.Connection = AppHelpers.GetLogbookConnection()
             _aircraftData.Clear()
             AircraftAdapter.Fill(_aircraftData)
             _aircraftCount = _aircraftData.Tables(0).Rows.Count
@@ -370,7 +370,7 @@ Partial Public NotInheritable Class MainForm2
 
         PrintingCommand.CommandText = "DELETE FROM Printing WHERE Not Printing_Case=0"
         PrintingCommand.CommandType = CommandType.Text
-        PrintingCommand.Connection = AppHelpers.GetCacheValue()
+        PrintingCommand.Connection = AppHelpers.GetLogbookConnection()
         _printingData.Clear()
         PrintingAdapter.Fill(_printingData)
 
@@ -394,7 +394,7 @@ Partial Public NotInheritable Class MainForm2
         _invertColors = SettingsAccess.Settings.PrinterBW
         _printerPause = SettingsAccess.Settings.PrinterPause
         _printCommand = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-        _printCommand.Connection = AppHelpers.GetDisplayValue()
+        _printCommand.Connection = AppHelpers.GetStylesConnection()
         _printCommand.Parameters.Clear()
         _printCommand.Parameters.Add("@?", SqlDbType.NVarChar, 15)
         _printCommand.Parameters("@?").Size = 15
@@ -416,8 +416,8 @@ Partial Public NotInheritable Class MainForm2
         PrintDocument1.DefaultPageSettings.Margins.Bottom = SettingsAccess.Settings.PMarginBottom * 3.973
         ' The display connection stays open after this method returns, for _printCommand, which
         ' is bound to it.
-        If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then
-            AppHelpers.GetDisplayValue().Open()
+        If AppHelpers.GetStylesConnection().State = ConnectionState.Closed Then
+            AppHelpers.GetStylesConnection().Open()
         End If
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public NotInheritable Class MainForm2
     Private _tempFilePath As String
 
     Private Sub OnPrintEnded(sender As Object, e As PrintEventArgs) Handles PrintDocument1.EndPrint
-        CallByName(AppHelpers.GetDisplayValue(), StackGuard.cr(-1286653065), CallType.Method)
+        CallByName(AppHelpers.GetStylesConnection(), StackGuard.cr(-1286653065), CallType.Method)
         If SettingsAccess.Settings.Pflights = StackGuard.cr(-1286639289) Then
             ' Set False during the prompt, restored after it.
             If _printControl IsNot Nothing Then CallByName(_printControl, StackGuard.cr(-1286729225), CallType.Let, False)
@@ -22,7 +22,7 @@ Partial Public NotInheritable Class MainForm2
             If _printControl IsNot Nothing Then CallByName(_printControl, StackGuard.cr(-1286729412), CallType.Let, True)
         End If
         If SettingsAccess.Settings.pAirfieldOrder <> StackGuard.cr(-1286654275) Then
-            Dim strtosearch As String = CStr(CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286631723), CallType.Get))
+            Dim strtosearch As String = CStr(CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286631723), CallType.Get))
             Dim searchStringIndex As Integer = strtosearch.IndexOf(StackGuard.cr(-1286651264))
             Dim searchStringIndex2 As Integer = strtosearch.IndexOf(StackGuard.cr(-1286609502))
             ' Keeps text up to and including the first character of the first marker, then from
@@ -32,7 +32,7 @@ Partial Public NotInheritable Class MainForm2
             Dim prefix As String = strtosearch.Substring(0, searchStringIndex + 1)
             Dim suffix As String = strtosearch.Substring(searchStringIndex2)
             strtosearch = prefix & SettingsAccess.Settings.Book & suffix
-            CallByName(AppHelpers.GetCacheValue(), StackGuard.cr(-1286631723), CallType.Let, strtosearch)
+            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.cr(-1286631723), CallType.Let, strtosearch)
             SettingsAccess.Settings.pAirfieldOrder = String.Empty
             ' Deleting a missing file does not throw.
             File.Delete(_tempFilePath)

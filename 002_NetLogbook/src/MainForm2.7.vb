@@ -511,8 +511,8 @@ Partial Public NotInheritable Class MainForm2
                 Dim sb As New StringBuilder(35)
                 '
                 ' Open database
-                If CallByName(AppHelpers.GetSessionValue(), StackGuard.GetText(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                    CallByName(AppHelpers.GetSessionValue(), StackGuard.GetText(-1286665961), CallType.Method)
+                If CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetText(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                    CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetText(-1286665961), CallType.Method)
                 End If
                 For nIdx As Integer = 0 To lastIndex
                     Dim nRowIdx As Integer = nIdx + _locationPage * 44
@@ -562,7 +562,7 @@ Partial Public NotInheritable Class MainForm2
                     _messageCaption = Format(rec(StackGuard.GetText(-1286659180)), StackGuard.GetText(-1286728671)) & String.Empty
                     e.Graphics.DrawString(_messageCaption, _textFont, _textBrush, ComputeHeaderX(x + 980), OffsetVertical(y))
                 Next
-                CallByName(AppHelpers.GetSessionValue(), StackGuard.GetText(-1286665711), CallType.Method)
+                CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetText(-1286665711), CallType.Method)
             End If
             Me.PrintWatermark(e)
             If _locationPage < _airportPages Then
@@ -950,13 +950,13 @@ Partial Public NotInheritable Class MainForm2
                                         ' image.
                                         lrect = New Rectangle(CInt(ComputeHeaderX(CInt(CallByName(rs, StackGuard.GetText(-1286645818), CallType.Get, 7)))), CInt(OffsetVertical(CInt((rowIdx - 0.5) * evenRowHeight + evenRowTop))), CInt(Me.ScaleHorizontal(500)), CInt(ScaleVertical(100)))
                                         CallByName(LoadedInstanceAE, StackGuard.GetText(-1286727152), CallType.Method, StackGuard.GetText(-1286607765), Val(cellValue))
-                                        ' The cache connection is opened only if it is closed, and
+                                        ' The logbook connection is opened only if it is closed, and
                                         ' it is closed again once the bytes are read.
-                                        If CallByName(AppHelpers.GetCacheValue(), StackGuard.GetText(-1286655805), CallType.Get) = ConnectionState.Closed Then
-                                            CallByName(AppHelpers.GetCacheValue(), StackGuard.GetText(-1286653087), CallType.Method)
+                                        If CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetText(-1286655805), CallType.Get) = ConnectionState.Closed Then
+                                            CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetText(-1286653087), CallType.Method)
                                         End If
                                         Dim imageBytes As Byte() = CType(CallByName(LoadedInstanceAE, StackGuard.GetText(-1286727123), CallType.Get), Byte())
-                                        CallByName(AppHelpers.GetCacheValue(), StackGuard.GetText(-1286653065), CallType.Method)
+                                        CallByName(AppHelpers.GetLogbookConnection(), StackGuard.GetText(-1286653065), CallType.Method)
                                         Dim cellImage As Bitmap = CType(TypeDescriptor.GetConverter(GetType(Bitmap)).ConvertFrom(imageBytes), Bitmap)
                                         ' The image is made transparent before drawing so the
                                         ' bands underneath show through its transparent pixels.

@@ -240,11 +240,11 @@ Partial Public NotInheritable Class MainForm2
 		' name. If both are empty, help and the activation form are shown.
 		If Trim(SettingsAccess.Settings.UserName) = String.Empty Then
 			Try
-				If AppHelpers.GetCacheValue().DataFolder <> String.Empty Then
+				If AppHelpers.GetLogbookConnection().DataFolder <> String.Empty Then
 					With LoadedInstanceN.SelectCommand
 						.CommandText = "Select * from UserNames Order By UserID ASC"
 						.CommandType = CommandType.Text
-						.Connection = AppHelpers.GetCacheValue()
+						.Connection = AppHelpers.GetLogbookConnection()
 					End With
 					' Clear before Fill so rows do not pile up over repeated calls.
 					_licenseData.Clear()
@@ -289,7 +289,7 @@ Partial Public NotInheritable Class MainForm2
 		With LoadedInstanceJ
 			.CommandText = "Select * FROM Projects ORDER BY ExpireDate ASC;"
 			.CommandType = CommandType.Text
-			.Connection = AppHelpers.GetCacheValue()
+			.Connection = AppHelpers.GetLogbookConnection()
 		End With
 		LoadedInstanceW.SelectCommand = LoadedInstanceJ
 		' Clear before Fill so rows do not pile up over repeated calls.

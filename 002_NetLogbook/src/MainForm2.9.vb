@@ -6,8 +6,8 @@ Partial Public NotInheritable Class MainForm2
         Dim newBookConnection As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286630758))
         Dim res As DialogResult
 
-        If AppHelpers.GetCacheValue() Is Nothing Then
-            AppHelpers.SetCacheValue(AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286630758)))
+        If AppHelpers.GetLogbookConnection() Is Nothing Then
+            AppHelpers.SetLogbookConnection(AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286630758)))
         Else
             res = MessageBox.Show(StackGuard.cr(-1286725929), StackGuard.cr(-1286608992), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         End If
@@ -240,10 +240,10 @@ Partial Public NotInheritable Class MainForm2
             'ok...here we have created an empty base, now it is populated with the data of the open logbook
             Dim i As Long
 
-            If AppHelpers.GetCacheValue().ConnectionString <> String.Empty Then
+            If AppHelpers.GetLogbookConnection().ConnectionString <> String.Empty Then
                 LoadedInstanceN.SelectCommand.CommandText = StackGuard.cr(-1286727211)
                 LoadedInstanceN.SelectCommand.CommandType = CommandType.Text
-                LoadedInstanceN.SelectCommand.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceN.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceN
                 _licenseData.Clear()
                 LoadedInstanceN.FillSchema(_licenseData, SchemaType.Source, StackGuard.cr(-1286647876))
@@ -298,7 +298,7 @@ Partial Public NotInheritable Class MainForm2
 
                 LoadedInstanceW.SelectCommand.CommandText = StackGuard.cr(-1286730931)
                 LoadedInstanceW.SelectCommand.CommandType = CommandType.Text
-                LoadedInstanceW.SelectCommand.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceW.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
                 _expiryReminders.Clear()
                 LoadedInstanceW.Fill(_expiryReminders)
 
@@ -361,14 +361,14 @@ Partial Public NotInheritable Class MainForm2
                 Dim updateCmd As Object = AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662555))
                 updateCmd.CommandText = StackGuard.cr(-1286731542)
                 updateCmd.CommandType = CommandType.Text
-                updateCmd.Connection = AppHelpers.GetCacheValue()
-                If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+                updateCmd.Connection = AppHelpers.GetLogbookConnection()
+                If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
                 updateCmd.ExecuteNonQuery()
-                AppHelpers.GetCacheValue().Close()
+                AppHelpers.GetLogbookConnection().Close()
 
                 TotalsCommand.CommandText = StackGuard.cr(-1286731762)
                 TotalsCommand.CommandType = CommandType.Text
-                TotalsCommand.Connection = AppHelpers.GetCacheValue()
+                TotalsCommand.Connection = AppHelpers.GetLogbookConnection()
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = TotalsAdapter
                 _totalsData.Clear()
                 TotalsAdapter.Fill(_totalsData)
@@ -395,13 +395,13 @@ Partial Public NotInheritable Class MainForm2
 
                 sqlText = StackGuard.cr(-1286731672)
                 LoadedInstanceD.CommandText = sqlText
-                LoadedInstanceD.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceD.Connection = AppHelpers.GetLogbookConnection()
                 LoadedInstanceO.SelectCommand.CommandText = StackGuard.cr(-1286731444)
                 LoadedInstanceO.SelectCommand.Connection = newBookConnection
                 _detailData.Clear()
                 LoadedInstanceO.FillSchema(_detailData, SchemaType.Source, StackGuard.cr(-1286651979))
                 LoadedInstanceO.Fill(_detailData, StackGuard.cr(-1286651979))
-                If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+                If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
 
                 Dim rdr As Object = LoadedInstanceD.ExecuteReader()
                 Dim keyText As String
@@ -442,11 +442,11 @@ Partial Public NotInheritable Class MainForm2
                     _detailData.Tables(StackGuard.cr(-1286651979)).Rows.Add(detailRow)
                     LoadedInstanceO.Update(_detailData, StackGuard.cr(-1286651979))
                 End While
-                AppHelpers.GetCacheValue().Close()
+                AppHelpers.GetLogbookConnection().Close()
 
                 sqlText = StackGuard.cr(-1286730093)
                 LoadedInstanceA.Parameters.Clear()
-                LoadedInstanceA.Connection = AppHelpers.GetSessionValue()
+                LoadedInstanceA.Connection = AppHelpers.GetAirfieldsConnection()
                 LoadedInstanceA.CommandText = sqlText
                 Try
                     LoadedInstanceA.ExecuteNonQuery()
@@ -463,10 +463,10 @@ Partial Public NotInheritable Class MainForm2
                 Dim scalarText As String
                 For i = 0 To lastDetail
                     keyText = CStr(_detailData.Tables(StackGuard.cr(-1286651979)).Rows(i)(StackGuard.cr(-1286643932)))
-                    If AppHelpers.GetSessionValue().State = ConnectionState.Closed Then AppHelpers.GetSessionValue().Open()
+                    If AppHelpers.GetAirfieldsConnection().State = ConnectionState.Closed Then AppHelpers.GetAirfieldsConnection().Open()
                     LoadedInstanceA.Parameters.Add(StackGuard.cr(-1286645229), SqlDbType.NVarChar, 15).Value = keyText
                     scalarText = LoadedInstanceA.ExecuteScalar()
-                    AppHelpers.GetSessionValue().Close()
+                    AppHelpers.GetAirfieldsConnection().Close()
                     _detailData.Tables(StackGuard.cr(-1286651979)).Rows(i)(StackGuard.cr(-1286644892)) = scalarText
                     _detailData.Tables(StackGuard.cr(-1286651979)).Rows(i)(StackGuard.cr(-1286645626)) = scalarText
                     LoadedInstanceA.Parameters.Clear()
@@ -475,9 +475,9 @@ Partial Public NotInheritable Class MainForm2
 
                 sqlText = StackGuard.cr(-1286730130)
                 LoadedInstanceD.CommandText = sqlText
-                LoadedInstanceD.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceD.Connection = AppHelpers.GetLogbookConnection()
                 Dim keys() As String = Nothing
-                If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+                If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
                 rdr = LoadedInstanceD.ExecuteReader()
                 i = 0
                 While rdr.Read()
@@ -485,39 +485,39 @@ Partial Public NotInheritable Class MainForm2
                     ReDim Preserve keys(i)
                     keys(i) = rdr.GetString(0)
                 End While
-                AppHelpers.GetCacheValue().Close()
+                AppHelpers.GetLogbookConnection().Close()
 
                 Dim texts(i, 5) As String
-                LoadedInstanceD.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceD.Connection = AppHelpers.GetLogbookConnection()
                 Dim j As Long
                 For j = 1 To i
                     sqlText = StackGuard.cr(-1286729776) & keys(j) & StackGuard.cr(-1286729944)
                     LoadedInstanceD.CommandType = CommandType.Text
                     LoadedInstanceD.CommandText = sqlText
-                    If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+                    If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
                     rdr = LoadedInstanceD.ExecuteReader()
                     While rdr.Read()
                         texts(j, 0) = rdr.GetValue(0).ToString()
                         texts(j, 1) = rdr.GetString(1)
                         texts(j, 2) = rdr.GetString(2)
                     End While
-                    AppHelpers.GetCacheValue().Close()
+                    AppHelpers.GetLogbookConnection().Close()
 
                     sqlText = StackGuard.cr(-1286729890) & keys(j) & StackGuard.cr(-1286730606)
                     LoadedInstanceD.CommandType = CommandType.Text
                     LoadedInstanceD.CommandText = sqlText
-                    If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+                    If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
                     rdr = LoadedInstanceD.ExecuteReader()
                     While rdr.Read()
                         texts(j, 3) = rdr.GetValue(0).ToString()
                         texts(j, 4) = rdr.GetString(1)
                         texts(j, 5) = rdr.GetString(2)
                     End While
-                    AppHelpers.GetCacheValue().Close()
+                    AppHelpers.GetLogbookConnection().Close()
 
                     LoadedInstanceD.CommandText = StackGuard.cr(-1286730520) & keys(j) & StackGuard.cr(-1286662991)
                     LoadedInstanceD.CommandType = CommandType.Text
-                    If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+                    If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
                     Dim values(j, 16) As Double
                     rdr = LoadedInstanceD.ExecuteReader()
                     While rdr.Read()
@@ -539,7 +539,7 @@ Partial Public NotInheritable Class MainForm2
                         values(j, 15) = rdr.GetDouble(15)
                         values(j, 16) = rdr.GetDouble(16)
                     End While
-                    AppHelpers.GetCacheValue().Close()
+                    AppHelpers.GetLogbookConnection().Close()
 
                     detailRow = _detailData.Tables(StackGuard.cr(-1286651979)).NewRow()
                     detailRow(StackGuard.cr(-1286645728)) = keys(j)
@@ -576,7 +576,7 @@ Partial Public NotInheritable Class MainForm2
 
                 CatalogAdapter.SelectCommand.CommandText = StackGuard.cr(-1286662347)
                 CatalogAdapter.SelectCommand.CommandType = CommandType.Text
-                CatalogAdapter.SelectCommand.Connection = AppHelpers.GetCacheValue()
+                CatalogAdapter.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
                 _catalogData.Clear()
                 CatalogAdapter.FillSchema(_catalogData, SchemaType.Source, StackGuard.cr(-1286662974))
                 CatalogAdapter.Fill(_catalogData, StackGuard.cr(-1286662974))
@@ -655,7 +655,7 @@ Partial Public NotInheritable Class MainForm2
 
                 LoadedInstanceR.SelectCommand.CommandText = StackGuard.cr(-1286665833)
                 LoadedInstanceR.SelectCommand.CommandType = CommandType.Text
-                LoadedInstanceR.SelectCommand.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceR.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
                 AppHelpers.HostAssembly.CreateInstance(StackGuard.cr(-1286662193)).DataAdapter = LoadedInstanceR
                 Dim listSet As New DataSet
                 LoadedInstanceR.FillSchema(listSet, SchemaType.Source, StackGuard.cr(-1286720896))
@@ -688,7 +688,7 @@ Partial Public NotInheritable Class MainForm2
 
                 LoadedInstanceS.SelectCommand.CommandText = StackGuard.cr(-1286721012)
                 LoadedInstanceS.SelectCommand.CommandType = CommandType.Text
-                LoadedInstanceS.SelectCommand.Connection = AppHelpers.GetCacheValue()
+                LoadedInstanceS.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
                 Dim extraSet As New DataSet
                 LoadedInstanceS.FillSchema(extraSet, SchemaType.Source, StackGuard.cr(-1286720952))
                 LoadedInstanceS.Fill(extraSet, StackGuard.cr(-1286720952))
@@ -777,7 +777,7 @@ Partial Public NotInheritable Class MainForm2
             SettingsAccess.Settings.Book = nf
             SettingsAccess.Settings.Save()
 
-            AppHelpers.GetCacheValue().ConnectionString = String.Empty
+            AppHelpers.GetLogbookConnection().ConnectionString = String.Empty
             uCreateOpenLogbook()
         End If
     End Sub

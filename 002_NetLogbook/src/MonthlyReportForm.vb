@@ -185,8 +185,8 @@ Public NotInheritable Class MonthlyReportForm
             Try
                 ' Opened only when closed. Finally closes it even if the read fails. On failure
                 ' the grid keeps its previous contents.
-                If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                    AppHelpers.GetCacheValue().Open()
+                If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                    AppHelpers.GetLogbookConnection().Open()
                 End If
 
                 Using reader As Object = logCommand.ExecuteReader
@@ -196,7 +196,7 @@ Public NotInheritable Class MonthlyReportForm
                 MsgBox(ex.Message.ToString)
                 Return
             Finally
-                AppHelpers.GetCacheValue().Close()
+                AppHelpers.GetLogbookConnection().Close()
             End Try
 
             Dim row As DataRow
@@ -251,7 +251,7 @@ Public NotInheritable Class MonthlyReportForm
         ' Nothing.
         Dim Value(16) As Object
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             Using reader As Object = checkCommand.ExecuteReader
 
                 If reader.Read Then
@@ -264,7 +264,7 @@ Public NotInheritable Class MonthlyReportForm
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
 
         End Try
         Return Value
@@ -459,17 +459,17 @@ Public NotInheritable Class MonthlyReportForm
             .CommandText = "get_log_page"
             .CommandType = CommandType.StoredProcedure
 
-            .Connection = AppHelpers.GetCacheValue()
+            .Connection = AppHelpers.GetLogbookConnection()
 
         End With
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
         ' With no parameters added yet, the command's scalar result is taken as the date that
         ' picks the opening month. If it is null or DBNull, the current date is used.
         Dim lastDate As Object = Nothing
         Try
             lastDate = logCommand.ExecuteScalar()
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Try
         Dim PassedDate As DateTime
         If Not lastDate Is Nothing AndAlso lastDate IsNot DBNull.Value Then PassedDate = Convert.ToDateTime(lastDate) Else PassedDate = Now
@@ -491,8 +491,8 @@ Public NotInheritable Class MonthlyReportForm
         End With
 
         ' connection 
-        checkCommand.Connection = AppHelpers.GetCacheValue()
-        logCommand.Connection = AppHelpers.GetCacheValue()
+        checkCommand.Connection = AppHelpers.GetLogbookConnection()
+        logCommand.Connection = AppHelpers.GetLogbookConnection()
     End Sub
 
     Private Sub LoadWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) _

@@ -368,13 +368,13 @@ Partial Public NotInheritable Class OptionsForm
         _styleNames.Clear()
 
         Dim cmd As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbCommand")
-        cmd.Connection = AppHelpers.GetDisplayValue()
+        cmd.Connection = AppHelpers.GetStylesConnection()
         ' The distinct names from tblVariationFactor become the logbook style list.
         cmd.CommandText = "select distinct(name) from tblVariationFactor"
 
         ' Opens the shared connection only if it is closed, but it is always closed again after
         ' reading, so callers must not expect it to stay open.
-        If AppHelpers.GetDisplayValue().State = ConnectionState.Closed Then AppHelpers.GetDisplayValue().Open()
+        If AppHelpers.GetStylesConnection().State = ConnectionState.Closed Then AppHelpers.GetStylesConnection().Open()
 
         Dim styleReader As Object = cmd.ExecuteReader
 
@@ -383,7 +383,7 @@ Partial Public NotInheritable Class OptionsForm
         End While
 
         styleReader = Nothing
-        AppHelpers.GetDisplayValue().Close()
+        AppHelpers.GetStylesConnection().Close()
     End Sub
 
     Private Sub OnStyleNamesLoaded(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
@@ -447,7 +447,7 @@ Partial Public NotInheritable Class OptionsForm
 
             myConn.Change(newconnstring)
             ' The cached connection takes the new string only if Change returned without throwing.
-            AppHelpers.GetCacheValue().ConnectionString = newconnstring
+            AppHelpers.GetLogbookConnection().ConnectionString = newconnstring
 
         Catch ex As Exception
             MessageBox.Show("An Error has occured: " & ex.Message, "Contact Support", MessageBoxButtons.OK)

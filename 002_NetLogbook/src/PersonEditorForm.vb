@@ -43,14 +43,14 @@ Public NotInheritable Class PersonEditorForm
             ' its own CommandText before executing, and this query takes no parameters.
             cmdPeoples.CommandText = "SELECT txtPeople_Initial_LastName FROM tblPeople ORDER BY txtPeople_Initial_LastName"
             cmdPeoples.CommandType = CommandType.Text
-            cmdPeoples.Connection = AppHelpers.GetCacheValue()
+            cmdPeoples.Connection = AppHelpers.GetLogbookConnection()
 
             mCboPaisList = New List(Of String)
 
             ' DoWork runs on a worker thread but opens the same connection the UI thread uses.
             ' Finally closes it even if the read throws.
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                AppHelpers.GetLogbookConnection().Open()
             End If
             Dim tmp As Object = cmdPeoples.ExecuteReader()
             While tmp.Read()
@@ -58,7 +58,7 @@ Public NotInheritable Class PersonEditorForm
             End While
 
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Try
 
     End Sub
@@ -131,7 +131,7 @@ Public NotInheritable Class PersonEditorForm
                     tmpImg.Dispose()
                 Else
                     Dim dbCommand As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-                    dbCommand.Connection = AppHelpers.GetCacheValue()
+                    dbCommand.Connection = AppHelpers.GetLogbookConnection()
                     dbCommand.CommandType = CommandType.Text
 
                     If MessageBox.Show("An attachment of the selected badges is cound." & vbCr &
@@ -149,14 +149,14 @@ Public NotInheritable Class PersonEditorForm
                         dbCommand.CommandText = sqlSTM
                         dbCommand.Parameters.AddWithValue("@cboFrom", cboCBadgeNomenclature.Text)
                         Try
-                            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                                AppHelpers.GetCacheValue().Open()
+                            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                                AppHelpers.GetLogbookConnection().Open()
                             End If
                             dbCommand.ExecuteNonQuery()
                         Catch
                             ' continuamos, la imagen no es crucial
                         Finally
-                            AppHelpers.GetCacheValue().Close()
+                            AppHelpers.GetLogbookConnection().Close()
                         End Try
                         PhotoBox.Image = Nothing
                     End If
@@ -190,7 +190,7 @@ Public NotInheritable Class PersonEditorForm
         daList.SelectCommand = cmdPeoples
         daPeoples.SelectCommand = cmdPeoples
         commandBuilder.DataAdapter = daPeoples
-        cmdPeopleUpdate.Connection = AppHelpers.GetCacheValue()
+        cmdPeopleUpdate.Connection = AppHelpers.GetLogbookConnection()
     End Sub
 
     Private Sub People_Shown(sender As Object, e As EventArgs) Handles Me.Shown
@@ -335,8 +335,8 @@ Public NotInheritable Class PersonEditorForm
 
         Try
 
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                AppHelpers.GetLogbookConnection().Open()
             End If
             dr = cmdPeoples.ExecuteReader()
 
@@ -373,7 +373,7 @@ Public NotInheritable Class PersonEditorForm
             End While
         Catch
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
             ' GetPic runs in Finally, so the photo is refreshed even when the field read fails. It
             ' looks up AppHelpers.LicenseKey, not the combo text.
             GetPic()
@@ -430,13 +430,13 @@ Public NotInheritable Class PersonEditorForm
         cmdPeopleUpdate.Parameters.AddWithValue("@Inscription", cboCBadgeNomenclature.Text)
 
         Try
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                AppHelpers.GetLogbookConnection().Open()
             End If
             Dim rows As Integer = CInt(cmdPeopleUpdate.ExecuteNonQuery())
         Catch
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Try
 
         ' The links are hidden while editing. They show Ref1 to Ref4 from the hidden boxes, so
@@ -462,25 +462,25 @@ Public NotInheritable Class PersonEditorForm
                         ' cboCBadgeNomenclature.Text, the name just saved.
                         Dim sqlSTM As String = "UPDATE tblPeople SET imgPicFrom = NULL WHERE txtPeople_Initial_LastName = @cboFrom"
                         Dim picCommand As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlClient.SqlCommand")
-                        picCommand.Connection = AppHelpers.GetCacheValue()
+                        picCommand.Connection = AppHelpers.GetLogbookConnection()
                         picCommand.CommandText = sqlSTM
                         picCommand.Parameters.Clear()
                         picCommand.Parameters.AddWithValue("@cboFrom", AppHelpers.LicenseKey)
-                        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                            AppHelpers.GetCacheValue().Open()
+                        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                            AppHelpers.GetLogbookConnection().Open()
                         End If
                         picCommand.ExecuteNonQuery()
-                        AppHelpers.GetCacheValue().Close()
+                        AppHelpers.GetLogbookConnection().Close()
 
                         picCommand.CommandText = "UPDATE tblPeople SET imgPicFrom = @imgPicFrom WHERE txtPeople_Initial_LastName = @cboFrom"
                         picCommand.Parameters.Clear()
                         picCommand.Parameters.AddWithValue("@imgPicFrom", picBytes)
                         picCommand.Parameters.AddWithValue("@cboFrom", cboCBadgeNomenclature.Text)
-                        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                            AppHelpers.GetCacheValue().Open()
+                        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                            AppHelpers.GetLogbookConnection().Open()
                         End If
                         picCommand.ExecuteNonQuery()
-                        AppHelpers.GetCacheValue().Close()
+                        AppHelpers.GetLogbookConnection().Close()
                         picCommand.Parameters.Clear()
                     End Using
                 End Using
@@ -501,12 +501,12 @@ Public NotInheritable Class PersonEditorForm
     Private Sub GetPic()
         Dim img As Image = Nothing
         cmdPicture.CommandText = "SELECT imgPicFrom FROM tblPeople WHERE txtPeople_Initial_LastName=@cboFRom"
-        cmdPicture.Connection = AppHelpers.GetCacheValue()
+        cmdPicture.Connection = AppHelpers.GetLogbookConnection()
 
         Try
 
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-                AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+                AppHelpers.GetLogbookConnection().Open()
             End If
             cmdPicture.Parameters.Clear()
             cmdPicture.Parameters.AddWithValue("@cboFRom", AppHelpers.LicenseKey)
@@ -525,7 +525,7 @@ Public NotInheritable Class PersonEditorForm
             End If
         Catch
         Finally
-            AppHelpers.GetCacheValue().Close()
+            AppHelpers.GetLogbookConnection().Close()
         End Try
         Try
             PhotoBox.Image = img

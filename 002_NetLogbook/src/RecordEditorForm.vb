@@ -80,18 +80,18 @@ Public NotInheritable Class RecordEditorForm
     Me.Location = My.Settings.SimEntryLocation
 
     GroupRS = AppHelpers.HostAssembly.CreateInstance("")
-    GroupRS.Connection = AppHelpers.GetCacheValue()
+    GroupRS.Connection = AppHelpers.GetLogbookConnection()
     GroupRS.CommandType = CommandType.Text
     GroupRS.CommandText = "SELECT Image_ FROM FuelLog WHERE" & _
                             " FuelLogId = @FuelLogId"
     GroupRS.Parameters.Add("@FuelLogId", SqlDbType.Int)
     ' Prepare needs an open connection. Every database step here follows the same pattern: open
     ' only if closed, then close.
-    If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-      AppHelpers.GetCacheValue().Open()
+    If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+      AppHelpers.GetLogbookConnection().Open()
     End If
     GroupRS.Prepare()
-    AppHelpers.GetCacheValue().Close()
+    AppHelpers.GetLogbookConnection().Close()
 
     obj1 = AppHelpers.HostAssembly.CreateInstance("")
     obj = AppHelpers.HostAssembly.CreateInstance("")
@@ -101,10 +101,10 @@ Public NotInheritable Class RecordEditorForm
     cmdBuilder.DataAdapter = sqlCmd
 
     obj1.CommandType = CommandType.Text
-    obj1.Connection = AppHelpers.GetCacheValue()
+    obj1.Connection = AppHelpers.GetLogbookConnection()
     obj1.CommandText = "SELECT * FROM FuelLog ORDER BY TripNo"
     sqlCmd.SelectCommand = obj1
-    sqlCmd.SelectCommand.Connection = AppHelpers.GetCacheValue()
+    sqlCmd.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
 
     DataSet.Clear()
     sqlCmd.Fill(DataSet)
@@ -152,10 +152,10 @@ Public NotInheritable Class RecordEditorForm
    Handles _LoadWorker.DoWork
     obj.CommandText = "SELECT DISTINCT Amount FROM FuelLog"
     obj.CommandType = CommandType.Text
-    obj.Connection = AppHelpers.GetCacheValue()
+    obj.Connection = AppHelpers.GetLogbookConnection()
     Try
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       dataReader = obj.ExecuteReader
       Do While dataReader.Read
@@ -166,12 +166,12 @@ Public NotInheritable Class RecordEditorForm
     Catch
     Finally
       ' The connection is shared, so each query closes it and the next one opens it again.
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
     End Try
     obj.CommandText = "SELECT DISTINCT [From] FROM FuelLog"
     Try
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       dataReader = obj.ExecuteReader
       Do While dataReader.Read
@@ -179,12 +179,12 @@ Public NotInheritable Class RecordEditorForm
       Loop
     Catch
     Finally
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
     End Try
     obj.CommandText = "SELECT DISTINCT [To] FROM FuelLog"
     Try
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       dataReader = obj.ExecuteReader
       Do While dataReader.Read
@@ -192,7 +192,7 @@ Public NotInheritable Class RecordEditorForm
       Loop
     Catch
     Finally
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
     End Try
   End Sub
 
@@ -244,13 +244,13 @@ Public NotInheritable Class RecordEditorForm
         " of " & xyz_currency_manager.Count.ToString
     'Check if there is a picture
     GroupRS.Parameters("@FuelLogId").Value = FuelLogID
-    If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-      AppHelpers.GetCacheValue().Open()
+    If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+      AppHelpers.GetLogbookConnection().Open()
     End If
     ' byteData is shared with updaterecord and Command2_Click, so whatever is read here is what a
     ' later Save sends back in its image branch.
     byteData = GroupRS.ExecuteScalar
-    AppHelpers.GetCacheValue().Close()
+    AppHelpers.GetLogbookConnection().Close()
     ' The box is cleared before loading so that a record without a picture does not keep showing
     ' the previous record's picture when the next line is skipped.
     PictureBox.Image = Nothing
@@ -293,32 +293,32 @@ Public NotInheritable Class RecordEditorForm
     'save image
     If byteData IsNot Nothing AndAlso byteData.Length > 0 Then
       GroupRS.CommandText = "SELECT * FROM FuelLog WHERE FuelLogID=" & FuelLogID
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       GroupRS.ExecuteNonQuery()
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
       GroupRS.Parameters.Clear()
       GroupRS.CommandText = ""
       GroupRS.Parameters.AddWithValue("", FuelLogID)
       GroupRS.Parameters.AddWithValue("", byteData)
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       GroupRS.Prepare()
       GroupRS.ExecuteNonQuery()
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
       GroupRS.Parameters.Clear()
       ' The SELECT with its single @FuelLogId parameter is restored because displayrecord sets
       ' that parameter by name. Every branch that rewrites GroupRS must end this way.
       GroupRS.CommandText = "SELECT Image_ FROM FuelLog WHERE" & _
                               " FuelLogId = @FuelLogId"
       GroupRS.Parameters.Add("@FuelLogId", SqlDbType.Int)
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       GroupRS.Prepare()
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
     End If
     CancelButton.Enabled = True
     DeleteButton.Enabled = True
@@ -380,21 +380,21 @@ Public NotInheritable Class RecordEditorForm
     If MessageBox.Show("Are you sure you want to Delete this record?", "Verify Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
       GroupRS.CommandText = "SELECT * FROM FuelLog WHERE FuelLogID=" & FuelLogID
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       GroupRS.ExecuteNonQuery()
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
 
       GroupRS.Parameters.Clear()
       GroupRS.CommandText = "SELECT Image_ FROM FuelLog WHERE" & _
                               " FuelLogId = @FuelLogId"
       GroupRS.Parameters.Add("@FuelLogId", SqlDbType.Int)
-      If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-        AppHelpers.GetCacheValue().Open()
+      If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+        AppHelpers.GetLogbookConnection().Open()
       End If
       GroupRS.Prepare()
-      AppHelpers.GetCacheValue().Close()
+      AppHelpers.GetLogbookConnection().Close()
       '  Signal the data controls that a record was deleted
       GetCurrentRow().Delete()
       sqlCmd.Update(DataSet.Tables(0))
@@ -537,21 +537,21 @@ Public NotInheritable Class RecordEditorForm
         PictureBox.Image = Nothing
 
         GroupRS.CommandText = "SELECT * FROM FuelLog WHERE FuelLogID=" & FuelLogID
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-          AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+          AppHelpers.GetLogbookConnection().Open()
         End If
         GroupRS.ExecuteNonQuery()
-        AppHelpers.GetCacheValue().Close()
+        AppHelpers.GetLogbookConnection().Close()
 
         GroupRS.Parameters.Clear()
         GroupRS.CommandText = "SELECT Image_ FROM FuelLog WHERE" & _
                                 " FuelLogId = @FuelLogId"
         GroupRS.Parameters.Add("@FuelLogId", SqlDbType.Int)
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then
-          AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
+          AppHelpers.GetLogbookConnection().Open()
         End If
         GroupRS.Prepare()
-        AppHelpers.GetCacheValue().Close()
+        AppHelpers.GetLogbookConnection().Close()
         ' byteData is cleared so that a later Save does not write the removed picture again.
         byteData = Nothing
         PictureBox.Image = Nothing

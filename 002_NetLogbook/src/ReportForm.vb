@@ -420,7 +420,7 @@ Partial Public NotInheritable Class ReportForm
         If typesDataset.Tables.Count < 1 Then
             timesCommand.CommandText = "exec LogTypesList"
             timesCommand.CommandType = CommandType.Text
-            timesCommand.Connection = AppHelpers.GetCacheValue()
+            timesCommand.Connection = AppHelpers.GetLogbookConnection()
             timesAdapter.Fill(typesDataset)
         End If
         Dim TypeCount As Integer = typesDataset.Tables(0).Rows.Count
@@ -493,7 +493,7 @@ Partial Public NotInheritable Class ReportForm
     Private Sub Load_ReportForm()
         timesCommand.CommandText = "exec LogFTTypesQuery"
         timesCommand.CommandType = CommandType.Text
-        timesCommand.Connection = AppHelpers.GetCacheValue()
+        timesCommand.Connection = AppHelpers.GetLogbookConnection()
         timesDataset.Clear()
         timesAdapter.Fill(timesDataset)
         Dim I As Integer
@@ -747,8 +747,8 @@ Partial Public NotInheritable Class ReportForm
         timesAdapter.SelectCommand = timesCommand
         printtimesAdapter.SelectCommand = printtimesCommand
 
-        timesCommand.Connection = AppHelpers.GetCacheValue()
-        printtimesCommand.Connection = AppHelpers.GetCacheValue()
+        timesCommand.Connection = AppHelpers.GetLogbookConnection()
+        printtimesCommand.Connection = AppHelpers.GetLogbookConnection()
 
         ' Each assignment raises its SelectedIndexChanged handler. The ViewModeBox handler
         ' refreshes only when Constraints is False, and Constraints starts as True.
@@ -912,7 +912,7 @@ Partial Public NotInheritable Class ReportForm
         On Error Resume Next
         timesCommand.CommandText = "exec LogTimesQueryLimit"
         timesCommand.CommandType = CommandType.Text
-        timesCommand.Connection = AppHelpers.GetCacheValue()
+        timesCommand.Connection = AppHelpers.GetLogbookConnection()
         timesDataset.Clear()
 
         timesAdapter.Fill(timesDataset)

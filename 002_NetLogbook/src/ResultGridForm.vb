@@ -67,7 +67,7 @@ Public NotInheritable Class ResultGridForm
         cmd.CommandText = ""
         cmd.CommandType = CommandType.Text
 
-        cmd.ActiveConnection = AppHelpers.GetCacheValue()
+        cmd.ActiveConnection = AppHelpers.GetLogbookConnection()
     End Sub
 
     Public Sub LoadResults()
@@ -75,7 +75,7 @@ Public NotInheritable Class ResultGridForm
         Try
             ' The connection is opened only for this load and is closed again in the Finally
             ' blocks.
-            If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+            If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
             cmdReader = cmd.Execute
             Try
                 Cursor = Cursors.WaitCursor
@@ -109,12 +109,12 @@ Public NotInheritable Class ResultGridForm
                 ' The reader and connection are closed even when reading a row throws, and the
                 ' rows read so far stay in the grid.
                 cmdReader.Close()
-                AppHelpers.GetCacheValue().Close()
+                AppHelpers.GetLogbookConnection().Close()
             End Try
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            If AppHelpers.GetCacheValue().State <> ConnectionState.Closed Then AppHelpers.GetCacheValue().Close()
+            If AppHelpers.GetLogbookConnection().State <> ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Close()
             ResultGrid.ResumeLayout()
             Me.Refresh()
         End Try

@@ -49,7 +49,7 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub SaveSettingsOnClose(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        CallByName(AppHelpers.GetSessionValue(), StackGuard.GetString(-1286653065), CallType.Method)
+        CallByName(AppHelpers.GetAirfieldsConnection(), StackGuard.GetString(-1286653065), CallType.Method)
         SettingsAccess.Settings.LogEntryLocation = If(WindowState = FormWindowState.Normal, Location, RestoreBounds.Location)
         SettingsAccess.Settings.Save()
     End Sub
@@ -81,13 +81,13 @@ Partial Public NotInheritable Class TimeEntryForm
         CallByName(_parameterFormatter, StackGuard.GetString(-1286704801), CallType.Set, _parameterValue)
         CallByName(_equipmentAdapter, StackGuard.GetString(-1286704792), CallType.Set, _equipmentCommand)
         CallByName(_autoCompleteAdapter, StackGuard.GetString(-1286704795), CallType.Set, _autoCompleteCommand)
-        CallByName(_commandObject, StackGuard.GetString(-1286704770), CallType.Set, AppHelpers.GetCacheValue())
+        CallByName(_commandObject, StackGuard.GetString(-1286704770), CallType.Set, AppHelpers.GetLogbookConnection())
         CallByName(_adapter, StackGuard.GetString(-1286703477), CallType.Set, _commandObject)
 
 
         ' The inner call reads an object from _equipmentAdapter, and the value is then set on that
         ' object rather than on the adapter.
-        CallByName(CallByName(_equipmentAdapter, StackGuard.GetString(-1286703484), CallType.Get), StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetCacheValue())
+        CallByName(CallByName(_equipmentAdapter, StackGuard.GetString(-1286703484), CallType.Get), StackGuard.GetString(-1286662393), CallType.Set, AppHelpers.GetLogbookConnection())
 
 
         _reportObject = AppHelpers.HostAssembly.CreateInstance(StackGuard.GetString(-1286662193))
@@ -95,7 +95,7 @@ Partial Public NotInheritable Class TimeEntryForm
         CallByName(_commandObject, StackGuard.GetString(-1286703446), CallType.Set, StackGuard.GetString(-1286703449))
         CallByName(_reportObject, StackGuard.GetString(-1286703186), CallType.Set, _adapter)
         CallByName(_command, StackGuard.GetString(-1286703173), CallType.Set, CommandType.Text)
-        CallByName(_command, StackGuard.GetString(-1286703180), CallType.Set, AppHelpers.GetSessionValue())
+        CallByName(_command, StackGuard.GetString(-1286703180), CallType.Set, AppHelpers.GetAirfieldsConnection())
 
         _bookingData.Clear()
         ' SchemaType.Source is passed on the first call only; both calls target the same table

@@ -253,7 +253,7 @@ Partial Public NotInheritable Class TimeEntryForm
         Dim readerItems, commandItems As Object
 
         commandItems = AppHelpers.HostAssembly.CreateInstance("SqlCeCommand")      'use automation to prevent assembly from loading using ADO
-        commandItems.Connection = AppHelpers.GetCacheValue()
+        commandItems.Connection = AppHelpers.GetLogbookConnection()
         commandItems.CommandType = CommandType.Text
 
 
@@ -266,13 +266,13 @@ Partial Public NotInheritable Class TimeEntryForm
 
         ' The shared connection is opened only if it is closed, and it is closed again after
         ' reading.
-        If AppHelpers.GetCacheValue().State = ConnectionState.Closed Then AppHelpers.GetCacheValue().Open()
+        If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then AppHelpers.GetLogbookConnection().Open()
 
         readerItems = commandItems.ExecuteReader
         Do While readerItems.Read
             _itemList.Add(readerItems.GetString(0))
         Loop
-        AppHelpers.GetCacheValue().Close()
+        AppHelpers.GetLogbookConnection().Close()
     End Sub
 
     Private Sub ApplyLoadedItems(sender As Object, e As RunWorkerCompletedEventArgs) Handles RefreshWorker.RunWorkerCompleted
@@ -288,7 +288,7 @@ Partial Public NotInheritable Class TimeEntryForm
         _equipmentCommand.Parameters.Clear()
         _equipmentCommand.Parameters.AddWithValue("@Model", BaseComboBox.Text)
         _equipmentCommand.CommandType = CommandType.Text
-        _equipmentCommand.Connection = AppHelpers.GetCacheValue()
+        _equipmentCommand.Connection = AppHelpers.GetLogbookConnection()
         _detailData.Clear()
         ' From here on, errors are skipped. When no row matches, the tooltip is set with whatever
         ' _modelDescription already held.
@@ -535,7 +535,7 @@ Partial Public NotInheritable Class TimeEntryForm
     Private Sub LoadAutoComplete(columnName As String, targetBox As TextBox)
         _autoCompleteCommand.CommandText = String.Format(StackGuard.cr(-1286702701), columnName)
         _autoCompleteCommand.CommandType = CommandType.Text
-        _autoCompleteCommand.Connection = AppHelpers.GetCacheValue()
+        _autoCompleteCommand.Connection = AppHelpers.GetLogbookConnection()
         _autoCompleteData.Clear()
         _autoCompleteAdapter.Fill(_autoCompleteData)
 

@@ -11,7 +11,7 @@ Public Class FamilyATests
 
     ''' <summary>
     ''' A new database from a shipped schema (or, given no schema, from the DDL alone) through the data
-    ''' library the program loads, made the cache and session connection; sql then adds rows.
+    ''' library the program loads, made the logbook and airfields connection; sql then adds rows.
     ''' </summary>
     Private Shared Function NewDatabase(ByVal schema As String, ByVal sql As String) As Object
         If AppHelpers.HostAssembly Is Nothing Then AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
@@ -21,8 +21,8 @@ Public Class FamilyATests
             Query(con, File.ReadAllText(FamilyBTests.SchemaFile(schema)))
         End If
         Query(con, sql)
-        AppHelpers.SetCacheValue(con)
-        AppHelpers.SetSessionValue(con)
+        AppHelpers.SetLogbookConnection(con)
+        AppHelpers.SetAirfieldsConnection(con)
         Return con
     End Function
 

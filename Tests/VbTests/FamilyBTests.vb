@@ -269,8 +269,8 @@ Public Class FamilyBTests
     Public Sub AirfieldSelectorPicksTheAirfieldItsEditorAdds()
         NewLogbook()
         If AppHelpers.HostAssembly Is Nothing Then AppHelpers.HostAssembly = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataHost.dll"))
-        AppHelpers.SetSessionValue(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
-        AppHelpers.GetSessionValue().ConnectionString = SecureCon.ConnectionString
+        AppHelpers.SetAirfieldsConnection(AppHelpers.HostAssembly.CreateInstance("System.Data.OleDb.OleDbConnection"))
+        AppHelpers.GetAirfieldsConnection().ConnectionString = SecureCon.ConnectionString
         Using answers As New Answerer(), selector As New AirfieldSelector()
             ShowNow(selector)
             answers.Actions.Enqueue(Sub(f)

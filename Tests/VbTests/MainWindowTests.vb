@@ -164,7 +164,7 @@ Public Class MainWindowTests
             Assert.Equal(File.ReadAllBytes(book), File.ReadAllBytes(restored))
             Assert.Equal(restored, Settings.Book)
             Assert.Equal("Logbook: " & restored, window.ToolStatus.Text)
-            Assert.Equal(ConnectionState.Open, AppHelpers.GetCacheValue().State)
+            Assert.Equal(ConnectionState.Open, AppHelpers.GetLogbookConnection().State)
         End Using
     End Sub
 
@@ -180,7 +180,7 @@ Public Class MainWindowTests
             Assert.Equal(book, Settings.Book)
             Assert.Equal({book, other}, {Settings.Recent1, Settings.Recent2})
             Assert.Equal("Logbook: " & book, window.ToolStatus.Text)
-            Assert.Equal(ConnectionState.Open, AppHelpers.GetCacheValue().State)
+            Assert.Equal(ConnectionState.Open, AppHelpers.GetLogbookConnection().State)
 
             ' A recent book that is gone: no new one is wanted, and the logbook (*.accdb) picked instead is opened.
             Dim picked As String = Path.ChangeExtension(other, ".accdb")
@@ -205,7 +205,7 @@ Public Class MainWindowTests
         AppHelpers.HostAssembly = asm35
         Dim airfields As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlServerCe.SqlCeConnection")
         FamilyBTests.NewDatabase("airports.sql", airfields)
-        AppHelpers.SetSessionValue(airfields)
+        AppHelpers.SetAirfieldsConnection(airfields)
         Using listener As New Net.HttpListener(), window = NewMainWindow()
             listener.Prefixes.Add("http://localhost:80/")
             listener.Start()
