@@ -33,11 +33,11 @@ Module AppHelpers
     Public ReportTitle As String
     Public ReportFooter As String
     Public DistanceArcMinutes As Long
-    Public HasEarlyResult As Boolean
-    Public LastWasAlternate As Boolean
-    Public PositiveCount As Long
-    Public NegativeCount As Long
-    Public AverageMinutes As Long
+    Public TakeOffByDay As Boolean
+    Public LandingByDay As Boolean
+    Public DayMinutes As Long
+    Public NightMinutes As Long
+    Public AverageSpeed As Long
     Public PrimaryColor As Color
     Public SecondaryColor As Color
     Public AuxiliaryText As String
@@ -253,10 +253,10 @@ Module AppHelpers
                 toLongitude = DegreesToRadians(toLongitude)
                 Dim arc As Double = 2.0 * Math.Asin(Math.Sqrt(Math.Pow(Math.Sin((fromLatitude - toLatitude) / 2.0), 2.0) + (Math.Cos(fromLatitude) * Math.Cos(toLatitude) * Math.Pow(Math.Sin((toLongitude - fromLongitude) / 2.0), 2.0))))
                 DistanceArcMinutes = CLng(((arc * 180.0) * 60.0) / Math.PI)
-                AverageMinutes = CLng((DistanceArcMinutes * 60) / durationMinutes)
+                AverageSpeed = CLng((DistanceArcMinutes * 60) / durationMinutes)
                 If isFiveMinuteStep Then stepSize = 5.0 / durationMinutes Else stepSize = 1.0 / durationMinutes
-                PositiveCount = 0
-                NegativeCount = 0
+                DayMinutes = 0
+                NightMinutes = 0
                 Do While currentMinute < (startMinute + durationMinutes)
                     If DistanceArcMinutes = 0 Then
                         pointLatitude = RadiansToDegrees(fromLatitude)
@@ -274,11 +274,11 @@ Module AppHelpers
                     If CalculationKind = StackGuard.cr(-1286708133) Then
                         riseText = CalculateSunEventTime(flightDate.Day, flightDate.Month, flightDate.Year, pointLatitude, pointLongitude, 96.0, True)
                         If riseText = StackGuard.cr(-1286676681) Then
-                            If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                            LastWasAlternate = False
+                            If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                            LandingByDay = False
                         ElseIf riseText = StackGuard.cr(-1286676712) Then
-                            If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                            LastWasAlternate = True
+                            If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                            LandingByDay = True
                         Else
                             riseText = Trim(riseText)
                             Dim textLength As Integer = riseText.Length
@@ -291,11 +291,11 @@ Module AppHelpers
                             setText = CalculateSunEventTime(flightDate.Day, flightDate.Month, flightDate.Year, pointLatitude, pointLongitude, 96.0, False)
                             setText = Trim(setText)
                             If setText = StackGuard.cr(-1286676681) Then
-                                If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                                LastWasAlternate = False
+                                If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                                LandingByDay = False
                             ElseIf setText = StackGuard.cr(-1286676712) Then
-                                If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                                LastWasAlternate = True
+                                If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                                LandingByDay = True
                             Else
                                 textLength = setText.Length
                                 separatorIndex = setText.IndexOf(StackGuard.cr(-1286658805))
@@ -310,29 +310,29 @@ Module AppHelpers
 
                                 If setMinutes > riseMinutes Then
                                     If timeOfDay > riseMinutes AndAlso timeOfDay < setMinutes Then
-                                        If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                                        LastWasAlternate = True
+                                        If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                                        LandingByDay = True
                                     Else
-                                        If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                                        LastWasAlternate = False
+                                        If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                                        LandingByDay = False
                                     End If
                                 ElseIf timeOfDay > riseMinutes OrElse timeOfDay < setMinutes Then
-                                    If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                                    LastWasAlternate = True
+                                    If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                                    LandingByDay = True
                                 Else
-                                    If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                                    LastWasAlternate = False
+                                    If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                                    LandingByDay = False
                                 End If
                             End If
                         End If
                     Else
                         riseText = CalculateSunEventTime(flightDate.Day, flightDate.Month, flightDate.Year, pointLatitude, pointLongitude, 90.83333, True)
                         If riseText = StackGuard.cr(-1286676681) Then
-                            If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                            LastWasAlternate = False
+                            If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                            LandingByDay = False
                         ElseIf riseText = StackGuard.cr(-1286676712) Then
-                            If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                            LastWasAlternate = True
+                            If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                            LandingByDay = True
                         Else
                             riseText = Trim(riseText)
                             Dim textLength As Integer = riseText.Length
@@ -357,27 +357,27 @@ Module AppHelpers
 
                             If setMinutes > riseMinutes Then
                                 If timeOfDay + 30 > riseMinutes AndAlso timeOfDay - 30 < setMinutes Then
-                                    If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                                    LastWasAlternate = True
+                                    If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                                    LandingByDay = True
                                 Else
-                                    If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                                    LastWasAlternate = False
+                                    If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                                    LandingByDay = False
                                 End If
                             ElseIf timeOfDay + 30 > riseMinutes OrElse timeOfDay - 30 < setMinutes Then
-                                If isFiveMinuteStep Then PositiveCount += 5 Else PositiveCount += 1
-                                LastWasAlternate = True
+                                If isFiveMinuteStep Then DayMinutes += 5 Else DayMinutes += 1
+                                LandingByDay = True
                             Else
-                                If isFiveMinuteStep Then NegativeCount += 5 Else NegativeCount += 1
-                                LastWasAlternate = False
+                                If isFiveMinuteStep Then NightMinutes += 5 Else NightMinutes += 1
+                                LandingByDay = False
                             End If
                         End If
                     End If
 
                     If fraction = 0 Then
-                        If PositiveCount > 0 Then
-                            HasEarlyResult = True
+                        If DayMinutes > 0 Then
+                            TakeOffByDay = True
                         Else
-                            HasEarlyResult = False
+                            TakeOffByDay = False
                         End If
                     End If
 

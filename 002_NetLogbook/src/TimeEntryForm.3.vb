@@ -379,10 +379,10 @@ Partial Public NotInheritable Class TimeEntryForm
             Dim latPIC As Double = 0, latDEPT As Double = 0
             Dim lonPIC As Double = 0, lonDEPT As Double = 0
 
-            ' Both place codes are needed. PositiveCount and NegativeCount are reset first, so
+            ' Both place codes are needed. DayMinutes and NightMinutes are reset first, so
             ' returning here leaves ShowTotals showing zero rather than earlier values.
-            AppHelpers.PositiveCount = 0
-            AppHelpers.NegativeCount = 0
+            AppHelpers.DayMinutes = 0
+            AppHelpers.NightMinutes = 0
             If String.IsNullOrEmpty(AppHelpers.ServerAddress) OrElse String.IsNullOrEmpty(AppHelpers.ApiUrl) Then
                 Return
             End If
@@ -403,8 +403,8 @@ Partial Public NotInheritable Class TimeEntryForm
             ' Minutes since midnight of the off-block time. For example, 14:35 gives 14 * 60 + 35
             ' = 875.
             Dim start_time As Long = ArrivalDatePicker.Value.Hour * 60 + ArrivalDatePicker.Value.Minute
-            AppHelpers.PositiveCount = 0
-            AppHelpers.NegativeCount = 0
+            AppHelpers.DayMinutes = 0
+            AppHelpers.NightMinutes = 0
 
             AppHelpers.CalculateTravelSunEvents(
                 latPIC,
@@ -434,15 +434,15 @@ Partial Public NotInheritable Class TimeEntryForm
         ' The shown total is the sum of the two counts, and each count is also shown on its own
         ' below.
         TimeLabel.Text = AppHelpers.FormatDecimalHours(
-            AppHelpers.PositiveCount +
-            AppHelpers.NegativeCount
+            AppHelpers.DayMinutes +
+            AppHelpers.NightMinutes
         )
-        TotalLabel.Text = String.Format(StackGuard.cr(-1286703970), AppHelpers.DistanceArcMinutes, AppHelpers.AverageMinutes)
+        TotalLabel.Text = String.Format(StackGuard.cr(-1286703970), AppHelpers.DistanceArcMinutes, AppHelpers.AverageSpeed)
 
         StatusLabel.Text = StackGuard.cr(-1286657304)
-        DateLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.PositiveCount)
+        DateLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.DayMinutes)
         SummaryLabel.Text = StackGuard.cr(-1286657507)
-        TitleLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.NegativeCount)
+        TitleLabel.Text = AppHelpers.FormatDecimalHours(AppHelpers.NightMinutes)
 
     End Sub
 

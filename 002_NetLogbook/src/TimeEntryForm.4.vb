@@ -16,21 +16,21 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub ResetBoundsAndDisable(sender As Object, e As EventArgs) Handles TimeRowButton0.Click
-        BeginFlightTimeBox.Mins = AppHelpers.PositiveCount
-        ToV6TimeBox.Mins = AppHelpers.NegativeCount
+        BeginFlightTimeBox.Mins = AppHelpers.DayMinutes
+        ToV6TimeBox.Mins = AppHelpers.NightMinutes
         DepartureBlockTimeBox.Mins = 0
         PreFlightTimeBox.Mins = 0
 
         ' The pending boxes take the same counters, but only when option 15 is set. This must run
         ' before the counters are zeroed.
         If AppHelpers.OptionValues(15) <> 0 Then
-            ToFlightTimeBox.Mins = AppHelpers.PositiveCount
-            EndFlightTimeBox.Mins = AppHelpers.NegativeCount
+            ToFlightTimeBox.Mins = AppHelpers.DayMinutes
+            EndFlightTimeBox.Mins = AppHelpers.NightMinutes
             TimeRowButton4.Enabled = False
         End If
 
-        AppHelpers.PositiveCount = 0
-        AppHelpers.NegativeCount = 0
+        AppHelpers.DayMinutes = 0
+        AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
             ' ServerAddress holds the key from the first lookup and ApiUrl the key from the
@@ -48,14 +48,14 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub ApplyCurrentBounds(sender As Object, e As EventArgs) Handles TimeRowButton1.Click
-        PostFlightTimeBox.Mins = AppHelpers.PositiveCount
-        ToV8TimeBox.Mins = AppHelpers.NegativeCount
+        PostFlightTimeBox.Mins = AppHelpers.DayMinutes
+        ToV8TimeBox.Mins = AppHelpers.NightMinutes
         ' The counters are consumed once, so a later handler does not apply the same values again.
-        AppHelpers.PositiveCount = 0
-        AppHelpers.NegativeCount = 0
+        AppHelpers.DayMinutes = 0
+        AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(11) <> 0 Then
-            If AppHelpers.HasEarlyResult Then
+            If AppHelpers.TakeOffByDay Then
                 NightBox.Text = StackGuard.cr(-1286650131)
             Else
                 IdBox.Text = StackGuard.cr(-1286650131)
@@ -63,7 +63,7 @@ Partial Public NotInheritable Class TimeEntryForm
         End If
 
         If AppHelpers.OptionValues(12) <> 0 Then
-            If AppHelpers.LastWasAlternate Then
+            If AppHelpers.LandingByDay Then
                 NameBox.Text = StackGuard.cr(-1286650131)
             Else
                 CodeBox.Text = StackGuard.cr(-1286650131)
@@ -98,12 +98,12 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' counters and the first pair is cleared.
     ''' </summary>
     Private Sub ApplySecondBounds(sender As Object, e As EventArgs) Handles TimeRowButton2.Click
-        DepartureBlockTimeBox.Mins = AppHelpers.PositiveCount
-        PreFlightTimeBox.Mins = AppHelpers.NegativeCount
+        DepartureBlockTimeBox.Mins = AppHelpers.DayMinutes
+        PreFlightTimeBox.Mins = AppHelpers.NightMinutes
         BeginFlightTimeBox.Mins = 0
         ToV6TimeBox.Mins = 0
-        AppHelpers.PositiveCount = 0
-        AppHelpers.NegativeCount = 0
+        AppHelpers.DayMinutes = 0
+        AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
             If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
@@ -119,10 +119,10 @@ Partial Public NotInheritable Class TimeEntryForm
     End Sub
 
     Private Sub ApplyLastBounds(sender As Object, e As EventArgs) Handles TimeRowButton3.Click
-        ArrivalBlockTimeBox.Mins = AppHelpers.PositiveCount
-        CrewTimeBox.Mins = AppHelpers.NegativeCount
-        AppHelpers.PositiveCount = 0
-        AppHelpers.NegativeCount = 0
+        ArrivalBlockTimeBox.Mins = AppHelpers.DayMinutes
+        CrewTimeBox.Mins = AppHelpers.NightMinutes
+        AppHelpers.DayMinutes = 0
+        AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
             If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
@@ -142,12 +142,12 @@ Partial Public NotInheritable Class TimeEntryForm
     ''' into the pending box.
     ''' </summary>
     Private Sub ApplyPendingBounds(sender As Object, e As EventArgs) Handles TimeRowButton4.Click
-        If AppHelpers.PositiveCount <> 0 Then
-            ToFlightTimeBox.Mins = AppHelpers.PositiveCount
-            BeginFlightTimeBox.Mins = AppHelpers.PositiveCount
+        If AppHelpers.DayMinutes <> 0 Then
+            ToFlightTimeBox.Mins = AppHelpers.DayMinutes
+            BeginFlightTimeBox.Mins = AppHelpers.DayMinutes
 
             If AppHelpers.OptionValues(11) <> 0 Then
-                If AppHelpers.HasEarlyResult Then
+                If AppHelpers.TakeOffByDay Then
                     NightBox.Text = StackGuard.cr(-1286650131)
                 Else
                     IdBox.Text = StackGuard.cr(-1286650131)
@@ -155,7 +155,7 @@ Partial Public NotInheritable Class TimeEntryForm
             End If
 
             If AppHelpers.OptionValues(12) <> 0 Then
-                If AppHelpers.LastWasAlternate Then
+                If AppHelpers.LandingByDay Then
                     NameBox.Text = StackGuard.cr(-1286650131)
                 Else
                     CodeBox.Text = StackGuard.cr(-1286650131)
@@ -177,17 +177,17 @@ Partial Public NotInheritable Class TimeEntryForm
             TimeRowButton1.Enabled = False
             TimeRowButton2.Enabled = False
             TimeRowButton3.Enabled = False
-            AppHelpers.PositiveCount = 0
+            AppHelpers.DayMinutes = 0
         Else
             ToFlightTimeBox.Mins = BeginFlightTimeBox.Mins
         End If
 
-        If AppHelpers.NegativeCount <> 0 Then
-            EndFlightTimeBox.Mins = AppHelpers.NegativeCount
-            ToV6TimeBox.Mins = AppHelpers.NegativeCount
+        If AppHelpers.NightMinutes <> 0 Then
+            EndFlightTimeBox.Mins = AppHelpers.NightMinutes
+            ToV6TimeBox.Mins = AppHelpers.NightMinutes
 
             If AppHelpers.OptionValues(11) <> 0 Then
-                If AppHelpers.HasEarlyResult Then
+                If AppHelpers.TakeOffByDay Then
                     NightBox.Text = StackGuard.cr(-1286650131)
                 Else
                     IdBox.Text = StackGuard.cr(-1286650131)
@@ -195,7 +195,7 @@ Partial Public NotInheritable Class TimeEntryForm
             End If
 
             If AppHelpers.OptionValues(12) <> 0 Then
-                If AppHelpers.LastWasAlternate Then
+                If AppHelpers.LandingByDay Then
                     NameBox.Text = StackGuard.cr(-1286650131)
                 Else
                     CodeBox.Text = StackGuard.cr(-1286650131)
@@ -217,7 +217,7 @@ Partial Public NotInheritable Class TimeEntryForm
             TimeRowButton1.Enabled = False
             TimeRowButton2.Enabled = False
             TimeRowButton3.Enabled = False
-            AppHelpers.NegativeCount = 0
+            AppHelpers.NightMinutes = 0
         Else
             EndFlightTimeBox.Mins = ToV6TimeBox.Mins
         End If
@@ -452,7 +452,7 @@ Partial Public NotInheritable Class TimeEntryForm
         ApplyButton.Enabled = False
 
         If AppHelpers.OptionValues(11) <> 0 Then
-            If AppHelpers.HasEarlyResult Then
+            If AppHelpers.TakeOffByDay Then
                 NightBox.Text = StackGuard.cr(-1286650131)
             Else
                 IdBox.Text = StackGuard.cr(-1286650131)
@@ -460,7 +460,7 @@ Partial Public NotInheritable Class TimeEntryForm
         End If
 
         If AppHelpers.OptionValues(12) <> 0 Then
-            If AppHelpers.LastWasAlternate Then
+            If AppHelpers.LandingByDay Then
                 NameBox.Text = StackGuard.cr(-1286650131)
             Else
                 CodeBox.Text = StackGuard.cr(-1286650131)

@@ -20,18 +20,18 @@ Public Module logbookMod
     ' Results of DayNight: the program keeps them in AppHelpers under the names of CalculateTravelSunEvents.
     Public Property gDay As Long
         Get
-            Return PositiveCount
+            Return DayMinutes
         End Get
         Set(ByVal value As Long)
-            PositiveCount = value
+            DayMinutes = value
         End Set
     End Property
     Public Property gNight As Long
         Get
-            Return NegativeCount
+            Return NightMinutes
         End Get
         Set(ByVal value As Long)
-            NegativeCount = value
+            NightMinutes = value
         End Set
     End Property
     Public ReadOnly Property gGCdist As Long
@@ -41,17 +41,17 @@ Public Module logbookMod
     End Property
     Public ReadOnly Property gSpeed As Long
         Get
-            Return AverageMinutes
+            Return AverageSpeed
         End Get
     End Property
     Public ReadOnly Property gTOday As Boolean
         Get
-            Return HasEarlyResult
+            Return TakeOffByDay
         End Get
     End Property
     Public ReadOnly Property gLAday As Boolean
         Get
-            Return LastWasAlternate
+            Return LandingByDay
         End Get
     End Property
 

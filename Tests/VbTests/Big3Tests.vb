@@ -35,11 +35,11 @@ Public Class Big3Tests
             screen.UndoButton.PerformClick()
             Assert.True(screen.TimeRowButton0.Enabled)
             screen.DepartureBlockTimeBox.Mins = 40
-            AppHelpers.PositiveCount = 95 : AppHelpers.NegativeCount = 25
+            AppHelpers.DayMinutes = 95 : AppHelpers.NightMinutes = 25
             AppHelpers.OptionValues(14) = 0 : AppHelpers.OptionValues(15) = 0
             screen.TimeRowButton0.PerformClick()
             Assert.Equal({95L, 25L, 0L}, {screen.BeginFlightTimeBox.Mins, screen.ToV6TimeBox.Mins, screen.DepartureBlockTimeBox.Mins})
-            Assert.Equal({0L, 0L}, {AppHelpers.PositiveCount, AppHelpers.NegativeCount})
+            Assert.Equal({0L, 0L}, {AppHelpers.DayMinutes, AppHelpers.NightMinutes})
             Assert.False(screen.TimeRowButton1.Enabled)
         End Using
     End Sub
@@ -50,7 +50,7 @@ Public Class Big3Tests
         Using screen = NewFlightScreen()
             screen.UndoButton.PerformClick()
             screen.BeginFlightTimeBox.Mins = 60 : screen.ToV6TimeBox.Mins = 0
-            AppHelpers.PositiveCount = 0 : AppHelpers.NegativeCount = 30
+            AppHelpers.DayMinutes = 0 : AppHelpers.NightMinutes = 30
             AppHelpers.OptionValues(11) = 0 : AppHelpers.OptionValues(12) = 0 : AppHelpers.OptionValues(13) = 0 : AppHelpers.OptionValues(14) = 0
             screen.TimeRowButton4.PerformClick()
             Assert.Equal({60L, 30L, 30L}, {screen.ToFlightTimeBox.Mins, screen.EndFlightTimeBox.Mins, screen.ToV6TimeBox.Mins})
