@@ -57,7 +57,7 @@ Public NotInheritable Class AirfieldEditor
 
 
     Private Sub BtnOK_Click(sender As Object, e As System.EventArgs) Handles OkButton.Click
-        AppHelpers.RiseLabel = NameTextBox.Text
+        AppHelpers.PickedAirfield = NameTextBox.Text
         Me.Close()
     End Sub
 
@@ -124,8 +124,8 @@ Public NotInheritable Class AirfieldEditor
 
         ' Padding to four digits keeps text order equal to numeric order up to 9999. For example,
         ' 8 becomes "NEW0008".
-        AppHelpers.TimeZoneName = "NEW" & Format(nextNumber, "0000")
-        new_row("Other") = AppHelpers.TimeZoneName
+        AppHelpers.PickedAirfieldKey = "NEW" & Format(nextNumber, "0000")
+        new_row("Other") = AppHelpers.PickedAirfieldKey
 
         AirfieldData.Tables("Airports").Rows.Add(new_row)
 
@@ -139,7 +139,7 @@ Public NotInheritable Class AirfieldEditor
         Dim pox As Int32 = 0
         ' This loop relies on the refill returning the row just inserted. If no row has this key,
         ' the index runs past the last row.
-        While (AppHelpers.TimeZoneName <> AirfieldData.Tables("Airports").Rows(pox)("Other"))
+        While (AppHelpers.PickedAirfieldKey <> AirfieldData.Tables("Airports").Rows(pox)("Other"))
             pox += 1
         End While
         Me.BindingContext(Me.AirfieldData.Tables("Airports")).Position = pox
@@ -271,11 +271,11 @@ Public NotInheritable Class AirfieldEditor
         adapterObject.FillSchema(AirfieldData, SchemaType.Source, "Airports")
         adapterObject.Fill(AirfieldData, "Airports")
 
-        ' A non-empty TimeZoneName preselects the row with that key. If FindIndex returns -1, the
+        ' A non-empty PickedAirfieldKey preselects the row with that key. If FindIndex returns -1, the
         ' position is left unchanged.
-        If AppHelpers.TimeZoneName.Length <> 0 Then
+        If AppHelpers.PickedAirfieldKey.Length <> 0 Then
             Dim util As List(Of DataRow) = AirfieldData.Tables("Airports").Rows.Cast(Of DataRow)().ToList
-            Dim fRow As Int32 = util.FindIndex(Function(uRow) uRow.Item("Other").Equals(AppHelpers.TimeZoneName))
+            Dim fRow As Int32 = util.FindIndex(Function(uRow) uRow.Item("Other").Equals(AppHelpers.PickedAirfieldKey))
             If fRow >= 0 Then
                 Me.BindingContext(Me.AirfieldData.Tables("Airports")).Position = fRow
             End If
@@ -284,7 +284,7 @@ Public NotInheritable Class AirfieldEditor
 
 
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles backgroundWorker1.RunWorkerCompleted
-        If (AppHelpers.TimeZoneName.Length = 0) Then
+        If (AppHelpers.PickedAirfieldKey.Length = 0) Then
             ' With no preselected key, the dialog starts by creating a new record.
             Me.AddButton.PerformClick()
         Else

@@ -23,15 +23,15 @@ Module AppHelpers
     Public LicenseKey As String
     Public LicenseStatus As String
     Public Latitude, Longitude As Double
-    Public RiseLabel As String
+    Public PickedAirfield As String
     Public SetLabel As String
     Public CityName As String
     Public CountryName As String
-    Public TimeZoneName As String
-    Public ServerAddress As String
-    Public ApiUrl As String
+    Public PickedAirfieldKey As String
+    Public FromAirfieldKey As String
+    Public ToAirfieldKey As String
     Public ReportTitle As String
-    Public ReportFooter As String
+    Public PickedAirfieldName As String
     Public DistanceArcMinutes As Long
     Public TakeOffByDay As Boolean
     Public LandingByDay As Boolean

@@ -2,8 +2,8 @@
 ''' Written for its callers (SunTimesForm, OptionsForm, TimeEntryForm, MainForm2): no file declared
 ''' it. Picks an airfield from the Airports table of the airfields connection, by name or, with SCC
 ''' checked, by code, starting with the text of TextBox32. OK hands the choice back the way the
-''' callers read it: RiseLabel the code, ReportFooter the name, TimeZoneName the key (as
-''' AirfieldEditor), Latitude and Longitude. Closing without a choice leaves RiseLabel "Cndl" for the
+''' callers read it: PickedAirfield the code, PickedAirfieldName the name, PickedAirfieldKey the key (as
+''' AirfieldEditor), Latitude and Longitude. Closing without a choice leaves PickedAirfield "Cndl" for the
 ''' modal callers (OptionsForm) and "RecDesign", which stops SunTimesForm's polling, when modeless.
 ''' </summary>
 Public Class EditDialog
@@ -45,11 +45,11 @@ Public Class EditDialog
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click, AirfieldList.DoubleClick
         If AirfieldList.SelectedIndex < 0 Then Return
         Dim row As DataRow = airfields.Rows(AirfieldList.SelectedIndex)
-        AppHelpers.ReportFooter = row("AirfieldName") & String.Empty
-        AppHelpers.TimeZoneName = row("Other") & String.Empty
+        AppHelpers.PickedAirfieldName = row("AirfieldName") & String.Empty
+        AppHelpers.PickedAirfieldKey = row("Other") & String.Empty
         AppHelpers.Latitude = CDbl(row("LatD"))
         AppHelpers.Longitude = CDbl(row("LonD"))
-        AppHelpers.RiseLabel = row("Name") & String.Empty
+        AppHelpers.PickedAirfield = row("Name") & String.Empty
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
@@ -59,6 +59,6 @@ Public Class EditDialog
     End Sub
 
     Private Sub EditDialog_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If Me.DialogResult <> DialogResult.OK Then AppHelpers.RiseLabel = If(Me.Modal, "Cndl", "RecDesign")
+        If Me.DialogResult <> DialogResult.OK Then AppHelpers.PickedAirfield = If(Me.Modal, "Cndl", "RecDesign")
     End Sub
 End Class

@@ -308,10 +308,10 @@ Partial Public NotInheritable Class OptionsForm
         Dim dialog As New EditDialog()
         dialog.ShowDialog()
 
-        ' When RiseLabel is "Cndl" the text box keeps its value, but LabelTexts(5) takes
-        ' TimeZoneName either way and is later saved as FromID.
-        If AppHelpers.RiseLabel <> "Cndl" Then UpperPathTextBox.Text = AppHelpers.RiseLabel
-        AppHelpers.LabelTexts(5) = AppHelpers.TimeZoneName
+        ' When PickedAirfield is "Cndl" the text box keeps its value, but LabelTexts(5) takes
+        ' PickedAirfieldKey either way and is later saved as FromID.
+        If AppHelpers.PickedAirfield <> "Cndl" Then UpperPathTextBox.Text = AppHelpers.PickedAirfield
+        AppHelpers.LabelTexts(5) = AppHelpers.PickedAirfieldKey
     End Sub
 
     Private Sub PickToId(ByVal sender As Object, ByVal e As EventArgs) Handles LowerPickButton.Click
@@ -319,8 +319,8 @@ Partial Public NotInheritable Class OptionsForm
         dialog.ShowDialog()
 
         ' As in PickFromId, "Cndl" leaves the text box unchanged while LabelTexts(6) is still set.
-        If AppHelpers.RiseLabel <> "Cndl" Then LowerPathTextBox.Text = AppHelpers.RiseLabel
-        AppHelpers.LabelTexts(6) = AppHelpers.TimeZoneName
+        If AppHelpers.PickedAirfield <> "Cndl" Then LowerPathTextBox.Text = AppHelpers.PickedAirfield
+        AppHelpers.LabelTexts(6) = AppHelpers.PickedAirfieldKey
     End Sub
 
     Private Sub ToggleNumberBox(ByVal sender As Object, ByVal e As EventArgs) Handles ShowAircraftTypeCheck.CheckedChanged

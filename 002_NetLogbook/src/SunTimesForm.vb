@@ -14,7 +14,7 @@ Public NotInheritable Class SunTimesForm
     Private Sub DetailsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailsButton.Click
         ' Cleared before the dialog opens so the timer only reacts to a value the dialog sets
         ' afterwards.
-        AppHelpers.RiseLabel = String.Empty
+        AppHelpers.PickedAirfield = String.Empty
         Dim newMap As New EditDialog
         newMap.Show()
         UpdateTimer.Enabled = True
@@ -113,15 +113,15 @@ Public NotInheritable Class SunTimesForm
     Private Sub TimerSunRise_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
         ' "RecDesign" stops polling without taking a position; any other non-empty value is
         ' applied once.
-        If AppHelpers.RiseLabel = "RecDesign" Then
-            AppHelpers.RiseLabel = String.Empty
+        If AppHelpers.PickedAirfield = "RecDesign" Then
+            AppHelpers.PickedAirfield = String.Empty
             Me.UpdateTimer.Enabled = False
         End If
-        If AppHelpers.RiseLabel <> String.Empty Then
+        If AppHelpers.PickedAirfield <> String.Empty Then
             Me.UpdateTimer.Enabled = False
             Me.LatitudeInput.Degrees = AppHelpers.Latitude
             Me.LongitudeInput.Degrees = AppHelpers.Longitude
-            Me.Text = "Sunrise: " & AppHelpers.RiseLabel
+            Me.Text = "Sunrise: " & AppHelpers.PickedAirfield
             Me.ComputeButton.PerformClick()
         End If
     End Sub

@@ -138,27 +138,27 @@ Partial Public NotInheritable Class TimeEntryForm
     Private Sub EditFirstValue(ByVal sender As Object, ByVal e As EventArgs) Handles PrintButton.Click
         Dim dialog As New EditDialog
         dialog.ShowDialog()
-        ' The description is replaced only when RiseLabel differs from the compared string, but
-        ' ServerAddress is overwritten in every case.
-        If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
-            Me.DescriptionBox.Text = AppHelpers.ReportFooter
+        ' The description is replaced only when PickedAirfield differs from the compared string, but
+        ' FromAirfieldKey is overwritten in every case.
+        If AppHelpers.PickedAirfield <> StackGuard.GetString(-1286653321) Then
+            Me.DescriptionBox.Text = AppHelpers.PickedAirfieldName
         End If
 
-        ' ServerAddress stays paired with the description text; SaveNewRecord writes the two
+        ' FromAirfieldKey stays paired with the description text; SaveNewRecord writes the two
         ' together.
-        AppHelpers.ServerAddress = AppHelpers.TimeZoneName
+        AppHelpers.FromAirfieldKey = AppHelpers.PickedAirfieldKey
 
     End Sub
 
     Private Sub EditSecondValue(ByVal sender As Object, ByVal e As EventArgs) Handles NextButton.Click
         Dim dialog As New EditDialog
         dialog.ShowDialog()
-        If AppHelpers.RiseLabel <> StackGuard.GetString(-1286653321) Then
-            Me.ReferenceBox.Text = AppHelpers.ReportFooter
+        If AppHelpers.PickedAirfield <> StackGuard.GetString(-1286653321) Then
+            Me.ReferenceBox.Text = AppHelpers.PickedAirfieldName
         End If
 
-        ' ApiUrl stays paired with the detail text in the same way.
-        AppHelpers.ApiUrl = AppHelpers.TimeZoneName
+        ' ToAirfieldKey stays paired with the detail text in the same way.
+        AppHelpers.ToAirfieldKey = AppHelpers.PickedAirfieldKey
     End Sub
 
     Private Sub SelectProfile(ByVal sender As Object, ByVal e As EventArgs) Handles ExportButton.Click
@@ -266,25 +266,25 @@ Partial Public NotInheritable Class TimeEntryForm
             If AppHelpers.OptionValues(2) = 0 Then srow(StackGuard.GetString(-1286645702)) = AppHelpers.LabelTexts(1) Else srow(StackGuard.GetString(-1286645702)) = _entryCode
             If AppHelpers.OptionValues(3) = 0 Then srow(StackGuard.GetString(-1286645707)) = AppHelpers.LabelTexts(2) Else srow(StackGuard.GetString(-1286645707)) = _entryName
             ' Under option 6 the detail and note go to swapped columns. Each text still travels
-            ' with its own value: the note with ServerAddress and the detail with ApiUrl.
+            ' with its own value: the note with FromAirfieldKey and the detail with ToAirfieldKey.
             If AppHelpers.OptionValues(6) = -1 Then
 
 
                 srow(StackGuard.GetString(-1286644892)) = _entryDetail
-                srow(StackGuard.GetString(-1286645621)) = AppHelpers.ApiUrl.ToString
+                srow(StackGuard.GetString(-1286645621)) = AppHelpers.ToAirfieldKey.ToString
 
 
                 srow(StackGuard.GetString(-1286645626)) = _entryNote
-                srow(StackGuard.GetString(-1286645589)) = AppHelpers.ServerAddress.ToString
+                srow(StackGuard.GetString(-1286645589)) = AppHelpers.FromAirfieldKey.ToString
 
 
             Else
                 If AppHelpers.OptionValues(4) = 0 Then srow(StackGuard.GetString(-1286644892)) = AppHelpers.LabelTexts(3) Else srow(StackGuard.GetString(-1286644892)) = _entryNote
-                If AppHelpers.OptionValues(4) = 0 Then srow(StackGuard.GetString(-1286645621)) = AppHelpers.LabelTexts(5).ToString Else srow(StackGuard.GetString(-1286645621)) = AppHelpers.ServerAddress.ToString
+                If AppHelpers.OptionValues(4) = 0 Then srow(StackGuard.GetString(-1286645621)) = AppHelpers.LabelTexts(5).ToString Else srow(StackGuard.GetString(-1286645621)) = AppHelpers.FromAirfieldKey.ToString
 
 
                 If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645626)) = AppHelpers.LabelTexts(4) Else srow(StackGuard.GetString(-1286645626)) = _entryDetail
-                If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645589)) = AppHelpers.LabelTexts(6).ToString Else srow(StackGuard.GetString(-1286645589)) = AppHelpers.ApiUrl.ToString
+                If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645589)) = AppHelpers.LabelTexts(6).ToString Else srow(StackGuard.GetString(-1286645589)) = AppHelpers.ToAirfieldKey.ToString
             End If
 
 

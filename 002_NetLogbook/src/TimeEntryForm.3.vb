@@ -20,8 +20,8 @@ Partial Public NotInheritable Class TimeEntryForm
                 ' These two AppHelpers values are not bound to controls. They carry the row's
                 ' place codes to ComputeTotals and SwapEntries, so they must be loaded and cleared
                 ' together with the text boxes.
-                AppHelpers.ServerAddress = If(IsDBNull(row(StackGuard.cr(-1286645621))) = False, row(StackGuard.cr(-1286645621)).ToString, String.Empty)
-                AppHelpers.ApiUrl = If(IsDBNull(row(StackGuard.cr(-1286645589))) = False, row(StackGuard.cr(-1286645589)).ToString, String.Empty)
+                AppHelpers.FromAirfieldKey = If(IsDBNull(row(StackGuard.cr(-1286645621))) = False, row(StackGuard.cr(-1286645621)).ToString, String.Empty)
+                AppHelpers.ToAirfieldKey = If(IsDBNull(row(StackGuard.cr(-1286645589))) = False, row(StackGuard.cr(-1286645589)).ToString, String.Empty)
                 ' Off-block time reads the same column as the date picker on the line that loads
                 ' DateTimePicker.
                 ArrivalDatePicker.Value = If(IsDBNull(row(StackGuard.cr(-1286644879))) = False, Convert.ToDateTime(row(StackGuard.cr(-1286644879))), Now)
@@ -49,8 +49,8 @@ Partial Public NotInheritable Class TimeEntryForm
                 ' The position shown is 1-based. For example, index 0 in a 12-row table shows 1
                 ' and 12.
                 SearchTextBox.Text = String.Format(StackGuard.cr(-1286703324), index + 1, Me.BindingContext(_bookingData.Tables(StackGuard.cr(-1286651979))).Count)
-                HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
-                PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
+                HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.FromAirfieldKey))
+                PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ToAirfieldKey))
 
             Else
 
@@ -66,8 +66,8 @@ Partial Public NotInheritable Class TimeEntryForm
                     EndTextBox.Text = String.Empty
                     DescriptionBox.Text = String.Empty
                     ReferenceBox.Text = String.Empty
-                    AppHelpers.ServerAddress = String.Empty
-                    AppHelpers.ApiUrl = String.Empty
+                    AppHelpers.FromAirfieldKey = String.Empty
+                    AppHelpers.ToAirfieldKey = String.Empty
 
                     ' Round-tripping through the short date string drops the time part, which
                     ' leaves midnight of the shown date.
@@ -282,8 +282,8 @@ Partial Public NotInheritable Class TimeEntryForm
 
         SaveCurrentRow()
 
-        HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
-        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
+        HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.FromAirfieldKey))
+        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ToAirfieldKey))
 
         ' Runs last so the edit controls are locked and the report is refreshed only after the row
         ' has been saved.
@@ -313,8 +313,8 @@ Partial Public NotInheritable Class TimeEntryForm
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286657528)) = EndTextBox.Text & ""
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644892)) = DescriptionBox.Text & ""
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645626)) = ReferenceBox.Text & ""
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645621)) = AppHelpers.ServerAddress
-            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645589)) = AppHelpers.ApiUrl
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645621)) = AppHelpers.FromAirfieldKey
+            _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645589)) = AppHelpers.ToAirfieldKey
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644879)) = ArrivalDatePicker.Value
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286645615)) = ArrivalTimePicker.Value
             _bookingData.Tables(StackGuard.cr(-1286651979)).Rows(.Position)(StackGuard.cr(-1286644816)) = BeginFlightTimeBox.Mins
@@ -383,12 +383,12 @@ Partial Public NotInheritable Class TimeEntryForm
             ' returning here leaves ShowTotals showing zero rather than earlier values.
             AppHelpers.DayMinutes = 0
             AppHelpers.NightMinutes = 0
-            If String.IsNullOrEmpty(AppHelpers.ServerAddress) OrElse String.IsNullOrEmpty(AppHelpers.ApiUrl) Then
+            If String.IsNullOrEmpty(AppHelpers.FromAirfieldKey) OrElse String.IsNullOrEmpty(AppHelpers.ToAirfieldKey) Then
                 Return
             End If
 
-            LookupCoordinates(AppHelpers.ServerAddress, latPIC, lonPIC)
-            LookupCoordinates(AppHelpers.ApiUrl, latDEPT, lonDEPT)
+            LookupCoordinates(AppHelpers.FromAirfieldKey, latPIC, lonPIC)
+            LookupCoordinates(AppHelpers.ToAirfieldKey, latDEPT, lonDEPT)
 
             Dim difference As TimeSpan = ArrivalTimePicker.Value - ArrivalDatePicker.Value
             ' Convert.ToInt32 rounds to the nearest whole minute, with halves going to the even
@@ -487,12 +487,12 @@ Partial Public NotInheritable Class TimeEntryForm
         DescriptionBox.Text = ReferenceBox.Text
         ReferenceBox.Text = tmp
 
-        tmp = AppHelpers.ServerAddress
-        AppHelpers.ServerAddress = AppHelpers.ApiUrl
-        AppHelpers.ApiUrl = tmp
+        tmp = AppHelpers.FromAirfieldKey
+        AppHelpers.FromAirfieldKey = AppHelpers.ToAirfieldKey
+        AppHelpers.ToAirfieldKey = tmp
 
-        HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
-        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
+        HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.FromAirfieldKey))
+        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ToAirfieldKey))
 
         RefreshTimer.Enabled = True
     End Sub

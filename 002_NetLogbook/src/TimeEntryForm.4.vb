@@ -5,13 +5,13 @@ Partial Public NotInheritable Class TimeEntryForm
     Inherits Form
 
     ''' <summary>
-    ''' Both lookups now point at the same key. With ApiUrl equal to ServerAddress, the option 14
+    ''' Both lookups now point at the same key. With ToAirfieldKey equal to FromAirfieldKey, the option 14
     ''' checks below skip updating NightTimeBox2.
     ''' </summary>
     Private Sub SyncFirstSelection(sender As Object, e As EventArgs) Handles HelpButton.Click
         ReferenceBox.Text = DescriptionBox.Text
-        AppHelpers.ApiUrl = AppHelpers.ServerAddress
-        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
+        AppHelpers.ToAirfieldKey = AppHelpers.FromAirfieldKey
+        PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ToAirfieldKey))
         RefreshTimer.Enabled = True
     End Sub
 
@@ -33,9 +33,9 @@ Partial Public NotInheritable Class TimeEntryForm
         AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
-            ' ServerAddress holds the key from the first lookup and ApiUrl the key from the
+            ' FromAirfieldKey holds the key from the first lookup and ToAirfieldKey the key from the
             ' second. The total is only written when the two keys differ.
-            If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
+            If AppHelpers.FromAirfieldKey <> AppHelpers.ToAirfieldKey Then
                 NightTimeBox2.Mins = _currentTotal
             End If
         End If
@@ -77,7 +77,7 @@ Partial Public NotInheritable Class TimeEntryForm
         End If
 
         If AppHelpers.OptionValues(14) <> 0 Then
-            If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
+            If AppHelpers.FromAirfieldKey <> AppHelpers.ToAirfieldKey Then
                 NightTimeBox2.Mins = _currentTotal
             End If
         End If
@@ -106,7 +106,7 @@ Partial Public NotInheritable Class TimeEntryForm
         AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
-            If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
+            If AppHelpers.FromAirfieldKey <> AppHelpers.ToAirfieldKey Then
                 NightTimeBox2.Mins = _currentTotal
             End If
         End If
@@ -125,7 +125,7 @@ Partial Public NotInheritable Class TimeEntryForm
         AppHelpers.NightMinutes = 0
 
         If AppHelpers.OptionValues(14) <> 0 Then
-            If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
+            If AppHelpers.FromAirfieldKey <> AppHelpers.ToAirfieldKey Then
                 NightTimeBox2.Mins = _currentTotal
             End If
         End If
@@ -167,7 +167,7 @@ Partial Public NotInheritable Class TimeEntryForm
             End If
 
             If AppHelpers.OptionValues(14) <> 0 Then
-                If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
+                If AppHelpers.FromAirfieldKey <> AppHelpers.ToAirfieldKey Then
                     NightTimeBox2.Mins = _currentTotal
                 End If
             End If
@@ -207,7 +207,7 @@ Partial Public NotInheritable Class TimeEntryForm
             End If
 
             If AppHelpers.OptionValues(14) <> 0 Then
-                If AppHelpers.ServerAddress <> AppHelpers.ApiUrl Then
+                If AppHelpers.FromAirfieldKey <> AppHelpers.ToAirfieldKey Then
                     NightTimeBox2.Mins = _currentTotal
                 End If
             End If
@@ -332,9 +332,9 @@ Partial Public NotInheritable Class TimeEntryForm
         ' Copying only happens when the last query, including the one run after the edit dialog,
         ' returned rows. Otherwise the AppHelpers values keep their earlier contents.
         If _placeData.Tables(0).Rows.Count > 0 Then
-            AppHelpers.RiseLabel = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286659568)).ToString.Trim
-            AppHelpers.ReportFooter = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286653030)).ToString.Trim
-            AppHelpers.TimeZoneName = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286653034)).ToString.Trim
+            AppHelpers.PickedAirfield = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286659568)).ToString.Trim
+            AppHelpers.PickedAirfieldName = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286653030)).ToString.Trim
+            AppHelpers.PickedAirfieldKey = _placeData.Tables(0).Rows(0)(StackGuard.cr(-1286653034)).ToString.Trim
         End If
     End Sub
 
@@ -358,22 +358,22 @@ Partial Public NotInheritable Class TimeEntryForm
         dialog.SCC.Checked = True
         dialog.TextBox32.Text = searchText
         dialog.ShowDialog()
-        ' This re-queries with the current TimeZoneName so that _placeData holds a row for
+        ' This re-queries with the current PickedAirfieldKey so that _placeData holds a row for
         ' LookupWorker to copy.
-        TryExecuteQuery(StackGuard.cr(-1286653034), AppHelpers.TimeZoneName)
+        TryExecuteQuery(StackGuard.cr(-1286653034), AppHelpers.PickedAirfieldKey)
     End Sub
 
     Private Sub ShowLookupResults(sender As Object, e As RunWorkerCompletedEventArgs) Handles LoadWorker.RunWorkerCompleted
-        ' _firstComboActive decides which box and which key, ServerAddress or ApiUrl, receives the
+        ' _firstComboActive decides which box and which key, FromAirfieldKey or ToAirfieldKey, receives the
         ' result.
         If _firstComboActive Then
-            DescriptionBox.Text = AppHelpers.ReportFooter
-            AppHelpers.ServerAddress = AppHelpers.TimeZoneName
-            HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.ServerAddress))
+            DescriptionBox.Text = AppHelpers.PickedAirfieldName
+            AppHelpers.FromAirfieldKey = AppHelpers.PickedAirfieldKey
+            HelpToolTip.SetToolTip(DescriptionBox, BuildDetailText(AppHelpers.FromAirfieldKey))
         Else
-            ReferenceBox.Text = AppHelpers.ReportFooter
-            AppHelpers.ApiUrl = AppHelpers.TimeZoneName
-            PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ApiUrl))
+            ReferenceBox.Text = AppHelpers.PickedAirfieldName
+            AppHelpers.ToAirfieldKey = AppHelpers.PickedAirfieldKey
+            PlaneToolTip.SetToolTip(ReferenceBox, BuildDetailText(AppHelpers.ToAirfieldKey))
         End If
         RefreshTimer.Enabled = True
     End Sub

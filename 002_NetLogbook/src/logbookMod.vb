@@ -61,26 +61,26 @@ Public Module logbookMod
     ' SunTimesForm keep them in AppHelpers. gid is the ident of an airfield the editor has added.
     Public Property gafldID As String
         Get
-            Return TimeZoneName
+            Return PickedAirfieldKey
         End Get
         Set(ByVal value As String)
-            TimeZoneName = value
+            PickedAirfieldKey = value
         End Set
     End Property
     Public Property gid As String
         Get
-            Return TimeZoneName
+            Return PickedAirfieldKey
         End Get
         Set(ByVal value As String)
-            TimeZoneName = value
+            PickedAirfieldKey = value
         End Set
     End Property
     Public Property gname As String
         Get
-            Return RiseLabel
+            Return PickedAirfield
         End Get
         Set(ByVal value As String)
-            RiseLabel = value
+            PickedAirfield = value
         End Set
     End Property
     Public Property glat As Double

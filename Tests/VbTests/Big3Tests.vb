@@ -62,7 +62,7 @@ Public Class Big3Tests
     Public Sub SwapExchangesDepartureAndDestination()
         Using screen = NewFlightScreen()
             screen.UndoButton.PerformClick()
-            AppHelpers.ServerAddress = String.Empty : AppHelpers.ApiUrl = String.Empty
+            AppHelpers.FromAirfieldKey = String.Empty : AppHelpers.ToAirfieldKey = String.Empty
             screen.DescriptionBox.Text = "EGLL" : screen.ReferenceBox.Text = "LFPG"
             screen.BrowseButton.PerformClick()
             Assert.Equal({"LFPG", "EGLL"}, {screen.DescriptionBox.Text, screen.ReferenceBox.Text})

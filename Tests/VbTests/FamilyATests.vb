@@ -196,7 +196,7 @@ Public Class FamilyATests
         Dim con As Object = NewDatabase("airports.sql", "INSERT INTO AIRPORTS (AirfieldName, SecondName, Name, [End of RM], Location, LatD, LonD, Other) " &
                                                         "VALUES ('Heathrow', 'London', 'EGLL', 'LHR', 'LONLHR', 51.47, -0.46, 'NEW0007')")
         ' No key handed in: the editor opens on a new record, numbered after the highest key.
-        AppHelpers.TimeZoneName = String.Empty
+        AppHelpers.PickedAirfieldKey = String.Empty
         Using editor As New AirfieldEditor()
             editor.Show()
             WaitFor(Function() editor.SaveButton.Enabled)
