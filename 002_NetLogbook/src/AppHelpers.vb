@@ -48,9 +48,9 @@ Module AppHelpers
     Public TitleText As String
     Public CalculationKind As String
     Public SavedCulture As CultureInfo
-    Public LastSelection As Object
-    Public Margin, MarginTop, MarginBottom, MarginLeft, MarginRight, RowHeight, ColumnGap, ColumnWidth As Integer
-    Public BackgroundColor, TextColor, BorderColor, HeaderColor, AccentColor As Color
+    Public DutyConnection As Object
+    Public DutyDaysBefore, DutyDaysAfter, Duty7DayWarning, Duty14DayWarning, Duty28DayWarning, Duty7DayLimit, Duty14DayLimit, Duty28DayLimit As Integer
+    Public DutyWarningColor, DutyLimitColor, DayOffColor, HalfDutyColor, DutyColor As Color
     Public SelectedDate As DateTime
 
     Public OptionValues(17) As Long
@@ -60,7 +60,7 @@ Module AppHelpers
     Public IsBusy As Boolean = False
     'Create a new instance of TripleDESCryptoServiceProvider
     Private ReadOnly tripleDes As New TripleDESCryptoServiceProvider
-    Public ActiveIndex As Integer = -1
+    Public DutyTopRowIndex As Integer = -1
     Private ReadOnly imageConverter As ImageConverter = New ImageConverter
 
     Friend Function GetAirfieldsConnection() As Object

@@ -22,7 +22,7 @@ Public Class DetailForm2
         Dim command As Object = ComActivator.CreateInstance("ADODB.Command")
         Dim builder As Object = ComActivator.CreateInstance("ADODB.Command")
         weekAdapter = ComActivator.CreateInstance("ADODB.Recordset")
-        command.Connection = LastSelection
+        command.Connection = DutyConnection
         command.CommandText = "SELECT * FROM SchedDays WHERE SchedDate >= @FirstDay AND SchedDate < @NextWeek ORDER BY SchedDate, DepDateZ"
         command.Parameters.AddWithValue("@FirstDay", firstDay.Date)
         command.Parameters.AddWithValue("@NextWeek", firstDay.Date.AddDays(7))

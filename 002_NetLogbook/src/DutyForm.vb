@@ -1,6 +1,6 @@
 ''' <summary>
-''' Duty list for a chosen day: rows run from SelectedDate minus Margin to SelectedDate plus
-''' MarginTop, with 7, 14 and 28-day duty minute totals coloured against alert limits.
+''' Duty list for a chosen day: rows run from SelectedDate minus DutyDaysBefore to SelectedDate plus
+''' DutyDaysAfter, with 7, 14 and 28-day duty minute totals coloured against alert limits.
 ''' </summary>
 Public NotInheritable Class DutyForm
 
@@ -26,7 +26,7 @@ Public NotInheritable Class DutyForm
     Private Sub DetailsButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailsButton.Click
 
         ' This remembers the top visible row so a refresh after editing can return to it.
-        ActiveIndex = DutyGrid.FirstDisplayedCell.RowIndex
+        DutyTopRowIndex = DutyGrid.FirstDisplayedCell.RowIndex
         Dim Pickedform As New DetailForm2
         Pickedform.MdiParent = Me.MdiParent
 
@@ -44,7 +44,7 @@ Public NotInheritable Class DutyForm
 
         ' This one connection is opened when closed and closed after each use by every method
         ' here.
-        LastSelection = ComActivator.CreateInstance("ADODB.Connection")
+        DutyConnection = ComActivator.CreateInstance("ADODB.Connection")
         myCMD = ComActivator.CreateInstance("ADODB.Command")
         myRS = ComActivator.CreateInstance("ADODB.Command")
         Dim myPathSchedDef As String = String.Empty
@@ -80,13 +80,13 @@ Public NotInheritable Class DutyForm
 
         ' The connection string is built after the loop, so it points at the file actually found
         ' or created.
-        LastSelection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
+        DutyConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
 
         '-generating missing days
         CheckSchedDays()
 
         ' This must run before RefreshGrid so the grid reads updated numbers.
-        UpdateSchedNumbers(DateAdd(DateInterval.Day, -2 * AppHelpers.Margin, SelectedDate))
+        UpdateSchedNumbers(DateAdd(DateInterval.Day, -2 * AppHelpers.DutyDaysBefore, SelectedDate))
 
         '-bulding SchedList table
         RefreshGrid()
@@ -95,42 +95,42 @@ Public NotInheritable Class DutyForm
 
     '-creating a new SchedDef database
     Private Sub CreateSchedDef(ByVal myPathSchedDef As String)
-        LastSelection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
+        DutyConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
         Dim schedCatalog As Object = ComActivator.CreateInstance("ADOX.Catalog")
-        schedCatalog.ConnectionString = LastSelection.ConnectionString
+        schedCatalog.ConnectionString = DutyConnection.ConnectionString
         ' ADOX creates the empty .mdb file. The table is added through the connection afterwards.
         schedCatalog.Create()
-        LastSelection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
+        DutyConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
 
-        myCMD.Connection = LastSelection
+        myCMD.Connection = DutyConnection
         myCMD.CommandType = CommandType.Text
         myCMD.CommandText = "CREATE TABLE SchedDays (ID COUNTER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT(255), ArrDateZ DATETIME, DepFltZ TEXT(4), ArrFltZ TEXT(4), SchedNumber INTEGER, ShiftOrDayIndicator INTEGER)"
-        If LastSelection.State = ConnectionState.Closed Then
-            LastSelection.Open()
+        If DutyConnection.State = ConnectionState.Closed Then
+            DutyConnection.Open()
         End If
         myCMD.Execute()
-        LastSelection.Close()
+        DutyConnection.Close()
 
     End Sub
 
     Private Sub CheckSchedDays()
         myCMD.CommandText = "SELECT COUNT(*) FROM SchedDays"
-        myCMD.Connection = LastSelection
-        If LastSelection.State = ConnectionState.Closed Then
-            LastSelection.Open()
+        myCMD.Connection = DutyConnection
+        If DutyConnection.State = ConnectionState.Closed Then
+            DutyConnection.Open()
         End If
 
         Dim recordCount As Integer = CInt(myCMD.ExecuteScalar())
-        LastSelection.Close()
+        DutyConnection.Close()
 
         ' Days are generated only when the table is empty.
         If recordCount = 0 Then
 
-            If MessageBox.Show("0 records imported for the period " & AppHelpers.Margin & ". Generate imported days ?", "Missing days", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            If MessageBox.Show("0 records imported for the period " & AppHelpers.DutyDaysBefore & ". Generate imported days ?", "Missing days", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                 myCMD.CommandText = "INSERT INTO SchedDays (DepDateZ, ArrDateZ) VALUES (@DepDateZ, @ArrDateZ)"
-                If LastSelection.State = ConnectionState.Closed Then
-                    LastSelection.Open()
+                If DutyConnection.State = ConnectionState.Closed Then
+                    DutyConnection.Open()
                 End If
                 Try
                     myCMD.ExecuteNonQuery()
@@ -138,9 +138,9 @@ Public NotInheritable Class DutyForm
                 End Try
 
 
-                ' This inserts Margin+1 day records, oldest first. With Margin 3 they run from
+                ' This inserts DutyDaysBefore+1 day records, oldest first. With DutyDaysBefore 3 they run from
                 ' SelectedDate minus 4 to minus 1, each arriving one day later.
-                For i As Integer = AppHelpers.Margin + 1 To 1 Step -1
+                For i As Integer = AppHelpers.DutyDaysBefore + 1 To 1 Step -1
 
                     Dim previousNew As Date = DateAdd(DateInterval.Day, -i, SelectedDate)
 
@@ -162,7 +162,7 @@ Public NotInheritable Class DutyForm
                 Next
 
                 'closing database connection
-                LastSelection.Close()
+                DutyConnection.Close()
 
             End If
         End If
@@ -177,7 +177,7 @@ Public NotInheritable Class DutyForm
         DutyGrid.Visible = False
         ' There is one row per array slot. More rows are appended if the database has several
         ' records on a day.
-        DutyGrid.RowCount = AppHelpers.Margin * 2 + MarginTop + 1
+        DutyGrid.RowCount = AppHelpers.DutyDaysBefore * 2 + DutyDaysAfter + 1
 
         Dim counter As Integer 'belongs to DutyGrid rows
         Dim bldCounter As Integer 'Belongs to mydatearray Index
@@ -193,24 +193,24 @@ Public NotInheritable Class DutyForm
         Dim midDur As TimeSpan
         Dim myTimeArray(,) As String
         ' Records dated before this are read only to prime the running totals and are never shown.
-        ' With Margin 28, the first shown row already carries the previous 28 days of minutes.
-        Dim startPeriodZ As Date = DateAdd(DateInterval.Day, -AppHelpers.Margin, SelectedDate)
+        ' With DutyDaysBefore 28, the first shown row already carries the previous 28 days of minutes.
+        Dim startPeriodZ As Date = DateAdd(DateInterval.Day, -AppHelpers.DutyDaysBefore, SelectedDate)
 
         '-redim based on given period
-        ReDim myDateArray(1, AppHelpers.Margin * 2 + MarginTop)
-        ReDim myTimeArray(1, AppHelpers.Margin * 2 + MarginTop)
-        ReDim amSchedDays(1, AppHelpers.Margin * 2 + MarginTop)
+        ReDim myDateArray(1, AppHelpers.DutyDaysBefore * 2 + DutyDaysAfter)
+        ReDim myTimeArray(1, AppHelpers.DutyDaysBefore * 2 + DutyDaysAfter)
+        ReDim amSchedDays(1, AppHelpers.DutyDaysBefore * 2 + DutyDaysAfter)
 
-        ' The arrays start at SelectedDate minus 2*Margin and hold one slot per day. With Margin
-        ' 14 and MarginTop 7 that is 36 slots, indices 0 to 35.
-        PreviousDate = DateAdd(DateInterval.Day, -2 * AppHelpers.Margin, SelectedDate)
+        ' The arrays start at SelectedDate minus 2*DutyDaysBefore and hold one slot per day. With DutyDaysBefore
+        ' 14 and DutyDaysAfter 7 that is 36 slots, indices 0 to 35.
+        PreviousDate = DateAdd(DateInterval.Day, -2 * AppHelpers.DutyDaysBefore, SelectedDate)
         Dim dtDaysSQL As String
         Dim ShiftLandInMinutes As Integer
         Dim savedCounter As Integer
         Dim lastDate As Date
 
         '-populate myDateArray
-        For counter = 0 To AppHelpers.Margin * 2 + MarginTop
+        For counter = 0 To AppHelpers.DutyDaysBefore * 2 + DutyDaysAfter
             myDateArray(0, counter) = Format(PreviousDate, "dd/MM/yyyy")
             myDateArray(1, counter) = "0"
             amSchedDays(0, counter) = Format(PreviousDate, "dd/MM/yyyy")
@@ -237,14 +237,14 @@ Public NotInheritable Class DutyForm
 
         ' The lower bound matches the first array slot and is exclusive. Ordering by date first
         ' keeps one day's records together, which the date walk below depends on.
-        dtDaysSQL = "SELECT * FROM SchedDays WHERE SchedDate > " & Format(DateAdd(DateInterval.Day, -2 * AppHelpers.Margin, SelectedDate), "#yyyy/MM/dd#") & " ORDER BY SchedDate, depdatez, depfltz"
+        dtDaysSQL = "SELECT * FROM SchedDays WHERE SchedDate > " & Format(DateAdd(DateInterval.Day, -2 * AppHelpers.DutyDaysBefore, SelectedDate), "#yyyy/MM/dd#") & " ORDER BY SchedDate, depdatez, depfltz"
 
         myCMD.CommandText = dtDaysSQL
         myCMD.Parameters.Clear()
 
         Try
-            If LastSelection.State = ConnectionState.Closed Then
-                LastSelection.Open()
+            If DutyConnection.State = ConnectionState.Closed Then
+                DutyConnection.Open()
             End If
         Catch ex As Exception
 
@@ -329,22 +329,22 @@ Public NotInheritable Class DutyForm
                         DutyGrid.Rows(counter).Cells(4).Value = "00:00"
                         DutyGrid.Rows(counter).Cells(5).Value = ""
 
-                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = BorderColor
+                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = DayOffColor
 
                         ' The second test must follow the first so that the higher limit's colour
                         ' wins. Columns 6, 7 and 8 each have their own pair of limits.
-                        If sumDublesSubtotalComp > MarginBottom Then DutyGrid(6, counter).Style.BackColor = BackgroundColor
-                        If sumDublesSubtotalComp > RowHeight Then DutyGrid(6, counter).Style.BackColor = TextColor
+                        If sumDublesSubtotalComp > Duty7DayWarning Then DutyGrid(6, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesSubtotalComp > Duty7DayLimit Then DutyGrid(6, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(6).Value = FormatSignedHoursMinutes(sumDublesSubtotalComp)
 
-                        If sumDublesTotalComp > MarginLeft Then DutyGrid(7, counter).Style.BackColor = BackgroundColor
-                        If sumDublesTotalComp > ColumnGap Then DutyGrid(7, counter).Style.BackColor = TextColor
+                        If sumDublesTotalComp > Duty14DayWarning Then DutyGrid(7, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesTotalComp > Duty14DayLimit Then DutyGrid(7, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > MarginRight Then DutyGrid(8, counter).Style.BackColor = BackgroundColor
-                        If bldCounterZ > ColumnWidth Then DutyGrid(8, counter).Style.BackColor = TextColor
+                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
                     End If
@@ -370,20 +370,20 @@ Public NotInheritable Class DutyForm
                         DutyGrid.Rows(counter).Cells(4).Value = "SHIFT"
                         DutyGrid.Rows(counter).Cells(5).Value = FormatSignedHoursMinutes(y)
                         '-set Shift back color
-                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = AccentColor
+                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = DutyColor
 
-                        If sumDublesSubtotalComp > MarginBottom Then DutyGrid(6, counter).Style.BackColor = BackgroundColor
-                        If sumDublesSubtotalComp > RowHeight Then DutyGrid(6, counter).Style.BackColor = TextColor
+                        If sumDublesSubtotalComp > Duty7DayWarning Then DutyGrid(6, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesSubtotalComp > Duty7DayLimit Then DutyGrid(6, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(6).Value = FormatSignedHoursMinutes(sumDublesSubtotalComp)
 
-                        If sumDublesTotalComp > MarginLeft Then DutyGrid(7, counter).Style.BackColor = BackgroundColor
-                        If sumDublesTotalComp > ColumnGap Then DutyGrid(7, counter).Style.BackColor = TextColor
+                        If sumDublesTotalComp > Duty14DayWarning Then DutyGrid(7, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesTotalComp > Duty14DayLimit Then DutyGrid(7, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > MarginRight Then DutyGrid(8, counter).Style.BackColor = BackgroundColor
-                        If bldCounterZ > ColumnWidth Then DutyGrid(8, counter).Style.BackColor = TextColor
+                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
                     End If
@@ -414,20 +414,20 @@ Public NotInheritable Class DutyForm
                         DutyGrid.Rows(counter).Cells(4).Value = "STDBY"
                         DutyGrid.Rows(counter).Cells(5).Value = FormatSignedHoursMinutes(y)
                         '-set Standby back color
-                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = HeaderColor
+                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = HalfDutyColor
 
-                        If sumDublesSubtotalComp > MarginBottom Then DutyGrid(6, counter).Style.BackColor = BackgroundColor
-                        If sumDublesSubtotalComp > RowHeight Then DutyGrid(6, counter).Style.BackColor = TextColor
+                        If sumDublesSubtotalComp > Duty7DayWarning Then DutyGrid(6, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesSubtotalComp > Duty7DayLimit Then DutyGrid(6, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(6).Value = FormatSignedHoursMinutes(sumDublesSubtotalComp)
 
-                        If sumDublesTotalComp > MarginLeft Then DutyGrid(7, counter).Style.BackColor = BackgroundColor
-                        If sumDublesTotalComp > ColumnGap Then DutyGrid(7, counter).Style.BackColor = TextColor
+                        If sumDublesTotalComp > Duty14DayWarning Then DutyGrid(7, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesTotalComp > Duty14DayLimit Then DutyGrid(7, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > MarginRight Then DutyGrid(8, counter).Style.BackColor = BackgroundColor
-                        If bldCounterZ > ColumnWidth Then DutyGrid(8, counter).Style.BackColor = TextColor
+                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
                     End If
@@ -446,20 +446,20 @@ Public NotInheritable Class DutyForm
 
 
                         DutyGrid.Rows(counter).Cells(5).Value = ""
-                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = BorderColor
+                        DutyGrid.Rows(counter).DefaultCellStyle.BackColor = DayOffColor
 
-                        If sumDublesSubtotalComp > MarginBottom Then DutyGrid(6, counter).Style.BackColor = BackgroundColor
-                        If sumDublesSubtotalComp > RowHeight Then DutyGrid(6, counter).Style.BackColor = TextColor
+                        If sumDublesSubtotalComp > Duty7DayWarning Then DutyGrid(6, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesSubtotalComp > Duty7DayLimit Then DutyGrid(6, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(6).Value = FormatSignedHoursMinutes(sumDublesSubtotalComp)
 
-                        If sumDublesTotalComp > MarginLeft Then DutyGrid(7, counter).Style.BackColor = BackgroundColor
-                        If sumDublesTotalComp > ColumnGap Then DutyGrid(7, counter).Style.BackColor = TextColor
+                        If sumDublesTotalComp > Duty14DayWarning Then DutyGrid(7, counter).Style.BackColor = DutyWarningColor
+                        If sumDublesTotalComp > Duty14DayLimit Then DutyGrid(7, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > MarginRight Then DutyGrid(8, counter).Style.BackColor = BackgroundColor
-                        If bldCounterZ > ColumnWidth Then DutyGrid(8, counter).Style.BackColor = TextColor
+                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
                         DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
                     End If
@@ -479,16 +479,16 @@ Public NotInheritable Class DutyForm
         End While
 
         '-close db connection
-        LastSelection.Close()
+        DutyConnection.Close()
         myCMD.Parameters.Clear()
 
         ' This is the row after the last database record, used below to centre the view.
         savedCounter = counter
 
-        ' Days after the last record, up to SelectedDate plus MarginTop, get empty rows that keep
+        ' Days after the last record, up to SelectedDate plus DutyDaysAfter, get empty rows that keep
         ' rolling the windows on.
         j = DateAdd(DateInterval.Day, 1, Date.ParseExact(CStr(DutyGrid.Rows(DutyGrid.Rows.Count - 2).Cells(1).Value), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
-        lastDate = DateAdd(DateInterval.Day, MarginTop, SelectedDate)
+        lastDate = DateAdd(DateInterval.Day, DutyDaysAfter, SelectedDate)
         While j < lastDate
             bldCounter += 1
 
@@ -509,19 +509,19 @@ Public NotInheritable Class DutyForm
             DutyGrid.Rows(counter).Cells(1).Value = Format(j, "dd/MM/yyyy") 'Date
             DutyGrid.Rows(counter).Cells(5).Value = ""
 
-            DutyGrid.Rows(counter).DefaultCellStyle.BackColor = BorderColor
-            If sumDublesSubtotalComp > MarginBottom Then DutyGrid(6, counter).Style.BackColor = BackgroundColor
-            If sumDublesSubtotalComp > RowHeight Then DutyGrid(6, counter).Style.BackColor = TextColor
+            DutyGrid.Rows(counter).DefaultCellStyle.BackColor = DayOffColor
+            If sumDublesSubtotalComp > Duty7DayWarning Then DutyGrid(6, counter).Style.BackColor = DutyWarningColor
+            If sumDublesSubtotalComp > Duty7DayLimit Then DutyGrid(6, counter).Style.BackColor = DutyLimitColor
 
             DutyGrid.Rows(counter).Cells(6).Value = FormatSignedHoursMinutes(sumDublesSubtotalComp)
 
-            If sumDublesTotalComp > MarginLeft Then DutyGrid(7, counter).Style.BackColor = BackgroundColor
-            If sumDublesTotalComp > ColumnGap Then DutyGrid(7, counter).Style.BackColor = TextColor
+            If sumDublesTotalComp > Duty14DayWarning Then DutyGrid(7, counter).Style.BackColor = DutyWarningColor
+            If sumDublesTotalComp > Duty14DayLimit Then DutyGrid(7, counter).Style.BackColor = DutyLimitColor
 
             DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-            If bldCounterZ > MarginRight Then DutyGrid(8, counter).Style.BackColor = BackgroundColor
-            If bldCounterZ > ColumnWidth Then DutyGrid(8, counter).Style.BackColor = TextColor
+            If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+            If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
             DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
 
@@ -533,7 +533,7 @@ Public NotInheritable Class DutyForm
             j = DateAdd(DateInterval.Day, 1, j)
         End While
 
-        If ActiveIndex = -1 Then
+        If DutyTopRowIndex = -1 Then
 
             Try
                 ' This tries to put the last record row mid-screen. A negative or out-of-range
@@ -544,10 +544,10 @@ Public NotInheritable Class DutyForm
             End Try
 
         Else
-            ' ActiveIndex is set before the detail editor opens. A refresh restores that top row
+            ' DutyTopRowIndex is set before the detail editor opens. A refresh restores that top row
             ' once, then returns to centring.
-            DutyGrid.FirstDisplayedCell = DutyGrid.Rows(ActiveIndex).Cells(1)
-            ActiveIndex = -1
+            DutyGrid.FirstDisplayedCell = DutyGrid.Rows(DutyTopRowIndex).Cells(1)
+            DutyTopRowIndex = -1
         End If
 
         DutyGrid.CurrentCell = Nothing
@@ -626,7 +626,7 @@ Public NotInheritable Class DutyForm
         Try
             Dim myVal As String = String.Empty
 
-            ActiveIndex = DutyGrid.FirstDisplayedCell.RowIndex
+            DutyTopRowIndex = DutyGrid.FirstDisplayedCell.RowIndex
 
             ' Column 0 holds the record ID, which stays empty for rows without a record.
             If DutyGrid.CurrentRow.Cells(0).Value <> Nothing Then
@@ -663,15 +663,15 @@ Public NotInheritable Class DutyForm
         myCMD.CommandText = "UPDATE SchedDays SET SCHEDNUmber = ShiftOrDay WHERE Shiftordayindicator = 1 AND SchedDate > @SchedDate"
         myCMD.Parameters.Add("@SchedDate", SqlDbType.DateTime)
         myCMD.Parameters.Item("@SchedDate").Value = startDate
-        If LastSelection.State = ConnectionState.Closed Then
-            LastSelection.Open()
+        If DutyConnection.State = ConnectionState.Closed Then
+            DutyConnection.Open()
         End If
         Try
             myCMD.ExecuteNonQuery()
         Catch ex As Exception
             MessageBox.Show(ex.ToString, String.Empty, MessageBoxButtons.OK)
         End Try
-        LastSelection.Close()
+        DutyConnection.Close()
         myCMD.Parameters.Clear()
     End Sub
 

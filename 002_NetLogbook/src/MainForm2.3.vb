@@ -404,9 +404,9 @@ Partial Public NotInheritable Class MainForm2
         Next
 
         'FDP values
-        AppHelpers.Margin = SettingsAccess.Settings.LastDutyHours : AppHelpers.MarginTop = SettingsAccess.Settings.NextDutyHours : AppHelpers.MarginBottom = SettingsAccess.Settings.day7C : AppHelpers.MarginLeft = SettingsAccess.Settings.day14C : AppHelpers.MarginRight = SettingsAccess.Settings.day28C
-        AppHelpers.RowHeight = SettingsAccess.Settings.day7L : AppHelpers.ColumnGap = SettingsAccess.Settings.day14L : AppHelpers.ColumnWidth = SettingsAccess.Settings.day28L : AppHelpers.BackgroundColor = SettingsAccess.Settings.DutyCcol : AppHelpers.TextColor = SettingsAccess.Settings.DutyLcol : AppHelpers.BorderColor = SettingsAccess.Settings.DayOffcol
-        AppHelpers.HeaderColor = SettingsAccess.Settings.HalfDutycol : AppHelpers.AccentColor = SettingsAccess.Settings.Dutycol
+        AppHelpers.DutyDaysBefore = SettingsAccess.Settings.LastDutyHours : AppHelpers.DutyDaysAfter = SettingsAccess.Settings.NextDutyHours : AppHelpers.Duty7DayWarning = SettingsAccess.Settings.day7C : AppHelpers.Duty14DayWarning = SettingsAccess.Settings.day14C : AppHelpers.Duty28DayWarning = SettingsAccess.Settings.day28C
+        AppHelpers.Duty7DayLimit = SettingsAccess.Settings.day7L : AppHelpers.Duty14DayLimit = SettingsAccess.Settings.day14L : AppHelpers.Duty28DayLimit = SettingsAccess.Settings.day28L : AppHelpers.DutyWarningColor = SettingsAccess.Settings.DutyCcol : AppHelpers.DutyLimitColor = SettingsAccess.Settings.DutyLcol : AppHelpers.DayOffColor = SettingsAccess.Settings.DayOffcol
+        AppHelpers.HalfDutyColor = SettingsAccess.Settings.HalfDutycol : AppHelpers.DutyColor = SettingsAccess.Settings.Dutycol
 
         ' Restores the toolstrip layout that ToolStripManager.SaveSettings wrote on close.
         ToolStripManager.LoadSettings(Me)

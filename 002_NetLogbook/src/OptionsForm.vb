@@ -88,24 +88,24 @@ Partial Public NotInheritable Class OptionsForm
         End While
 
         ' These two values are stored as entered, without the 60 scaling used below.
-        AppHelpers.Margin = CInt(HeightNumeric.Value)
-        AppHelpers.MarginTop = CInt(WidthNumeric.Value)
+        AppHelpers.DutyDaysBefore = CInt(HeightNumeric.Value)
+        AppHelpers.DutyDaysAfter = CInt(WidthNumeric.Value)
 
         ' These limits are saved multiplied by 60 and divided by 60 on load, so 1.5 is stored as
         ' 90.
-        AppHelpers.MarginBottom = CInt(StepNumeric.Value * 60)
-        AppHelpers.MarginLeft = CInt(MinNumeric.Value * 60)
-        AppHelpers.MarginRight = CInt(YNumeric.Value * 60)
+        AppHelpers.Duty7DayWarning = CInt(StepNumeric.Value * 60)
+        AppHelpers.Duty14DayWarning = CInt(MinNumeric.Value * 60)
+        AppHelpers.Duty28DayWarning = CInt(YNumeric.Value * 60)
 
-        AppHelpers.RowHeight = CInt(MaxNumeric.Value * 60)
-        AppHelpers.ColumnGap = CInt(ZNumeric.Value * 60)
-        AppHelpers.ColumnWidth = CInt(XNumeric.Value * 60)
+        AppHelpers.Duty7DayLimit = CInt(MaxNumeric.Value * 60)
+        AppHelpers.Duty14DayLimit = CInt(ZNumeric.Value * 60)
+        AppHelpers.Duty28DayLimit = CInt(XNumeric.Value * 60)
 
-        AppHelpers.BackgroundColor = DownButton.BackColor
-        AppHelpers.TextColor = UpButton.BackColor
-        AppHelpers.BorderColor = AddButton.BackColor
-        AppHelpers.HeaderColor = ChooseButton.BackColor
-        AppHelpers.AccentColor = RemoveButton.BackColor
+        AppHelpers.DutyWarningColor = DownButton.BackColor
+        AppHelpers.DutyLimitColor = UpButton.BackColor
+        AppHelpers.DayOffColor = AddButton.BackColor
+        AppHelpers.HalfDutyColor = ChooseButton.BackColor
+        AppHelpers.DutyColor = RemoveButton.BackColor
 
         SettingsAccess.Settings.RowC1 = AppHelpers.PrimaryColor
         SettingsAccess.Settings.RowC2 = AppHelpers.SecondaryColor
@@ -165,23 +165,23 @@ Partial Public NotInheritable Class OptionsForm
         SettingsAccess.Settings.SyncExpiry = AutoCheck.Checked
 
         SettingsAccess.Settings.NormFont = _currentFont
-        SettingsAccess.Settings.LastDutyHours = AppHelpers.Margin
-        SettingsAccess.Settings.NextDutyHours = AppHelpers.MarginTop
+        SettingsAccess.Settings.LastDutyHours = AppHelpers.DutyDaysBefore
+        SettingsAccess.Settings.NextDutyHours = AppHelpers.DutyDaysAfter
 
-        SettingsAccess.Settings.day7C = AppHelpers.MarginBottom
-        SettingsAccess.Settings.day14C = AppHelpers.MarginLeft
-        SettingsAccess.Settings.day28C = AppHelpers.MarginRight
+        SettingsAccess.Settings.day7C = AppHelpers.Duty7DayWarning
+        SettingsAccess.Settings.day14C = AppHelpers.Duty14DayWarning
+        SettingsAccess.Settings.day28C = AppHelpers.Duty28DayWarning
 
-        SettingsAccess.Settings.day7L = AppHelpers.RowHeight
-        SettingsAccess.Settings.day14L = AppHelpers.ColumnGap
-        SettingsAccess.Settings.day28L = AppHelpers.ColumnWidth
+        SettingsAccess.Settings.day7L = AppHelpers.Duty7DayLimit
+        SettingsAccess.Settings.day14L = AppHelpers.Duty14DayLimit
+        SettingsAccess.Settings.day28L = AppHelpers.Duty28DayLimit
 
-        SettingsAccess.Settings.DutyCcol = AppHelpers.BackgroundColor
-        SettingsAccess.Settings.DutyLcol = AppHelpers.TextColor
-        SettingsAccess.Settings.DayOffcol = AppHelpers.BorderColor
+        SettingsAccess.Settings.DutyCcol = AppHelpers.DutyWarningColor
+        SettingsAccess.Settings.DutyLcol = AppHelpers.DutyLimitColor
+        SettingsAccess.Settings.DayOffcol = AppHelpers.DayOffColor
 
-        SettingsAccess.Settings.HalfDutycol = AppHelpers.HeaderColor
-        SettingsAccess.Settings.Dutycol = AppHelpers.AccentColor
+        SettingsAccess.Settings.HalfDutycol = AppHelpers.HalfDutyColor
+        SettingsAccess.Settings.Dutycol = AppHelpers.DutyColor
 
         SettingsAccess.Settings.DaysBeforeBackup = CInt(CountNumeric.Value)
         SettingsAccess.Settings.Signature = EncodeImage(PreviewBox.BackgroundImage)
@@ -275,22 +275,22 @@ Partial Public NotInheritable Class OptionsForm
         TabButton15.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(14))
         TabButton16.BackColor = Color.FromArgb(SettingsAccess.Settings.GraphColors(15))
 
-        HeightNumeric.Value = AppHelpers.Margin
-        WidthNumeric.Value = AppHelpers.MarginTop
+        HeightNumeric.Value = AppHelpers.DutyDaysBefore
+        WidthNumeric.Value = AppHelpers.DutyDaysAfter
 
-        StepNumeric.Value = AppHelpers.MarginBottom / 60
-        MinNumeric.Value = AppHelpers.MarginLeft / 60
-        YNumeric.Value = AppHelpers.MarginRight / 60
+        StepNumeric.Value = AppHelpers.Duty7DayWarning / 60
+        MinNumeric.Value = AppHelpers.Duty14DayWarning / 60
+        YNumeric.Value = AppHelpers.Duty28DayWarning / 60
 
-        MaxNumeric.Value = AppHelpers.RowHeight / 60
-        ZNumeric.Value = AppHelpers.ColumnGap / 60
-        XNumeric.Value = AppHelpers.ColumnWidth / 60
+        MaxNumeric.Value = AppHelpers.Duty7DayLimit / 60
+        ZNumeric.Value = AppHelpers.Duty14DayLimit / 60
+        XNumeric.Value = AppHelpers.Duty28DayLimit / 60
 
-        DownButton.BackColor = AppHelpers.BackgroundColor
-        UpButton.BackColor = AppHelpers.TextColor
-        AddButton.BackColor = AppHelpers.BorderColor
-        ChooseButton.BackColor = AppHelpers.HeaderColor
-        RemoveButton.BackColor = AppHelpers.AccentColor
+        DownButton.BackColor = AppHelpers.DutyWarningColor
+        UpButton.BackColor = AppHelpers.DutyLimitColor
+        AddButton.BackColor = AppHelpers.DayOffColor
+        ChooseButton.BackColor = AppHelpers.HalfDutyColor
+        RemoveButton.BackColor = AppHelpers.DutyColor
 
         ' The settings tab is removed on every load, so it is never shown.
         MainTabs.TabPages.Remove(SettingsTab)

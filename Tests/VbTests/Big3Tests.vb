@@ -19,9 +19,9 @@ Public Class Big3Tests
 
     ' The options window, with the duty limits and display font the start reads from the settings.
     Private Shared Function NewOptionsWindow() As OptionsForm
-        AppHelpers.Margin = Settings.LastDutyHours : AppHelpers.MarginTop = Settings.NextDutyHours
-        AppHelpers.MarginBottom = Settings.day7C : AppHelpers.MarginLeft = Settings.day14C : AppHelpers.MarginRight = Settings.day28C
-        AppHelpers.RowHeight = Settings.day7L : AppHelpers.ColumnGap = Settings.day14L : AppHelpers.ColumnWidth = Settings.day28L
+        AppHelpers.DutyDaysBefore = Settings.LastDutyHours : AppHelpers.DutyDaysAfter = Settings.NextDutyHours
+        AppHelpers.Duty7DayWarning = Settings.day7C : AppHelpers.Duty14DayWarning = Settings.day14C : AppHelpers.Duty28DayWarning = Settings.day28C
+        AppHelpers.Duty7DayLimit = Settings.day7L : AppHelpers.Duty14DayLimit = Settings.day14L : AppHelpers.Duty28DayLimit = Settings.day28L
         AppHelpers.DisplayFont = Settings.NormFont
         Dim window As New OptionsForm
         window.Show()

@@ -116,17 +116,17 @@ Public Class DataTests
     Public Sub DutyFormCreatesSchedDefAndReadsDaysAfterAJetDateLiteral()
         ' CreateSchedDef: ADOX makes the file, then the readable DDL makes the table.
         Dim myPathSchedDef As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".mdb")
-        Dim LastSelection As Object = asm35.CreateInstance("ADODB.Connection")
+        Dim DutyConnection As Object = asm35.CreateInstance("ADODB.Connection")
         Dim myCMD As Object = asm35.CreateInstance("ADODB.Command")
-        LastSelection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
+        DutyConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & myPathSchedDef & "; Persist Security Info=False"
         Dim schedCatalog As Object = asm35.CreateInstance("ADOX.Catalog")
-        schedCatalog.ConnectionString = LastSelection.ConnectionString
+        schedCatalog.ConnectionString = DutyConnection.ConnectionString
         schedCatalog.Create()
-        Assert.True(LastSelection.Exists)
-        myCMD.Connection = LastSelection
+        Assert.True(DutyConnection.Exists)
+        myCMD.Connection = DutyConnection
         myCMD.CommandType = CommandType.Text
         myCMD.CommandText = "CREATE TABLE SchedDays (ID COUNTER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT(255), ArrDateZ DATETIME, DepFltZ TEXT(4), ArrFltZ TEXT(4), SchedNumber INTEGER, ShiftOrDayIndicator INTEGER)"
-        LastSelection.Open()
+        DutyConnection.Open()
         myCMD.Execute()
 
         myCMD.CommandText = "INSERT INTO SchedDays (SchedDate, ShiftOrDay, ShiftOrDayIndicator) VALUES (@SchedDate, 3, 1)"
@@ -151,7 +151,7 @@ Public Class DataTests
             Assert.Equal(3L, CLng(reader("SchedNumber")))
             Assert.False(reader.Read())
         End Using
-        LastSelection.Close()
+        DutyConnection.Close()
     End Sub
 
     <Fact>

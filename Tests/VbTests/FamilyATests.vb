@@ -258,8 +258,8 @@ Public Class FamilyATests
                                         "ArrDateZ DATETIME, DepFltZ TEXT, ArrFltZ TEXT, SchedNumber INTEGER, ShiftOrDayIndicator INTEGER);" &
                                         "INSERT INTO SchedDays (SchedDate, DepDateZ, ShiftOrDay, Note, ShiftOrDayIndicator) VALUES ('" & day & "', '" & day & "', 1, 'Early', 1)")
         Settings.LocDuty = con.DataSource
-        AppHelpers.Margin = 7
-        AppHelpers.MarginTop = 7
+        AppHelpers.DutyDaysBefore = 7
+        AppHelpers.DutyDaysAfter = 7
         Using duty As New DutyForm()
             duty.Show()
             Dim shown As DataGridViewRow = duty.DutyGrid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "SHIFT".Equals(r.Cells(4).Value))
