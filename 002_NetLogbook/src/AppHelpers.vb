@@ -20,8 +20,8 @@ Module AppHelpers
     Private stylesConnection As Object
     Private fdpTablesConnection As Object
     Public UserName As String
-    Public LicenseKey As String
-    Public LicenseStatus As String
+    Public PersonKey As String
+    Public SelectedAircraft As String
     Public Latitude, Longitude As Double
     Public PickedAirfield As String
     Public SetLabel As String
@@ -43,9 +43,9 @@ Module AppHelpers
     Public AuxiliaryText As String
     Public DisplayFont As Font
     Public Notes As String
-    Public PageWidth As Integer
-    Public PageHeight As Integer
-    Public TitleText As String
+    Public HalfPageCount As Integer
+    Public PrintGutter As Integer
+    Public LastPrintSection As String
     Public CalculationKind As String
     Public SavedCulture As CultureInfo
     Public DutyConnection As Object
@@ -57,7 +57,7 @@ Module AppHelpers
     Public LabelTexts(8) As String
     Public SelectedIndex As Integer = 0
     Public PrintJob As New PrintDocument
-    Public IsBusy As Boolean = False
+    Public BookHasPassword As Boolean = False
     'Create a new instance of TripleDESCryptoServiceProvider
     Private ReadOnly tripleDes As New TripleDESCryptoServiceProvider
     Public DutyTopRowIndex As Integer = -1

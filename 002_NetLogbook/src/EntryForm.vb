@@ -43,7 +43,7 @@ Public NotInheritable Class ProfileForm
         Try
             aAdapter.Update(DsPilotData)
             ' Reached only when Update returns without an exception.
-            AppHelpers.LicenseStatus = _AircraftType
+            AppHelpers.SelectedAircraft = _AircraftType
         Catch ex As Exception
             'Duplicate record error, clear the dataset to allow correct behavior of the parent form.
             DsPilotData.Clear()
@@ -220,7 +220,7 @@ Public NotInheritable Class ProfileForm
                         DsPilotData.Tables(0).Rows.Add(dbRow)
                         aAdapter.Update(DsPilotData)
 
-                        AppHelpers.LicenseStatus = _AircraftType
+                        AppHelpers.SelectedAircraft = _AircraftType
 
                         Me.DialogResult = DialogResult.OK
                         Me.Close()

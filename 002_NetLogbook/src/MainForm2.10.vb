@@ -27,7 +27,7 @@ Partial Public NotInheritable Class MainForm2
                     End If
                     Dim target As String = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)
                     IO.File.Copy(FileBook, target, True)
-                    If AppHelpers.IsBusy Then
+                    If AppHelpers.BookHasPassword Then
                         pwd = InputBox("Insert a Password for Logbook file encrypt.", "Security DB", String.Empty)
                     End If
                     Dim fn As String

@@ -424,7 +424,7 @@ Partial Public NotInheritable Class MainForm2
         Catch : End Try
 
         'Default Page margins
-        AppHelpers.PageHeight = SettingsAccess.Settings.PMarginGutter
+        AppHelpers.PrintGutter = SettingsAccess.Settings.PMarginGutter
         PrintDocument1.DefaultPageSettings.Margins.Left = SettingsAccess.Settings.PMarginLeft
         PrintDocument1.DefaultPageSettings.Margins.Right = SettingsAccess.Settings.PMarginRight
         PrintDocument1.DefaultPageSettings.Margins.Top = SettingsAccess.Settings.PMarginTop

@@ -62,12 +62,12 @@ Partial Public NotInheritable Class MainForm2
             End If
         End If
 
-        ' IsBusy holds the password flag here. The password is only asked for when it is set.
-        AppHelpers.IsBusy = CBool(My.Settings.UsePassword)
+        ' BookHasPassword holds the password flag here. The password is only asked for when it is set.
+        AppHelpers.BookHasPassword = CBool(My.Settings.UsePassword)
         Dim dbpwd As String = String.Empty, accessConString As String
         ' InputBox returns an empty string on Cancel, so the open is then tried with a blank
         ' password.
-        If AppHelpers.IsBusy Then dbpwd = InputBox("Enter database password " & Path.GetFileName(myPathname).ToUpper, "Swift")
+        If AppHelpers.BookHasPassword Then dbpwd = InputBox("Enter database password " & Path.GetFileName(myPathname).ToUpper, "Swift")
 
         accessConString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & myPathname & ";Jet OLEDB:Database Password=" & dbpwd & ";"
         ' The connection is created by reflection and held as Object, so its members are bound at

@@ -184,13 +184,13 @@ Partial Public NotInheritable Class MainForm2
         Finally
             Me.Cursor = Cursors.Default
         End Try
-        AppHelpers.PageWidth = 0
+        AppHelpers.HalfPageCount = 0
         _canDuplex = PrintDocument1.PrinterSettings.CanDuplex
         Me.Cursor = Cursors.WaitCursor
         If _canDuplex Then
             PrintDocument1.PrinterSettings.Duplex = Printing.Duplex.Horizontal
-            ' PageWidth is 0 for a simplex printer and -1 when the printer can duplex.
-            AppHelpers.PageWidth = -1
+            ' HalfPageCount is 0 for a simplex printer and -1 when the printer can duplex.
+            AppHelpers.HalfPageCount = -1
         End If
         _workCommand.CommandType = CommandType.Text
         _workCommand.Connection = AppHelpers.GetLogbookConnection()

@@ -51,7 +51,7 @@ Partial Public NotInheritable Class MainForm2
         _verticalOffset = _pageMargins.Top
         '
         ' Adjust values for non standard page
-        _horizontalScale = CSng((e.MarginBounds.Width - AppHelpers.PageHeight * 3.973) / 2670.0#)
+        _horizontalScale = CSng((e.MarginBounds.Width - AppHelpers.PrintGutter * 3.973) / 2670.0#)
         _verticalScale = CSng(e.MarginBounds.Height / 1460.0#)
         '
         ' See what type of print was requested
@@ -169,10 +169,10 @@ Partial Public NotInheritable Class MainForm2
             titleFont.Dispose()
             Me.PrintWatermark(e)
             _printCoverPage = False
-            ' When AppHelpers.TitleText matches this section's value, the job ends after it;
+            ' When AppHelpers.LastPrintSection matches this section's value, the job ends after it;
             ' otherwise printing continues with the next section. The same pattern closes every
             ' section below.
-            If AppHelpers.TitleText = StackGuard.GetText(-1286727883) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286727883) Then e.HasMorePages = False Else e.HasMorePages = True
             ' The blank page is emitted on the next call. It only takes effect when the line above
             ' left HasMorePages True.
             If _canDuplex Then _insertBlankPage = True : Exit Sub
@@ -389,7 +389,7 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             _printProfilePages = False
-            If AppHelpers.TitleText = StackGuard.GetText(-1286638371) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286638371) Then e.HasMorePages = False Else e.HasMorePages = True
         ElseIf _printTotalsPages Then
             '
             ' Totals pages
@@ -430,7 +430,7 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             _printTotalsPages = False
-            If AppHelpers.TitleText = StackGuard.GetText(-1286728530) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286728530) Then e.HasMorePages = False Else e.HasMorePages = True
         ElseIf _printRemindersPages Then
             '
             ' Reminder pages, two columns
@@ -464,7 +464,7 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             _printRemindersPages = False
-            If AppHelpers.TitleText = StackGuard.GetText(-1286637002) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286637002) Then e.HasMorePages = False Else e.HasMorePages = True
         ElseIf _printAircraftTotalsPages Then
             '
             ' Aircraft totals pages
@@ -501,7 +501,7 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             _printAircraftTotalsPages = False
-            If AppHelpers.TitleText = StackGuard.GetText(-1286728477) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286728477) Then e.HasMorePages = False Else e.HasMorePages = True
         ElseIf _printLocationPages Then
             '
             ' Location pages, two columns
@@ -571,7 +571,7 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             _printLocationPages = False
-            If AppHelpers.TitleText = StackGuard.GetText(-1286728655) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286728655) Then e.HasMorePages = False Else e.HasMorePages = True
         ElseIf _printCodePages Then
             '
             ' Code pages, three columns
@@ -605,12 +605,12 @@ Partial Public NotInheritable Class MainForm2
                 Exit Sub
             End If
             _printCodePages = False
-            If AppHelpers.TitleText = StackGuard.GetText(-1286662974) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286662974) Then e.HasMorePages = False Else e.HasMorePages = True
         ElseIf _printFlights Then
             '
             ' Logbook pages, left and right halves
-            If AppHelpers.PageWidth = -1 Then
-                AppHelpers.PageWidth = 0
+            If AppHelpers.HalfPageCount = -1 Then
+                AppHelpers.HalfPageCount = 0
                 If _pageCounter Mod 2 = 0 Then
                     e.HasMorePages = True
                     Exit Sub
@@ -619,8 +619,8 @@ Partial Public NotInheritable Class MainForm2
             ' An odd value selects the left half (Case 1) and an even value the right half (Case
             ' 0). The left half never moves _logbookRow, so both halves print the same entries,
             ' each with its own column layout.
-            AppHelpers.PageWidth += 1
-            Select Case AppHelpers.PageWidth Mod 2
+            AppHelpers.HalfPageCount += 1
+            Select Case AppHelpers.HalfPageCount Mod 2
                 Case 1
                     '
                     ' Draw alternating bands
@@ -1073,7 +1073,7 @@ Partial Public NotInheritable Class MainForm2
             footerFont.Dispose()
             _printBackCover = False
             Me.PrintWatermark(e)
-            If AppHelpers.TitleText = StackGuard.GetText(-1286726784) Then e.HasMorePages = False Else e.HasMorePages = True
+            If AppHelpers.LastPrintSection = StackGuard.GetText(-1286726784) Then e.HasMorePages = False Else e.HasMorePages = True
         Else
             ' With no section flag set, the job ends.
             e.HasMorePages = False

@@ -91,7 +91,7 @@ Partial Public NotInheritable Class MainForm2
 
 	Private Function ComputeHeaderX(ByVal value As Integer) As Single
 		' Like OffsetHorizontal, plus a term from the page height.
-		Return value * _horizontalScale + _horizontalOffset + AppHelpers.PageHeight * 3.973
+		Return value * _horizontalScale + _horizontalOffset + AppHelpers.PrintGutter * 3.973
 	End Function 'ComputeHeaderX
 
 	Private Function OffsetHorizontal(ByVal value As Integer) As Single

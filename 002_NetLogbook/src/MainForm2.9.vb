@@ -53,7 +53,7 @@ Partial Public NotInheritable Class MainForm2
 
             'ok, now we have the file, we make the structure...
             Dim password As String = String.Empty
-            If AppHelpers.IsBusy Then
+            If AppHelpers.BookHasPassword Then
                 password = InputBox(StackGuard.cr(-1286726037), StackGuard.cr(-1286726024))
             End If
             Dim connstr As String = StackGuard.cr(-1286631686) & nf & StackGuard.cr(-1286725733) & password & StackGuard.cr(-1286609785)

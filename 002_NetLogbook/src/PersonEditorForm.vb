@@ -68,21 +68,21 @@ Public NotInheritable Class PersonEditorForm
         PersonCombo.Items.AddRange(mCboPaisList.ToArray())
 
         ' When no key is stored, "Other" is the entry to select.
-        Dim _predtxt As String = If(String.IsNullOrEmpty(AppHelpers.LicenseKey), "Other", AppHelpers.LicenseKey)
+        Dim _predtxt As String = If(String.IsNullOrEmpty(AppHelpers.PersonKey), "Other", AppHelpers.PersonKey)
 
 
         ' Items.Add does not check for an existing entry. The stored key is appended and selected
         ' even when the list already holds it.
-        If PersonCombo.Items.Count > 0 AndAlso PersonCombo.Text <> "Other" AndAlso PersonCombo.Text <> AppHelpers.LicenseKey Then
-            PersonCombo.Items.Add(AppHelpers.LicenseKey)
-            PersonCombo.Text = AppHelpers.LicenseKey
+        If PersonCombo.Items.Count > 0 AndAlso PersonCombo.Text <> "Other" AndAlso PersonCombo.Text <> AppHelpers.PersonKey Then
+            PersonCombo.Items.Add(AppHelpers.PersonKey)
+            PersonCombo.Text = AppHelpers.PersonKey
         ElseIf PersonCombo.Items.Contains(_predtxt) Then
             PersonCombo.Text = _predtxt
         End If
 
         ' A non-empty stored key always wins here and loads that person's record.
-        If AppHelpers.LicenseKey <> String.Empty Then
-            PersonCombo.Text = AppHelpers.LicenseKey
+        If AppHelpers.PersonKey <> String.Empty Then
+            PersonCombo.Text = AppHelpers.PersonKey
             EditButton.Enabled = True
             Buscador_Controls()
         End If
@@ -288,9 +288,9 @@ Public NotInheritable Class PersonEditorForm
 
     Private Sub PersonCombo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PersonCombo.SelectedIndexChanged
         If Not _dirty Then
-            ' The selection is also stored in AppHelpers.LicenseKey, which GetPic and the
+            ' The selection is also stored in AppHelpers.PersonKey, which GetPic and the
             ' photo-clearing update use as their key.
-            AppHelpers.LicenseKey = PersonCombo.Text
+            AppHelpers.PersonKey = PersonCombo.Text
             EditButton.Enabled = True
             Buscador_Controls()
         End If
@@ -375,7 +375,7 @@ Public NotInheritable Class PersonEditorForm
         Finally
             AppHelpers.GetLogbookConnection().Close()
             ' GetPic runs in Finally, so the photo is refreshed even when the field read fails. It
-            ' looks up AppHelpers.LicenseKey, not the combo text.
+            ' looks up AppHelpers.PersonKey, not the combo text.
             GetPic()
             _dirty = False
         End Try
@@ -457,7 +457,7 @@ Public NotInheritable Class PersonEditorForm
                         ' 12,344. CInt limits this to files under 2 GB.
                         Dim picBytes(CInt(fs.Length - 1)) As Byte
                         fs.Read(picBytes, 0, CInt(fs.Length))
-                        ' Clearing the old photo uses the row keyed by AppHelpers.LicenseKey. The
+                        ' Clearing the old photo uses the row keyed by AppHelpers.PersonKey. The
                         ' new bytes are then written to the row keyed by
                         ' cboCBadgeNomenclature.Text, the name just saved.
                         Dim sqlSTM As String = "UPDATE tblPeople SET imgPicFrom = NULL WHERE txtPeople_Initial_LastName = @cboFrom"
@@ -465,7 +465,7 @@ Public NotInheritable Class PersonEditorForm
                         picCommand.Connection = AppHelpers.GetLogbookConnection()
                         picCommand.CommandText = sqlSTM
                         picCommand.Parameters.Clear()
-                        picCommand.Parameters.AddWithValue("@cboFrom", AppHelpers.LicenseKey)
+                        picCommand.Parameters.AddWithValue("@cboFrom", AppHelpers.PersonKey)
                         If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
                             AppHelpers.GetLogbookConnection().Open()
                         End If
@@ -509,7 +509,7 @@ Public NotInheritable Class PersonEditorForm
                 AppHelpers.GetLogbookConnection().Open()
             End If
             cmdPicture.Parameters.Clear()
-            cmdPicture.Parameters.AddWithValue("@cboFRom", AppHelpers.LicenseKey)
+            cmdPicture.Parameters.AddWithValue("@cboFRom", AppHelpers.PersonKey)
             Dim datos As Object = cmdPicture.ExecuteReader()
             ' Only the first row is read. A DBNull leaves img as Nothing, which clears the
             ' PhotoBox.

@@ -72,10 +72,10 @@ Public NotInheritable Class PrintSetupDialog
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        ' PageHeight carries the gutter between openings, and the Activated handler reads it back
+        ' PrintGutter carries the gutter between openings, and the Activated handler reads it back
         ' into GutterBox.
-        AppHelpers.PageHeight = Gutter
-        My.Settings.PMarginGutter = AppHelpers.PageHeight
+        AppHelpers.PrintGutter = Gutter
+        My.Settings.PMarginGutter = AppHelpers.PrintGutter
         My.Settings.PMarginLeft = Val(LeftMarginBox.Text)
         My.Settings.PMarginRight = Val(RightMarginBox.Text)
         My.Settings.PMarginTop = Val(TopMarginBox.Text)
@@ -261,7 +261,7 @@ Public NotInheritable Class PrintSetupDialog
     End Sub
 
     Private Sub PrintSetupDialog_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        GutterBox.Text = AppHelpers.PageHeight
+        GutterBox.Text = AppHelpers.PrintGutter
         PreviewImage()
         ' Refresh forces a full repaint so the preview reflects the gutter read above.
         Me.Refresh()

@@ -481,26 +481,26 @@ Public NotInheritable Class RecordEditorForm
   End Sub
 
   Private Sub ToUnit_Click(sender As Object, e As EventArgs) Handles KeywordLookupButton.Click
-    ' LicenseKey carries the text to PersonEditorForm and back. An empty result, or a box that is
+    ' PersonKey carries the text to PersonEditorForm and back. An empty result, or a box that is
     ' not in edit mode, leaves the text unchanged.
-    AppHelpers.LicenseKey = KeywordTextBox.Text
+    AppHelpers.PersonKey = KeywordTextBox.Text
     Dim Abt = New PersonEditorForm
 
     Abt.ShowDialog()
-    If AppHelpers.LicenseKey <> String.Empty Then
+    If AppHelpers.PersonKey <> String.Empty Then
       If KeywordTextBox.Enabled = True Then
-        KeywordTextBox.Text = AppHelpers.LicenseKey
+        KeywordTextBox.Text = AppHelpers.PersonKey
       End If
     End If
   End Sub
 
   Private Sub _From_Click(sender As Object, e As EventArgs) Handles TitleLookupButton.Click
-    AppHelpers.LicenseKey = TitleTextBox.Text
+    AppHelpers.PersonKey = TitleTextBox.Text
     Dim ABt = New PersonEditorForm
     ABt.ShowDialog()
-    If AppHelpers.LicenseKey <> String.Empty Then
+    If AppHelpers.PersonKey <> String.Empty Then
       If TitleTextBox.Enabled = True Then
-        TitleTextBox.Text = AppHelpers.LicenseKey
+        TitleTextBox.Text = AppHelpers.PersonKey
       End If
     End If
   End Sub

@@ -163,9 +163,9 @@ Partial Public NotInheritable Class TimeEntryForm
 
     Private Sub SelectProfile(ByVal sender As Object, ByVal e As EventArgs) Handles ExportButton.Click
         ' The profile name is trimmed and upper-cased before it is passed to ProfileForm.
-        AppHelpers.LicenseStatus = Trim(DirectCast(Me.BaseComboBox, ComboBox).Text).ToUpper
+        AppHelpers.SelectedAircraft = Trim(DirectCast(Me.BaseComboBox, ComboBox).Text).ToUpper
 
-        My.Forms.ProfileForm.ProfileNameTextBox.Text = AppHelpers.LicenseStatus
+        My.Forms.ProfileForm.ProfileNameTextBox.Text = AppHelpers.SelectedAircraft
         My.Forms.ProfileForm.ShowDialog()
         ' Items are reloaded only when the profile dialog returns OK.
         If My.Forms.ProfileForm.DialogResult = DialogResult.OK Then
@@ -241,7 +241,7 @@ Partial Public NotInheritable Class TimeEntryForm
             Dim NewStartDate As Date
 
             NewStartDate = ArrivalTimePicker.Value
-            AppHelpers.LicenseStatus = DirectCast(BaseComboBox, ComboBox).Text
+            AppHelpers.SelectedAircraft = DirectCast(BaseComboBox, ComboBox).Text
             Dim startDate As Date = ArrivalDatePicker.Value
             Dim logDate As Date = ArrivalTimePicker.Value
 
@@ -262,7 +262,7 @@ Partial Public NotInheritable Class TimeEntryForm
 
             ' An option of 0 takes the default text from LabelTexts; any other value takes the
             ' value from the form.
-            If AppHelpers.OptionValues(1) = 0 Then srow(StackGuard.GetString(-1286645728)) = AppHelpers.LabelTexts(0) Else srow(StackGuard.GetString(-1286645728)) = AppHelpers.LicenseStatus
+            If AppHelpers.OptionValues(1) = 0 Then srow(StackGuard.GetString(-1286645728)) = AppHelpers.LabelTexts(0) Else srow(StackGuard.GetString(-1286645728)) = AppHelpers.SelectedAircraft
             If AppHelpers.OptionValues(2) = 0 Then srow(StackGuard.GetString(-1286645702)) = AppHelpers.LabelTexts(1) Else srow(StackGuard.GetString(-1286645702)) = _entryCode
             If AppHelpers.OptionValues(3) = 0 Then srow(StackGuard.GetString(-1286645707)) = AppHelpers.LabelTexts(2) Else srow(StackGuard.GetString(-1286645707)) = _entryName
             ' Under option 6 the detail and note go to swapped columns. Each text still travels

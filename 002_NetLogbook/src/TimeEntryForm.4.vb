@@ -280,7 +280,7 @@ Partial Public NotInheritable Class TimeEntryForm
         BaseComboBox.Items.AddRange(_itemList.ToArray)
         ' The stored model text is put back only when it is non-empty, so an empty value does not
         ' blank the combo.
-        If AppHelpers.LicenseStatus <> String.Empty Then BaseComboBox.Text = AppHelpers.LicenseStatus
+        If AppHelpers.SelectedAircraft <> String.Empty Then BaseComboBox.Text = AppHelpers.SelectedAircraft
     End Sub
 
     Private Sub LoadSelectedDescription(sender As Object, e As EventArgs) Handles BaseComboBox.SelectedIndexChanged

@@ -190,10 +190,10 @@ Public Module logbookMod
     End Property
     Public Property gutter As Integer
         Get
-            Return PageHeight
+            Return PrintGutter
         End Get
         Set(ByVal value As Integer)
-            PageHeight = value
+            PrintGutter = value
         End Set
     End Property
 End Module

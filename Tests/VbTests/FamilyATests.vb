@@ -216,9 +216,9 @@ Public Class FamilyATests
     <Fact>
     Public Sub PersonEditorSavesANewPerson()
         Dim con As Object = NewDatabase("logbook.sql", "INSERT INTO tblPeople (txtPeople_Initial_LastName) VALUES ('A Jones')")
-        ' A new name comes in from the caller (RecordEditorForm's crew lookups) through LicenseKey
+        ' A new name comes in from the caller (RecordEditorForm's crew lookups) through PersonKey
         ' and is added to the list of those stored.
-        AppHelpers.LicenseKey = "J Smith"
+        AppHelpers.PersonKey = "J Smith"
         Using editor As New PersonEditorForm()
             editor.Show()
             WaitFor(Function() editor.EditButton.Enabled)
