@@ -6,27 +6,27 @@ Imports System.Reflection
 ''' </summary>
 Public NotInheritable Class AssemblyInfoReader
 
-    Private ReadOnly TypesOfGetAsmInfos As Type = GetType(MainForm2)
+    Private ReadOnly ApplicationType As Type = GetType(MainForm2)
 
     Public Function GetAssemblyName() As String
-        Return TypesOfGetAsmInfos.Assembly().GetName.Name.ToString()
+        Return ApplicationType.Assembly().GetName.Name.ToString()
     End Function
 
     Public Function GetAssemblyFullName() As String
         ' The full name adds version, culture and public key token to the simple name returned
         ' above.
-        Return TypesOfGetAsmInfos.Assembly.GetName.FullName.ToString()
+        Return ApplicationType.Assembly.GetName.FullName.ToString()
     End Function
 
     Public Function GetCodeBase() As String
-        Return TypesOfGetAsmInfos.Assembly.CodeBase
+        Return ApplicationType.Assembly.CodeBase
     End Function
 
     Public Function GetCopyright() As String
         Dim attribType As Type = GetType(AssemblyCopyrightAttribute)
         ' When the assembly has no such attribute, the empty array makes index (0) throw; the same
         ' holds for the getters below.
-        Return CType(TypesOfGetAsmInfos.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyCopyrightAttribute).Copyright
+        Return CType(ApplicationType.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyCopyrightAttribute).Copyright
     End Function
 
     '/// <summary>
@@ -34,7 +34,7 @@ Public NotInheritable Class AssemblyInfoReader
     '/// </summary>
     Public Function GetCompany() As String
         Dim attribType As Type = GetType(AssemblyCompanyAttribute)
-        Return CType(TypesOfGetAsmInfos.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyCompanyAttribute).Company
+        Return CType(ApplicationType.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyCompanyAttribute).Company
     End Function
 
     '/// <summary>
@@ -42,7 +42,7 @@ Public NotInheritable Class AssemblyInfoReader
     '/// </summary>
     Public Function GetDescription() As String
         Dim attribType As Type = GetType(AssemblyDescriptionAttribute)
-        Return CType(TypesOfGetAsmInfos.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyDescriptionAttribute).Description
+        Return CType(ApplicationType.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyDescriptionAttribute).Description
     End Function
 
     '/// <summary>
@@ -50,7 +50,7 @@ Public NotInheritable Class AssemblyInfoReader
     '/// </summary>
     Public Function GetProduct() As String
         Dim attribType As Type = GetType(AssemblyProductAttribute)
-        Return CType(TypesOfGetAsmInfos.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyProductAttribute).Product
+        Return CType(ApplicationType.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyProductAttribute).Product
     End Function
 
     '/// <summary>
@@ -58,13 +58,13 @@ Public NotInheritable Class AssemblyInfoReader
     '/// </summary>
     Public Function GetTitle() As String
         Dim attribType As Type = GetType(AssemblyTitleAttribute)
-        Return CType(TypesOfGetAsmInfos.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyTitleAttribute).Title
+        Return CType(ApplicationType.Assembly.GetCustomAttributes(attribType, False)(0), AssemblyTitleAttribute).Title
     End Function
     '/// <summary>
     '/// Retrieves the version associated with the Assembly.
     '/// </summary>
     Public Function GetVersion() As String
-        Return TypesOfGetAsmInfos.Assembly.GetName.Version.ToString()
+        Return ApplicationType.Assembly.GetName.Version.ToString()
     End Function
 
 End Class

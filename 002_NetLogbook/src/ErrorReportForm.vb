@@ -11,11 +11,11 @@ Public NotInheritable Class SupportDialog
     Friend NotInheritable Class ReportEventArgs
         Inherits EventArgs
         Public NeverReport As Boolean
-        Public Error2 As System.Exception
+        Public ReportedError As System.Exception
         Public Handled As Boolean
-        Public Sub New(neverReport As Boolean, error2 As Exception, handled As Boolean)
+        Public Sub New(neverReport As Boolean, reportedError As Exception, handled As Boolean)
             Me.NeverReport = neverReport
-            Me.Error2 = error2
+            Me.ReportedError = reportedError
             Me.Handled = handled
         End Sub
     End Class

@@ -96,7 +96,7 @@ Public NotInheritable Class SunTimesForm
     Private Sub SunFlight_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Get past Location
         Me.Location = SettingsAccess.Settings.SunriseLocation
-        Me.DatePicker.Text = Format(Now, gc.cOD33)
+        Me.DatePicker.Text = Format(Now, gc.DatePickerFormat)
         Me.LatitudeInput.Degrees = 50
         Me.LongitudeInput.Degrees = 0
         ' Setting Degrees in code raises no Leave, so the first result is computed here.

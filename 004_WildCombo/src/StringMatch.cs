@@ -14,12 +14,12 @@ namespace WildCombo
 
         public bool StartsOnMatch { get; private set; }
 
-        internal void di(List<string> segments)
+        internal void SetSegments(List<string> segments)
         {
             Segments = segments;
         }
 
-        internal void di(bool startsOnMatch)
+        internal void SetStartsOnMatch(bool startsOnMatch)
         {
             StartsOnMatch = startsOnMatch;
         }

@@ -131,8 +131,8 @@ namespace WildCombo
                 }
 
                 StringMatch match = new StringMatch{Text = source};
-                match.di(segments);
-                match.di(startsOnMatch);
+                match.SetSegments(segments);
+                match.SetStartsOnMatch(startsOnMatch);
                 result = match;
             }
 
@@ -178,7 +178,7 @@ namespace WildCombo
         {
             if (match.Segments.Count == 0)
             {
-                match.di(isMatch);
+                match.SetStartsOnMatch(isMatch);
                 match.Segments.Add(text);
                 return;
             }
@@ -204,8 +204,8 @@ namespace WildCombo
             var segmentStart = -1;
             var restartIndex = -1;
             StringMatch result = new StringMatch{Text = source};
-            result.di(new List<string>());
-            result.di(false);
+            result.SetSegments(new List<string>());
+            result.SetStartsOnMatch(false);
             int patternIndex;
             var pattern = preparedPattern.ToString();
             int patternLength;
@@ -390,8 +390,8 @@ namespace WildCombo
                     }
 
                     StringMatch result = new StringMatch{Text = source};
-                    result.di(segments);
-                    result.di(startsOnMatch);
+                    result.SetSegments(segments);
+                    result.SetStartsOnMatch(startsOnMatch);
                     return result;
                 }
             }
