@@ -126,13 +126,13 @@ Public Class PrintPageSetup
             g.FillRectangle(hatch, r)
             hatch.Dispose()
             'draw margins
-            Dim leftmargin As Integer = Val(TextTop.Text) * 0.3973
+            Dim topmargin As Integer = Val(TextTop.Text) * 0.3973
             ' The inner rectangle starts after the gutter plus the left margin. Its width and
             ' height subtract the far-side margin and that start offset.
-            Dim topmargin As Integer = Val(TextLeft.Text) * 0.3973 + gut * 0.3973
-            Dim rightmargin As Integer = maxx - CInt(Val(TextRight.Text) * 0.3973) - topmargin
-            Dim botmargin As Integer = maxy - CInt(Val(TextBottom.Text) * 0.3973) - leftmargin
-            r = New Rectangle(topmargin, leftmargin, rightmargin, botmargin)
+            Dim leftmargin As Integer = Val(TextLeft.Text) * 0.3973 + gut * 0.3973
+            Dim gridwidth As Integer = maxx - CInt(Val(TextRight.Text) * 0.3973) - leftmargin
+            Dim gridheight As Integer = maxy - CInt(Val(TextBottom.Text) * 0.3973) - topmargin
+            r = New Rectangle(leftmargin, topmargin, gridwidth, gridheight)
             Dim hatch2 As New Drawing2D.HatchBrush(Drawing2D.HatchStyle.SmallGrid, Color.DimGray)
             g.FillRectangle(hatch2, r)
             hatch2.Dispose()
