@@ -6,7 +6,7 @@ Partial Public NotInheritable Class ReportForm
     ''' "printtimes" pair runs the flight-type lists.
     ''' </summary>
     Private timesCommand, timesAdapter, printtimesCommand, printtimesAdapter As Object
-    Private WithEvents PrintTimes As New System.ComponentModel.BackgroundWorker
+    Private WithEvents StartupWorker As New System.ComponentModel.BackgroundWorker
     Private ReadOnly typesDataset As New DataSet
     Private ReadOnly timesDataset As New DataSet
     Private ReadOnly printtimesDataset As New DataSet
@@ -25,7 +25,7 @@ Partial Public NotInheritable Class ReportForm
     Private GraphColors(0 To 15) As Color
 
     Private GraphTitle As String
-    Private PrintingTimes As Boolean = False
+    Private DrillingDown As Boolean = False
 
     ''' <summary>
     ''' Indexed by grid row, so only the first 16 rows have a selection state and a colour.
@@ -42,8 +42,8 @@ Partial Public NotInheritable Class ReportForm
     ''' While True, changes to DayBox and ViewModeBox do not trigger a refresh. It is set around
     ''' code that changes several boxes, so only one refresh runs afterwards.
     ''' </summary>
-    Private Constraints As Boolean = True
-    Private MaximumClock As Double
+    Private SuppressRefresh As Boolean = True
+    Private MaxColumnTotal As Double
 
     ''' <summary>
     ''' Each label row lines up by index with the column name at the same position in TimeColumns,
@@ -67,7 +67,7 @@ Partial Public NotInheritable Class ReportForm
         ' A failing statement is skipped and the refresh carries on, so the cursor and button are
         ' still restored at the end.
         ' The startup worker uses the same command and dataset, and its completion runs a refresh.
-        If PrintTimes.IsBusy Then Exit Sub
+        If StartupWorker.IsBusy Then Exit Sub
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         RefreshButton.Enabled = False
@@ -350,10 +350,10 @@ Partial Public NotInheritable Class ReportForm
             MainGrid.Rows(GHighPeriodRow + 1).Cells(I).Value = Total.ToString
         Next
         ' The largest column total, or 0 when there are no data columns.
-        MaximumClock = 0
+        MaxColumnTotal = 0
         For I = 1 To GHighPeriodColumn
             ColumnTotal = CDbl(MainGrid.Rows(GHighPeriodRow + 1).Cells(I).Value)
-            If ColumnTotal > MaximumClock Then MaximumClock = ColumnTotal
+            If ColumnTotal > MaxColumnTotal Then MaxColumnTotal = ColumnTotal
         Next
         MainGrid.Visible = True
         Resize_ReportForm()
@@ -511,7 +511,7 @@ Partial Public NotInheritable Class ReportForm
                     DayBox.Items.Add(FTType)
                 End If
             Next
-            ' Setting Text raises DayBox_SelectedIndexChanged, which refreshes unless Constraints
+            ' Setting Text raises DayBox_SelectedIndexChanged, which refreshes unless SuppressRefresh
             ' is True.
             DayBox.Text = CStr(DayBox.Items(0))
         End If
@@ -532,9 +532,9 @@ Partial Public NotInheritable Class ReportForm
 
     Private Sub HeaderPanel_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles HeaderPanel.MouseDown
         If e.Clicks = 2 Then
-            ' While PrintingTimes is True, LoadMonthList and the SubPeriodBox handler do nothing.
+            ' While DrillingDown is True, LoadMonthList and the SubPeriodBox handler do nothing.
             ' This keeps the SharedDateType set below from being overwritten as the boxes change.
-            PrintingTimes = True
+            DrillingDown = True
             Dim GX As Double
             GX = e.X
             ' Maps the click X to a data column. Bars start at 25 plus half a column width and
@@ -544,14 +544,14 @@ Partial Public NotInheritable Class ReportForm
             ' Column 0 holds the row labels, so the lowest drillable column is 1.
             If GX < 1 Then GX = 1
             If GX > GHighPeriodColumn Then
-                PrintingTimes = False
+                DrillingDown = False
                 Exit Sub
             End If
 
             Dim I As Integer
             Select Case SharedDateType
                 Case "(Last Entry)"
-                    Constraints = True
+                    SuppressRefresh = True
                     Dim PrintYear As String = CStr(MainGrid.Columns(Convert.ToInt32(GX)).HeaderCell.Value)
 
                     For I = GLowPeriodYear To GHighPeriodYear
@@ -571,12 +571,12 @@ Partial Public NotInheritable Class ReportForm
                     MonthLabel.Show()
                     SubPeriodBox.Show()
                     SubPeriodLabel.Show()
-                    PrintingTimes = False
-                    Constraints = False
+                    DrillingDown = False
+                    SuppressRefresh = False
                     RefreshButton.PerformClick()
 
                 Case "Decade"
-                    Constraints = True
+                    SuppressRefresh = True
                     Dim PrintMonth As String = CStr(MainGrid.Columns(Convert.ToInt32(GX)).HeaderCell.Value)
 
                     MonthBox.Text = PrintMonth
@@ -591,34 +591,34 @@ Partial Public NotInheritable Class ReportForm
                     SharedDateType = "Financial Year"
                     SubPeriodBox.Show()
                     SubPeriodLabel.Show()
-                    PrintingTimes = False
-                    Constraints = False
+                    DrillingDown = False
+                    SuppressRefresh = False
                     RefreshButton.PerformClick()
 
                 Case "Financial Year"
-                    Constraints = True
+                    SuppressRefresh = True
                     ' At the "Financial Year" level, the data columns are months 1 to 12, so GX is
                     ' the month number. Setting the name selects index GX, which the "Month"
                     ' branch reads back as the month.
                     SubPeriodBox.Text = MonthName(CInt(GX))
                     SharedDateType = "Month"
-                    PrintingTimes = False
-                    Constraints = False
+                    DrillingDown = False
+                    SuppressRefresh = False
                     RefreshButton.PerformClick()
 
                 Case "Simulator"
                     ' Drill-down works only from the all-types view. Sub-type columns have no
                     ' further level.
                     If DayBox.Text = "(Last Entry)" Then
-                        Constraints = True
+                        SuppressRefresh = True
                         Dim PrintFTType As String = CStr(MainGrid.Columns(Convert.ToInt32(GX)).HeaderCell.Value)
                         DayBox.Text = PrintFTType
-                        Constraints = False
+                        SuppressRefresh = False
                         RefreshButton.PerformClick()
                     End If
             End Select
 
-            PrintingTimes = False
+            DrillingDown = False
 
         End If
 
@@ -673,7 +673,7 @@ Partial Public NotInheritable Class ReportForm
     End Sub
 
     Private Sub LoadMonthList()
-        If Not PrintingTimes Then
+        If Not DrillingDown Then
             SubPeriodBox.Items.Clear()
             If MonthBox.Text <> "(Last Entry)" Then
                 SubPeriodBox.Items.Add("(Last Entry)")
@@ -694,7 +694,7 @@ Partial Public NotInheritable Class ReportForm
     End Sub
 
     Private Sub SubPeriodBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubPeriodBox.SelectedIndexChanged
-        If Not PrintingTimes Then
+        If Not DrillingDown Then
             If SubPeriodBox.Text = "(Last Entry)" Then
                 SharedDateType = "Financial Year"
             Else
@@ -710,25 +710,25 @@ Partial Public NotInheritable Class ReportForm
     Private Sub RangeBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RangeBox.SelectedIndexChanged
         Select Case RangeBox.Text
             Case "(Last Entry)"
-                Constraints = True
+                SuppressRefresh = True
                 AppHelpers.SetControlsVisible(False, New Control() {DayLabel, DayBox})
                 AppHelpers.SetControlsVisible(True, New Control() {PeriodLabel, YearBox, MonthLabel, MonthBox, SubPeriodLabel, SubPeriodBox})
                 SharedDateType = "Decade"
                 LoadPeriodLimitsFromDataTables()
-                Constraints = False
-                If Not Constraints Then RefreshButton.PerformClick()
+                SuppressRefresh = False
+                If Not SuppressRefresh Then RefreshButton.PerformClick()
             Case "(First Entry)"
-                Constraints = True
+                SuppressRefresh = True
                 AppHelpers.SetControlsVisible(False, New Control() {PeriodLabel, YearBox, MonthLabel, MonthBox, SubPeriodLabel, SubPeriodBox})
                 AppHelpers.SetControlsVisible(True, New Control() {DayLabel, DayBox})
                 SharedDateType = "Simulator"
-                Constraints = False
-                If Not Constraints Then RefreshButton.PerformClick()
+                SuppressRefresh = False
+                If Not SuppressRefresh Then RefreshButton.PerformClick()
         End Select
     End Sub
 
     Private Sub DayBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayBox.SelectedIndexChanged
-        If Constraints = False Then RefreshButton.PerformClick()
+        If SuppressRefresh = False Then RefreshButton.PerformClick()
     End Sub
 
     Private Sub ReportForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -751,13 +751,13 @@ Partial Public NotInheritable Class ReportForm
         printtimesCommand.Connection = AppHelpers.GetLogbookConnection()
 
         ' Each assignment raises its SelectedIndexChanged handler. The ViewModeBox handler
-        ' refreshes only when Constraints is False, and Constraints starts as True.
+        ' refreshes only when SuppressRefresh is False, and SuppressRefresh starts as True.
         ViewModeBox.Text = "Calendar Year"
         RangeBox.Text = "(Last Entry)"
 
         ' The worker finds the first and last log dates. Its completion handler then builds the
         ' period lists and runs the first refresh.
-        PrintTimes.RunWorkerAsync()
+        StartupWorker.RunWorkerAsync()
 
     End Sub
 
@@ -785,7 +785,7 @@ Partial Public NotInheritable Class ReportForm
             Loop While I <= 15
         End If
 
-        If Constraints = False Then RefreshButton.PerformClick()
+        If SuppressRefresh = False Then RefreshButton.PerformClick()
 
     End Sub
 
@@ -816,7 +816,7 @@ Partial Public NotInheritable Class ReportForm
     ''' Keep the two in step.
     ''' </summary>
     Private Sub MainGrid_ColumnHeaderMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles MainGrid.ColumnHeaderMouseDoubleClick
-        PrintingTimes = True
+        DrillingDown = True
         Dim GX As Double
         GX = e.ColumnIndex
         If GX < 1 Then GX = 1
@@ -824,7 +824,7 @@ Partial Public NotInheritable Class ReportForm
         Dim I As Integer
         Select Case SharedDateType
             Case "(Last Entry)"
-                Constraints = True
+                SuppressRefresh = True
                 Dim PrintYear As String = CStr(MainGrid.Columns(Convert.ToInt32(GX)).HeaderCell.Value)
 
                 For I = GLowPeriodYear To GHighPeriodYear
@@ -844,12 +844,12 @@ Partial Public NotInheritable Class ReportForm
                 MonthLabel.Show()
                 SubPeriodBox.Show()
                 SubPeriodLabel.Show()
-                PrintingTimes = False
-                Constraints = False
+                DrillingDown = False
+                SuppressRefresh = False
                 RefreshButton.PerformClick()
 
             Case "Decade"
-                Constraints = True
+                SuppressRefresh = True
                 Dim PrintMonth As String = CStr(MainGrid.Columns(Convert.ToInt32(GX)).HeaderCell.Value)
 
                 MonthBox.Text = PrintMonth
@@ -864,33 +864,33 @@ Partial Public NotInheritable Class ReportForm
                 SharedDateType = "Financial Year"
                 SubPeriodBox.Show()
                 SubPeriodLabel.Show()
-                PrintingTimes = False
-                Constraints = False
+                DrillingDown = False
+                SuppressRefresh = False
                 RefreshButton.PerformClick()
 
             Case "Financial Year"
-                Constraints = True
+                SuppressRefresh = True
                 SubPeriodBox.Text = MonthName(CInt(GX))
                 SharedDateType = "Month"
-                PrintingTimes = False
-                Constraints = False
+                DrillingDown = False
+                SuppressRefresh = False
                 RefreshButton.PerformClick()
 
             Case "Simulator"
                 If DayBox.Text = "(Last Entry)" Then
-                    Constraints = True
+                    SuppressRefresh = True
                     Dim PrintFTType As String = CStr(MainGrid.Columns(Convert.ToInt32(GX)).HeaderCell.Value)
                     DayBox.Text = PrintFTType
-                    Constraints = False
+                    SuppressRefresh = False
                     RefreshButton.PerformClick()
                 End If
         End Select
 
-        PrintingTimes = False
+        DrillingDown = False
 
     End Sub
 
-    Private Sub PrintTimes_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles PrintTimes.DoWork
+    Private Sub StartupWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles StartupWorker.DoWork
 
         Dim I As Integer
 
@@ -933,7 +933,7 @@ Partial Public NotInheritable Class ReportForm
         End If
     End Sub
 
-    Private Sub PrintTimes_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles PrintTimes.RunWorkerCompleted
+    Private Sub StartupWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles StartupWorker.RunWorkerCompleted
         If e.Error IsNot Nothing OrElse e.Cancelled Then
             Close()
             Exit Sub
@@ -958,9 +958,9 @@ Partial Public NotInheritable Class ReportForm
     ''' HeaderPanel_MouseDown reads back), and the largest column total fills the height less 50.
     ''' </summary>
     Private Sub Resize_ReportForm()
-        If GHighPeriodColumn < 1 OrElse MaximumClock <= 0 Then Return
+        If GHighPeriodColumn < 1 OrElse MaxColumnTotal <= 0 Then Return
         GGridColumnWidth = CSng((HeaderPanel.Width - 50) / (GHighPeriodColumn * 1.5))
-        GGridRowHeight = CSng((HeaderPanel.Height - 50) / MaximumClock)
+        GGridRowHeight = CSng((HeaderPanel.Height - 50) / MaxColumnTotal)
         HeaderPanel.Invalidate()
     End Sub
 
