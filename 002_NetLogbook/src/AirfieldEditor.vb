@@ -274,8 +274,8 @@ Public NotInheritable Class AirfieldEditor
         ' A non-empty PickedAirfieldKey preselects the row with that key. If FindIndex returns -1, the
         ' position is left unchanged.
         If AppHelpers.PickedAirfieldKey.Length <> 0 Then
-            Dim util As List(Of DataRow) = AirfieldData.Tables("Airports").Rows.Cast(Of DataRow)().ToList
-            Dim fRow As Int32 = util.FindIndex(Function(uRow) uRow.Item("Other").Equals(AppHelpers.PickedAirfieldKey))
+            Dim airportRows As List(Of DataRow) = AirfieldData.Tables("Airports").Rows.Cast(Of DataRow)().ToList
+            Dim fRow As Int32 = airportRows.FindIndex(Function(uRow) uRow.Item("Other").Equals(AppHelpers.PickedAirfieldKey))
             If fRow >= 0 Then
                 Me.BindingContext(Me.AirfieldData.Tables("Airports")).Position = fRow
             End If

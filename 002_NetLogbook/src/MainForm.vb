@@ -480,20 +480,20 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub GridLookup_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridLookup.CellContentClick
         If Not My.Forms.StartForm.CheckRestriction("restrict_overall_view") Then
-            Dim Launchpad As New DetailForm
-            Launchpad.begin = Me.PickerFrom.Value
-            Launchpad.throughdate.Value = Me.PickerTo.Value
-            Launchpad.throughtime.Text = "23:59:59"
-            Launchpad.fromtime.Text = "00:00:00"
-            Launchpad.frombase.Text = ""
-            Launchpad.endbase.Text = ""
-            Launchpad.fromcall.Text = Me.GridLookup.CurrentRow.Cells(0).Value.ToString
-            Launchpad.toopcall.Text = Me.GridLookup.CurrentRow.Cells(0).Value.ToString
-            Launchpad.toexcallsign.Text = ""
-            Launchpad.Show()
+            Dim detailSearch As New DetailForm
+            detailSearch.begin = Me.PickerFrom.Value
+            detailSearch.throughdate.Value = Me.PickerTo.Value
+            detailSearch.throughtime.Text = "23:59:59"
+            detailSearch.fromtime.Text = "00:00:00"
+            detailSearch.frombase.Text = ""
+            detailSearch.endbase.Text = ""
+            detailSearch.fromcall.Text = Me.GridLookup.CurrentRow.Cells(0).Value.ToString
+            detailSearch.toopcall.Text = Me.GridLookup.CurrentRow.Cells(0).Value.ToString
+            detailSearch.toexcallsign.Text = ""
+            detailSearch.Show()
 
             'Give it a shot right away
-            Launchpad.SimpSearch.PerformClick()
+            detailSearch.SimpSearch.PerformClick()
         End If
 
     End Sub
@@ -510,21 +510,21 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub ListStops_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListStops.DoubleClick
         If Not My.Forms.StartForm.CheckRestriction("restrict_overall_view") Then
-            Dim Launchpad As New DetailForm
-            Launchpad.begin = Me.PickerFrom.Value
-            Launchpad.throughdate.Value = Me.PickerTo.Value
-            Launchpad.throughtime.Text = "23:59:59"
-            Launchpad.frombase.Text = ""
+            Dim detailSearch As New DetailForm
+            detailSearch.begin = Me.PickerFrom.Value
+            detailSearch.throughdate.Value = Me.PickerTo.Value
+            detailSearch.throughtime.Text = "23:59:59"
+            detailSearch.frombase.Text = ""
 
             ' Uses the text before "-Op-" minus the one character just ahead of it: "AB1 -Op-"
             ' gives "AB1". The marker must be present and an item selected, or Substring throws.
             Dim firstspace As Integer = Me.ListStops.SelectedItem.ToString.IndexOf("-Op-")
-            Launchpad.fromcall.Text = Me.ListStops.SelectedItem.ToString.Substring(0, firstspace - 1)
-            Launchpad.toexcallsign.Text = String.Empty
-            Launchpad.Show()
+            detailSearch.fromcall.Text = Me.ListStops.SelectedItem.ToString.Substring(0, firstspace - 1)
+            detailSearch.toexcallsign.Text = String.Empty
+            detailSearch.Show()
 
             'Give it a shot right away
-            Launchpad.SimpSearch.PerformClick()
+            detailSearch.SimpSearch.PerformClick()
         End If
     End Sub
 

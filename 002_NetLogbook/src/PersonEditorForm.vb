@@ -27,7 +27,7 @@ Public NotInheritable Class PersonEditorForm
     ''' its Finally block, and nothing shown here sets it back to True.
     ''' </summary>
     Dim _dirty As Boolean = True
-    Private mCboPaisList As List(Of String)
+    Private mCboPeopleList As List(Of String)
 
     Private Sub PopulatecboFrom()
         bgwPeople.RunWorkerAsync()
@@ -45,7 +45,7 @@ Public NotInheritable Class PersonEditorForm
             cmdPeoples.CommandType = CommandType.Text
             cmdPeoples.Connection = AppHelpers.GetLogbookConnection()
 
-            mCboPaisList = New List(Of String)
+            mCboPeopleList = New List(Of String)
 
             ' DoWork runs on a worker thread but opens the same connection the UI thread uses.
             ' Finally closes it even if the read throws.
@@ -54,7 +54,7 @@ Public NotInheritable Class PersonEditorForm
             End If
             Dim tmp As Object = cmdPeoples.ExecuteReader()
             While tmp.Read()
-                mCboPaisList.Add(tmp(0).ToString())
+                mCboPeopleList.Add(tmp(0).ToString())
             End While
 
         Finally
@@ -65,7 +65,7 @@ Public NotInheritable Class PersonEditorForm
 
     Private Sub bgwPeople_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwPeople.RunWorkerCompleted
         PersonCombo.Items.Clear()
-        PersonCombo.Items.AddRange(mCboPaisList.ToArray())
+        PersonCombo.Items.AddRange(mCboPeopleList.ToArray())
 
         ' When no key is stored, "Other" is the entry to select.
         Dim _predtxt As String = If(String.IsNullOrEmpty(AppHelpers.PersonKey), "Other", AppHelpers.PersonKey)

@@ -8,12 +8,12 @@ Public NotInheritable Class RecordEditorForm
   Dim GroupRS As Object
   Dim tmpTable As Object
   Dim cmdBuilder As Object
-  Dim sqlCmd As Object
+  Dim fuelLogAdapter As Object
   Dim dataReader As Object
   Dim FuelLogID As Integer
   Dim byteData As Byte()
   Private WithEvents _LoadWorker As New System.ComponentModel.BackgroundWorker
-  Dim imgLoaded As Boolean = False
+  Dim suggestionsLoaded As Boolean = False
   Dim mAmt As New AutoCompleteStringCollection
   Dim mFrom As New AutoCompleteStringCollection
   Dim mTo As New AutoCompleteStringCollection
@@ -97,17 +97,17 @@ Public NotInheritable Class RecordEditorForm
     obj = AppHelpers.HostAssembly.CreateInstance("")
     tmpTable = AppHelpers.HostAssembly.CreateInstance("System.Data.DataTable")
     cmdBuilder = AppHelpers.HostAssembly.CreateInstance("")
-    sqlCmd = AppHelpers.HostAssembly.CreateInstance("System.Data.Common.DataCommand")
-    cmdBuilder.DataAdapter = sqlCmd
+    fuelLogAdapter = AppHelpers.HostAssembly.CreateInstance("System.Data.Common.DataCommand")
+    cmdBuilder.DataAdapter = fuelLogAdapter
 
     obj1.CommandType = CommandType.Text
     obj1.Connection = AppHelpers.GetLogbookConnection()
     obj1.CommandText = "SELECT * FROM FuelLog ORDER BY TripNo"
-    sqlCmd.SelectCommand = obj1
-    sqlCmd.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
+    fuelLogAdapter.SelectCommand = obj1
+    fuelLogAdapter.SelectCommand.Connection = AppHelpers.GetLogbookConnection()
 
     DataSet.Clear()
-    sqlCmd.Fill(DataSet)
+    fuelLogAdapter.Fill(DataSet)
     If DataSet.Tables(0).Rows.Count > 0 Then
       ' Rows come ordered by TripNo, so the form opens on the row with the highest TripNo.
       Me.BindingContext(DataSet.Tables(0)).Position = BindingContext(DataSet.Tables(0)).Count - 1
@@ -217,7 +217,7 @@ Public NotInheritable Class RecordEditorForm
     NoteTextBox.AutoCompleteMode = AutoCompleteMode.SuggestAppend
     NoteTextBox.AutoCompleteSource = AutoCompleteSource.CustomSource
     NoteTextBox.ResumeLayout()
-    imgLoaded = True
+    suggestionsLoaded = True
 
   End Sub
 
@@ -287,7 +287,7 @@ Public NotInheritable Class RecordEditorForm
     End With  'End with tmpTable_currency_manager
 
     '  Send those changes to the database.
-    sqlCmd.Update(DataSet.Tables(0))
+    fuelLogAdapter.Update(DataSet.Tables(0))
     i1 = DataSet.Tables(0).Rows.Count
 
     'save image
@@ -357,9 +357,9 @@ Public NotInheritable Class RecordEditorForm
     DataSet.Tables(0).Rows.Add(row)
     ' The new row is inserted, then the table is reloaded so the row holds the values the database
     ' gave it.
-    sqlCmd.Update(DataSet.Tables(0))
+    fuelLogAdapter.Update(DataSet.Tables(0))
     DataSet.Clear()
-    sqlCmd.Fill(DataSet.Tables(0))
+    fuelLogAdapter.Fill(DataSet.Tables(0))
 
     '  Make this the current record and show it on the form
     Me.BindingContext(DataSet.Tables(0)).Position = BindingContext(DataSet.Tables(0)).Count - 1
@@ -397,7 +397,7 @@ Public NotInheritable Class RecordEditorForm
       AppHelpers.GetLogbookConnection().Close()
       '  Signal the data controls that a record was deleted
       GetCurrentRow().Delete()
-      sqlCmd.Update(DataSet.Tables(0))
+      fuelLogAdapter.Update(DataSet.Tables(0))
 
       displayrecord()
       disableforms()
@@ -463,10 +463,10 @@ Public NotInheritable Class RecordEditorForm
   End Sub
 
   Public Sub MoveToRecord(loc As Integer)
-    ' This waits on the UI thread until the first autocomplete load has finished. imgLoaded is set
+    ' This waits on the UI thread until the first autocomplete load has finished. suggestionsLoaded is set
     ' only in RunWorkerCompleted and never reset, so only calls made before then wait. DoEvents
     ' lets other events run during the wait.
-    Do While Not imgLoaded
+    Do While Not suggestionsLoaded
       Application.DoEvents()
     Loop
     Try
