@@ -17,12 +17,12 @@ Public Module PrinterMargins
 
     'GetDeviceCaps, flags for the values we're going to receive
 
-    Private Const PHYSICALOFFSETX As Integer = 112 'Left Margin
-    Private Const PHYSICALOFFSETY As Integer = 113 'Top Margin
-    Private Const HORZSIZE As Integer = 4 'HorizontalSize of the page im millimeters
-    Private Const VERTSIZE As Integer = 6 'VerticalSize of the page im millimeters
-    Private Const HORZRES As Integer = 8 'Horizontal Resolution
-    Private Const VERTRES As Integer = 10 'Vertical Resolution
+    Friend Const PHYSICALOFFSETX As Integer = 112 'Left Margin
+    Friend Const PHYSICALOFFSETY As Integer = 113 'Top Margin
+    Friend Const HORZSIZE As Integer = 4 'HorizontalSize of the page im millimeters
+    Friend Const VERTSIZE As Integer = 6 'VerticalSize of the page im millimeters
+    Friend Const HORZRES As Integer = 8 'Horizontal Resolution
+    Friend Const VERTRES As Integer = 10 'Vertical Resolution
 
     ' The GetDeviceCaps function procedure
     Private Declare Function GetDeviceCaps Lib "gdi32" ( _

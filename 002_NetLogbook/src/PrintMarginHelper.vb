@@ -35,17 +35,17 @@ Public Module PrintMarginHelper
             ' Saved first so either catch block can give the caller's margins back unchanged.
             savedMargins = margins
             ' Indexes 112 and 113 return the unprintable edge offsets in device pixels.
-            physicalLeft = CDbl(Math.Round(CDec(GetDeviceCaps(hdc.ToInt32, &H70)))) '112
-            physicalTop = CDbl(Math.Round(CDec(GetDeviceCaps(hdc.ToInt32, &H71)))) '113
+            physicalLeft = CDbl(Math.Round(GetDeviceCaps(hdc.ToInt32, PrinterMargins.PHYSICALOFFSETX)))
+            physicalTop = CDbl(Math.Round(GetDeviceCaps(hdc.ToInt32, PrinterMargins.PHYSICALOFFSETY)))
 
-            verticalPixels = GetDeviceCaps(hdc.ToInt32, 10)
-            horizontalPixels = GetDeviceCaps(hdc.ToInt32, 8)
+            verticalPixels = GetDeviceCaps(hdc.ToInt32, PrinterMargins.VERTRES)
+            horizontalPixels = GetDeviceCaps(hdc.ToInt32, PrinterMargins.HORZRES)
 
 
             ' Indexes 6 and 4 give the printable area in millimetres; dividing by 25.4 turns that
             ' into inches.
-            verticalSizeInches = GetDeviceCaps(hdc.ToInt32, 6) / 25.4
-            horizontalSizeInches = GetDeviceCaps(hdc.ToInt32, 4) / 25.4
+            verticalSizeInches = GetDeviceCaps(hdc.ToInt32, PrinterMargins.VERTSIZE) / 25.4
+            horizontalSizeInches = GetDeviceCaps(hdc.ToInt32, PrinterMargins.HORZSIZE) / 25.4
 
             ' Pixels per inch turns pixels into hundredths of an inch, as Margins uses: 50 px at
             ' 600 px/in gives about 8.33.
