@@ -324,8 +324,7 @@ Public NotInheritable Class AirfieldEditor
         Me.AirfieldData.Tables("Airports").Rows(bm.Position)("LatD") = Me.LatitudeControl.Degrees
         Me.AirfieldData.Tables("Airports").Rows(bm.Position)("LonD") = Me.LongitudeControl.Degrees
 
-        AppHelpers.CountryName = Me.KeyTextBox.Text.Trim
-        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("Other") = AppHelpers.CountryName
+        Me.AirfieldData.Tables("Airports").Rows(bm.Position)("Other") = Me.KeyTextBox.Text.Trim
         Me.PositionTextBox.Text = "Entry No" & (bm.Position + 1).ToString & "/" & bm.Count.ToString
 
         ' This writes all pending row changes to the database.

@@ -544,11 +544,9 @@ Module AppHelpers
                 End Select
             End If
 
-            Dim saveTarget As Object = workbook
             Dim targetPath As String = Path.Combine(Path.GetDirectoryName(filePath), Path.GetFileNameWithoutExtension(filePath) & suffix)
-            NewLateBinding.LateCall(saveTarget, Nothing, StackGuard.cr(-1286619470), New Object() {formatCode, targetPath}, New String() {StackGuard.cr(-1286619455)}, Nothing, Nothing, True)
-            NewLateBinding.LateCall(saveTarget, Nothing, StackGuard.cr(-1286665711), New Object() {False}, New String() {StackGuard.cr(-1286619440)}, Nothing, Nothing, True)
-            saveTarget = Nothing
+            NewLateBinding.LateCall(workbook, Nothing, StackGuard.cr(-1286619470), New Object() {formatCode, targetPath}, New String() {StackGuard.cr(-1286619455)}, Nothing, Nothing, True)
+            NewLateBinding.LateCall(workbook, Nothing, StackGuard.cr(-1286665711), New Object() {False}, New String() {StackGuard.cr(-1286619440)}, Nothing, Nothing, True)
             CallByName(excelApp, StackGuard.cr(-1286619422), CallType.Method)
             Marshal.ReleaseComObject(worksheet)
             Marshal.ReleaseComObject(workbook)

@@ -9,13 +9,13 @@ Public NotInheritable Class AssemblyInfoReader
     Private ReadOnly ApplicationType As Type = GetType(MainForm2)
 
     Public Function GetAssemblyName() As String
-        Return ApplicationType.Assembly().GetName.Name.ToString()
+        Return ApplicationType.Assembly().GetName.Name
     End Function
 
     Public Function GetAssemblyFullName() As String
         ' The full name adds version, culture and public key token to the simple name returned
         ' above.
-        Return ApplicationType.Assembly.GetName.FullName.ToString()
+        Return ApplicationType.Assembly.GetName.FullName
     End Function
 
     Public Function GetCodeBase() As String

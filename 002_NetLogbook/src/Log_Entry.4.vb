@@ -383,7 +383,7 @@ Partial Public Class Log_Entry
             myrow("ata") = Format(Now, "short date") & " 00:00"
             TBatd.Value = CType(Format(Now, "short date") & " 00:00", Date)
             TBata.Value = CType(Format(Now, "short date") & " 00:00", Date)
-            DTPdate.Value = CType(Now, Date)
+            DTPdate.Value = Now
         End If
 
         unlock()

@@ -276,7 +276,7 @@ Public NotInheritable Class MonthlyReportForm
     ''' go to columns 19-22 as raw counts, and 14-16 go to columns 23-25 as hours.
     ''' </summary>
     Private Sub FillSummaryRow(ByVal Row As Int32, ByVal Title As String, ByVal value() As Object, ByVal col As Color)
-        With CObj(ReportGrid.Rows.Item(Row))
+        With ReportGrid.Rows.Item(Row)
             .DefaultCellStyle.ForeColor = col
             .Cells(0).Value = Title
             Dim i As Integer
@@ -314,7 +314,7 @@ Public NotInheritable Class MonthlyReportForm
                     ByVal C As Color, _
                     ByRef Marr() As Double)
 
-        With CObj(ReportGrid.Rows.Item(Row))
+        With ReportGrid.Rows.Item(Row)
             .DefaultCellStyle.BackColor = C
             ' The date cell comes from columnNames(7). columnNames(0) is never assigned.
             .Cells(0).Value = Convert.ToDateTime(rw(columnNames(7))).ToString("dd-MMM-yyyy")
@@ -355,7 +355,7 @@ Public NotInheritable Class MonthlyReportForm
     Private Sub FillTotalsRows(ByVal Row As Int32, ByVal Marr() As Double)
         ' Remembered so the next load can reset these rows' red foreground.
         totalsRow = Row
-        With CObj(ReportGrid.Rows.Item(Row))
+        With ReportGrid.Rows.Item(Row)
             .DefaultCellStyle.BackColor = Color.White
             .DefaultCellStyle.ForeColor = Color.Red
             .Cells(0).Value = "Monthly Totals"
@@ -379,7 +379,7 @@ Public NotInheritable Class MonthlyReportForm
             ' to 16.
             Dim logsheetTotal As Double = Marr.Skip(2).Take(8).Sum
             Row = Row + 1
-            With CObj(ReportGrid.Rows.Item(Row))
+            With ReportGrid.Rows.Item(Row)
                 .DefaultCellStyle.ForeColor = Color.Red
                 .DefaultCellStyle.BackColor = Color.White
                 .Cells(0).Value = "Logsheet Totals"

@@ -433,7 +433,7 @@ Public NotInheritable Class PersonEditorForm
             If AppHelpers.GetLogbookConnection().State = ConnectionState.Closed Then
                 AppHelpers.GetLogbookConnection().Open()
             End If
-            Dim rows As Integer = CInt(cmdPeopleUpdate.ExecuteNonQuery())
+            cmdPeopleUpdate.ExecuteNonQuery()
         Catch
         Finally
             AppHelpers.GetLogbookConnection().Close()

@@ -265,7 +265,6 @@ Public NotInheritable Class RecordEditorForm
 
     Dim tmpTable_currency_manager As CurrencyManager
 
-    Dim i1 As Integer = DataSet.Tables(0).Rows.Count
 
     tmpTable_currency_manager = CType(BindingContext(DataSet.Tables(0)), _
         CurrencyManager)
@@ -288,7 +287,6 @@ Public NotInheritable Class RecordEditorForm
 
     '  Send those changes to the database.
     fuelLogAdapter.Update(DataSet.Tables(0))
-    i1 = DataSet.Tables(0).Rows.Count
 
     'save image
     If byteData IsNot Nothing AndAlso byteData.Length > 0 Then
