@@ -55,13 +55,13 @@ Public Class PrintSelector
         ' Keeps the first flight date so that leaving "From Last Printed" can restore it.
         fdate = FromDate.Value
         ToDate.Value = dsPs.Tables(0).Rows(dsPs.Tables(0).Rows.Count - 1).Item("atd")
-        Dim export = CType(My.Settings.LastPrintedDate, String)
-        If export = "" Then
+        Dim lastPrintedText = CType(My.Settings.LastPrintedDate, String)
+        If lastPrintedText = "" Then
             RadLastPrinted.Enabled = False
             RadDateSelection.Checked = True
         Else
-            RadLastPrinted.Text = "From Last Printed : " + export
-            lastp = CType(export, Date)
+            RadLastPrinted.Text = "From Last Printed : " + lastPrintedText
+            lastp = CType(lastPrintedText, Date)
         End If
 
         ' Always resets to "Name" on opening; the saved order is not read back here.

@@ -84,7 +84,7 @@ Public Class Validate
         Dim rFIELD As String
         Dim DT As DateTime
 
-        Dim newloc, pasc, FieldName As String
+        Dim newloc, pasc As String
         Dim Constr As String
 
         Dim Sct As Long
@@ -248,8 +248,7 @@ Public Class Validate
 
                     ' One answer links every flight that uses this place name, in both the From
                     ' and To columns. gafldID & "" turns Nothing into an empty string.
-                    FieldName = "update log_entry set FromID=@id where [from] = @field"
-                    sqlcedbCom.CommandText = FieldName
+                    sqlcedbCom.CommandText = "update log_entry set FromID=@id where [from] = @field"
                     sqlcedbCom.Parameters.AddWithValue("@id", gafldID & "")
                     sqlcedbCom.Parameters.AddWithValue("@field", rFIELD)
                     sqlcedbCom.CommandType = CommandType.Text
@@ -259,8 +258,7 @@ Public Class Validate
                     cn.Close()
                     sqlcedbCom.Parameters.Clear()
 
-                    FieldName = "update log_entry set ToID=@id where [to] = @field"
-                    sqlcedbCom.CommandText = FieldName
+                    sqlcedbCom.CommandText = "update log_entry set ToID=@id where [to] = @field"
                     sqlcedbCom.Parameters.AddWithValue("@id", gafldID & "")
                     sqlcedbCom.Parameters.AddWithValue("@field", rFIELD)
                     sqlcedbCom.CommandType = CommandType.Text
@@ -290,8 +288,7 @@ Public Class Validate
 
                     ' The same pair of updates as for From, so a To name is also linked wherever
                     ' it appears as a From name.
-                    FieldName = "update log_entry set FromID=@id where [from] = @field"
-                    sqlcedbCom.CommandText = FieldName
+                    sqlcedbCom.CommandText = "update log_entry set FromID=@id where [from] = @field"
                     sqlcedbCom.Parameters.AddWithValue("@id", gafldID & "")
                     sqlcedbCom.Parameters.AddWithValue("@field", rFIELD)
                     sqlcedbCom.CommandType = CommandType.Text
@@ -301,8 +298,7 @@ Public Class Validate
                     cn.Close()
                     sqlcedbCom.Parameters.Clear()
 
-                    FieldName = "update log_entry set ToID=@id where [to] = @field"
-                    sqlcedbCom.CommandText = FieldName
+                    sqlcedbCom.CommandText = "update log_entry set ToID=@id where [to] = @field"
                     sqlcedbCom.Parameters.AddWithValue("@id", gafldID & "")
                     sqlcedbCom.Parameters.AddWithValue("@field", rFIELD)
                     sqlcedbCom.CommandType = CommandType.Text
@@ -336,8 +332,7 @@ Public Class Validate
                     DT = DsLog_Entry1.Tables(0).Rows(rcSct).Item("ATA")
                     DT = DT.AddDays(1)
 
-                    FieldName = "update log_entry set ATA = @arrival where ID = " & DsLog_Entry1.Tables(0).Rows(rcSct).Item("ID")
-                    sqlcedbCom.CommandText = FieldName
+                    sqlcedbCom.CommandText = "update log_entry set ATA = @arrival where ID = " & DsLog_Entry1.Tables(0).Rows(rcSct).Item("ID")
                     sqlcedbCom.Parameters.AddWithValue("@arrival", DT)
                     sqlcedbCom.CommandType = CommandType.Text
                     sqlcedbCom.Connection = cn
@@ -391,8 +386,7 @@ Public Class Validate
                     If MsgBox("change " & rFIELD & " to " & rci, MsgBoxStyle.YesNo, "Airfield Name") = MsgBoxResult.Yes Then
                         ' Accepting renames every flight linked to this airfield ID, in both From
                         ' and To, not only the current row.
-                        FieldName = "update log_entry set [From]=@name where [FromID] = @ident"
-                        sqlcedbCom.CommandText = FieldName
+                        sqlcedbCom.CommandText = "update log_entry set [From]=@name where [FromID] = @ident"
                         sqlcedbCom.Parameters.AddWithValue("@name", rci)
                         sqlcedbCom.Parameters.AddWithValue("@ident", rcr)
                         sqlcedbCom.CommandType = CommandType.Text
@@ -402,8 +396,7 @@ Public Class Validate
                         cn.Close()
                         sqlcedbCom.Parameters.Clear()
 
-                        FieldName = "update log_entry set [To]=@name where [ToID] = @ident"
-                        sqlcedbCom.CommandText = FieldName
+                        sqlcedbCom.CommandText = "update log_entry set [To]=@name where [ToID] = @ident"
                         sqlcedbCom.Parameters.AddWithValue("@name", rci)
                         sqlcedbCom.Parameters.AddWithValue("@ident", rcr)
                         sqlcedbCom.CommandType = CommandType.Text
@@ -428,8 +421,7 @@ Public Class Validate
                 rci = Trim(DSairports1.Tables(0).Rows(0).Item("SName") & "")
                 If rFIELD <> rci Then
                     If MsgBox("change " & rFIELD & " to " & rci, MsgBoxStyle.YesNo, "Airfield Name") = MsgBoxResult.Yes Then
-                        FieldName = "update log_entry set [From]=@name where [FromID] = @ident"
-                        sqlcedbCom.CommandText = FieldName
+                        sqlcedbCom.CommandText = "update log_entry set [From]=@name where [FromID] = @ident"
                         sqlcedbCom.Parameters.AddWithValue("@name", rci)
                         sqlcedbCom.Parameters.AddWithValue("@ident", rcr)
                         sqlcedbCom.CommandType = CommandType.Text
@@ -439,8 +431,7 @@ Public Class Validate
                         cn.Close()
                         sqlcedbCom.Parameters.Clear()
 
-                        FieldName = "update log_entry set [To]=@name where [ToID] = @ident"
-                        sqlcedbCom.CommandText = FieldName
+                        sqlcedbCom.CommandText = "update log_entry set [To]=@name where [ToID] = @ident"
                         sqlcedbCom.Parameters.AddWithValue("@name", rci)
                         sqlcedbCom.Parameters.AddWithValue("@ident", rcr)
                         sqlcedbCom.CommandType = CommandType.Text
