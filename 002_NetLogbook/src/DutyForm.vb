@@ -183,7 +183,7 @@ Public NotInheritable Class DutyForm
         Dim bldCounter As Integer 'Belongs to mydatearray Index
         Dim sumDublesSubtotalComp As Integer
         Dim sumDublesTotalComp As Integer
-        Dim bldCounterZ As Integer
+        Dim sum28DayComp As Integer
         Dim schedReader As Object
         Dim y As Integer
         Dim myDateArray(,) As String
@@ -300,7 +300,7 @@ Public NotInheritable Class DutyForm
                         If bldCounter > 14 Then
                             sumDublesTotalComp -= Val(myDateArray(1, bldCounter - 14))
                             If bldCounter > 28 Then
-                                bldCounterZ -= Val(myDateArray(1, bldCounter - 28))
+                                sum28DayComp -= Val(myDateArray(1, bldCounter - 28))
                             End If
                         End If
                     End If
@@ -314,7 +314,7 @@ Public NotInheritable Class DutyForm
                     If bldCounter > 14 Then
                         sumDublesTotalComp -= Val(myDateArray(1, bldCounter - 14))
                         If bldCounter > 28 Then
-                            bldCounterZ -= Val(myDateArray(1, bldCounter - 28))
+                            sum28DayComp -= Val(myDateArray(1, bldCounter - 28))
                         End If
                     End If
                 End If
@@ -343,10 +343,10 @@ Public NotInheritable Class DutyForm
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
-                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
+                        If sum28DayComp > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If sum28DayComp > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
-                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
+                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(sum28DayComp)
                     End If
 
                     '-Shift
@@ -363,7 +363,7 @@ Public NotInheritable Class DutyForm
                     myDateArray(1, bldCounter) = Val(myDateArray(1, bldCounter)) + y
                     sumDublesSubtotalComp += y
                     sumDublesTotalComp += y
-                    bldCounterZ += y
+                    sum28DayComp += y
 
                     '-continuing to see if record is within displayed period
                     If inPeriod Then
@@ -382,10 +382,10 @@ Public NotInheritable Class DutyForm
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
-                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
+                        If sum28DayComp > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If sum28DayComp > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
-                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
+                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(sum28DayComp)
                     End If
 
                     '-Standby
@@ -407,7 +407,7 @@ Public NotInheritable Class DutyForm
                     myDateArray(1, bldCounter) = Val(myDateArray(1, bldCounter)) + y
                     sumDublesSubtotalComp += y
                     sumDublesTotalComp += y
-                    bldCounterZ += y
+                    sum28DayComp += y
 
                     If inPeriod Then
 
@@ -426,10 +426,10 @@ Public NotInheritable Class DutyForm
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
-                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
+                        If sum28DayComp > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If sum28DayComp > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
-                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
+                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(sum28DayComp)
                     End If
                     '-Simulator, Ground, Training
                 Case 3, 4, 5
@@ -458,10 +458,10 @@ Public NotInheritable Class DutyForm
 
                         DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-                        If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
-                        If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
+                        If sum28DayComp > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+                        If sum28DayComp > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
-                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
+                        DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(sum28DayComp)
                     End If
 
             End Select
@@ -500,7 +500,7 @@ Public NotInheritable Class DutyForm
                 If bldCounter > 14 Then
                     sumDublesTotalComp -= Val(myDateArray(1, bldCounter - 14))
                     If bldCounter > 28 Then
-                        bldCounterZ -= Val(myDateArray(1, bldCounter - 28))
+                        sum28DayComp -= Val(myDateArray(1, bldCounter - 28))
                     End If
 
                 End If
@@ -520,10 +520,10 @@ Public NotInheritable Class DutyForm
 
             DutyGrid.Rows(counter).Cells(7).Value = FormatSignedHoursMinutes(sumDublesTotalComp)
 
-            If bldCounterZ > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
-            If bldCounterZ > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
+            If sum28DayComp > Duty28DayWarning Then DutyGrid(8, counter).Style.BackColor = DutyWarningColor
+            If sum28DayComp > Duty28DayLimit Then DutyGrid(8, counter).Style.BackColor = DutyLimitColor
 
-            DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(bldCounterZ)
+            DutyGrid.Rows(counter).Cells(8).Value = FormatSignedHoursMinutes(sum28DayComp)
 
             counter += 1
             If counter >= DutyGrid.RowCount Then
