@@ -4,7 +4,7 @@ Imports System.Drawing.Printing
 Partial Public NotInheritable Class MainForm2
     Inherits System.Windows.Forms.Form
 
-    ' Print state: PrintReportPages (MainForm2.5.vb) fills it, PrintPageContent (MainForm2.7.vb) reads it page by page.
+    ' Print state: PrintReportPages (MainForm2.BeginPrint.vb) fills it, PrintPageContent (MainForm2.PrintPage.vb) reads it page by page.
     Private _printCoverPage, _printProfilePages, _printTotalsPages, _printRemindersPages, _printAircraftTotalsPages As Boolean
     Private _printLocationPages, _printCodePages, _printFlights, _printBackCover As Boolean
     Private _invertColors, _printerPause, _canDuplex, _insertBlankPage As Boolean

@@ -1,4 +1,4 @@
-' Stands in for the data library's own classes, which the program creates by name (MainForm2.3.vb).
+' Stands in for the data library's own classes, which the program creates by name (MainForm2.LoadAndRecentBooks.vb).
 ' They stand in the project's root namespace, which the project file reads from the names the
 ' program asks for.
 Imports DataHost
