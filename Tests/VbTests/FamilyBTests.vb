@@ -13,10 +13,10 @@ Public Class FamilyBTests
     ''' <summary>A shipped schema file, found above the test's folder.</summary>
     Friend Shared Function SchemaFile(ByVal name As String) As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until Directory.Exists(Path.Combine(dir, "002_NetLogbook", "src", "Schema"))
+        Do Until Directory.Exists(Path.Combine(dir, "NetLogbook", "src", "Schema"))
             dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
         Loop
-        Return Path.Combine(dir, "002_NetLogbook", "src", "Schema", name)
+        Return Path.Combine(dir, "NetLogbook", "src", "Schema", name)
     End Function
 
     ''' <summary>Points con at a new database file made from a shipped schema; returns the file.</summary>
