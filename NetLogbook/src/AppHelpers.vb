@@ -26,7 +26,6 @@ Module AppHelpers
     Public PickedAirfield As String
     Public SetLabel As String
     Public CityName As String
-    Public CountryName As String
     Public PickedAirfieldKey As String
     Public FromAirfieldKey As String
     Public ToAirfieldKey As String
