@@ -235,12 +235,14 @@ Public NotInheritable Class DutyForm
         counter = 0
         bldCounter = 0
 
-        ' The lower bound matches the first array slot and is exclusive. Ordering by date first
+        ' The lower bound matches the first array slot and is exclusive; the upper bound is the day
+        ' after the last slot, so the date walk below stays inside the arrays. Ordering by date first
         ' keeps one day's records together, which the date walk below depends on.
-        dtDaysSQL = "SELECT * FROM SchedDays WHERE SchedDate > " & Format(DateAdd(DateInterval.Day, -2 * AppHelpers.DutyDaysBefore, SelectedDate), "#yyyy/MM/dd#") & " ORDER BY SchedDate, depdatez, depfltz"
+        dtDaysSQL = "SELECT * FROM SchedDays WHERE SchedDate > " & Format(DateAdd(DateInterval.Day, -2 * AppHelpers.DutyDaysBefore, SelectedDate), "#yyyy/MM/dd#") & " AND SchedDate < @AfterLastDay ORDER BY SchedDate, depdatez, depfltz"
 
         myCMD.CommandText = dtDaysSQL
         myCMD.Parameters.Clear()
+        myCMD.Parameters.AddWithValue("@AfterLastDay", PreviousDate)
 
         Try
             If DutyConnection.State = ConnectionState.Closed Then
@@ -583,7 +585,7 @@ Public NotInheritable Class DutyForm
             Next
 
             '-counting days of the last 7 days
-            For index = Math.Max(starDatetIndex - 7, 0) To starDatetIndex - 1
+            For index = Math.Max(starDatetIndex - 6, 0) To starDatetIndex
                 If amSchedDays(1, index) = "TDL" Then
                     TDL1C += 1
                 End If

@@ -256,7 +256,8 @@ Public Class FamilyATests
         ' The schedule is its own file, made by the DutyForm's DDL (CreateSchedDef).
         Dim con As Object = NewDatabase(String.Empty, "CREATE TABLE SchedDays (ID INTEGER PRIMARY KEY, SchedDate DATETIME, DepDateZ DATETIME, ShiftOrDay INTEGER, Note TEXT, " &
                                         "ArrDateZ DATETIME, DepFltZ TEXT, ArrFltZ TEXT, SchedNumber INTEGER, ShiftOrDayIndicator INTEGER);" &
-                                        "INSERT INTO SchedDays (SchedDate, DepDateZ, ShiftOrDay, Note, ShiftOrDayIndicator) VALUES ('" & day & "', '" & day & "', 1, 'Early', 1)")
+                                        "INSERT INTO SchedDays (SchedDate, DepDateZ, ShiftOrDay, Note, ShiftOrDayIndicator) VALUES ('" & day & "', '" & day & "', 1, 'Early', 1);" &
+                                        "INSERT INTO SchedDays (SchedDate, ShiftOrDay) VALUES ('" & Today.AddDays(30).ToString("yyyy-MM-dd") & "', 1)")
         Settings.LocDuty = con.DataSource
         AppHelpers.DutyDaysBefore = 7
         AppHelpers.DutyDaysAfter = 7
@@ -265,6 +266,10 @@ Public Class FamilyATests
             Dim shown As DataGridViewRow = duty.DutyGrid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "SHIFT".Equals(r.Cells(4).Value))
             Assert.Equal(Today.AddDays(-3).ToString("dd/MM/yyyy"), shown.Cells(1).Value)
             Assert.Equal("Early", shown.Cells(9).Value)
+            ' A click on the shift day counts the days off in the seven days ending with it, as the 14 and 28-day counts do.
+            duty.DutyGrid.CurrentCell = shown.Cells(1)
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(duty.DutyGrid, {New DataGridViewCellEventArgs(1, shown.Index)})
+            Assert.StartsWith("6 Days" & Environment.NewLine, duty.SummaryLabel.Text)
         End Using
         ' Load copied the shift type into the schedule number of the flagged day.
         Assert.Equal(1L, CLng(Query(con, "SELECT SchedNumber FROM SchedDays")))
