@@ -159,7 +159,7 @@ Partial Public NotInheritable Class OptionsForm
         SettingsAccess.Settings.ExpiryWarn = AppHelpers.OptionValues(10)
         ' Concatenating "" turns Nothing into an empty string before it is stored.
         SettingsAccess.Settings.FromID = AppHelpers.LabelTexts(5) & ""
-        SettingsAccess.Settings.ToID = AppHelpers.LabelTexts(6) & ""
+        SettingsAccess.Settings.ToID = AppHelpers.LabelTexts(7) & ""
         SettingsAccess.Settings.NightMode = AppHelpers.CalculationKind & ""
 
         SettingsAccess.Settings.SyncExpiry = AutoCheck.Checked
@@ -318,9 +318,9 @@ Partial Public NotInheritable Class OptionsForm
         Dim dialog As New EditDialog()
         dialog.ShowDialog()
 
-        ' As in PickFromId, "Cndl" leaves the text box unchanged while LabelTexts(6) is still set.
+        ' As in PickFromId, "Cndl" leaves the text box unchanged while LabelTexts(7) is still set.
         If AppHelpers.PickedAirfield <> "Cndl" Then LowerPathTextBox.Text = AppHelpers.PickedAirfield
-        AppHelpers.LabelTexts(6) = AppHelpers.PickedAirfieldKey
+        AppHelpers.LabelTexts(7) = AppHelpers.PickedAirfieldKey
     End Sub
 
     Private Sub ToggleNumberBox(ByVal sender As Object, ByVal e As EventArgs) Handles ShowAircraftTypeCheck.CheckedChanged

@@ -256,9 +256,9 @@ Partial Public NotInheritable Class TimeEntryForm
             'NEW DATE END
             srow = _bookingData.Tables(StackGuard.GetString(-1286651979)).NewRow
 
-            ' These Now values hold the row until the date choice further down.
-            srow(StackGuard.GetString(-1286644879)) = Now
-            srow(StackGuard.GetString(-1286645615)) = Now
+            ' The date choice made further down for the pickers goes into the row before it is saved.
+            srow(StackGuard.GetString(-1286644879)) = If(AppHelpers.OptionValues(0) = 1, NewStartDate.Date, Now.Date)
+            srow(StackGuard.GetString(-1286645615)) = If(AppHelpers.OptionValues(0) = 1, NewStartDate.Date, Now.Date)
 
             ' An option of 0 takes the default text from LabelTexts; any other value takes the
             ' value from the form.
@@ -284,7 +284,7 @@ Partial Public NotInheritable Class TimeEntryForm
 
 
                 If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645626)) = AppHelpers.LabelTexts(4) Else srow(StackGuard.GetString(-1286645626)) = _entryDetail
-                If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645589)) = AppHelpers.LabelTexts(6).ToString Else srow(StackGuard.GetString(-1286645589)) = AppHelpers.ToAirfieldKey.ToString
+                If AppHelpers.OptionValues(5) = 0 Then srow(StackGuard.GetString(-1286645589)) = AppHelpers.LabelTexts(7).ToString Else srow(StackGuard.GetString(-1286645589)) = AppHelpers.ToAirfieldKey.ToString
             End If
 
 

@@ -71,13 +71,22 @@ Public Class Big3Tests
 
     <Fact>
     Public Sub OptionChangedAndSavedIsReadBackAtTheNextLoad()
-        Using window = NewOptionsWindow()
+        ' The To identifier is picked in the airfield dialog; the IFR deduction is typed.
+        AppHelpers.HostAssembly = asm35
+        Dim airfields As Object = asm35.CreateInstance("System.Data.SqlServerCe.SqlCeConnection")
+        FamilyBTests.NewDatabase("airports.sql", airfields)
+        FamilyBTests.Exec(airfields, "INSERT INTO AIRPORTS (AirfieldName, Name, LatD, LonD, Other) VALUES ('Gatwick', 'EGKK', 51.15, -0.19, 'NEW0002')")
+        AppHelpers.SetAirfieldsConnection(airfields)
+        Using answers As New Answerer(), window = NewOptionsWindow()
+            answers.Actions.Enqueue(Sub(f) CType(f, EditDialog).OkButton.PerformClick())
+            window.LowerPickButton.PerformClick()
+            window.PlaceholderTextBox.Text = "20"
             window.DeleteOnSelectionCheck.Checked = True
             window.CountNumeric.Value = 12
             window.OkDialogButton.PerformClick()
         End Using
         Settings.Reload()
-        Assert.Equal({"-1", "12"}, {Settings.et10, Settings.DaysBeforeBackup.ToString})
+        Assert.Equal({"-1", "12", "NEW0002", "20"}, {Settings.et10, Settings.DaysBeforeBackup.ToString, Settings.ToID, Settings.et12})
         Using window = NewOptionsWindow()
             Assert.True(window.DeleteOnSelectionCheck.Checked)
             Assert.Equal(12D, window.CountNumeric.Value)
