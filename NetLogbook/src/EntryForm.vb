@@ -121,7 +121,7 @@ Public NotInheritable Class ProfileForm
 
         txtModel.Focus()
         ' The keystroke goes to the control with focus, so Focus must run first.
-        SendKeys.Send(":")
+        SendKeys.Send("{END}")
     End Sub
 
     ''' <summary>

@@ -22,16 +22,13 @@ Partial Public NotInheritable Class MainForm2
                 .Filter = "Swift E-Logbook Files (*.sl5)|*.sl5"
 
                 If .ShowDialog() <> DialogResult.Cancel Then
-                    If IO.File.Exists(.FileName) Then
-                        IO.File.Delete(.FileName)
-                    End If
                     Dim target As String = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)
                     IO.File.Copy(FileBook, target, True)
                     If AppHelpers.BookHasPassword Then
                         pwd = InputBox("Insert a Password for Logbook file encrypt.", "Security DB", String.Empty)
                     End If
                     Dim fn As String
-                    Dim cFILE As String = Chr(34) & "Data Source=" & target & Chr(34) & ";" & _
+                    Dim cFILE As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & target & ";" & _
                                         "Jet OLEDB:Engine Type=5;" & _
                                         "Jet OLEDB:Database Password=" & pwd & ";"
 
@@ -63,7 +60,7 @@ Partial Public NotInheritable Class MainForm2
                     End If
 
                     Try
-                        cn.Open(Chr(34) & "Data Source=" & target & Chr(34) & ";" & _
+                        cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & target & ";" & _
                                 "Jet OLEDB:Engine Type=5;" & _
                                 "Jet OLEDB:Database Password=" & pwd & ";")
                         cn.Close()
@@ -79,6 +76,9 @@ Partial Public NotInheritable Class MainForm2
                     Dim tdbs As String = target.Substring(target.LastIndexOf("\") + 1)
                     Try
                         Dim bytes As Byte() = AppHelpers.CompressBytes(IO.File.ReadAllBytes(target))
+                        If IO.File.Exists(.FileName) Then
+                            IO.File.Delete(.FileName)
+                        End If
                         IO.File.WriteAllBytes(.FileName, bytes)
                         IO.File.Delete(target)
                     Catch ex As Exception
@@ -91,7 +91,7 @@ Partial Public NotInheritable Class MainForm2
                         Dim tqui As String = ntdbf.Remove(ntdbf.LastIndexOf("."))
                         Dim abytes As Byte() = AppHelpers.DecompressBytes(IO.File.ReadAllBytes(.FileName))
                         IO.File.WriteAllBytes(TMPFile, abytes)
-                        Dim CharFILE As String = Chr(34) & "Data Source=" & TMPFile & Chr(34) & ";" & _
+                        Dim CharFILE As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & TMPFile & ";" & _
                                             "Jet OLEDB:Engine Type=5;" & _
                                             "Jet OLEDB:Database Password=" & pwd & ";"
                         Dim cpp As Object = AppHelpers.ComActivator.CreateInstance("ADODB.Connection")
@@ -110,6 +110,8 @@ Partial Public NotInheritable Class MainForm2
             End With
 
         Catch e As COMException
+            MessageBox.Show(e.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch e As IOException
             MessageBox.Show(e.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -212,8 +214,7 @@ Partial Public NotInheritable Class MainForm2
             Using responseStream As Stream = Response.GetResponseStream()
                 WriteStreamToFile(responseStream, fileName)
             End Using
-            RemoteDate = Convert.ToDateTime(Response.GetResponseHeader("Last-Modified"))
-            IO.File.SetLastWriteTime(fileName, RemoteDate)
+            If Date.TryParse(Response.GetResponseHeader("Last-Modified"), RemoteDate) Then IO.File.SetLastWriteTime(fileName, RemoteDate)
             Return True
         Catch
             Return False
@@ -275,8 +276,8 @@ Partial Public NotInheritable Class MainForm2
             lCommand.commandText = Chr(67) & "REATE INDEX [PrimaryKey] ON [bookStyle] ([ID]) WITH PRIMARY;"
             lCommand.execute()
         Else
-            lCommand.CommandText = "SELECT MAX(ID) FROM bookStyle"
-            appliedMark = CInt(lCommand.RecordCount)
+            lCommand.CommandText = "SELECT MAX(tId) FROM bookStyle"
+            appliedMark = CInt(lCommand.ExecuteScalar())
         End If
         Dim appliedCount As Integer = 0
         For p = 0 To lUpper

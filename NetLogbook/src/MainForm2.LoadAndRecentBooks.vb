@@ -374,6 +374,7 @@ Partial Public NotInheritable Class MainForm2
         Dim loadOffice = SettingsAccess.Settings.fill
         AppHelpers.LabelTexts(0) = SettingsAccess.Settings.et0 : AppHelpers.LabelTexts(1) = SettingsAccess.Settings.et1 : AppHelpers.LabelTexts(2) = SettingsAccess.Settings.et2
         AppHelpers.LabelTexts(3) = SettingsAccess.Settings.et3 : AppHelpers.LabelTexts(4) = SettingsAccess.Settings.et4 : AppHelpers.LabelTexts(6) = SettingsAccess.Settings.et12
+        AppHelpers.LabelTexts(5) = SettingsAccess.Settings.FromID : AppHelpers.LabelTexts(7) = SettingsAccess.Settings.ToID
         AppHelpers.OptionValues(6) = SettingsAccess.Settings.et5 : AppHelpers.OptionValues(7) = SettingsAccess.Settings.et6 : AppHelpers.LabelTexts(8) = SettingsAccess.Settings.app
         AppHelpers.PrimaryColor = SettingsAccess.Settings.RowC1 : AppHelpers.SecondaryColor = SettingsAccess.Settings.RowC2
 
@@ -563,9 +564,11 @@ Partial Public NotInheritable Class MainForm2
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
 
             ' A ".sce" file is restored as a backup instead of becoming the current book. The
-            ' label and the recent list are still updated with its name.
+            ' restore opens the restored book itself, so the backup goes neither to the label nor
+            ' to the recent list.
             If Path.GetExtension(OpenFileDialog1.FileName).Equals(".sce", StringComparison.OrdinalIgnoreCase) = True Then
                 RestoreDatabaseBackup(OpenFileDialog1.FileName)
+                Exit Sub
             Else
                 If Not String.IsNullOrEmpty(OpenFileDialog1.FileName) Then
                     SettingsAccess.Settings.Book = OpenFileDialog1.FileName : SettingsAccess.Settings.Save()

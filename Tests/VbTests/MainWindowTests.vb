@@ -165,6 +165,19 @@ Public Class MainWindowTests
             Assert.Equal(restored, Settings.Book)
             Assert.Equal("Logbook: " & restored, window.ToolStatus.Text)
             Assert.Equal(ConnectionState.Open, AppHelpers.GetLogbookConnection().State)
+
+            ' A backup picked in the open dialog is restored and opened; it goes neither to the status nor to the recent list.
+            Dim picked As String = Path.ChangeExtension(backup, ".sce"), again As String = Path.ChangeExtension(restored, ".ldb")
+            File.Copy(backup, picked)
+            RunAnsweringDialogs(Sub() window.OpenDatabaseToolStripButton.PerformClick(), picked, again)
+            Assert.Equal({"Logbook: " & again, again}, {window.ToolStatus.Text, Settings.Book})
+            Assert.NotEqual(picked, Settings.Recent1)
+
+            ' A logbook that is gone, saved over the earlier backup: the copy fails with a message, and the earlier backup is still there.
+            Settings.Book = book & ".gone"
+            window.SaveFileDialog1.OverwritePrompt = False ' the user's yes to replacing it
+            Assert.Equal({"DialogForm", "MessageBoxForm: Could not find file """ & Settings.Book & """"}, RunAnsweringDialogs(Sub() window.ToolStripButton6.PerformClick(), backup))
+            Assert.Equal(File.ReadAllBytes(book), AppHelpers.DecompressBytes(File.ReadAllBytes(backup)))
         End Using
     End Sub
 
@@ -201,7 +214,8 @@ Public Class MainWindowTests
         Dim site As New Dictionary(Of String, String) From {
             {"/version.txt", "99.0.0"},
             {"/TS/ApplyGrid.def", "1;one.def"},
-            {"/TS/one.def", "1;SELECT * FROM country;=;0;INSERT INTO country (des, country) VALUES ('XX','Update Land')"}}
+            {"/TS/one.def", "1;SELECT * FROM country;=;0;INSERT INTO country (des, country) VALUES ('XX','Update Land')"},
+            {"/TS/two.def", "1;SELECT * FROM country;>;0;UPDATE country SET country = country || ' 2'"}}
         AppHelpers.HostAssembly = asm35
         Dim airfields As Object = AppHelpers.HostAssembly.CreateInstance("System.Data.SqlServerCe.SqlCeConnection")
         FamilyBTests.NewDatabase("airports.sql", airfields)
@@ -215,7 +229,6 @@ Public Class MainWindowTests
                         Do
                             Dim context = listener.GetContext()
                             Dim body = Text.Encoding.UTF8.GetBytes(site(context.Request.Url.AbsolutePath))
-                            context.Response.AddHeader("Last-Modified", Date.UtcNow.ToString("R"))
                             context.Response.Close(body, False)
                         Loop
                     Catch ' the listener is stopped
@@ -224,8 +237,12 @@ Public Class MainWindowTests
             server.Start()
             Assert.Equal({"MessageBoxForm: A new version is available. Open the download page?"}, RunAnsweringDialogs(Sub() window.ObtainingUpdatesToolStripMenuItem.PerformClick()))
             Assert.StartsWith("MessageBoxForm: Applied No. 1 Script to database.", RunAnsweringDialogs(Sub() window.Far911ToolStripMenuItem.PerformClick()).Single())
+            ' A later run applies only the scripts listed since.
+            site("/TS/ApplyGrid.def") = "1;one.def" & vbCrLf & "2;two.def"
+            Assert.StartsWith("MessageBoxForm: Applied No. 1 Script to database.", RunAnsweringDialogs(Sub() window.Far911ToolStripMenuItem.PerformClick()).Single())
+            Assert.Equal({"MessageBoxForm: Not Founds Script to Apply in your Data"}, RunAnsweringDialogs(Sub() window.Far911ToolStripMenuItem.PerformClick()))
         End Using
-        Assert.Equal("Update Land", FamilyBTests.Exec(airfields, "SELECT country FROM country WHERE des = 'XX'"))
-        Assert.Equal("0,1", FamilyBTests.Exec(airfields, "SELECT group_concat(tId) FROM (SELECT tId FROM bookStyle ORDER BY tId)"))
+        Assert.Equal("Update Land 2", FamilyBTests.Exec(airfields, "SELECT country FROM country WHERE des = 'XX'"))
+        Assert.Equal("0,1,2", FamilyBTests.Exec(airfields, "SELECT group_concat(tId) FROM (SELECT tId FROM bookStyle ORDER BY tId)"))
     End Sub
 End Class
