@@ -60,9 +60,7 @@ Partial Public NotInheritable Class MainForm2
                     End If
 
                     Try
-                        cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & target & ";" & _
-                                "Jet OLEDB:Engine Type=5;" & _
-                                "Jet OLEDB:Database Password=" & pwd & ";")
+                        cn.Open(cFILE)
                         cn.Close()
                     Catch
                     End Try

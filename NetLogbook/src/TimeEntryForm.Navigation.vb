@@ -256,9 +256,10 @@ Partial Public NotInheritable Class TimeEntryForm
             'NEW DATE END
             srow = _bookingData.Tables(StackGuard.GetString(-1286651979)).NewRow
 
-            ' The date choice made further down for the pickers goes into the row before it is saved.
-            srow(StackGuard.GetString(-1286644879)) = If(AppHelpers.OptionValues(0) = 1, NewStartDate.Date, Now.Date)
-            srow(StackGuard.GetString(-1286645615)) = If(AppHelpers.OptionValues(0) = 1, NewStartDate.Date, Now.Date)
+            ' An option of 1 starts the row on the computed start date; any other value on today.
+            Dim rowDate As Date = If(AppHelpers.OptionValues(0) = 1, NewStartDate.Date, Now.Date)
+            srow(StackGuard.GetString(-1286644879)) = rowDate
+            srow(StackGuard.GetString(-1286645615)) = rowDate
 
             ' An option of 0 takes the default text from LabelTexts; any other value takes the
             ' value from the form.
@@ -315,14 +316,10 @@ Partial Public NotInheritable Class TimeEntryForm
             ' An option of 1 carries the computed start date forward; any other value resets the
             ' pickers to today.
             If AppHelpers.OptionValues(0) = 1 Then
-                srow(StackGuard.GetString(-1286644879)) = NewStartDate.Date
-                srow(StackGuard.GetString(-1286645615)) = NewStartDate.Date
                 ArrivalDatePicker.Value = NewStartDate.Date
                 ArrivalTimePicker.Value = NewStartDate.Date
                 DateTimePicker.Value = NewStartDate.Date
             Else
-                srow(StackGuard.GetString(-1286644879)) = Now.Date
-                srow(StackGuard.GetString(-1286645615)) = Now.Date
                 ArrivalDatePicker.Value = Now.Date
                 ArrivalTimePicker.Value = Now.Date
                 DateTimePicker.Value = Now.Date
